@@ -1,0 +1,369 @@
+namespace GarsaRen
+{
+    using DALTALIN.InventoryService;
+    using GBasic;
+    using GBasicCS;
+    using Microsoft.VisualBasic;
+    using Microsoft.VisualBasic.CompilerServices;
+    using System;
+    using System.Collections.Generic;
+    using System.Reflection;
+
+    public partial class GImporter
+    {
+        /// <summary>
+        /// Numbers for the importer's message texts, so each value has to stay unique and match the
+        /// text it looks up.
+        /// </summary>
+        private enum GImporter_Text
+        {
+            // Fields
+            ErrBooleanAttribute = 3,
+            ErrEmptyCatalog = 9,
+            ErrNoCurrency = 12,
+            ErrNoPrintMask = 0x33,
+            ErrNoTimePeriod = 8,
+            ErrNotFountConsumer = 5,
+            ErrNotFountPriceGroup = 7,
+            ErrNotFountProductType = 4,
+            ErrNotFountValidity = 6,
+            ErrNotSupportedAttributeType = 0x38,
+            ErrTicketWitoutValidity = 0x37,
+            ErrTooMuchConsumer = 11,
+            ErrTooMuchCurrency = 13,
+            ErrTooMuchProductType = 10,
+            ErrUnmanagedDataType = 0x39,
+            LblCashDeskModel = 1,
+            LblCheckContractor = 0x2f,
+            LblControlledTicket = 0x34,
+            LblCreateAttributes = 0x1c,
+            LblCreateCalendar = 0x27,
+            LblCreateConsumerCat = 0x23,
+            LblCreateMedium = 0x1f,
+            LblCreatePriceCat = 0x2a,
+            LblCreatePricePeriod = 0x29,
+            LblCreatePrintMask = 0x20,
+            LblCreateProdCat = 0x26,
+            LblCreateProduct = 0x1a,
+            LblCreateProductGroup = 0x18,
+            LblCreateRefList = 0x1d,
+            LblCreateSaleProfile = 0x16,
+            LblCreateTax = 0x24,
+            LblCreateValCat = 0x21,
+            LblCreateValidity = 0x22,
+            LblCurrency = 0x13,
+            LblCustomer = 0x10,
+            LblErrorSummary = 0x3b,
+            LblGroupOfSellableProduct = 2,
+            LblImportContractor = 20,
+            LblMediumForCancel = 50,
+            LblMerchandize = 0x36,
+            LblNone = 0x30,
+            LblPackage = 0x3d,
+            LblPaperTicket = 0x35,
+            LblPriceCategory = 0x12,
+            LblPrintMask = 14,
+            LblProductType = 0x11,
+            LblSummary = 0x3a,
+            LblUnit = 15,
+            LblUnvalidProduct = 0x15,
+            LblUpdateCalendar = 0x28,
+            LblUpdateConsumerCat = 0x2d,
+            LblUpdatePriceCat = 0x2b,
+            LblUpdateProdCat = 0x2e,
+            LblUpdateProduct = 0x1b,
+            LblUpdateProductGroup = 0x19,
+            LblUpdateRefList = 0x1e,
+            LblUpdateSaleProfile = 0x17,
+            LblUpdateTax = 0x25,
+            LblUpdateValidity = 0x2c,
+            LblVersionOK = 0x31,
+            LblWarnSummary = 60
+        }
+        /// <summary>
+        /// Raised with a message text for display.
+        /// </summary>
+        public delegate void MessageEventEventHandler(string message);
+
+        /// <summary>
+        /// Reports progress as a current position within a total number of objects.
+        /// </summary>
+        public delegate void ProgressEventEventHandler(int TotalObjects, int CurrentObject);
+    }
+
+    /// <summary>
+    /// Reads the DTA connection settings once at construction and tests each remote sales service
+    /// with them.
+    /// </summary>
+    public class GConnecter
+    {
+        // Fields
+        private string ClientName;
+        private string ConfigUrl;
+        private string ContactUrl;
+        private string InventoryUrl;
+        private GSDControl.GAccessControl.EncodingModeEnum Mode;
+        private string Password;
+        private string PointOfSaleName;
+        private string UserName;
+
+        // Methods
+        public GConnecter()
+        {
+            // Settings are only loaded for DTA access control; otherwise every field stays null
+            // and each Connect method fails its first check with error code 1.
+            if (GSDControl.GAccessControl.CurrentAccessControlType == GSDControl.GAccessControl.AccessControlTypeEnum.DTA)
+            {
+                DALTALIN.GCConfig config = DALTALIN.GDataProxy.GetConfig();
+                this.InventoryUrl = config.InventoryServiceURL;
+                this.ContactUrl = config.ContactServiceURL;
+                this.ConfigUrl = config.SalesConfigurationServiceURL;
+                this.ClientName = config.ShortName;
+                this.UserName = config.UserName;
+                this.Password = config.Password;
+                this.Mode = config.EncodingMode;
+                // An empty point-of-sale name in the configuration is not copied, so the field
+                // stays null.
+                if (!string.IsNullOrEmpty(config.PointOfSaleName))
+                {
+                    this.PointOfSaleName = config.PointOfSaleName;
+                }
+            }
+        }
+
+        /// <summary>
+        /// The sale channel is the client short name read from the configuration.
+        /// </summary>
+        internal string SaleChannel()
+        {
+            return this.ClientName;
+        }
+
+        /// <summary>
+        /// Checks the sales configuration settings and proves the service answers by asking it for
+        /// its version. Returns false after reporting an error, true otherwise.
+        /// </summary>
+        public bool ConnectConfiguration()
+        {
+            // Error code 1 matches EConfigEmpty: a required setting is missing.
+            if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ConfigUrl))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                return false;
+            }
+            // Error code 2 matches EBadUrl. Relative URLs also pass this check.
+            if (!Uri.IsWellFormedUriString(this.ConfigUrl, UriKind.RelativeOrAbsolute))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                return false;
+            }
+            GGlobal.ConfigServ = DALTALIN.GAccessControlDTA.GetSalesConfigurationService();
+            try
+            {
+                // The response is ignored; a call that completes without an exception is taken as
+                // a working connection.
+                GGlobal.ConfigServ.GetVersion(new DALTALIN.SalesConfigurationService.GetVersionRequest());
+            }
+            catch (System.Exception exception1)
+            {
+                ProjectData.SetProjectError(exception1);
+                System.Exception exception = exception1;
+                string str = exception.Message;
+                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                ProjectData.ClearProjectError();
+                return false;
+            }
+            return true;
+        }
+
+        /// <summary>
+        /// Checks the contact settings and proves the contact service answers with a sample search.
+        /// Returns false after reporting an error.
+        /// </summary>
+        public bool ConnectContact()
+        {
+            if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ContactUrl))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                return false;
+            }
+            if (!Uri.IsWellFormedUriString(this.ContactUrl, UriKind.RelativeOrAbsolute))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                return false;
+            }
+            GGlobal.ContactServ = DALTALIN.GAccessControlDTA.GetContactService(-1);
+            DALTALIN.ContactService.GetContactsRequest request = new DALTALIN.ContactService.GetContactsRequest();
+            request.ContactSearchCriteria = new DALTALIN.ContactService.ContactSearchCriteria();
+            // The search only tests the connection, and its results are not used.
+            request.ContactSearchCriteria.AllNames = "toto";
+            try
+            {
+                GGlobal.ContactServ.GetContacts(request);
+            }
+            catch (System.Exception exception1)
+            {
+                ProjectData.SetProjectError(exception1);
+                System.Exception exception = exception1;
+                string str = exception.Message;
+                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                ProjectData.ClearProjectError();
+                return false;
+            }
+            return true;
+        }
+
+        /// <summary>
+        /// Checks the inventory settings, then loads every catalogue together with its contractor
+        /// into GGlobal.catalogInfoList. Returns true only if all of them load.
+        /// </summary>
+        public bool ConnectInventory()
+        {
+            if ((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || (string.IsNullOrEmpty(this.Password) || string.IsNullOrEmpty(this.InventoryUrl)))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                return false;
+            }
+            if (!Uri.IsWellFormedUriString(this.InventoryUrl, UriKind.RelativeOrAbsolute))
+            {
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, this.InventoryUrl, "", 0, "");
+                return false;
+            }
+            string str;
+            // Built once before the call so every error raised below carries the same URL, client
+            // and user, separated by "|".
+            string errorContext = this.InventoryUrl + "|" + this.ClientName + "|" + this.UserName;
+            GetCatalogInfosRequest request = new GetCatalogInfosRequest();
+            GetCatalogInfosResponse response;
+            try
+            {
+                GGlobal.InvServ = DALTALIN.GAccessControlDTA.GetInventoryService(-1);
+                response = GGlobal.InvServ.GetCatalogInfos(request);
+                GGlobal.Trace.PrintObject(TraceLevel.Level_4, "ConnectInventory - GetCatalogInfos:", response);
+                // The list is replaced before the empty check, so a failed or empty load leaves it
+                // empty rather than holding entries from an earlier connection.
+                GGlobal.catalogInfoList = new List<ContractorCatalogue>();
+                if ((response.CatalogInfos == null) || (response.CatalogInfos.Length == 0))
+                {
+                    str = "No catalog found";
+                    GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
+                    return false;
+                }
+                CatalogInfo[] catalogInfos = response.CatalogInfos;
+                int index = 0;
+                // Any catalogue whose contractor cannot be loaded stops the whole load and returns
+                // false, leaving only the catalogues read before it in the list.
+                while (index < catalogInfos.Length)
+                {
+                    CatalogInfo info = catalogInfos[index];
+                    // Makes one inventory service call per catalogue through the service just
+                    // assigned to GGlobal.InvServ, so that assignment has to come first.
+                    Contractor contractor = this.getContractor(info.ContractorId);
+                    if (contractor == null)
+                    {
+                        str = "GetContractor failed";
+                        GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext + " ContractorId=" + info.ContractorId, "", 0, "");
+                        return false;
+                    }
+                    // The contractor must be non-null here, because the ContractorCatalogue
+                    // constructor reads its first name entry.
+                    GGlobal.catalogInfoList.Add(new ContractorCatalogue(contractor, info.CatalogId, info.Name));
+                    index++;
+                }
+            }
+            catch (System.Exception exception1)
+            {
+                // Exceptions are reported through the shared error facility and the project error
+                // is cleared again, so the caller only sees the false result.
+                ProjectData.SetProjectError(exception1);
+                System.Exception exception = exception1;
+                GGlobal.Trace.Print(TraceLevel.Level_1, "Error ConnectInventory:" + exception.ToString());
+                // The full exception text, including the stack, goes to the error message here,
+                // whereas the other connect methods pass only the exception message.
+                str = exception.ToString();
+                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
+                ProjectData.ClearProjectError();
+                return false;
+            }
+            return true;
+        }
+
+        /// <summary>
+        /// Fetches one contractor from the inventory service. Returns null after reporting the
+        /// error when the call fails.
+        /// </summary>
+        internal DALTALIN.InventoryService.Contractor getContractor(string contractorId)
+        {
+            GetContractorRequest request = new GetContractorRequest();
+            // An empty response is created first so a reference exists, but on failure null is
+            // returned instead of it.
+            GetContractorResponse response = new GetContractorResponse();
+            request.ContractorId = contractorId;
+            try
+            {
+                response = GGlobal.InvServ.GetContractor(request);
+            }
+            catch (System.Exception exception1)
+            {
+                ProjectData.SetProjectError(exception1);
+                System.Exception exception = exception1;
+                string str = exception.Message;
+                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.Trace.Print(TraceLevel.Level_1, exception.ToString());
+                ProjectData.ClearProjectError();
+                return null;
+            }
+            // Null is returned when the service call throws, and the service's own Contractor
+            // value is passed through otherwise; ConnectInventory treats null as failure.
+            return response.Contractor;
+        }
+
+        // Properties
+        internal GSDControl.GAccessControl.EncodingModeEnum EncodingMode
+        {
+            get
+            {
+                return this.Mode;
+            }
+        }
+
+        internal string PointOfSale
+        {
+            get
+            {
+                return this.PointOfSaleName;
+            }
+        }
+
+        // Nested Types
+        private enum EError_Code
+        {
+            // Fields
+            EBadUrl = 2,
+            EConfigEmpty = 1
+        }
+    }
+
+    /// <summary>
+    /// Pairs a catalogue with the contractor that offers it, plus a label that combines the two.
+    /// </summary>
+    internal class ContractorCatalogue
+    {
+        // Fields
+        public string CatalogId;
+        public string CatalogName;
+        public DALTALIN.InventoryService.Contractor contractor;
+        public string Name;
+
+        // Methods
+        public ContractorCatalogue(DALTALIN.InventoryService.Contractor contractor, string catalogId, string catalogName)
+        {
+            this.CatalogId = catalogId;
+            this.CatalogName = catalogName;
+            this.contractor = contractor;
+            // Builds a display label such as "[Acme-Summer]" from the first name entry and the
+            // catalogue name; this throws if the contractor has no name entries.
+            this.Name = "[" + contractor.Name[0].Text + "-" + catalogName + "]";
+        }
+    }
+}

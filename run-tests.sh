@@ -1,0 +1,25 @@
+#!/bin/bash
+# Builds the solution and runs every test assembly (NNN_Name/tests) under Mono with xunit's console runner.
+# Ends with one line "N passed, N failed"; exits non-zero when a test fails or none ran.
+set -eo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build BackEnd.sln -c Debug -nologo -v q -clp:ErrorsOnly
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+out=$(mktemp -d)
+asms=$(ls -1 */tests/bin/Debug/net48/*.Tests.dll 2>/dev/null || true)
+[ -n "$asms" ] || { echo "0 passed, 0 failed"; echo "no test assembly"; exit 1; }
+i=0
+for a in $asms; do
+  i=$((i+1))
+  (cd "$(dirname "$a")" && xvfb-run -a mono "$runner" "$(basename "$a")" -noshadow -parallel none -xml "$out/$i.xml") || true
+done
+python3 - "$out" <<'PY'
+import sys, glob, xml.etree.ElementTree as ET
+p = f = 0
+for x in glob.glob(sys.argv[1] + "/*.xml"):
+    for a in ET.parse(x).getroot().iter("assembly"):
+        p += int(a.get("passed", 0)); f += int(a.get("failed", 0)) + int(a.get("errors", 0))
+print(f"{p} passed, {f} failed")
+sys.exit(1 if f or p == 0 else 0)
+PY

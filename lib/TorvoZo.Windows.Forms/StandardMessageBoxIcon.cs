@@ -1,0 +1,7 @@
+namespace TorvoZo.Windows.Forms
+{
+    public enum StandardMessageBoxIcon
+    {
+        Error
+    }
+}

@@ -1,0 +1,7 @@
+namespace Torvozo.CashDeskServices
+{
+    [System.Serializable]
+    public class FamilyView : Torvozo.Services.BaseView
+    {
+    }
+}

@@ -1,0 +1,8 @@
+namespace Torvozo.CashDeskServices
+{
+    public enum InvoiceProductionModeEnum
+    {
+        NoPrint,
+        Preview
+    }
+}

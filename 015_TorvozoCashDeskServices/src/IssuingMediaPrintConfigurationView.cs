@@ -1,0 +1,7 @@
+namespace Torvozo.CashDeskServices
+{
+    [System.Serializable]
+    public class IssuingMediaPrintConfigurationView : Torvozo.Services.BaseView
+    {
+    }
+}

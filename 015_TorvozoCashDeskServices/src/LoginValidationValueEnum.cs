@@ -1,0 +1,7 @@
+namespace Torvozo.CashDeskServices
+{
+    public enum LoginValidationValueEnum
+    {
+        AllIsOK
+    }
+}

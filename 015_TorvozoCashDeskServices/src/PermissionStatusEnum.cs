@@ -1,0 +1,9 @@
+namespace Torvozo.CashDeskServices
+{
+    public enum PermissionStatusEnum
+    {
+        Valid,
+        Blocked,
+        Cancelled
+    }
+}

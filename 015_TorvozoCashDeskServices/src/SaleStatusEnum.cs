@@ -1,0 +1,8 @@
+namespace Torvozo.CashDeskServices
+{
+    public enum SaleStatusEnum
+    {
+        Sold,
+        Cancelled
+    }
+}

@@ -1,0 +1,9 @@
+namespace Torvozo.CashDeskServices
+{
+    public enum SeverityTypeEnum
+    {
+        Information,
+        Warning,
+        Error
+    }
+}

@@ -1,0 +1,7 @@
+namespace Torvozo.Services
+{
+    [System.Serializable]
+    public class AttributeTypeView : BaseView
+    {
+    }
+}

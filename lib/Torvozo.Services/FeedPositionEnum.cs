@@ -1,0 +1,7 @@
+namespace Torvozo.Services
+{
+    public enum FeedPositionEnum
+    {
+        Manual
+    }
+}

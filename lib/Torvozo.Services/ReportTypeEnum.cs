@@ -1,0 +1,8 @@
+namespace Torvozo.Services
+{
+    public enum ReportTypeEnum
+    {
+        Shift,
+        Transaction
+    }
+}

@@ -1,0 +1,8 @@
+namespace Torvozo.Services
+{
+    public enum SettingsLevelEnum
+    {
+        Global,
+        CashDesk
+    }
+}

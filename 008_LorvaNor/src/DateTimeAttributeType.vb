@@ -1,0 +1,17 @@
+#Region "Using directives"
+
+Imports System.Xml.Serialization
+
+#End Region
+
+<Serializable>
+<XmlType([Namespace]:="http://www.torvozo.com/contractor/dtaservice/v9/common", IncludeInSchema:=True)>
+Public Class DateTimeAttributeType
+    Inherits AttributeType
+    Public Property MinIncluded As DateTime
+    <XmlIgnore()>
+    Public Property MinIncludedSpecified As Boolean
+    Public Property MaxIncluded As DateTime
+    <XmlIgnore()>
+    Public Property MaxIncludedSpecified As Boolean
+End Class

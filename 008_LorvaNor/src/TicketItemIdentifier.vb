@@ -1,0 +1,12 @@
+#Region "Using directives"
+
+Imports System.Xml.Serialization
+
+#End Region
+
+<Serializable>
+<XmlType([Namespace]:="http://www.torvozo.com/contractor/dtaservice/v9/sales", IncludeInSchema:=True)>
+Public Class TicketItemIdentifier
+    Public Property OrderId As String
+    Public Property TicketItemId As String
+End Class

@@ -48,6 +48,8 @@ namespace Torvozo.AddOnMIREREX.Tests
             Directory.CreateDirectory(Path.Combine(gPath, "INI"));
             File.WriteAllText(Path.Combine(gPath, "INI", "GDevice.ini"), "[Printer]\nNumDriver=3\n");
             Environment.SetEnvironmentVariable("GPATH", gPath);
+            bool batch = true; string message = "", channel = "";
+            new GBasic.GBGlobal().GB.Init(ref batch, ref message, ref channel);
             try
             {
                 var dev = new GDevice.GDevGlobal().GDev;
@@ -58,6 +60,7 @@ namespace Torvozo.AddOnMIREREX.Tests
             finally
             {
                 Environment.SetEnvironmentVariable("GPATH", null);
+                new GBasic.GBGlobal().GB.Init(ref batch, ref message, ref channel);
                 Directory.Delete(gPath, true);
             }
         }

@@ -12,7 +12,8 @@ asms=$(ls -1 */tests/bin/Debug/net48/*.Tests.dll 2>/dev/null || true)
 i=0
 for a in $asms; do
   i=$((i+1))
-  (cd "$(dirname "$a")" && xvfb-run -a mono "$runner" "$(basename "$a")" -noshadow -parallel none -xml "$out/$i.xml") || true
+  (cd "$(dirname "$a")" && timeout 900 xvfb-run -a mono "$runner" "$(basename "$a")" -noshadow -parallel none -xml "$out/$i.xml") || true
+  [ -s "$out/$i.xml" ] || { echo "$a: no result (crashed or timed out)"; echo "$a" > "$out/$i.missing"; }
 done
 python3 - "$out" <<'PY'
 import sys, glob, xml.etree.ElementTree as ET
@@ -20,6 +21,7 @@ p = f = 0
 for x in glob.glob(sys.argv[1] + "/*.xml"):
     for a in ET.parse(x).getroot().iter("assembly"):
         p += int(a.get("passed", 0)); f += int(a.get("failed", 0)) + int(a.get("errors", 0))
+f += len(glob.glob(sys.argv[1] + "/*.missing"))
 print(f"{p} passed, {f} failed")
 sys.exit(1 if f or p == 0 else 0)
 PY

@@ -27,6 +27,7 @@ Public Class GResponseView
 
     Friend Sub SetError(ByVal number As Integer, ByVal ex As Exception)
         Status = StatusEnum.Error
-        GBError = New GError With {.ErrNumber = number, .message = ex}
+        GBError = New GError With {.Number = number}
+        GBError.message.Message = ex.Message
     End Sub
 End Class

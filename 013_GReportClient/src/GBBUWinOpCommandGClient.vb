@@ -591,7 +591,7 @@ Public Class GReportClientFollowup
                         OK = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, ClientCode, GClient)
                         If OK Then GRClientFollowup.ClientName.SQLToVB(GClient.Name.Value & " " & GClient.SurName.Value)
                         GRClientFollowup.Code.SQLToVB(RSSs.rdoColumns("Code").Value)
-                        GRClientFollowup.OType = GDeclaration.EOperationOrderType.EOOTSale
+                        GRClientFollowup.OType = GDeclaration.EOperationOrderType.EOOTPayment
                         GRClientFollowup.ODate.Value = RSSs.rdoColumns("PaymentDate").Value
                         GRClientFollowup.Amount.Value = RSSs.rdoColumns("CurrencyAmount").Value
                         GRClientFollowup.Comment.SQLToVB(RSSs.rdoColumns("Comment").Value)

@@ -35,10 +35,10 @@ Public Class GReportMileHisto
         Dim OK As Boolean
         Dim myResult As GBasic.GMDBResultSet
         Dim Request As String
-        Dim GRMilesHisto As GData.GRMileHisto
+        Dim GRMilesHisto As GRMileHisto
 
         myResult = Nothing
-        GRMilesHisto = New GData.GRMileHisto
+        GRMilesHisto = New GRMileHisto
 
         ' Previously stored rows are cleared before the new report rows are added. The result is
         ' overwritten by the next calls.
@@ -175,7 +175,7 @@ Public Class GReportMileHisto
                             GRMilesHisto.Col6.Value = ""
                         End If
                     End If
-                    OK = GRMilesHisto.AddNew
+                    OK = GRMilesHisto.AddNew(False)
 
                 End If
 

@@ -40,7 +40,7 @@ Class GMRClientFollowup
     ''' "CompanyCode-ClientCode".
     ''' </summary>
     Public Function AddNewGRClientFollowup(ByVal RClientFollowup As GRClientFollowup, ByVal GCommit As Boolean) As Boolean
-        Dim RC As String
+        Dim RC As Boolean
 
         RC = True
 

@@ -33,7 +33,7 @@ Public Class GReportDoc
     Public WindowTitle As String = ""
     Public WindowState As System.Windows.Forms.FormWindowState
     Public Destination As GReportViewer.DestinationEnum
-    Public Connect As String = ""
+    Private Connects As New Dictionary(Of String, String)
     ''' <summary>The subreport that the following formulas and parameters go to; "" is the main report.</summary>
     Public SubreportToChange As String = ""
     ''' <summary>The file the last run wrote.</summary>
@@ -48,6 +48,16 @@ Public Class GReportDoc
         End If
         Return Values(SubreportToChange)(Kind)
     End Function
+
+    ''' <summary>The ODBC connection ("DSN=..;UID=..;PWD=..;") of the report being changed; Reset keeps it.</summary>
+    Public Property Connect() As String
+        Get
+            Return If(Connects.ContainsKey(SubreportToChange), Connects(SubreportToChange), "")
+        End Get
+        Set(ByVal Value As String)
+            Connects(SubreportToChange) = Value
+        End Set
+    End Property
 
     Public ReadOnly Property FFormulas() As GValueList
         Get
@@ -86,7 +96,9 @@ Public Class GReportDoc
         Dim Report As New ReportDocument
         Report.Load(ReportFileName.Replace("\", "/"))
         Report.SetTitle(ReportTitle)
-        Report.SetConnection(Connect)
+        For Each s As String In Connects.Keys
+            Report.SetConnection(s, Connects(s))
+        Next
         For Each s As String In Values.Keys
             For Each f As String In Values(s)(0).Values
                 Dim p As Integer = f.IndexOf("="c)

@@ -19,7 +19,7 @@ namespace CrystalDecisions.CrystalReports.Engine
 
         public void Load(string fileName) { FileName = fileName; }
         public void SetTitle(string t) { title = t; }
-        public void SetConnection(string c) { connect = c; }
+        public void SetConnection(string subreport, string c) { if (subreport == "") connect = c; else Of(subreport).Add("connection " + c); }
 
         List<string> Of(string subreport)
         {

@@ -25,7 +25,6 @@ Module Program
         Dim GPath As String = If(Environment.GetEnvironmentVariable("GPATH"), "data")
         Dim work As String = IO.Path.GetFullPath(args(1))
         Make(work, IO.Path.Combine(GPath, "Db", "GReportClient.sql"))
-        Make(IO.Path.Combine(GPath, "Message", "GReportClient.mdb"), IO.Path.Combine(GPath, "Message", "GReportClient.sql"))
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GMain").SetValue("DBQ", IO.Path.GetFullPath(args(0)))
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GReportClient").SetValue("DBQ", work)
 

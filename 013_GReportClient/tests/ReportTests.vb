@@ -27,7 +27,6 @@ Public Class ReportSetup
         Work = IO.Path.Combine(GPath, "work.db")
         Dim main As String = IO.Path.Combine(GPath, "main.db")
         Run(Work, IO.File.ReadAllText(IO.Path.Combine(GPath, "Db/GReportClient.sql")))
-        Run(IO.Path.Combine(GPath, "Message/GReportClient.mdb"), IO.File.ReadAllText(IO.Path.Combine(GPath, "Message/GReportClient.sql")))
         Run(main, IO.File.ReadAllText(IO.Path.Combine(GPath, "Db/Main.013.sql")) &
             "INSERT INTO Company VALUES('C1','Snow Co'); INSERT INTO TCurrency VALUES('EUR','Euro','EUR','0.00',1,0,1,1);" &
             "INSERT INTO Client(CompanyCode,Code,Name,Surname,Town) VALUES('C1','K1','Doe','Ann','Ville');" &

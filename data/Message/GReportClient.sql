@@ -1,2 +1,1 @@
--- Message data base of 013_GReportClient: the report labels, by domain and number.
-CREATE TABLE Message (Domain, Num, Text);
+-- Rows of the message data base of 013_GReportClient (GBasic.GMMessage makes GReportClient.mdb from its schema and this file).

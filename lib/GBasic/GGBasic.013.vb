@@ -3,6 +3,23 @@ Partial Public Class GGBasic
     Public FSystem As New GFileSystem
     ''' <summary>The label of the season in use, shown in report headers.</summary>
     Public ActiveSeasonLabel As String = ""
+    ''' <summary>The data base login the program runs under, handed on in ODBC connection strings.</summary>
+    Public UserName As String = ""
+    Public Password As String = ""
+
+    ''' <summary>Text made fit for a quoted report formula: a quote is doubled.</summary>
+    Public Function VBtoCR(ByVal Text As String) As String
+        Return Text.Replace("'", "''")
+    End Function
+
+    ''' <summary>Text padded with blanks to Width characters, for aligned header lines.</summary>
+    Public Function Tabul(ByVal Text As String, ByVal Width As Integer) As String
+        Return Text.PadRight(Width)
+    End Function
+
+    Public Shared Function IsDBValueNull(ByVal Value As Object) As Boolean
+        Return Value Is Nothing OrElse IsDBNull(Value)
+    End Function
 
     ''' <summary>
     ''' One SQL condition on Criteria: a comma list gives IN, a pattern with % or _ gives LIKE, else =;

@@ -62,9 +62,11 @@ Public Class GGCClient
         If Not GD.MDB.ExecuteQueryWithResultNoNbr("SELECT * FROM Client WHERE CompanyCode" & Company.VBtoSQLEgal & " AND Code" & Code.VBtoSQLEgal, rs) OrElse rs.EOF Then Return False
         Client = New GClient
         For Each f As Reflection.FieldInfo In GetType(GClient).GetFields()
-            If rs.Table.Columns.Contains(f.Name) Then
+            Try
                 CallByName(f.GetValue(Client), "SQLToVB", CallType.Method, rs.rdoColumns(f.Name).Value)
-            End If
+            Catch ex As Exception
+                ' a column the Client table doesn't have
+            End Try
         Next
         Return True
     End Function

@@ -30,7 +30,7 @@ Module Program
 
         Dim GRC As GReportClient.GGReportClient = (New GReportClient.GRCGlobal).GRC
         If Not GRC.Init() Then
-            Console.WriteLine("Init failed: " & GRC.Error.Message)
+            Console.WriteLine("Init failed: " & GRC.Error.message.Message)
             Return 1
         End If
         GRC.InitCR()

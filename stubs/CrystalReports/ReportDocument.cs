@@ -2,7 +2,7 @@
 // the type that report providers hand back to the cash desk. It renders nothing.
 namespace CrystalDecisions.CrystalReports.Engine
 {
-    public class ReportDocument
+    public partial class ReportDocument
     {
     }
 }

@@ -1,0 +1,1 @@
+-- Rows of the message data base of 013_GReportClient (GBasic.GMMessage makes GReportClient.mdb from its schema and this file).

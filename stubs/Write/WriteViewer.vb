@@ -1,0 +1,15 @@
+' Stand-in for the external editor Write.exe that frmFileExp starts (Shell "Write.exe <file>") for
+' long files: a window showing the text of the file it is given. It also prints the file's
+' name and length on its output. Reachable as Write.exe once stubs/Write/bin/Debug/net48 is on PATH.
+Imports System.Windows.Forms
+
+Module WriteViewer
+    Sub Main(ByVal Args() As String)
+        Dim File As String = String.Join(" ", Args).Trim(""""c)
+        Dim Text As String = IO.File.ReadAllText(File)
+        Console.WriteLine("Write.exe: " & File & " (" & Text.Length & " characters)")
+        Dim Form As New Form With {.Text = File, .Width = 800, .Height = 600}
+        Form.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = Text, .WordWrap = False})
+        Application.Run(Form)
+    End Sub
+End Module

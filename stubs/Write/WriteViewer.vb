@@ -1,6 +1,6 @@
 ' Stand-in for the external editor Write.exe that frmFileExp starts (Shell "Write.exe <file>") for
 ' long files: a window showing the text of the file it is given. It also prints the file's
-' name and length on its output. Reachable as Write.exe once stubs/Write/bin/Debug/net48 is on PATH.
+' name and length on its output. The script stubs/Write/Write.exe starts it: put stubs/Write on PATH.
 Imports System.Windows.Forms
 
 Module WriteViewer

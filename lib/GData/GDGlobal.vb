@@ -1,12 +1,12 @@
 ''' <summary>
-''' Reaches the one shared GGData of the program.
+''' Holder of the one data library instance that every caller shares.
 ''' </summary>
 Public Class GDGlobal
-    Private Shared ReadOnly Instance As New GGData
+    Private Shared ReadOnly Data As New GGData
 
     Public ReadOnly Property GD() As GGData
         Get
-            Return Instance
+            Return Data
         End Get
     End Property
 End Class

@@ -2,10 +2,13 @@ Imports GBasic
 
 ''' <summary>
 ''' The data layer: the main data base (the ODBC data source named by [Database] DSN in INI\GData.ini,
-''' its file the DBQ value of the source's registry key) and the look-ups on it.
+''' its file the DBQ value of the source's registry key, else GB.GPath\DB\GData.mdb, a SQLite file made
+''' from GData.sql on first use) and the look-ups on it.
 ''' </summary>
-Public Class GGData
+Partial Public Class GGData
+    Friend Shared DataBase As GDDataBase
     Public MDB As GMDB
+    Public [Error] As New GError
     Public DSN As String = ""
     Public IsLongProductCode As Boolean
     Public MainCurrency As GCurrency
@@ -24,10 +27,12 @@ Public Class GGData
         Dim path As String = ""
         Dim rg As New GRegistry
         cfg.Init(GB.GPath & "\INI\GData.ini")
-        If Not cfg.ReadString("Database", "DSN", "", DSN, False) Then Return False
+        cfg.ReadString("Database", "DSN", "", DSN, False)
         rg.Hkey = GDeclaration.HKEY_REGISTRY.HKEY_LOCAL_MACHINE
         rg.Path = "Software\ODBC\ODBC.INI\" & DSN
-        If Not rg.ReadString("DBQ", path) Then Return False
+        If DSN = "" OrElse Not rg.ReadString("DBQ", path) Then path = GB.GPath & "\DB\GData.mdb"
+        DataBase = New GDDataBase
+        If Not DataBase.Open(path) Then Return False
         MDB = New GMDB
         If Not MDB.Init(path) Then Return False
         MainCurrency = FindCurrencyOfType(1)
@@ -55,12 +60,19 @@ Public Class GGData
     End Function
 
     Public Function FindCompany(ByVal Code As GBString, ByRef Company As GCompany) As Boolean
-        Dim rs As GMDBResultSet = First("SELECT Code, Name FROM Company WHERE Code" & Code.VBtoSQLEgal)
-        If rs Is Nothing Then Return False
         Company = New GCompany
-        Company.Code.SQLToVB(rs.rdoColumns("Code").Value)
-        Company.Name.SQLToVB(rs.rdoColumns("Name").Value)
+        Return FindRow(Company, "SELECT * FROM Company WHERE Code=@p0", Code.Value)
+    End Function
+
+    Private Function FindRow(ByVal Target As Object, ByVal Sql As String, ByVal ParamArray Values() As Object) As Boolean
+        Dim Rows = DataBase.Query(Sql, Values)
+        If Rows.Count <> 1 Then Return False
+        GDDataBase.Fill(Rows(0), Target)
         Return True
+    End Function
+
+    Public Function ExecuteQueryWithResult(ByVal Query As String, ByRef Result As GMDBResultSet, ByRef Nbr As Integer) As Boolean
+        Return MDB.ExecuteQueryWithResult(Query, Result, Nbr)
     End Function
 
     Public Function FindCurrency(ByVal Code As GBString, ByRef Currency As GCurrency) As Boolean

@@ -87,7 +87,7 @@ Public Class GGDCitizen
         Try
             _comm.Write(s)
         Catch ex As Exception
-            GBasicGBGlobal_definst.GB.Error.InitWithString("GGDCitizen Send Error", GDeclaration.EErrorLevel.Alert, "GGDCitizen", "Send", m_Display.Param, ex.ToString, 0, "")
+            GBasicGBGlobal_definst.GB.Error.InitWithString("GGDCitizen Send Error", GBasic.GDeclaration.EErrorLevel.Alert, "GGDCitizen", "Send", m_Display.Param, ex.ToString, 0, "")
         End Try
     End Sub
 

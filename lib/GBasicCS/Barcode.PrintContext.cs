@@ -1,0 +1,56 @@
+using System;
+using System.Drawing;
+using System.Drawing.Drawing2D;
+
+namespace GBasicCS
+{
+    public static partial class Barcode
+    {
+        /// <summary>
+        /// Draws text on a printer's device context in device pixels: a position in millimetres is
+        /// Scale pixels a millimetre from the origin X0, Y0.
+        /// </summary>
+        public class PrintContext
+        {
+            public int X0, Y0;
+            public float Scale;
+
+            public PrintContext(int x0, int y0, float scale)
+            {
+                X0 = x0; Y0 = y0; Scale = scale;
+            }
+
+            /// <summary>
+            /// Draws text with its top left corner at location (millimetres), turned by the
+            /// parameter's angle; unless transparent, on a white background.
+            /// </summary>
+            public void PrintTextDirect(IntPtr hdc, string text, PointF location, PrintTextParam param, bool transparent)
+            {
+                Graphics g = Graphics.FromHdc(hdc);
+                // Under Mono the device context of a printed page is the page's own Graphics: it is
+                // released with the page, not here.
+                bool mono = Type.GetType("Mono.Runtime") != null;
+                if (mono) GC.SuppressFinalize(g);
+                GraphicsState state = g.Save();
+                try
+                {
+                    g.PageUnit = GraphicsUnit.Pixel;
+                    g.ResetTransform();
+                    g.TranslateTransform(X0 + location.X * Scale, Y0 + location.Y * Scale);
+                    g.RotateTransform(-param.Direction);
+                    using (var font = new Font(param.FontName, param.Height * Scale, param.Style, GraphicsUnit.Pixel))
+                    {
+                        if (!transparent)
+                            g.FillRectangle(Brushes.White, new RectangleF(PointF.Empty, g.MeasureString(text, font)));
+                        g.DrawString(text, font, Brushes.Black, 0, 0);
+                    }
+                }
+                finally
+                {
+                    g.Restore(state);
+                    if (!mono) g.Dispose();
+                }
+            }
+        }
+    }
+}

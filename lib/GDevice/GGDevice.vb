@@ -1,0 +1,40 @@
+''' <summary>
+''' The global state of the device library: the device settings file INI\GDevice.ini of the
+''' program's folder (GB.GPath), and the requests in process, kept by their cash desk, code and
+''' printers, as their driver last stored them with GRequest.UpdateInProcess.
+''' </summary>
+Public Class GGDevice
+    Private ConfigFN As String
+    Private ReadOnly InProcess As New Dictionary(Of String, GRequest)
+
+    ''' <summary>Finds the device settings file. False when there is none.</summary>
+    Public Function Init() As Boolean
+        Dim GPath As String = New GBasic.GBGlobal().GB.GPath
+        If GPath Is Nothing Then Return False
+        ConfigFN = Path.Combine(Path.Combine(GPath, "INI"), "GDevice.ini")
+        Return File.Exists(ConfigFN)
+    End Function
+
+    Private Shared Function Key(ByVal CashDeskCode As String, ByVal Code As String, ByVal LocalPrinterCode As String, ByVal DistantPrinterCode As String) As String
+        Return CashDeskCode & "|" & Code & "|" & LocalPrinterCode & "|" & DistantPrinterCode
+    End Function
+
+    ''' <summary>Stores a copy of the request's state as the one in process.</summary>
+    Friend Sub UpdateRequestInProcess(ByVal Request As GRequest)
+        SyncLock InProcess
+            InProcess(Key(Request.CashDeskCode, Request.Code, Request.LocalPrinterCode, Request.DistantPrinterCode)) = Request.CopyState(New GRequest)
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Fills Request with the state last stored for this request. False when none is in process.
+    ''' </summary>
+    Public Function FindRequestInProcess(ByVal CashDeskCode As String, ByVal Code As String, ByVal LocalPrinterCode As String, ByVal DistantPrinterCode As String, ByRef Request As GRequest) As Boolean
+        SyncLock InProcess
+            Dim found As GRequest = Nothing
+            If Not InProcess.TryGetValue(Key(CashDeskCode, Code, LocalPrinterCode, DistantPrinterCode), found) Then Return False
+            found.CopyState(Request)
+            Return True
+        End SyncLock
+    End Function
+End Class

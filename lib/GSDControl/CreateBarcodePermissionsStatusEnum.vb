@@ -1,0 +1,5 @@
+Public Enum CreateBarcodePermissionsStatusEnum
+    CpbprOK
+    CpbprError
+    CpbprNotConcerned
+End Enum

@@ -1,0 +1,10 @@
+''' <summary>
+''' Result of CreateBarcodePermissions: a status and the barcode data for the printer.
+''' </summary>
+Public Class CreateBarcodePermissionsView
+    Public Status As CreateBarcodePermissionsStatusEnum
+    ''' <summary>The barcode field to print (digits in Info, position and size).</summary>
+    Public BarcodePrintData As GDevice.GRField
+    ''' <summary>A text printed beside the barcode, when not empty.</summary>
+    Public HumanReadableInformation As String = ""
+End Class

@@ -1,6 +1,7 @@
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;
+using System.Runtime.InteropServices;
 
 namespace GBasicCS
 {
@@ -26,10 +27,12 @@ namespace GBasicCS
             /// </summary>
             public void PrintTextDirect(IntPtr hdc, string text, PointF location, PrintTextParam param, bool transparent)
             {
-                Graphics g = Graphics.FromHdc(hdc);
-                // Under Mono the device context of a printed page is the page's own Graphics: it is
-                // released with the page, not here.
+                // Under Mono (libgdiplus) the device context of a printed page is the page's own
+                // Graphics, held busy while its context is out: it is freed for the drawing, taken
+                // again after it, and released with the page, not here.
                 bool mono = Type.GetType("Mono.Runtime") != null;
+                if (mono) GdipReleaseDC(hdc, hdc);
+                Graphics g = Graphics.FromHdc(hdc);
                 if (mono) GC.SuppressFinalize(g);
                 GraphicsState state = g.Save();
                 try
@@ -48,9 +51,16 @@ namespace GBasicCS
                 finally
                 {
                     g.Restore(state);
-                    if (!mono) g.Dispose();
+                    IntPtr dc;
+                    if (mono) GdipGetDC(hdc, out dc); else g.Dispose();
                 }
             }
+
+            [DllImport("gdiplus")]
+            private static extern int GdipReleaseDC(IntPtr graphics, IntPtr hdc);
+
+            [DllImport("gdiplus")]
+            private static extern int GdipGetDC(IntPtr graphics, out IntPtr hdc);
         }
     }
 }

@@ -1,0 +1,118 @@
+Imports System.IO
+Imports System.Threading
+
+''' <summary>
+''' The printer driver's jobs through GGDrvWinPrinter, on the CUPS PDF queue "PDF" (pages land in
+''' $HOME/PDF), with GPATH set to a copy of the data folder.
+''' </summary>
+Public Class DriverTests
+    Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+
+    Private Shared Function NewDriver(ByVal Queue As String) As GDrvWinPrinter.GGDrvWinPrinter
+        Dim src As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not Directory.Exists(Path.Combine(src.FullName, "data"))
+            src = src.Parent
+        End While
+        Dim tmp As String = Path.Combine(Path.GetTempPath(), "gdrv" & Guid.NewGuid().ToString("N"))
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(src.FullName, "data"), tmp)
+        Environment.SetEnvironmentVariable("GPATH", tmp)
+        Dim driver As New GDrvWinPrinter.GGDrvWinPrinter(New GPrinter With {.Param = "?" & Queue & ","})
+        Assert.True(driver.Init(True, ""))
+        Return driver
+    End Function
+
+    Private Shared Function PdfCount() As Integer
+        Return If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir, "*.pdf").Length, 0)
+    End Function
+
+    Private Shared Sub WaitPdfs(ByVal Count As Integer)
+        For i As Integer = 1 To 100
+            If PdfCount() >= Count Then Return
+            Thread.Sleep(200)
+        Next
+        Assert.Equal(Count, PdfCount())
+    End Sub
+
+    Private Shared Function NewRequest(ByVal Code As String, ByVal Quantity As Integer, ByVal ParamArray Fields() As GRField) As GRequest
+        Dim r As New GRequest With {.CashDeskCode = "1", .Code = Code, .Quantity = Quantity, .SerialNumber = New GBasic.GBString("7-1234")}
+        r.RFields.AddRange(Fields)
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub InitAndStatus_NamedQueueInstalledOrNot()
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, NewDriver("pdf").GetStatus())
+        Assert.Equal(GDeclaration.ERequestStatus.EPrinterCouldNotPrint, NewDriver("NoSuchQueue").GetStatus())
+    End Sub
+
+    <Fact>
+    Public Sub Edit_PrintsOnePagePerCopyLeft_WithImageBarcodeTextAndSerial()
+        Dim driver = NewDriver("PDF")
+        Dim before As Integer = PdfCount()
+        Dim r = NewRequest("E1", 3,
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldImage, .Info = "LOGO", .XPos = 10, .YPos = 10, .XDim = 30, .YDim = 12},
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "12345678", .XPos = 10, .YPos = 50, .XDim = 2, .YDim = 10, .Style = 1},
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldDate, .Info = "yyyy", .XPos = 50, .YPos = 10},
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldAccessControlSerialNumberCheckNumber, .XPos = 50, .YPos = 20})
+        r.NumberOfPrinted = 1
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(r, ""))
+        Assert.Equal(3, r.NumberOfPrinted)
+        WaitPdfs(before + 2)
+        Dim stored As New GRequest
+        Assert.True(New GDevGlobal().GDev.FindRequestInProcess("1", "E1", "", "", stored))
+        Assert.Equal(3, stored.NumberOfPrinted)
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_MarksEveryCopyPrintedWithoutPrinting()
+        Dim driver = NewDriver("PDF")
+        Dim before As Integer = PdfCount()
+        Dim r = NewRequest("C1", 4)
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Cancel(r))
+        Assert.Equal(4, r.NumberOfPrinted)
+        Thread.Sleep(1500)
+        Assert.Equal(before, PdfCount())
+    End Sub
+
+    <Fact>
+    Public Sub Barcode_OtherFormatSkipped_NonDigitsStopTheRequest()
+        Dim driver = NewDriver("PDF")
+        Dim skipped = NewRequest("B1", 1, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "AB-12", .Format = 5, .YDim = 10})
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(skipped, ""))
+        Dim refused = NewRequest("B2", 2, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "AB-12", .Format = 0, .YDim = 10})
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintError, driver.Edit(refused, ""))
+        Assert.Equal(0, refused.NumberOfPrinted)
+    End Sub
+
+    <Fact>
+    Public Sub SerialNumberField_WaitsForItsRequestInProcess()
+        Dim driver = NewDriver("PDF")
+        Dim r = NewRequest("S1", 1, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldAccessControlSerialNumber, .XPos = 10, .YPos = 10})
+        r.SerialNumber.Value = ""
+        Dim t As New Thread(Sub()
+                                Thread.Sleep(1000)
+                                Dim other = NewRequest("S1", 1)
+                                other.SerialNumber.Value = "42-9876"
+                                other.UpdateInProcess()
+                            End Sub)
+        t.Start()
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(r, ""))
+        Assert.Equal("42-9876", r.SerialNumber.Value)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigureAndTest_TestPrintPrintsAPage()
+        Dim driver = NewDriver("PDF")
+        Dim before As Integer = PdfCount()
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   Dim f As Form = Application.OpenForms(0)
+                                   CType(f.Controls.Find("cmdTest", True)(0), Button).PerformClick()
+                                   f.Close()
+                               End Sub
+        timer.Start()
+        Assert.True(driver.ConfigureAndTest(True))
+        WaitPdfs(before + 1)
+    End Sub
+End Class

@@ -1,12 +1,12 @@
 ''' <summary>
-''' Entry point of the device library: every instance hands out the one GGDevice of the process.
+''' Hands out the one GGDevice of the program, as GBasic.GBGlobal does for GB.
 ''' </summary>
 Public Class GDevGlobal
-    Private Shared ReadOnly MyGDev As New GGDevice
+    Friend Shared ReadOnly Instance As New GGDevice
 
-    Public ReadOnly Property GDev As GGDevice
+    Public ReadOnly Property GDev() As GGDevice
         Get
-            Return MyGDev
+            Return Instance
         End Get
     End Property
 End Class

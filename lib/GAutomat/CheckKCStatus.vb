@@ -1,0 +1,6 @@
+Public Enum CheckKCStatus
+    OK
+    NoReader
+    NoCard
+    ReadError
+End Enum

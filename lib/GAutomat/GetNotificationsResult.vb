@@ -1,0 +1,4 @@
+Public Enum GetNotificationsResult
+    Ok
+    Undefined
+End Enum

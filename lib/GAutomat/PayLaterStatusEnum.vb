@@ -1,0 +1,5 @@
+Public Enum PayLaterStatusEnum
+    None
+    Credit
+    Debit
+End Enum

@@ -15,7 +15,7 @@ Module Config
 
     Public Sub ReadConfig()
         Dim gm As New GMconfig
-        Call gm.Init("c:\skibadge.ini")
+        Call gm.Init((New GBasic.GBGlobal).GB.GPath & "\skibadge.ini")
         gm.ReadBoolean("Param", "SBCard", False, bSBCard)
         gm.ReadBoolean("Param", "MoneticMag", False, bMoneticMag)
         gm.ReadBoolean("Param", "MoneticKC", False, bMoneticKC)

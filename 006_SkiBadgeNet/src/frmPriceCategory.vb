@@ -6,7 +6,7 @@ Public Class frmPriceCategory
     Dim pricecats As GPriceCategory() = Nothing
 
     Select Case CurrentContext
-      Case GDeclaration.EContext.ExtendTicket
+      Case GDeclaration.EContext.Extension
         pricecats = CurrentKCView.GetExtensionPriceCategories()
 
       Case GDeclaration.EContext.PayLater

@@ -1,5 +1,5 @@
 // Stand-in for the Visual Basic 6 compatibility library (Microsoft.VisualBasic.Compatibility), which Mono
-// lacks at run time: only VB6.Format, which turns a VB6 format string into .NET's and hands on to
+// lacks at run time: only VB6.Format and VB6.GetItemString (006), which turns a VB6 format string into .NET's and hands on to
 // Microsoft.VisualBasic.Strings.Format.
 using System.Text;
 using Microsoft.VisualBasic.CompilerServices;
@@ -44,6 +44,12 @@ namespace Microsoft.VisualBasic.Compatibility.VB6
                 i += n;
             }
             return ((System.DateTime)Expression).ToString(sb.ToString(), System.Globalization.CultureInfo.CurrentCulture);
+        }
+
+        /// <summary>The text of a list box's item at Index (VB6's List(Index)).</summary>
+        public static string GetItemString(System.Windows.Forms.ListBox LB, int Index)
+        {
+            return LB.GetItemText(LB.Items[Index]);
         }
     }
 }

@@ -1,0 +1,18 @@
+-- A small catalogue in the data model (as the import writes it) for the tests and for a try.
+INSERT INTO ProductType VALUES ('SKI','SKI','Ski pass'), ('SKI','OPT','Options');
+INSERT INTO CustomerType VALUES ('SKI','AD','Adult'), ('SKI','CH','Child');
+INSERT INTO Unit VALUES ('SKI','D','Day');
+INSERT INTO PriceGroup VALUES ('SKI','PUB','Public'), ('SKI','PL','Pay later');
+INSERT INTO Ticket (CompanyCode, Code, Label, ProductType_Code, CustomerType_Code, Unit_Code, TaxRate, WithPhoto, Printable, StartSale, EndSale) VALUES
+ ('SKI','DAY','Adult day','SKI','AD','D',20,0,1,NULL,NULL),
+ ('SKI','CHD','Child day','SKI','CH','D',20,0,1,NULL,NULL),
+ ('SKI','SEA','Season','SKI','AD','D',20,1,1,NULL,NULL),
+ ('SKI','INS','Insurance','OPT','AD','D',0,0,0,NULL,NULL),
+ ('SKI','OLD','Last season','OPT','CH','D',20,0,1,NULL,'2000-01-01'),
+ ('SKI','PLT','Pay later','SKI','AD','D',0,0,0,NULL,NULL);
+INSERT INTO Price VALUES ('SKI','DAY',1,'PUB','2000-01-01','2099-12-31',45), ('SKI','DAY',2,'PUB','2000-01-01','2099-12-31',80),
+ ('SKI','CHD',1,'PUB','2000-01-01','2029-12-31',30), ('SKI','SEA',1,'PUB',NULL,NULL,300), ('SKI','INS',1,'PUB',NULL,NULL,2.5),
+ ('SKI','OLD',1,'PUB',NULL,NULL,10), ('SKI','PLT',1,'PL',NULL,NULL,0);
+INSERT INTO LinkTicket VALUES ('SKI','DAY',1,'INS',1,2,1);
+INSERT INTO Notification VALUES (1,'Info','2000-01-01','2099-12-31','Snow','Fresh snow'), (2,'Warning','2000-01-01','2000-01-02','Old','Gone');
+INSERT INTO Reservation VALUES ('R1','DAY',2,'PUB',2,'2030-01-05','Martin','Anne','1990-04-01',0);

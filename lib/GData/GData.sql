@@ -30,3 +30,4 @@ CREATE TABLE SaleTicket (Transaction_Id INTEGER, TicketNumber INTEGER, Ticket_Co
   UnitPrice REAL, TaxRate REAL, Deferred BOOLEAN, Printed BOOLEAN, ValidityDate DATETIME);
 CREATE TABLE Reservation (Code TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, Quantity INTEGER,
   ValidityDate DATETIME, SurName TEXT, Name TEXT, BirthDate DATETIME, PickedUp BOOLEAN DEFAULT 0);
+CREATE TABLE TCurrency (Code, Label, CodeAlpha, CFormat, WithBlank, SymbolFirst, Rate, CurrencyType);

@@ -30,7 +30,7 @@ Partial Public Class GGData
         cfg.ReadString("Database", "DSN", "", DSN, False)
         rg.Hkey = GDeclaration.HKEY_REGISTRY.HKEY_LOCAL_MACHINE
         rg.Path = "Software\ODBC\ODBC.INI\" & DSN
-        If DSN = "" OrElse Not rg.ReadString("DBQ", path) Then path = GMDB.DataBaseFile("Db\GData.mdb")
+        If DSN = "" OrElse Not rg.ReadString("DBQ", path) Then path = GMDB.DataBaseFile("DB\GData.mdb")
         DataBase = New GDDataBase
         If Not DataBase.Open(path) Then Return False
         MDB = New GMDB

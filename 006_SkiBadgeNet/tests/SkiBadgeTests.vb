@@ -1,0 +1,173 @@
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' The jobs of the SkiBadge front end, driven through Cycle.DoCycle and its windows, on a copy of
+''' the data folder with catalog.sql in its main data base; then the rules they rest on.
+''' </summary>
+Public Class SkiBadgeTests
+    Private Shared ReadOnly Root As String = MakeData()
+
+    Private Shared Function MakeData() As String
+        Dim src As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(src.FullName, "data", "skibadge.ini"))
+            src = src.Parent
+        End While
+        Dim d As String = Path.Combine(Path.GetTempPath(), "skibadge-" & Guid.NewGuid.ToString("N"))
+        For Each f As String In Directory.GetFiles(Path.Combine(src.FullName, "data"), "*", SearchOption.AllDirectories)
+            Dim rel As String = f.Substring(src.FullName.Length + 6)
+            If Not (rel.StartsWith("INI") OrElse rel.StartsWith("SkiBadge") OrElse rel.StartsWith("Devices") OrElse rel = "skibadge.ini") Then Continue For
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(d, rel)))
+            File.Copy(f, Path.Combine(d, rel))
+        Next
+        File.WriteAllText(Path.Combine(d, "INI", "GData.ini"), "[Database]" & vbLf & "DSN=" & vbLf)
+        Directory.CreateDirectory(Path.Combine(d, "DB"))
+        Using c As New SqliteConnection("Data Source=" & Path.Combine(d, "DB", "GData.mdb")), cmd As SqliteCommand = c.CreateCommand()
+            c.Open()
+            cmd.CommandText = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GData.sql")) & File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "catalog.sql"))
+            cmd.ExecuteNonQuery()
+        End Using
+        Environment.SetEnvironmentVariable("GPATH", d)
+        Assert.True(GGlobal.Init({}))
+        Config.MagneticCardSamplePath = Path.Combine(d, "SkiBadge", "MagCard")
+        Config.PhotoSamplePath = Path.Combine(d, "SkiBadge", "Photo")
+        Aut.OpenCashDesk()
+        Return d
+    End Function
+
+    Private Function Dev(ByVal Name As String) As String
+        Return Path.Combine(Root, "Devices", Name)
+    End Function
+
+    Private Function PrintedDay1() As Integer
+        If Not File.Exists(Dev("Printer.log")) Then Return 0
+        Return File.ReadAllLines(Dev("Printer.log")).Count(Function(l) l.Contains(" DAY1 "))
+    End Function
+
+    <Fact>
+    Public Sub PlainSaleWithLinkTicketEndsWithReceiptAndVAT()
+        Dim printed As Integer = PrintedDay1()
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdCB"),
+            Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D1)"),
+            Answer(DialogResult.Yes), Confirm(2), Answer(DialogResult.No), Answer(DialogResult.OK), ReadReceipt(),
+            Click("frmMainMenu", "cmdQuit"))
+        Assert.Contains(Messages, Function(m) m.Contains("(INS1) Insurance"))
+        Assert.Contains("2 x DAY1", Receipt)
+        Assert.Contains("4 x INS1", Receipt)
+        Assert.Contains("Montant au comptant : 100", Receipt)
+        Assert.Contains("Dont TVA        : 15", Receipt)
+        Assert.Contains("TOTAL 100.00", File.ReadAllText(Dev("Fiscal.log")))
+        Assert.Equal(printed + 2, PrintedDay1())
+    End Sub
+
+    <Fact>
+    Public Sub MagneticCardPaysAndIsRewrittenExpiredCardRefused()
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdMagCard"), Pick("frmMagCard", "lstMagCard", "card.txt"),
+            Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D2)"),
+            Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+            Click("frmMainMenu", "cmdMagCard"), Pick("frmMagCard", "lstMagCard", "expired.txt"), Answer(DialogResult.OK),
+            Click("frmMainMenu", "cmdQuit"))
+        Assert.Contains("Montant à terme     : 80", Receipt)
+        Assert.Equal("4970100000000001;20.00;2030-12-31", File.ReadAllText(Path.Combine(Config.MagneticCardSamplePath, "card_1.txt")).Trim)
+        Assert.Contains(Messages, Function(m) m.Contains("CMG_EXPIRED"))
+    End Sub
+
+    <Fact>
+    Public Sub KeyCardPayLaterIsWrittenOnTheCard()
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), Click("frmReload", "cmdPayLater"),
+            Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+            Click("frmMainMenu", "cmdQuit"))
+        Assert.Contains("1 x PLT1", Receipt)
+        Assert.Contains("PayLater=0", File.ReadAllText(Dev("KeyCard.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ReservationIsPickedUpOnce()
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdReservation"), Pick("frmReservation", "lstReservation", "R1"), Answer(DialogResult.OK), ReadReceipt(),
+            Click("frmMainMenu", "cmdQuit"))
+        Assert.Contains("2 x DAY2", Receipt)
+        Assert.Contains("Martin Anne", Receipt)
+        Assert.DoesNotContain("R1", Aut.GetReservations())
+    End Sub
+
+    <Fact>
+    Public Sub CashDeskOpensAndShiftCloses()
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdOpenCashDesk"), Answer(DialogResult.OK),
+            Click("frmMainMenu", "cmdCloseShift"), Click("frmMainMenu", "cmdCloseShift"), Answer(DialogResult.OK),
+            Click("frmMainMenu", "cmdOpenCashDesk"), Click("frmMainMenu", "cmdQuit"))
+        Assert.Equal({"The cash desk is already open", "The cash desk is not open"}, Messages.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub MiscShowsPositionAndCurrentNotifications()
+        Dim text As String = ""
+        Run(AddressOf Cycle.DoCycle,
+            Click("frmMainMenu", "cmdMisc"),
+            [Step]("frmMisc", Sub(f)
+                                  CType(Ctl(f, "cmdInfoPosition"), Button).PerformClick()
+                                  CType(Ctl(f, "cmdGetNotifications"), Button).PerformClick()
+                                  text = Ctl(f, "txtDisplay").Text
+                                  f.Close()
+                              End Sub),
+            Click("frmMainMenu", "cmdQuit"))
+        Assert.Contains("Number of printed tickets:", text)
+        Assert.Contains("GetNotifications:Ok", text)
+        Assert.Contains("Name:<Snow>", text)
+        Assert.DoesNotContain("Name:<Old>", text)
+    End Sub
+
+    <Fact>
+    Public Sub TicketNotSellableOnTheValidityDateIsLeftOut()
+        CurrentPriceCategory = Aut.GetPriceCategoriesFromContext(GAutomat.GDeclaration.EContext.Sale).First(Function(c) c.Code = "PUB")
+        CurrentValidityDate = #1/1/2031#
+        GSTicket.LoadAll(GAutomat.GDeclaration.EContext.Sale)
+        Dim codes As String() = STicketsCurrent.Select(Function(t) t.Code).ToArray()
+        CurrentValidityDate = Date.Today
+        Assert.Contains("DAY1", codes)
+        Assert.DoesNotContain("CHD1", codes)
+        Assert.DoesNotContain("OLD1", codes)
+    End Sub
+
+    <Fact>
+    Public Sub CardMissingFromTheReaderFailsCheckKC()
+        Dim card As String = File.ReadAllText(Dev("KeyCard.txt"))
+        File.Delete(Dev("KeyCard.txt"))
+        Try
+            Assert.Equal(GAutomat.CheckKCStatus.NoCard, Aut.CheckKC().Status)
+            Assert.False(Aut.ReadKC(CurrentLanguage).CanReload)
+        Finally
+            File.WriteAllText(Dev("KeyCard.txt"), card)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintErrorPolledFromThePrinterStopsTheIssue()
+        Dim ini As String = Path.Combine(Root, "INI", "GAutomat.ini")
+        Dim saved As String = File.ReadAllText(ini)
+        Dim main As GAutomat.GGAutomat = Aut
+        File.WriteAllText(ini, saved.Replace("PrinterParam=", "PrinterParam=PAPER=1"))
+        Try
+            Aut = New GAutomat.GGAutomat
+            Assert.True(Aut.Init(False, False))
+            Cycle.ResetCycle()
+            CurrentContext = GAutomat.GDeclaration.EContext.Sale
+            CurrentPriceCategory = Aut.GetPriceCategoriesFromContext(CurrentContext).First()
+            GSTicket.LoadAll(CurrentContext)
+            Assert.True(Cycle.InitSaleTicket(STicketsCurrent.First(Function(t) t.Code = "DAY1")))
+            CurrentETicket.QtyAsked = 2
+            Assert.True(Cycle.ValidateSaleTicket())
+            Dim ok As Boolean = True
+            Run(Sub() ok = Cycle.EndCycle(), Answer(DialogResult.OK), Answer(DialogResult.OK), ReadReceipt())
+            Assert.False(ok)
+            Assert.Contains(Messages, Function(m) m.StartsWith("Print Error : Code=3SerialNumber=") AndAlso m.Contains("out of paper"))
+            Assert.Contains("1 x DAY1", Receipt)
+        Finally
+            File.WriteAllText(ini, saved)
+            Aut = main
+        End Try
+    End Sub
+End Class

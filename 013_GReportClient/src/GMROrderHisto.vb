@@ -42,7 +42,7 @@ Public Class GMROrderHisto
     ''' transaction.
     ''' </summary>
     Public Function AddNewGROrderHisto(ByVal ROrderHisto As GROrderHisto, ByVal GCommit As Boolean) As Boolean
-        Dim RC As String
+        Dim RC As Boolean
 
         RC = True
 

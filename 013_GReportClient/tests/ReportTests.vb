@@ -27,12 +27,8 @@ Public Class ReportSetup
         Work = IO.Path.Combine(GPath, "work.db")
         Dim main As String = IO.Path.Combine(GPath, "main.db")
         Run(Work, IO.File.ReadAllText(IO.Path.Combine(GPath, "Db/GReportClient.sql")))
-        Run(main, IO.File.ReadAllText(IO.Path.Combine(GPath, "Db/Main.013.sql")) &
-            "INSERT INTO Company VALUES('C1','Snow Co'); INSERT INTO TCurrency VALUES('EUR','Euro','EUR','0.00',1,0,1,1);" &
-            "INSERT INTO Client(CompanyCode,Code,Name,Surname,Town) VALUES('C1','K1','Doe','Ann','Ville');" &
-            "INSERT INTO CurrentOrder VALUES('C1','O1','K1','2024-01-05 00:00:00',120,'','',0);" &
-            "INSERT INTO EditOrder VALUES('C1','O0','K1','2023-12-01 00:00:00',50,'','',4);" &
-            "INSERT INTO EncashPaymentOrder VALUES('C1','P1','K1','2024-01-06 00:00:00',100,'','',4);")
+        Run(main, IO.File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "GData.sql") &
+            IO.File.ReadAllText(IO.Path.Combine(root, "../013_GReportClient/example/demo.sql")))
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GMain").SetValue("DBQ", main)
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GReportClient").SetValue("DBQ", Work)
         GRC = (New GReportClient.GRCGlobal).GRC

@@ -63,7 +63,7 @@ Partial Public Class GMDB
     End Sub
 
     Private Function NewCommand(ByVal Query As String) As SqliteCommand
-        Dim cmd As New SqliteCommand(Query, mConnection)
+        Dim cmd As New SqliteCommand(Dialect(Query), mConnection)
         cmd.Transaction = mTransaction
         Return cmd
     End Function

@@ -15,7 +15,7 @@ Public Class GCurrency
         Code.SQLToVB(rs.rdoColumns("Code").Value)
         Label.SQLToVB(rs.rdoColumns("Label").Value)
         CodeAlpha.SQLToVB(rs.rdoColumns("CodeAlpha").Value)
-        CFormat.SQLToVB(rs.rdoColumns("CFormat").Value)
+        CFormat.SQLToVB(rs.rdoColumns("Format").Value)
         WithBlank.SQLToVB(rs.rdoColumns("WithBlank").Value)
         SymbolFirst.SQLToVB(rs.rdoColumns("SymbolFirst").Value)
         Rate.SQLToVB(rs.rdoColumns("Rate").Value)

@@ -113,6 +113,14 @@ Module Program
             Run(r, "Edit", named, d1, d2)
         End If
         Select Case args(2)
+            Case "mailing"
+                ok = GRC.CreateMailingClientTable(True)
+                For Each code As String In args.Skip(3)
+                    Dim c As New GGCLient.GClient, m As New GReportClient.GMailingClient
+                    ok = ok AndAlso GGC.FindClient(GGC.CompanyCode, New GBString(code), c) AndAlso GRC.CopyClientToMailingClient(c, m) AndAlso m.AddNew(True)
+                Next
+                Console.WriteLine("mailing list made: " & ok & ", written to " & IO.Path.Combine(GPath, "workdb", "MailingClient.csv"))
+                Return If(ok, 0, 1)
             Case "orderlist"
                 Dim r As New GReportClient.GReportOrderList
                 ok = r.Make(args(3), False)

@@ -2,16 +2,17 @@
 INSERT INTO Company(Code, Name) VALUES('C1', 'Snow Co');
 INSERT INTO TCurrency VALUES('EUR', 'Euro', 'EUR', '#,##0.00', 1, 0, 1, 1), ('CHF', 'Franc', 'CHF', '0.00', 1, 1, 0.5, 2), ('USD', 'Dollar', 'USD', '0.00', 0, 1, 0.8, 0);
 INSERT INTO PaymentType VALUES('CB', 'Card', 1), ('CA', 'Cash', 2);
-INSERT INTO Client(CompanyCode, Code, Name, Surname, ClientType, Town) VALUES('C1', 'K1', 'Doe', 'Ann', 'P', 'Ville'), ('C1', 'K2', 'Roe', 'Bob', 'E', 'Bourg');
+INSERT INTO Client(CompanyCode, Code, Name, Surname, ClientType, Town, Country_ListCode) VALUES('C1', 'K1', 'Doe', 'Ann', 'P', 'Ville', 'FR'), ('C1', 'K2', 'Roe', 'Bob', 'E', 'Bourg', NULL);
+INSERT INTO tmpInfoLabel VALUES('C1', 'CTRY', 'FR', 'France', 1);
 INSERT INTO Family(CompanyCode, Code, Label) VALUES('C1', 'F1', 'Doe family');
 INSERT INTO Member VALUES('C1', 'K1', 'F1');
 INSERT INTO BadgeHisto VALUES('C1', 'K1', 'B-100', 1);
-INSERT INTO CurrentOrder(CompanyCode, Code, Client_Code, OrderDate, TotalAmount, InternalStatus, Status_ListCode, ExpectedSaleDate, InsertDate)
-  VALUES('C1', 'O1', 'K1', '2024-01-05 00:00:00', 120, 0, 'NEW', '2024-01-10 00:00:00', '2024-01-05 00:00:00');
+INSERT INTO CurrentOrder(CompanyCode, Code, Client_Code, OrderDate, TotalAmount, InternalStatus, Status_ListCode, ExpectedSaleDate, InsertDate, SendToHome)
+  VALUES('C1', 'O1', 'K1', '2024-01-05 00:00:00', 120, 0, 'NEW', '2024-01-10 00:00:00', '2024-01-05 00:00:00', 0);
 INSERT INTO EditOrder(CompanyCode, Code, Client_Code, OrderDate, TotalAmount, InternalStatus) VALUES('C1', 'O0', 'K1', '2023-12-01 00:00:00', 50, 4);
-INSERT INTO SOCurrentOrder VALUES('C1', 'O1', 'K1', 'R1', 'C1', 'DAY', 'Day pass', 1, 1, 'PG1', 3, 40, 120, 7.7, 0, '2024-01-10 00:00:00');
-INSERT INTO CurrentPaymentOrder(CompanyCode, Code, Client_Code, PaymentDate, CurrencyAmount, InternalStatus, PaymentTypeCode, CurrencyCode, Amount, Difference, EndValidityDate, InsertDate)
-  VALUES('C1', 'P2', 'K2', '2024-01-08 00:00:00', 50, 0, 'CB', 'USD', 40, 0, '2024-03-01 00:00:00', '2024-01-08 00:00:00');
+INSERT INTO SOCurrentOrder VALUES('C1', 'O1', 'K1', 1, 'C1', 'DAY', 'Day pass', 1, 1, 'PG1', 3, 40, 120, 7.7, 0, '2024-01-10 00:00:00');
+INSERT INTO CurrentPaymentOrder(CompanyCode, Code, Client_Code, PaymentDate, CurrencyAmount, InternalStatus, PaymentTypeCode, CurrencyCode, Amount, Difference, EndValidityDate, InsertDate, MainCurrencyCode)
+  VALUES('C1', 'P2', 'K2', '2024-01-08 00:00:00', 50, 0, 'CB', 'USD', 40, 0, '2024-03-01 00:00:00', '2024-01-08 00:00:00', 'EUR');
 INSERT INTO EncashPaymentOrder(CompanyCode, Code, Client_Code, PaymentDate, CurrencyAmount, InternalStatus, PaymentTypeCode, CurrencyCode, Amount, Difference, EncashDate)
   VALUES('C1', 'P1', 'K1', '2024-01-06 00:00:00', 100, 4, 'CA', 'EUR', 100, 0, '2024-01-07 00:00:00');
 INSERT INTO ClientPaymentOperation VALUES('C1', 'C1', 'K1', 'CB', 'EUR', 80, 80, 0, '2024-01-05 10:00:00', '2024-01-05 00:00:00', NULL, NULL),

@@ -23,7 +23,7 @@ CREATE TABLE SOCurrentOrder (CompanyCode, Order_Code, Client_Code, InternalRef, 
 CREATE TABLE SOEditOrder AS SELECT * FROM SOCurrentOrder;
 CREATE TABLE CurrentPaymentOrder (CompanyCode, Code, Client_Code, PaymentDate, CurrencyAmount, Comment, ExternalRef, InternalStatus,
   ContractCustomer_Code, PaymentTypeCode, CurrencyCode, Amount, Difference, EndValidityDate, EncashDate, InsertDate, CancelDate,
-  CancelReason_ListCode);
+  CancelReason_ListCode, MainCurrencyCode);
 CREATE TABLE EncashPaymentOrder AS SELECT * FROM CurrentPaymentOrder;
 CREATE TABLE ClientPaymentOperation (CompanyCode, ClientCompanyCode, ClientCode, PaymentTypeCode, CurrencyCode, CurrencyAmount,
   Amount, Difference, OperationDate, AccountingDate, ContractCustomerCode, Voucher);

@@ -27,7 +27,7 @@ Public Class ReportSetup
         Work = IO.Path.Combine(GPath, "work.db")
         Dim main As String = IO.Path.Combine(GPath, "main.db")
         Run(Work, IO.File.ReadAllText(IO.Path.Combine(GPath, "Db/GReportClient.sql")))
-        Run(main, IO.File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "GData.sql") &
+        Run(main, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GData.sql")) &
             IO.File.ReadAllText(IO.Path.Combine(root, "../013_GReportClient/example/demo.sql")))
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GMain").SetValue("DBQ", main)
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GReportClient").SetValue("DBQ", Work)
@@ -41,7 +41,7 @@ Public Class ReportSetup
     End Function
 End Class
 
-Public Class ReportTests
+Partial Public Class ReportTests
     Implements IClassFixture(Of ReportSetup)
 
     Private ReadOnly S As ReportSetup

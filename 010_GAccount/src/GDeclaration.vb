@@ -36,6 +36,30 @@ Public Module GDeclaration
         TotalByTax
     End Enum
 
+    ''' <summary>
+    ''' Order operation types as UnLoadCashStates deletes them; the values are GSale's EOperation ones.
+    ''' </summary>
+    Public Enum EClientOperationType
+        OPEClientOrder8 = GSale.GDeclaration.EOperation.ReportOrder
+        OPEClientOrder9 = GSale.GDeclaration.EOperation.ReportOrderCash
+        OPEOrderOrderAllocated = GSale.GDeclaration.EOperation.CancelGrTk
+        OPEOrderOrderClientCancel = GSale.GDeclaration.EOperation.CancelGrTkCash
+    End Enum
+
+    ''' <summary>
+    ''' Sale operation types as UnLoadCashStates deletes them; the values are GSale's EOperation ones.
+    ''' </summary>
+    Public Enum ENTSaleType
+        SALSale = GSale.GDeclaration.EOperation.ReportTicket
+        SALOrderAllocated = GSale.GDeclaration.EOperation.ReportTicketCash
+        SALCancelSale = GSale.GDeclaration.EOperation.CancelTicket
+        SALSaleClientOrderCancel = GSale.GDeclaration.EOperation.CancelTicketCash
+    End Enum
+
+    Public Enum ECashStateStatus
+        Reset = GSale.GDeclaration.ECashStateStatus.Reset
+    End Enum
+
 #End Region
 
 End Module

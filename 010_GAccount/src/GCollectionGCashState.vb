@@ -1,0 +1,6 @@
+''' <summary>
+''' A list of accounting till sessions.
+''' </summary>
+Public Class GCollectionGCashState
+    Inherits System.Collections.ObjectModel.Collection(Of GCashState)
+End Class

@@ -60,6 +60,16 @@ Public Module GDeclaration
         Reset = GSale.GDeclaration.ECashStateStatus.Reset
     End Enum
 
+    ''' <summary>
+    ''' The spellings of GBasic's error levels that this part's files use, with GBasic's values.
+    ''' </summary>
+    Public Enum EErrorLevel
+        ErrInfo = GBasic.GDeclaration.EErrorLevel.ErrInfo
+        elError = GBasic.GDeclaration.EErrorLevel.elError
+        ECritical = GBasic.GDeclaration.EErrorLevel.ECritical
+        ERROR_CRITICAL = GBasic.GDeclaration.EErrorLevel.ERROR_CRITICAL
+    End Enum
+
 #End Region
 
 End Module

@@ -1,12 +1,13 @@
 ''' <summary>
-''' A company and the features its licence rights allow (Rights: codes separated by ';').
+''' A row of the main data base's Company table: the company and its mail settings (sender and SMTP server).
 ''' </summary>
-Public Class GCompany
+Partial Public Class GCompany
     Public Code As New GBasic.GBString
-    Public Rights As New GBasic.GBString
-    Public AutomaticMoreInfoCancel As New GBasic.GBBoolean
-
-    Public Function Allow(ByVal Feature As String) As Boolean
-        Return Array.IndexOf(Rights.Value.Split(";"c), Feature) >= 0
-    End Function
+    Public Name As New GBasic.GBString
+    Public Mail As New GBasic.GBString
+    Public MailServerName As New GBasic.GBString
+    Public MailServerPort As Integer = 25
+    Public MailSSL As New GBasic.GBBoolean
+    Public MailServerLogin As New GBasic.GBString
+    Public MailServerPwd As New GBasic.GBString
 End Class

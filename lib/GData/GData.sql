@@ -1,8 +1,13 @@
--- The main data base: companies, settings, contract customers, contracts, calendars, price groups.
-CREATE TABLE Config (CompanyCode TEXT, MainCurrencyCode TEXT DEFAULT 'EUR', FrenchFiscalRule BOOLEAN DEFAULT 0,
-  UseControlTicketNumber BOOLEAN DEFAULT 0, TermPayment_Code TEXT DEFAULT '', StartDate DATETIME, EndDate DATETIME);
-CREATE TABLE Company (Code TEXT PRIMARY KEY, Rights TEXT DEFAULT '', AutomaticMoreInfoCancel BOOLEAN DEFAULT 0);
-CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Contract_CompanyCode TEXT, Contract_Code TEXT, PRIMARY KEY (CompanyCode, Code));
+-- The main data base: companies, settings, cashiers, contract customers, contracts, calendars, price groups,
+-- and the client layer's clients, badges and client sale history.
+CREATE TABLE Config (CompanyCode TEXT, FrenchFiscalRule BOOLEAN DEFAULT 0, UseControlTicketNumber BOOLEAN DEFAULT 0,
+  TermPayment_Code TEXT DEFAULT '', StartDate DATETIME, EndDate DATETIME);
+CREATE TABLE Company (Code TEXT PRIMARY KEY, Name TEXT, Mail TEXT, MailServerName TEXT, MailServerPort INTEGER DEFAULT 25,
+  MailSSL BOOLEAN DEFAULT 0, MailServerLogin TEXT, MailServerPwd TEXT, Rights TEXT DEFAULT '', AutomaticMoreInfoCancel BOOLEAN DEFAULT 0);
+-- ExportMailAlert: GCashier.EMailAdvertType (1 always, 2 if all OK, 3 if warnings), NULL for none.
+CREATE TABLE Cashier (CompanyCode TEXT, Code TEXT, Mail TEXT, ExportMailAlert INTEGER, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Name TEXT, Contract_CompanyCode TEXT, Contract_Code TEXT,
+  PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE BlockContract (CompanyCode TEXT, Code TEXT, Group_CompanyCode TEXT, Group_Code TEXT, Group_Type TEXT,
   Calendar_CompanyCode TEXT, Calendar_Code TEXT, Calendar_Type INTEGER, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE CommContract (CompanyCode TEXT, Code TEXT, IGroupTicket_CompanyCode TEXT, IGroupTicket_Code TEXT,
@@ -12,3 +17,26 @@ CREATE TABLE Calendar (CompanyCode TEXT, Code TEXT, Type INTEGER, PRIMARY KEY (C
 CREATE TABLE CalendarPeriod (Calendar_CompanyCode TEXT, Calendar_Code TEXT, StartDate DATETIME, EndDate DATETIME, PeriodType_Code TEXT);
 CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ticket_Code TEXT, Ticket_MinUnit INTEGER,
   PeriodType_Code TEXT, Percentage REAL DEFAULT 0);
+CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
+CREATE TABLE Client (CompanyCode TEXT, Code TEXT, Name TEXT, Surname TEXT, BirthDate DATETIME, Address1 TEXT, Address2 TEXT,
+  Address3 TEXT, Address4 TEXT, PostCode TEXT, Town TEXT, Country_ListCode TEXT, Nationality_ListCode TEXT, Identity_ListCode TEXT,
+  Heading_ListCode TEXT, TelephonNumber TEXT, MobilNumber TEXT, FaxNumber TEXT, Mail TEXT, Comment TEXT,
+  CardQuantity INTEGER DEFAULT 0, ICCard TEXT DEFAULT '', NumBagde TEXT DEFAULT '',
+  ContractCustomer_CompanyCode TEXT DEFAULT '', ContractCustomer_Code TEXT DEFAULT '', PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE BadgeHisto (CompanyCode TEXT, Client_Code TEXT, NumBadge TEXT, CreationDate DATETIME, DeliveryDate DATETIME,
+  EndValidityDate DATETIME, Valid BOOLEAN, Manual BOOLEAN, CashState_InternalRef TEXT DEFAULT '');
+CREATE TABLE ClientSaleOperation (CompanyCode TEXT, CashState_InternalRef TEXT, InternalRef INTEGER, AccountingDate DATETIME,
+  OperationDate DATETIME, OperationType INTEGER, TransactionCode INTEGER, CashDeskCode TEXT, CashDeskModelCode TEXT, UserCode TEXT,
+  Amount REAL, Difference REAL, CurrencyAmount REAL, Deposit REAL, RateTax REAL, TaxAmount REAL, MainCurrencyCode TEXT,
+  CurrencyCode TEXT, PaymentTypeCode TEXT, TicketCompanyCode TEXT, TicketCode TEXT, TicketMinUnit INTEGER, TicketLabel TEXT,
+  TicketPrice REAL, TicketQuantity INTEGER, TicketUsage INTEGER, NumFirstTicket INTEGER, NumControlTicket INTEGER,
+  StartValidityDate DATETIME, EndValidityDate DATETIME, PriceGroupCompanyCode TEXT, PriceGroupCode TEXT,
+  ContractCustomerCompanyCode TEXT, ContractCustomerCode TEXT, Voucher TEXT, ClientCompanyCode TEXT, ClientCode TEXT,
+  OrderCompanyCode TEXT, OrderCode TEXT, MSaleOperation_CompanyCode TEXT, MSaleOperation_CashStateRef TEXT,
+  MSaleOperation_InternalRef INTEGER, PRIMARY KEY (CompanyCode, CashState_InternalRef, InternalRef));
+CREATE TABLE ClientPaymentOperation AS SELECT * FROM ClientSaleOperation WHERE 0;
+CREATE TABLE ClientSaleMoreInfo (ClientSaleOperation_CompanyCode TEXT, ClientSaleOperation_CashStateRef TEXT,
+  ClientSaleOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT,
+  Quantity INTEGER, NumOrder INTEGER);
+CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
+  ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);

@@ -12,6 +12,6 @@ Public Class GBadgeHisto
     Public Manual As New GBasic.GBBoolean
 
     Public Function AddNew(ByVal GCommit As Boolean) As Boolean
-        Return GGGCLient.DataBase.Insert("BadgeHisto", Me)
+        Return (New GGCGlobal).GGC.Insert("BadgeHisto", Me)
     End Function
 End Class

@@ -1,15 +1,21 @@
 ''' <summary>
-''' A company's client settings (table CConfig): keep a sale history, and how clients are identified.
+''' The client layer's settings: the codes of the information lists that hold client and order labels
+''' (section [Lists] of INI\GGCLient.ini).
 ''' </summary>
-Public Class GCConfig
-    Public CompanyCode As New GBasic.GBString
-    Public SaleHisto As New GBasic.GBBoolean
-    Public IdClient As GDeclaration.EIDClient
+Partial Public Class GCConfig
+    Public InfoListCountry As New GBasic.GBString
+    Public InfoListNationality As New GBasic.GBString
+    Public InfoListIdentity As New GBasic.GBString
+    Public InfoListHeading As New GBasic.GBString
+    Public OrderStatusList As New GBasic.GBString
+    Public OrderSourceList As New GBasic.GBString
+    Public OrderCancelReasonList As New GBasic.GBString
 
-    Public Function Find(ByVal CompanyCode As GBasic.GBString) As Boolean
-        Dim Rows = GGGCLient.DataBase.Query("SELECT * FROM CConfig WHERE CompanyCode=@p0", CompanyCode.Value)
-        If Rows.Count <> 1 Then Return False
-        GCDataBase.Fill(Rows(0), Me)
-        Return True
-    End Function
+    Friend Sub Read(ByVal cfg As GBasic.GConfig)
+        For Each f As Reflection.FieldInfo In GetType(GCConfig).GetFields()
+            Dim v As String = ""
+            cfg.ReadString("Lists", f.Name, "", v, False)
+            CType(f.GetValue(Me), GBasic.GBString).Value = v
+        Next
+    End Sub
 End Class

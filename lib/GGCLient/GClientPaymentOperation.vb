@@ -46,13 +46,13 @@ Public Class GClientPaymentOperation
     Public MSaleOperation_InternalRef As Double
 
     Public Function AddNew(ByVal GCommit As Boolean) As Boolean
-        Return GGGCLient.DataBase.Insert("ClientPaymentOperation", Me)
+        Return (New GGCGlobal).GGC.Insert("ClientPaymentOperation", Me)
     End Function
 
     ''' <summary>
     ''' Keeps one more-info token with the client's payment.
     ''' </summary>
     Public Function LinkClientPaymentMoreInfo(ByVal MoreInfoCompanyCode As GBasic.GBString, ByVal MoreInfoCode As GBasic.GBString, ByVal InternalRef As Double, ByVal Info As GBasic.GBString, ByVal GCommit As Boolean) As Boolean
-        Return GGGCLient.DataBase.Execute("INSERT INTO ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode, ClientPaymentOperation_CashStateRef, ClientPaymentOperation_InternalRef, MoreInfoCompanyCode, MoreInfoCode, InternalRef, Info) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", CompanyCode.Value, CashState_InternalRef.Value, Me.InternalRef, MoreInfoCompanyCode.Value, MoreInfoCode.Value, InternalRef, Info.Value)
+        Return (New GGCGlobal).GGC.Execute("INSERT INTO ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode, ClientPaymentOperation_CashStateRef, ClientPaymentOperation_InternalRef, MoreInfoCompanyCode, MoreInfoCode, InternalRef, Info) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6)", CompanyCode.Value, CashState_InternalRef.Value, Me.InternalRef, MoreInfoCompanyCode.Value, MoreInfoCode.Value, InternalRef, Info.Value)
     End Function
 End Class

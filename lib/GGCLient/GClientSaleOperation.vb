@@ -46,13 +46,13 @@ Public Class GClientSaleOperation
     Public MSaleOperation_InternalRef As Double
 
     Public Function AddNew(ByVal GCommit As Boolean) As Boolean
-        Return GGGCLient.DataBase.Insert("ClientSaleOperation", Me)
+        Return (New GGCGlobal).GGC.Insert("ClientSaleOperation", Me)
     End Function
 
     ''' <summary>
     ''' Keeps one more-info token with the client's sale.
     ''' </summary>
     Public Function LinkClientSaleMoreInfo(ByVal MoreInfoCompanyCode As GBasic.GBString, ByVal MoreInfoCode As GBasic.GBString, ByVal InternalRef As Double, ByVal Info As GBasic.GBString, ByVal Quantity As Short, ByVal NumOrder As Short, ByVal GCommit As Boolean) As Boolean
-        Return GGGCLient.DataBase.Execute("INSERT INTO ClientSaleMoreInfo (ClientSaleOperation_CompanyCode, ClientSaleOperation_CashStateRef, ClientSaleOperation_InternalRef, MoreInfoCompanyCode, MoreInfoCode, InternalRef, Info, Quantity, NumOrder) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)", CompanyCode.Value, CashState_InternalRef.Value, Me.InternalRef, MoreInfoCompanyCode.Value, MoreInfoCode.Value, InternalRef, Info.Value, Quantity, NumOrder)
+        Return (New GGCGlobal).GGC.Execute("INSERT INTO ClientSaleMoreInfo (ClientSaleOperation_CompanyCode, ClientSaleOperation_CashStateRef, ClientSaleOperation_InternalRef, MoreInfoCompanyCode, MoreInfoCode, InternalRef, Info, Quantity, NumOrder) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)", CompanyCode.Value, CashState_InternalRef.Value, Me.InternalRef, MoreInfoCompanyCode.Value, MoreInfoCode.Value, InternalRef, Info.Value, Quantity, NumOrder)
     End Function
 End Class

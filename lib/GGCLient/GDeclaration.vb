@@ -1,14 +1,13 @@
-Public Module GDeclaration
-    Public Enum ECardQuantity
-        OneCard = 0
-        MultiCard = 1
+Partial Public Module GDeclaration
+    ''' <summary>Orders still open, or done and kept in history.</summary>
+    Public Enum EOrderWorkTable
+        EOWTCurrent = 0
+        EOWTHistorical = 2
     End Enum
 
-    ''' <summary>
-    ''' What identifies a client at the cash desk.
-    ''' </summary>
-    Public Enum EIDClient
-        ICCard = 0
-        NumBagde = 1
+    ''' <summary>Payment orders still open, or encashed and kept in history.</summary>
+    Public Enum EPaymentOrderWorkTable
+        EPOWTCurrent = 0
+        EPOWTHistorical = 2
     End Enum
 End Module

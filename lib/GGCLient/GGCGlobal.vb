@@ -1,12 +1,12 @@
 ''' <summary>
-''' Holder of the one client library instance that every caller shares.
+''' Reaches the one shared client layer of the program.
 ''' </summary>
 Public Class GGCGlobal
-    Friend Shared ReadOnly Client As New GGGCLient
+    Private Shared ReadOnly Instance As New GGCClient
 
-    Public ReadOnly Property GGC() As GGGCLient
+    Public ReadOnly Property GGC() As GGCClient
         Get
-            Return Client
+            Return Instance
         End Get
     End Property
 End Class

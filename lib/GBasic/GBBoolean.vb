@@ -25,6 +25,7 @@ Partial Public Class GBBoolean
 
     ''' <summary>A NULL column reads as False; any non-zero number or "True" as True.</summary>
     Public Sub SQLToVB(ByVal Column As Object, Optional ByVal BaseType As EDBDriverType = EDBDriverType.gServer)
+        If TypeOf Column Is GMDBColumn Then Column = CType(Column, GMDBColumn).Value ' callers hand the column itself
         If Column Is Nothing OrElse IsDBNull(Column) Then
             Value = False
         Else

@@ -1,6 +1,8 @@
 ''' <summary>
-''' A data source name: which driver, server or file, and data base it stands for. Save keeps it
-''' in GB.GPath\INI\ODBC.ini, where GetDSN finds it again.
+''' A data source name: which driver, server or file, and data base it stands for. Save keeps it as
+''' an ODBC data source (registry key HKLM\Software\ODBC\ODBC.INI\Name), where GetDSN and GMDB.Init
+''' find it again: DBQ is the data base's file (for a server data base, the file the server keeps it
+''' in, GSQLServer.DataBaseFile).
 ''' </summary>
 Public Class GDsn
     Public Name As String = ""
@@ -16,24 +18,34 @@ Public Class GDsn
         Me.Name = Name : Driver = "SQL" : Me.Server = Server : Me.DataBase = DataBase
     End Sub
 
-    Private Shared Function IniFile() As GConfig
-        Dim Ini As New GConfig
-        Ini.Init(New GBGlobal().GB.GPath & "\INI\ODBC.ini")
-        Return Ini
+    Private Shared Function Key(ByVal Name As String) As String
+        Return "Software\ODBC\ODBC.INI\" & Name
     End Function
 
     Public Function Save() As Boolean
-        Dim Ini As GConfig = IniFile()
-        Return Ini.WriteString(Name, "Driver", Driver) And Ini.WriteString(Name, "Server", Server) And Ini.WriteString(Name, "Database", DataBase)
+        Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(Key(Name))
+            k.SetValue("Driver", Driver)
+            k.SetValue("Database", DataBase)
+            If Driver = "SQL" Then
+                k.SetValue("Server", Server)
+                k.SetValue("DBQ", GSQLServer.DataBaseFile(DataBase))
+            Else
+                k.DeleteValue("Server", False)
+                k.SetValue("DBQ", DataBase)
+            End If
+        End Using
+        Return True
     End Function
 
     Public Shared Function GetDSN(ByVal Name As String) As GDsn
-        Dim Ini As GConfig = IniFile()
-        Dim Dsn As New GDsn
-        Dsn.Name = Name
-        If Not Ini.ReadString(Name, "Driver", "", Dsn.Driver) OrElse Dsn.Driver = "" Then Return Nothing
-        Ini.ReadString(Name, "Server", "", Dsn.Server)
-        Ini.ReadString(Name, "Database", "", Dsn.DataBase)
-        Return Dsn
+        Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key(Name))
+            If k Is Nothing Then Return Nothing
+            Dim Dsn As New GDsn
+            Dsn.Name = Name
+            Dsn.Driver = CStr(k.GetValue("Driver", ""))
+            Dsn.Server = CStr(k.GetValue("Server", ""))
+            Dsn.DataBase = CStr(k.GetValue("Database", ""))
+            Return Dsn
+        End Using
     End Function
 End Class

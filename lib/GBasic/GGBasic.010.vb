@@ -1,9 +1,6 @@
 Partial Public Class GGBasic
     ''' <summary>The season chosen instead of the current one; empty for the current season.</summary>
     Public ActiveSeasonCode As String = ""
-    ''' <summary>The data base server account that creates data bases.</summary>
-    Public UserName As String = ""
-    Public Password As String = ""
     Private LastInternalRef As Double
 
     Public Function IsSeasonCurrent() As Boolean
@@ -12,12 +9,6 @@ Partial Public Class GGBasic
 
     Public Function MakeDirectory(ByVal Folder As String) As Boolean
         System.IO.Directory.CreateDirectory(Folder)
-        Return True
-    End Function
-
-    Public Function CopyFile(ByVal Source As String, ByVal Destination As String, ByVal Overwrite As Boolean) As Boolean
-        If Not System.IO.File.Exists(Source) Then Return False
-        System.IO.File.Copy(Source, Destination, Overwrite)
         Return True
     End Function
 

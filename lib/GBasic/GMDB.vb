@@ -4,7 +4,8 @@ Imports Mono.Data.Sqlite
 ''' <summary>
 ''' The data base behind a data source name (DSN). Each DSN is a SQLite file: a DSN that is a
 ''' path (it holds a folder separator or an extension) names the file itself, relative to GPath
-''' unless rooted; any other DSN is the file &lt;GPath&gt;\Db\&lt;DSN&gt;.db. A file that doesn't
+''' unless rooted; a DSN saved as an ODBC data source is the file of its DBQ value; any other DSN
+''' is the file &lt;GPath&gt;\Db\&lt;DSN&gt;.db. A file that doesn't
 ''' exist is created, and the schema script &lt;DSN&gt;.sql found beside it (or else in the
 ''' program's folder) is run on it. SQL errors go to GBGlobal's GB.Error and give False.
 ''' </summary>
@@ -26,6 +27,8 @@ Partial Public Class GMDB
     Public Shared Function DataBaseFile(ByVal DSN As String) As String
         Dim name As String = DSN.Replace("\"c, Path.DirectorySeparatorChar)
         Dim root As String = GBGlobal.Instance.GPath
+        Dim dbq As Object = OdbcValue(DSN, "DBQ")
+        If dbq IsNot Nothing Then Return CStr(dbq).Replace("\"c, Path.DirectorySeparatorChar)
         If name.IndexOf(Path.DirectorySeparatorChar) < 0 AndAlso Not Path.HasExtension(name) Then
             Return Path.Combine(Path.Combine(root, "Db"), name & ".db")
         End If
@@ -33,10 +36,21 @@ Partial Public Class GMDB
         Return Path.Combine(root, name)
     End Function
 
+    ''' <summary>A value of the ODBC data source DSN (registry key HKLM\Software\ODBC\ODBC.INI\DSN), or Nothing.</summary>
+    Private Shared Function OdbcValue(ByVal DSN As String, ByVal Name As String) As Object
+        If DSN.IndexOfAny("\/.".ToCharArray()) >= 0 Then Return Nothing
+        Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\ODBC\ODBC.INI\" & DSN)
+            If k Is Nothing Then Return Nothing
+            Return k.GetValue(Name)
+        End Using
+    End Function
+
     Public Function Init(ByVal DSN As String) As Boolean
         Try
             Dim file As String = DataBaseFile(DSN)
             Dim isNew As Boolean = Not IO.File.Exists(file)
+            ' A data base on a server is made by the server (GSQLServer.CreateDatabase), not here.
+            If isNew AndAlso OdbcValue(DSN, "Server") IsNot Nothing Then Return False
             If isNew Then Directory.CreateDirectory(Path.GetDirectoryName(file))
             mConnection = New SqliteConnection("Data Source=" & file & ";Version=3;")
             mConnection.Open()

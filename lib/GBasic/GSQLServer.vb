@@ -11,7 +11,7 @@ Public Class GSQLServer
     End Function
 
     Public Shared Function DataBaseFile(ByVal Name As String) As String
-        Return New GBGlobal().GB.GPath & "\DB\" & Name & ".mdb"
+        Return (New GBGlobal().GB.GPath & "\DB\" & Name & ".mdb").Replace("\"c, System.IO.Path.DirectorySeparatorChar)
     End Function
 
     ''' <summary>

@@ -32,3 +32,6 @@ CREATE TABLE SCreditTemposki (CompanyCode TEXT, SCashState_InternalRef TEXT, Int
   OperationDate DATETIME, CardNumber INTEGER, BarCode TEXT, Credit REAL);
 CREATE TABLE SRecycledKeycard (CompanyCode TEXT, SCashState_InternalRef TEXT, InternalRef INTEGER, SerialNumber TEXT,
   RecycledDate DATETIME);
+-- 005 (ride shift maker): the operation's label and its amount as text.
+ALTER TABLE SOperation ADD COLUMN Label TEXT DEFAULT '';
+ALTER TABLE SOperation ADD COLUMN Amountlabel TEXT DEFAULT '';

@@ -1,0 +1,1 @@
+-- Texts of the accounting part (010): it reads none; GMGAccount.mdb is made from GBasic's GMMessage.sql on first use.

@@ -101,6 +101,7 @@ Module Program
                 Console.WriteLine("unknown job " & Job)
                 Return 2
         End Select
+        If Not OK Then Console.WriteLine("error: " & GA.Error.Class & "." & GA.Error.Method & ": " & GA.Error.message.Message & " " & GA.Error.Info)
         GA.DisconnectDB()
         Return If(OK, 0, 1)
     End Function

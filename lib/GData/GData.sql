@@ -24,7 +24,7 @@ CREATE TABLE Client (CompanyCode TEXT, Code TEXT, Name TEXT, Surname TEXT, Birth
   CardQuantity INTEGER DEFAULT 0, ICCard TEXT DEFAULT '', NumBagde TEXT DEFAULT '',
   ContractCustomer_CompanyCode TEXT DEFAULT '', ContractCustomer_Code TEXT DEFAULT '', PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE BadgeHisto (CompanyCode TEXT, Client_Code TEXT, NumBadge TEXT, CreationDate DATETIME, DeliveryDate DATETIME,
-  EndValidityDate DATETIME, Valid BOOLEAN, Manual BOOLEAN, CashState_InternalRef TEXT DEFAULT '');
+  EndValidityDate DATETIME, Valid BOOLEAN, Manual BOOLEAN, CashState_InternalRef TEXT DEFAULT '', CauseDate DATETIME);
 CREATE TABLE ClientSaleOperation (CompanyCode TEXT, CashState_InternalRef TEXT, InternalRef INTEGER, AccountingDate DATETIME,
   OperationDate DATETIME, OperationType INTEGER, TransactionCode INTEGER, CashDeskCode TEXT, CashDeskModelCode TEXT, UserCode TEXT,
   Amount REAL, Difference REAL, CurrencyAmount REAL, Deposit REAL, RateTax REAL, TaxAmount REAL, MainCurrencyCode TEXT,

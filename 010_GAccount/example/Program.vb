@@ -17,13 +17,13 @@ Module Program
         Dim MainDsn As New GBasic.GDsn ' the main data base's ODBC source (INI\GData.ini names GMain)
         MainDsn.InitAccess("GMain", (New GBasic.GBGlobal).GB.GPath & "\DB\GData.mdb")
         MainDsn.Save()
+        Dim rs As GBasic.GMDBResultSet = Nothing
+        If GD.Init() AndAlso (Not GD.MDB.ExecuteQueryWithResultNoNbr("SELECT Code FROM Company", rs) OrElse rs.EOF) Then
+            GD.MDB.ExecuteQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo-data.sql")))
+        End If
         Dim OK As Boolean = GA.Init(Company)
         Console.WriteLine("Init " & Company.Value & ": " & OK & " (DSN " & GA.DSN & ")")
         If Not OK Then Console.WriteLine(GA.Error.Class & "." & GA.Error.Method & ": " & GA.Error.message.Message & " " & GA.Error.Info) : Return 1
-        Dim rs As GBasic.GMDBResultSet = Nothing
-        If Not GD.MDB.ExecuteQueryWithResultNoNbr("SELECT Code FROM Company", rs) OrElse rs.EOF Then
-            GD.MDB.ExecuteQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo-data.sql")))
-        End If
         GA.ConnectingUser.CompanyCode.Value = Company.Value
         GA.ConnectingUser.Code.Value = "U1"
         Select Case Job

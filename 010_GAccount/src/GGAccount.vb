@@ -153,7 +153,7 @@ Public Class GGAccount
             End If
 
             'Initialise le fichier GAccount.ini
-            If ok Then Config.Init(GBasicGBGlobal_definst.GB.GPath & "\ini\GAccount.ini")
+            If ok Then Config.Init(GBasicGBGlobal_definst.GB.GPath & "\INI\GAccount.ini")
 
             ' Initialise les messages
             If ok Then

@@ -2,7 +2,7 @@
 ''' A currency of the TCurrency table: its codes, display format and Rate, the value of one unit in
 ''' the main currency.
 ''' </summary>
-Public Class GCurrency
+Partial Public Class GCurrency
     Public Code As New GBasic.GBString
     Public Label As New GBasic.GBString
     Public CodeAlpha As New GBasic.GBString

@@ -1,15 +1,28 @@
--- The main data base: companies, cashiers, contract customers, calendar periods.
+-- The main data base: companies, settings, cashiers, contract customers, contracts, calendars, price groups,
+-- and the client layer's clients, badges and client sale history.
+CREATE TABLE Config (CompanyCode TEXT, FrenchFiscalRule BOOLEAN DEFAULT 0, UseControlTicketNumber BOOLEAN DEFAULT 0,
+  TermPayment_Code TEXT DEFAULT '', StartDate DATETIME, EndDate DATETIME);
 CREATE TABLE Company (Code TEXT PRIMARY KEY, Name TEXT, Mail TEXT, MailServerName TEXT, MailServerPort INTEGER DEFAULT 25,
-  MailSSL BOOLEAN DEFAULT 0, MailServerLogin TEXT, MailServerPwd TEXT);
+  MailSSL BOOLEAN DEFAULT 0, MailServerLogin TEXT, MailServerPwd TEXT, Rights TEXT DEFAULT '', AutomaticMoreInfoCancel BOOLEAN DEFAULT 0);
 -- ExportMailAlert: GCashier.EMailAdvertType (1 always, 2 if all OK, 3 if warnings), NULL for none.
 CREATE TABLE Cashier (CompanyCode TEXT, Code TEXT, Mail TEXT, ExportMailAlert INTEGER, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Name TEXT, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Name TEXT, Contract_CompanyCode TEXT, Contract_Code TEXT,
+  PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE BlockContract (CompanyCode TEXT, Code TEXT, Group_CompanyCode TEXT, Group_Code TEXT, Group_Type TEXT,
+  Calendar_CompanyCode TEXT, Calendar_Code TEXT, Calendar_Type INTEGER, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE CommContract (CompanyCode TEXT, Code TEXT, IGroupTicket_CompanyCode TEXT, IGroupTicket_Code TEXT,
+  StartCommDate DATETIME, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE ContractPriceGroup (CompanyCode TEXT, Contract_Code TEXT, PriceGroup_Code TEXT, PGType INTEGER);
+CREATE TABLE Calendar (CompanyCode TEXT, Code TEXT, Type INTEGER, PRIMARY KEY (CompanyCode, Code, Type));
 CREATE TABLE CalendarPeriod (Calendar_CompanyCode TEXT, Calendar_Code TEXT, StartDate DATETIME, EndDate DATETIME, PeriodType_Code TEXT);
 -- 013_GReportClient's reports: clients, orders, payments, sales, lists, currencies.
 CREATE TABLE TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType);
-CREATE TABLE Client (CompanyCode, Code, Name, Surname, BirthDate, Address1, Address2, Address3, Address4, PostCode, Town,
-  ContractCustomer_Code, ContractCustomer_CompanyCode, ClientType, Country_ListCode, Nationality_ListCode, Identity_ListCode,
-  Heading_ListCode, TelephonNumber, MobilNumber, FaxNumber, Mail, Comment, CExternalRef, NPAI);
+CREATE TABLE Client (CompanyCode TEXT, Code TEXT, Name TEXT, Surname TEXT, BirthDate DATETIME, Address1 TEXT,
+  Address2 TEXT, Address3 TEXT, Address4 TEXT, PostCode TEXT, Town TEXT, Country_ListCode TEXT,
+  Nationality_ListCode TEXT, Identity_ListCode TEXT, Heading_ListCode TEXT, TelephonNumber TEXT, MobilNumber TEXT,
+  FaxNumber TEXT, Mail TEXT, Comment TEXT, CardQuantity INTEGER DEFAULT 0, ICCard TEXT DEFAULT '',
+  NumBagde TEXT DEFAULT '', ContractCustomer_CompanyCode TEXT DEFAULT '', ContractCustomer_Code TEXT DEFAULT '',
+  ClientType, CExternalRef, NPAI, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE Family (CompanyCode, Code, Label, FamilyType_ListCode, FExternalRef, Mailing, Member_CompanyCode, FamilyChef, FamilyLink_ListCode);
 CREATE TABLE PaymentType (Code, Label, DisplayOrder);
 CREATE TABLE InfoListItem (CompanyCode, InfoList_Code, Code, Label);
@@ -25,14 +38,23 @@ CREATE TABLE CurrentPaymentOrder (CompanyCode, Code, Client_Code, PaymentDate, C
   ContractCustomer_Code, PaymentTypeCode, CurrencyCode, Amount, Difference, EndValidityDate, EncashDate, InsertDate, CancelDate,
   CancelReason_ListCode, MainCurrencyCode);
 CREATE TABLE EncashPaymentOrder AS SELECT * FROM CurrentPaymentOrder;
-CREATE TABLE ClientPaymentOperation (CompanyCode, ClientCompanyCode, ClientCode, PaymentTypeCode, CurrencyCode, CurrencyAmount,
-  Amount, Difference, OperationDate, AccountingDate, ContractCustomerCode, Voucher);
-CREATE TABLE ClientSaleOperation (CompanyCode, InternalRef, CashState_InternalRef, TransactionCode, OperationType, ClientCode,
-  AccountingDate, TicketCompanyCode, TicketCode, TicketLabel, TicketMinUnit, TicketUsage, TicketQuantity, TicketPrice, Amount,
-  PriceGroupCode, RateTax, ContractCustomerCode, Voucher);
-CREATE TABLE ClientSaleMoreInfo (ClientSaleOperation_CompanyCode, ClientSaleOperation_CashStateRef,
-  ClientSaleOperation_InternalRef, MoreInfoCode, NumOrder, Info, Quantity);
-CREATE TABLE BadgeHisto (CompanyCode, Client_Code, NumBadge, Valid);
+CREATE TABLE ClientSaleOperation (CompanyCode TEXT, CashState_InternalRef TEXT, InternalRef INTEGER,
+  AccountingDate DATETIME, OperationDate DATETIME, OperationType INTEGER, TransactionCode INTEGER, CashDeskCode TEXT,
+  CashDeskModelCode TEXT, UserCode TEXT, Amount REAL, Difference REAL, CurrencyAmount REAL, Deposit REAL,
+  RateTax REAL, TaxAmount REAL, MainCurrencyCode TEXT, CurrencyCode TEXT, PaymentTypeCode TEXT,
+  TicketCompanyCode TEXT, TicketCode TEXT, TicketMinUnit INTEGER, TicketLabel TEXT, TicketPrice REAL,
+  TicketQuantity INTEGER, TicketUsage INTEGER, NumFirstTicket INTEGER, NumControlTicket INTEGER,
+  StartValidityDate DATETIME, EndValidityDate DATETIME, PriceGroupCompanyCode TEXT, PriceGroupCode TEXT,
+  ContractCustomerCompanyCode TEXT, ContractCustomerCode TEXT, Voucher TEXT, ClientCompanyCode TEXT, ClientCode TEXT,
+  OrderCompanyCode TEXT, OrderCode TEXT, MSaleOperation_CompanyCode TEXT, MSaleOperation_CashStateRef TEXT,
+  MSaleOperation_InternalRef INTEGER, PRIMARY KEY (CompanyCode, CashState_InternalRef, InternalRef));
+CREATE TABLE ClientPaymentOperation AS SELECT * FROM ClientSaleOperation WHERE 0;
+CREATE TABLE ClientSaleMoreInfo (ClientSaleOperation_CompanyCode TEXT, ClientSaleOperation_CashStateRef TEXT,
+  ClientSaleOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER,
+  Info TEXT, Quantity INTEGER, NumOrder INTEGER);
+CREATE TABLE BadgeHisto (CompanyCode TEXT, Client_Code TEXT, NumBadge TEXT, CreationDate DATETIME,
+  DeliveryDate DATETIME, EndValidityDate DATETIME, Valid BOOLEAN, Manual BOOLEAN,
+  CashState_InternalRef TEXT DEFAULT '', CauseDate DATETIME);
 CREATE TABLE Member (CompanyCode, Client_Code, Family_Code);
 CREATE TABLE MileHisto (CompanyCode, ClientCode, TransactionCode, SaleRef, CashDeskRef, InsertDate, Label, Quantity);
 CREATE TABLE Ticket (CompanyCode, Code, MinUnit, Label, ProductType_CompanyCode, ProductType_Code, CustomerType_CompanyCode,
@@ -48,3 +70,8 @@ CREATE TABLE Period (CompanyCode, Calendar_Type, Calendar_Code, PeriodType_Code,
 CREATE TABLE PeriodType (CompanyCode, Calendar_Type, Calendar_Code, Code, Label);
 CREATE TABLE CashDesk (CompanyCode, Code, Label);
 CREATE TABLE CashDeskModel (CompanyCode, Code, Label);
+CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ticket_Code TEXT, Ticket_MinUnit INTEGER,
+  PeriodType_Code TEXT, Percentage REAL DEFAULT 0);
+CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
+CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
+  ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);

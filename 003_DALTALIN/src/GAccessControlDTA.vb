@@ -926,7 +926,7 @@ Public Class GAccessControlDTA
                 ' initialised and carries only the error code, and the commit result does not
                 ' change it.
                 CommitReservedOrder(reservation)
-            ElseIf reservation.ErrorCode = GetOrderError.NoError Then
+            ElseIf reservation.ErrorCode = GetOrderError.Success Then
                 ' Order data is loaded only when the check passes, so every error path returns
                 ' an uninitialised GOrder.
                 reservation.Init(CompanyCode, response.OrderList(0))

@@ -1,0 +1,5 @@
+''' <summary>
+''' A code with its company.
+''' </summary>
+Public Class GCodeAndCompany
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A list of items.
+''' </summary>
+Public Class GItemList
+End Class

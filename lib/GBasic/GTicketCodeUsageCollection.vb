@@ -1,0 +1,5 @@
+''' <summary>
+''' A list of GTicketCodeUsage.
+''' </summary>
+Public Class GTicketCodeUsageCollection
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A cash desk.
+''' </summary>
+Public Class GCashDesk
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A company.
+''' </summary>
+Public Class GCompany
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A contract customer.
+''' </summary>
+Public Class GContractCustomer
+End Class

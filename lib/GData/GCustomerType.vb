@@ -1,0 +1,5 @@
+''' <summary>
+''' A customer type (consumer category).
+''' </summary>
+Public Class GCustomerType
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' The global state of the data library.
+''' </summary>
+Public Class GGData
+End Class

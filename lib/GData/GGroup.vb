@@ -1,0 +1,5 @@
+''' <summary>
+''' A group of tickets.
+''' </summary>
+Public Class GGroup
+End Class

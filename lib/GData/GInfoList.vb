@@ -1,0 +1,5 @@
+''' <summary>
+''' An info list.
+''' </summary>
+Public Class GInfoList
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' An item of an info list.
+''' </summary>
+Public Class GInfoListItem
+End Class

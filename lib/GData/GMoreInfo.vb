@@ -1,0 +1,5 @@
+''' <summary>
+''' A more-info definition.
+''' </summary>
+Public Class GMoreInfo
+End Class

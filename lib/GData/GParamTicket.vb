@@ -1,0 +1,5 @@
+''' <summary>
+''' Parameters of a ticket.
+''' </summary>
+Public Class GParamTicket
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A price group.
+''' </summary>
+Public Class GPriceGroup
+End Class

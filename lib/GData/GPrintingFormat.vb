@@ -1,0 +1,5 @@
+''' <summary>
+''' A printing format.
+''' </summary>
+Public Class GPrintingFormat
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' One field printed on a ticket.
+''' </summary>
+Public Class GRField
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A ticket code of a request.
+''' </summary>
+Public Class GRTicketCode
+End Class

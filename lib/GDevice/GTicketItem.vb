@@ -1,0 +1,5 @@
+''' <summary>
+''' A ticket item of a request (id and version).
+''' </summary>
+Public Class GTicketItem
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A client of the program.
+''' </summary>
+Public Class GClient
+End Class

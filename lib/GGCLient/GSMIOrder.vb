@@ -1,0 +1,5 @@
+''' <summary>
+''' A sales order item.
+''' </summary>
+Public Class GSMIOrder
+End Class

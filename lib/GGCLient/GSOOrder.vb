@@ -1,0 +1,5 @@
+''' <summary>
+''' A sales order.
+''' </summary>
+Public Class GSOOrder
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' The card encoder device.
+''' </summary>
+Public Class BLLDevice
+End Class

@@ -1,0 +1,3 @@
+Public Enum BLLError
+    BE_BADKEY
+End Enum

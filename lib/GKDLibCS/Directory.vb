@@ -1,0 +1,5 @@
+''' <summary>
+''' The directory of layers of a data carrier.
+''' </summary>
+Public Class Directory
+End Class

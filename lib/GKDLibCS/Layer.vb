@@ -1,0 +1,5 @@
+''' <summary>
+''' A layer of a data carrier directory.
+''' </summary>
+Public Class Layer
+End Class

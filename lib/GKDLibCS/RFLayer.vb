@@ -1,0 +1,5 @@
+''' <summary>
+''' One layer (application) written on an RF data carrier.
+''' </summary>
+Public Class RFLayer
+End Class

@@ -1,0 +1,3 @@
+Public Enum CounterTypeEnum
+    All = 0
+End Enum

@@ -1,0 +1,6 @@
+Public Enum CreateBarcodePermissionsStatusEnum
+    OK
+    Success
+    [Error]
+    NoPrintableTickets
+End Enum

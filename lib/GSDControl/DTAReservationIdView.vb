@@ -1,0 +1,5 @@
+''' <summary>
+''' A reservation id of the access-control system.
+''' </summary>
+Public Class DTAReservationIdView
+End Class

@@ -1,0 +1,4 @@
+Public Enum DataCarrierStatusEnum
+    NotBlocked
+    Blocked
+End Enum

@@ -1,0 +1,5 @@
+''' <summary>
+''' Result of EncodeKeycard.
+''' </summary>
+Public Class EncodeKeycardResponseView
+End Class

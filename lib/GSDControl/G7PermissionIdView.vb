@@ -1,0 +1,5 @@
+''' <summary>
+''' A permission id of the program.
+''' </summary>
+Public Class G7PermissionIdView
+End Class

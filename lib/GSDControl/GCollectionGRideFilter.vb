@@ -1,0 +1,5 @@
+''' <summary>
+''' A list of ride filters.
+''' </summary>
+Public Class GCollectionGRideFilter
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' A list of rides.
+''' </summary>
+Public Class GCollectionGRideView
+End Class

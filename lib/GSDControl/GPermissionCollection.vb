@@ -1,0 +1,5 @@
+''' <summary>
+''' A list of permissions.
+''' </summary>
+Public Class GPermissionCollection
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' An access-control product.
+''' </summary>
+Public Class GProductView
+End Class

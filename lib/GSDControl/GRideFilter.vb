@@ -1,0 +1,5 @@
+''' <summary>
+''' Selects the rides to read.
+''' </summary>
+Public Class GRideFilter
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' One ride (passage) of a permission.
+''' </summary>
+Public Class GRideView
+End Class

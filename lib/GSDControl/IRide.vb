@@ -1,0 +1,8 @@
+''' <summary>
+''' A ride source.
+''' </summary>
+Public Interface IRide
+    Enum RideForInvoicingModeEnum
+        [Default]
+    End Enum
+End Interface

@@ -1,0 +1,5 @@
+''' <summary>
+''' An identification of a data carrier.
+''' </summary>
+Public Class Identification
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' The permissions read for one data carrier.
+''' </summary>
+Public Class PermissionResponseView
+End Class

@@ -1,12 +1,12 @@
 ''' <summary>
-''' Hands out the one GGData of the program, as GBasic.GBGlobal does for GB.
+''' Holder of the one data library instance that every caller shares.
 ''' </summary>
 Public Class GDGlobal
-    Friend Shared ReadOnly Instance As New GGData
+    Private Shared ReadOnly Data As New GGData
 
     Public ReadOnly Property GD() As GGData
         Get
-            Return Instance
+            Return Data
         End Get
     End Property
 End Class

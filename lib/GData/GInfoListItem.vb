@@ -1,5 +1,5 @@
-''' <summary>
-''' An item of an info list.
-''' </summary>
+''' <summary>A row of the main data base's GInfoListItem table.</summary>
 Public Class GInfoListItem
+    Public Code As New GBasic.GBString
+    Public Label As New GBasic.GBString
 End Class

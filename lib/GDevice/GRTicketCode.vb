@@ -2,4 +2,6 @@
 ''' A ticket code of a request.
 ''' </summary>
 Public Class GRTicketCode
+    ''' <summary>The serial number of the access-control permission made for this ticket.</summary>
+    Public PermissionSerialNumber As String = ""
 End Class

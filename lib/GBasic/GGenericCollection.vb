@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Items of one type kept in the order they were added and found again by a text key (any case).
 ''' </summary>
-Public Class GGenericCollection(Of T)
+Partial Public Class GGenericCollection(Of T)
     Private ReadOnly mItems As New List(Of T)
     Private ReadOnly mKeys As New Dictionary(Of String, T)(StringComparer.OrdinalIgnoreCase)
 

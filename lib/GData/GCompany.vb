@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A row of the main data base's Company table: the company and its mail settings (sender and SMTP server).
 ''' </summary>
-Public Class GCompany
+Partial Public Class GCompany
     Public Code As New GBasic.GBString
     Public Name As New GBasic.GBString
     Public Mail As New GBasic.GBString

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A customer invoiced under a contract.
 ''' </summary>
-Public Class GContractCustomer
+Partial Public Class GContractCustomer
     Public CompanyCode As New GBasic.GBString
     Public Code As New GBasic.GBString
     Public Name As New GBasic.GBString

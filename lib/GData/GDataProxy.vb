@@ -3,7 +3,7 @@ Imports GBasic
 ''' <summary>
 ''' Look-ups of tickets, validities and units in the main data base, by company and code.
 ''' </summary>
-Public Class GDataProxy
+Partial Public Class GDataProxy
     Private Shared Function First(ByVal Sql As String) As GMDBResultSet
         Dim rs As GMDBResultSet = Nothing
         If (New GDGlobal).GD.ExecuteQueryWithResultNoNbr(Sql, rs) AndAlso Not rs.EOF Then Return rs

@@ -1,5 +1,5 @@
 ''' <summary>A row of the main data base's GInfoListItem table.</summary>
-Public Class GInfoListItem
+Partial Public Class GInfoListItem
     Public Code As New GBasic.GBString
     Public Label As New GBasic.GBString
 End Class

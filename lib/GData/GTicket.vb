@@ -1,5 +1,5 @@
 ''' <summary>A row of the main data base's Ticket table (a product with its minimum unit).</summary>
-Public Class GTicket
+Partial Public Class GTicket
     Public CompanyCode As New GBasic.GBString
     Public Code As New GBasic.GBString
     Public Label As New GBasic.GBString

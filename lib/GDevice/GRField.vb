@@ -7,7 +7,7 @@ Imports System.Drawing
 ''' WritingDirection the angle in degrees; for a barcode, XDim is the narrow bar in quarter
 ''' millimetres, YDim the bars' height, Style 1 adds the readable text.
 ''' </summary>
-Public Class GRField
+Partial Public Class GRField
     Public FieldType As GDeclaration.EFieldType
     Public Info As String = ""
     Public XPos As Integer

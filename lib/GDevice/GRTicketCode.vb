@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A ticket code of a request.
 ''' </summary>
-Public Class GRTicketCode
+Partial Public Class GRTicketCode
     ''' <summary>The serial number of the access-control permission made for this ticket.</summary>
     Public PermissionSerialNumber As String = ""
 End Class

@@ -3,7 +3,7 @@
 ''' known by its cash desk, code and printers; UpdateInProcess stores its state where
 ''' GGDevice.FindRequestInProcess reads it back.
 ''' </summary>
-Public Class GRequest
+Partial Public Class GRequest
     Public CashDeskCode As String = ""
     Public Code As String = ""
     Public LocalPrinterCode As String = ""

@@ -1,5 +1,5 @@
 ''' <summary>A client of the main data base's Client table.</summary>
-Public Class GClient
+Partial Public Class GClient
     Public CompanyCode As New GBasic.GBString
     Public Code As New GBasic.GBString
     Public Name As New GBasic.GBString

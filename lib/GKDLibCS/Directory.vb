@@ -1,5 +1,6 @@
 ''' <summary>
-''' The directory of layers of a data carrier.
+''' The directory of a card: its descriptor.
 ''' </summary>
 Public Class Directory
+    Public Descriptor As RFDataCarrierDescriptor
 End Class

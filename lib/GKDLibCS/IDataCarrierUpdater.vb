@@ -1,5 +1,6 @@
 ''' <summary>
-''' Writes layers to a data carrier (the card encoder).
+''' A device that writes a card's layers.
 ''' </summary>
 Public Interface IDataCarrierUpdater
+    Sub UpdateDataCarrier(ByVal DataCarrier As RFDataCarrier)
 End Interface

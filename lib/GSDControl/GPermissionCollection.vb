@@ -2,4 +2,5 @@
 ''' A list of permissions.
 ''' </summary>
 Public Class GPermissionCollection
+    Inherits List(Of PermissionView)
 End Class

@@ -1,5 +1,6 @@
 ''' <summary>
-''' An identification of a data carrier.
+''' How a data carrier is known: by its chip and serial number (DataCarrierIdView) or by a
+''' typed identificator (GenericIdentification).
 ''' </summary>
-Public Class Identification
+Public MustInherit Class Identification
 End Class

@@ -23,8 +23,29 @@ Public MustInherit Class PermissionView
         Public Value As String
     End Class
 
-    Public DataCarrierId As DataCarrierIdView
-    Public Identification As GenericIdentification
+    ''' <summary>The carrier: a DataCarrierIdView, or a GenericIdentification in read-only coder mode.</summary>
+    Public DataCarrierId As Identification
+    Public Id As String
+    Public AccessControlPermId As String
+    Public InfoDetail As String
+    Public Voucher As String
+    Public IsCanceled As Boolean
+    Public IsAlreadyUsed As Boolean
+    Public IsDeposit As Boolean
+    Public IsBlocked As Boolean
+    Public TicketPrice As Double
+    Public StartValididityDate As Date
+    Public EndValidityDate As Date
+    Public IssuerG7CompanyCode As String
+    Public IssuerCompanyLabel As String
+    Public TicketCompanyCode As String
+    Public TicketCode As String
+    Public TicketUsage As Integer
+    Public TicketCodes As GBasic.GTicketCodeUsageCollection
+    Public PriceGroupCode As String
+    Public PriceGroupCompanyCode As String
+    Public B2BCustomerCode As String
+    Public B2BCustomerCompanyCode As String
     Public SerialNumber As String
     Public ContractorId As String
     Public Label As String
@@ -44,7 +65,7 @@ Public MustInherit Class PermissionView
     End Sub
 
     Public Sub New(ByVal identification As GenericIdentification)
-        Me.Identification = identification
+        Me.DataCarrierId = identification
     End Sub
 
     Public MustOverride ReadOnly Property AccessControlType As GAccessControl.AccessControlTypeEnum

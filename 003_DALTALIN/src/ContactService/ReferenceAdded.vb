@@ -32,6 +32,8 @@ Namespace ContactService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactdata")>  _
     Public Class Address
+        Public Id As String
+        Public Position As Integer
 
         Private address1stLineField As String
 
@@ -391,6 +393,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactAddressRequest
+        Public AddressId As String
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -399,6 +402,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactAddressResponse
+        Public Address As Address
     End Class
     
     '''<remarks/>
@@ -559,6 +563,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactImageRequest
+        Public ContactId As String
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -567,6 +572,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactImageResponse
+        Public Image As Image
     End Class
     
     '''<remarks/>
@@ -595,6 +601,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactRequest
+        Public ContactId As String
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -603,6 +610,7 @@ End Class
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactmsgs")>  _
     Public Partial Class GetContactResponse
+        Public Contact As Contact
     End Class
     
     '''<remarks/>
@@ -1888,6 +1896,8 @@ End Class
      System.SerializableAttribute(),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType
+        PointOfSaleId
+        PointOfSaleName
         
         '''<remarks/>
         SystemEmail

@@ -200,6 +200,8 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class CommitTicketProductionRequest
+        <System.Xml.Serialization.XmlElementAttribute("PermissionId", GetType(String)), System.Xml.Serialization.XmlElementAttribute("PermissionSerialNumber", GetType(String)), System.Xml.Serialization.XmlChoiceIdentifierAttribute("ItemElementName")> Public Item As String
+        <System.Xml.Serialization.XmlIgnoreAttribute()> Public ItemElementName As ItemChoiceType1
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -536,6 +538,9 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class CreatePermissionForReservedTicketRequest
+        Public TicketItemId As String
+        Public Version As Integer
+        Public DataCarrier As DataCarrier
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -544,6 +549,8 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class CreatePermissionForReservedTicketResponse
+        Public Permission As Permission
+        Public DataCarrier As DataCarrier
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -552,6 +559,14 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class CreatePermissionRequest
+        Public ContractorId As String
+        Public ProductId As String
+        Public ConsumerCategoryId As String
+        Public PriceCategoryId As String
+        Public DataCarrier As DataCarrier
+        Public DepotFlag As Boolean
+        Public PermissionStartDate As Date
+        Public Attributes() As Attribute
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -560,6 +575,8 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class CreatePermissionResponse
+        Public Permission As Permission
+        Public DataCarrier As DataCarrier
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18060"),  _
@@ -1971,6 +1988,9 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permissiondata")>  _
     Public Partial Class Permission
+        Public Id As String
+        Public SerialNumber As String
+        Public ValidTo As Date
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -2017,6 +2037,9 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class RevokePermissionRequest
+        <System.Xml.Serialization.XmlElementAttribute("PermissionId", GetType(String)), System.Xml.Serialization.XmlElementAttribute("PermissionSerialNumber", GetType(String)), System.Xml.Serialization.XmlChoiceIdentifierAttribute("ItemElementName")> Public Item As String
+        <System.Xml.Serialization.XmlIgnoreAttribute()> Public ItemElementName As ItemChoiceType5
+        Public Reason As String
     End Class
     
     '''<remarks/>
@@ -2061,6 +2084,9 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs")>  _
     Public Partial Class UnblockPermissionRequest
+        Public ContractorId As String
+        <System.Xml.Serialization.XmlElementAttribute("PermissionId", GetType(String)), System.Xml.Serialization.XmlElementAttribute("PermissionSerialNumber", GetType(String)), System.Xml.Serialization.XmlChoiceIdentifierAttribute("ItemElementName")> Public Item As String
+        <System.Xml.Serialization.XmlIgnoreAttribute()> Public ItemElementName As ItemChoiceType4
     End Class
     
     '''<remarks/>
@@ -2613,5 +2639,28 @@ End Enum
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata")>  _
     Public Enum BarcodeDirectionEnum
         [Default]
+    End Enum
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
+    Public Enum ItemChoiceType1
+        PermissionId
+        PermissionSerialNumber
+    End Enum
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
+    Public Enum ItemChoiceType4
+        PermissionId
+        PermissionSerialNumber
+    End Enum
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
+    Public Enum ItemChoiceType5
+        PermissionId
+        PermissionSerialNumber
     End Enum
 End Namespace

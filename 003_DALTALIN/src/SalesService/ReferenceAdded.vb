@@ -170,6 +170,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class CommitReservedOrderRequest
+        Public OrderId As String
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -879,6 +880,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class GetOrderRequest
+        Public OrderId As String
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -887,6 +889,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class GetOrderResponse
+        Public Order As Order
     End Class
     
     '''<remarks/>
@@ -923,6 +926,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class GetOrdersRequest
+        Public OrderSearchCriteria As OrderSearchCriteriaExt
     End Class
     
     '''<remarks/>
@@ -943,6 +947,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class GetReservedOrdersRequest
+        Public OrderSearchCriteria As OrderSearchCriteriaExt
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -2074,6 +2079,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class UpdateReservedOrderRequest
+        Public Order As Order
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
@@ -2090,6 +2096,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class ValidateIdentificationResponse
+        Public ValidationResult As IdentificationValidationEnum
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _

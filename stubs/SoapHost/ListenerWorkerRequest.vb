@@ -17,8 +17,12 @@ Friend Class ListenerWorkerRequest
         Me.siteDir = siteDir
     End Sub
 
+    ''' <summary>The path; a path whose last segment names a served class (X.asmx) is that class's path.</summary>
     Public Overrides Function GetUriPath() As String
-        Return ctx.Request.Url.AbsolutePath
+        Dim p As String = ctx.Request.Url.AbsolutePath
+        Dim last As String = p.Substring(p.LastIndexOf("/"c) + 1)
+        If Not p.EndsWith(".asmx") AndAlso last <> "" AndAlso File.Exists(Path.Combine(siteDir, last & ".asmx")) Then Return "/" & last & ".asmx"
+        Return p
     End Function
 
     Public Overrides Function GetQueryString() As String

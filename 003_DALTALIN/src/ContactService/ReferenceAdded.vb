@@ -1894,7 +1894,7 @@ End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18060"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactdata", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType
         PointOfSaleId
         PointOfSaleName

@@ -1022,7 +1022,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/soapheader", IncludeInSchema:=false)>  _
     Public Enum Item1ChoiceType
         SalesChannelId
         SalesChannelName
@@ -1030,7 +1030,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/soapheader", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType
         PointOfSaleId
         PointOfSaleName

@@ -2,7 +2,7 @@
 ''' A currency of the TCurrency table: its codes, display format and Rate, the value of one unit in
 ''' the main currency.
 ''' </summary>
-Public Class GCurrency
+Partial Public Class GCurrency
     Public Code As New GBasic.GBString
     Public Label As New GBasic.GBString
     Public CodeAlpha As New GBasic.GBString
@@ -15,7 +15,7 @@ Public Class GCurrency
         Code.SQLToVB(rs.rdoColumns("Code").Value)
         Label.SQLToVB(rs.rdoColumns("Label").Value)
         CodeAlpha.SQLToVB(rs.rdoColumns("CodeAlpha").Value)
-        CFormat.SQLToVB(rs.rdoColumns("CFormat").Value)
+        CFormat.SQLToVB(rs.rdoColumns("Format").Value)
         WithBlank.SQLToVB(rs.rdoColumns("WithBlank").Value)
         SymbolFirst.SQLToVB(rs.rdoColumns("SymbolFirst").Value)
         Rate.SQLToVB(rs.rdoColumns("Rate").Value)

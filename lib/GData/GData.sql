@@ -1,23 +1,90 @@
--- The main data base: companies, cashiers, contract customers, calendar periods.
+-- The main data base: companies, settings, cashiers, contract customers, contracts, calendars, price groups,
+-- and the client layer's clients, badges and client sale history.
+CREATE TABLE Config (CompanyCode TEXT, FrenchFiscalRule BOOLEAN DEFAULT 0, UseControlTicketNumber BOOLEAN DEFAULT 0,
+  TermPayment_Code TEXT DEFAULT '', StartDate DATETIME, EndDate DATETIME);
 CREATE TABLE Company (Code TEXT PRIMARY KEY, Name TEXT, Mail TEXT, MailServerName TEXT, MailServerPort INTEGER DEFAULT 25,
-  MailSSL BOOLEAN DEFAULT 0, MailServerLogin TEXT, MailServerPwd TEXT);
+  MailSSL BOOLEAN DEFAULT 0, MailServerLogin TEXT, MailServerPwd TEXT, Rights TEXT DEFAULT '', AutomaticMoreInfoCancel BOOLEAN DEFAULT 0);
 -- ExportMailAlert: GCashier.EMailAdvertType (1 always, 2 if all OK, 3 if warnings), NULL for none.
 CREATE TABLE Cashier (CompanyCode TEXT, Code TEXT, Mail TEXT, ExportMailAlert INTEGER, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Name TEXT, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE CalendarPeriod (Calendar_CompanyCode TEXT, Calendar_Code TEXT, StartDate DATETIME, EndDate DATETIME, PeriodType_Code TEXT);
--- The data model that the catalogue import writes and the sale (GAutomat, 006) reads: product types, customer
--- types, units (validity categories), price groups (price categories), tickets with their usage, prices by
--- validity date, link tickets; then the cash desk's shifts, its transactions and the tickets they sold.
-CREATE TABLE ProductType (CompanyCode TEXT, Code TEXT, Label TEXT, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE CustomerType (CompanyCode TEXT, Code TEXT, Label TEXT, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE Unit (CompanyCode TEXT, Code TEXT, Label TEXT, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE PriceGroup (CompanyCode TEXT, Code TEXT, Label TEXT, PRIMARY KEY (CompanyCode, Code));
--- A ticket is sold from StartSale to EndSale (NULL: no bound); Caution_Code names the deposit ticket.
-CREATE TABLE Ticket (CompanyCode TEXT, Code TEXT, Label TEXT, ProductType_CompanyCode TEXT, ProductType_Code TEXT,
-  CustomerType_CompanyCode TEXT, CustomerType_Code TEXT, Unit_CompanyCode TEXT, Unit_Code TEXT, TaxRate REAL DEFAULT 0,
-  WithPhoto BOOLEAN DEFAULT 0, Printable BOOLEAN DEFAULT 1, StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT,
+CREATE TABLE ContractCustomer (CompanyCode TEXT, Code TEXT, Name TEXT, Contract_CompanyCode TEXT, Contract_Code TEXT,
   PRIMARY KEY (CompanyCode, Code));
--- The price of a ticket for a usage (number of units) in a price group, for validity dates StartDate..EndDate.
+CREATE TABLE BlockContract (CompanyCode TEXT, Code TEXT, Group_CompanyCode TEXT, Group_Code TEXT, Group_Type TEXT,
+  Calendar_CompanyCode TEXT, Calendar_Code TEXT, Calendar_Type INTEGER, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE CommContract (CompanyCode TEXT, Code TEXT, IGroupTicket_CompanyCode TEXT, IGroupTicket_Code TEXT,
+  StartCommDate DATETIME, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE ContractPriceGroup (CompanyCode TEXT, Contract_Code TEXT, PriceGroup_Code TEXT, PGType INTEGER);
+CREATE TABLE Calendar (CompanyCode TEXT, Code TEXT, Type INTEGER, PRIMARY KEY (CompanyCode, Code, Type));
+CREATE TABLE CalendarPeriod (Calendar_CompanyCode TEXT, Calendar_Code TEXT, StartDate DATETIME, EndDate DATETIME, PeriodType_Code TEXT);
+-- 013_GReportClient's reports: clients, orders, payments, sales, lists, currencies.
+CREATE TABLE TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType);
+CREATE TABLE Client (CompanyCode TEXT, Code TEXT, Name TEXT, Surname TEXT, BirthDate DATETIME, Address1 TEXT,
+  Address2 TEXT, Address3 TEXT, Address4 TEXT, PostCode TEXT, Town TEXT, Country_ListCode TEXT,
+  Nationality_ListCode TEXT, Identity_ListCode TEXT, Heading_ListCode TEXT, TelephonNumber TEXT, MobilNumber TEXT,
+  FaxNumber TEXT, Mail TEXT, Comment TEXT, CardQuantity INTEGER DEFAULT 0, ICCard TEXT DEFAULT '',
+  NumBagde TEXT DEFAULT '', ContractCustomer_CompanyCode TEXT DEFAULT '', ContractCustomer_Code TEXT DEFAULT '',
+  ClientType, CExternalRef, NPAI, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE Family (CompanyCode, Code, Label, FamilyType_ListCode, FExternalRef, Mailing, Member_CompanyCode, FamilyChef, FamilyLink_ListCode);
+CREATE TABLE PaymentType (Code, Label, DisplayOrder);
+CREATE TABLE InfoListItem (CompanyCode, InfoList_Code, Code, Label);
+CREATE TABLE tmpInfoLabel (CompanyCode, InfoList_Code, Code, Label, InfoType);
+CREATE TABLE CurrentOrder (CompanyCode, Code, Client_Code, OrderDate, TotalAmount, Comment, ExternalRef, InternalStatus,
+  ContractCustomer_Code, Status_ListCode, OrderSource_ListCode, CancelReason_ListCode, ExpectedSaleDate, SaleCashDeskModel,
+  EditionDate, InsertDate, CancelDate, InternalRef, SendToHome, Address1, Address2, Address3, PostCode, Town, Country_ListCode);
+CREATE TABLE EditOrder AS SELECT * FROM CurrentOrder;
+CREATE TABLE SOCurrentOrder (CompanyCode, Order_Code, Client_Code, InternalRef, TicketCompanyCode, TicketCode, TicketLabel,
+  TicketMinUnit, TicketUsage, PriceGroupCode, Quantity, TicketPrice, Amount, TaxRate, RealNumberOfPrinted, StartValidityDate);
+CREATE TABLE SOEditOrder AS SELECT * FROM SOCurrentOrder;
+CREATE TABLE CurrentPaymentOrder (CompanyCode, Code, Client_Code, PaymentDate, CurrencyAmount, Comment, ExternalRef, InternalStatus,
+  ContractCustomer_Code, PaymentTypeCode, CurrencyCode, Amount, Difference, EndValidityDate, EncashDate, InsertDate, CancelDate,
+  CancelReason_ListCode, MainCurrencyCode);
+CREATE TABLE EncashPaymentOrder AS SELECT * FROM CurrentPaymentOrder;
+CREATE TABLE ClientSaleOperation (CompanyCode TEXT, CashState_InternalRef TEXT, InternalRef INTEGER,
+  AccountingDate DATETIME, OperationDate DATETIME, OperationType INTEGER, TransactionCode INTEGER, CashDeskCode TEXT,
+  CashDeskModelCode TEXT, UserCode TEXT, Amount REAL, Difference REAL, CurrencyAmount REAL, Deposit REAL,
+  RateTax REAL, TaxAmount REAL, MainCurrencyCode TEXT, CurrencyCode TEXT, PaymentTypeCode TEXT,
+  TicketCompanyCode TEXT, TicketCode TEXT, TicketMinUnit INTEGER, TicketLabel TEXT, TicketPrice REAL,
+  TicketQuantity INTEGER, TicketUsage INTEGER, NumFirstTicket INTEGER, NumControlTicket INTEGER,
+  StartValidityDate DATETIME, EndValidityDate DATETIME, PriceGroupCompanyCode TEXT, PriceGroupCode TEXT,
+  ContractCustomerCompanyCode TEXT, ContractCustomerCode TEXT, Voucher TEXT, ClientCompanyCode TEXT, ClientCode TEXT,
+  OrderCompanyCode TEXT, OrderCode TEXT, MSaleOperation_CompanyCode TEXT, MSaleOperation_CashStateRef TEXT,
+  MSaleOperation_InternalRef INTEGER, PRIMARY KEY (CompanyCode, CashState_InternalRef, InternalRef));
+CREATE TABLE ClientPaymentOperation AS SELECT * FROM ClientSaleOperation WHERE 0;
+CREATE TABLE ClientSaleMoreInfo (ClientSaleOperation_CompanyCode TEXT, ClientSaleOperation_CashStateRef TEXT,
+  ClientSaleOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER,
+  Info TEXT, Quantity INTEGER, NumOrder INTEGER);
+CREATE TABLE BadgeHisto (CompanyCode TEXT, Client_Code TEXT, NumBadge TEXT, CreationDate DATETIME,
+  DeliveryDate DATETIME, EndValidityDate DATETIME, Valid BOOLEAN, Manual BOOLEAN,
+  CashState_InternalRef TEXT DEFAULT '', CauseDate DATETIME);
+CREATE TABLE Member (CompanyCode, Client_Code, Family_Code);
+CREATE TABLE MileHisto (CompanyCode, ClientCode, TransactionCode, SaleRef, CashDeskRef, InsertDate, Label, Quantity);
+CREATE TABLE Ticket (CompanyCode, Code, MinUnit, Label, ProductType_CompanyCode, ProductType_Code, CustomerType_CompanyCode,
+  CustomerType_Code, Unit_CompanyCode, Unit_Code);
+CREATE TABLE Validity (CompanyCode, Code, Usage, Label);
+CREATE TABLE Unit (CompanyCode, Code, Label);
+CREATE TABLE ProductType (CompanyCode, Code, Label);
+CREATE TABLE CustomerType (CompanyCode, Code, Label);
+CREATE TABLE PriceGroup (CompanyCode, Code, Label);
+CREATE TABLE Tax (CompanyCode, Code, Label);
+CREATE TABLE TaxPeriod (CompanyCode, Tax_Code, Rate);
+CREATE TABLE Period (CompanyCode, Calendar_Type, Calendar_Code, PeriodType_Code, StartDate, EndDate);
+CREATE TABLE PeriodType (CompanyCode, Calendar_Type, Calendar_Code, Code, Label);
+CREATE TABLE CashDesk (CompanyCode, Code, Label);
+CREATE TABLE CashDeskModel (CompanyCode, Code, Label);
+CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ticket_Code TEXT, Ticket_MinUnit INTEGER,
+  PeriodType_Code TEXT, Percentage REAL DEFAULT 0);
+CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
+CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
+  ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
+-- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's tax rate, photo, print,
+-- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices of a ticket's usage (number
+-- of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
+-- shifts, transactions and the tickets they sold, and the reservations to pick up.
+ALTER TABLE Ticket ADD COLUMN TaxRate REAL DEFAULT 0;
+ALTER TABLE Ticket ADD COLUMN WithPhoto BOOLEAN DEFAULT 0;
+ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
+ALTER TABLE Ticket ADD COLUMN StartSale DATETIME;
+ALTER TABLE Ticket ADD COLUMN EndSale DATETIME;
+ALTER TABLE Ticket ADD COLUMN Caution_Code TEXT;
 CREATE TABLE Price (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, StartDate DATETIME,
   EndDate DATETIME, Amount REAL);
 CREATE TABLE LinkTicket (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, Link_Code TEXT, Link_Usage INTEGER,
@@ -30,4 +97,3 @@ CREATE TABLE SaleTicket (Transaction_Id INTEGER, TicketNumber INTEGER, Ticket_Co
   UnitPrice REAL, TaxRate REAL, Deferred BOOLEAN, Printed BOOLEAN, ValidityDate DATETIME);
 CREATE TABLE Reservation (Code TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, Quantity INTEGER,
   ValidityDate DATETIME, SurName TEXT, Name TEXT, BirthDate DATETIME, PickedUp BOOLEAN DEFAULT 0);
-CREATE TABLE TCurrency (Code, Label, CodeAlpha, CFormat, WithBlank, SymbolFirst, Rate, CurrencyType);

@@ -28,7 +28,7 @@ Partial Public Class GGData
         Dim rg As New GRegistry
         cfg.Init(GB.GPath & "\INI\GData.ini")
         cfg.ReadString("Database", "DSN", "", DSN, False)
-        rg.Hkey = GDeclaration.HKEY_REGISTRY.HKEY_LOCAL_MACHINE
+        rg.Hkey = GBasic.GDeclaration.HKEY_REGISTRY.HKEY_LOCAL_MACHINE
         rg.Path = "Software\ODBC\ODBC.INI\" & DSN
         If DSN = "" OrElse Not rg.ReadString("DBQ", path) Then path = GMDB.DataBaseFile("DB\GData.mdb")
         DataBase = New GDDataBase

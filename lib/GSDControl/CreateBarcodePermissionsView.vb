@@ -7,4 +7,9 @@ Public Class CreateBarcodePermissionsView
     Public BarcodePrintData As GDevice.GRField
     ''' <summary>A text printed beside the barcode, when not empty.</summary>
     Public HumanReadableInformation As String = ""
+
+    Public Sub New(ByVal status As CreateBarcodePermissionsStatusEnum, Optional ByVal barcodePrintData As GDevice.GRField = Nothing)
+        Me.Status = status
+        Me.BarcodePrintData = barcodePrintData
+    End Sub
 End Class

@@ -7,6 +7,7 @@ Module UI
     Public Messages As New List(Of String)
     Public Receipt As String = ""
     Private Steps As Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private Seen As New HashSet(Of Form)
 
     Public Function [Step](ByVal FormName As String, ByVal Act As Action(Of Form)) As KeyValuePair(Of String, Action(Of Form))
         Return New KeyValuePair(Of String, Action(Of Form))(FormName, Act)
@@ -22,6 +23,11 @@ Module UI
             Job()
         Finally
             t.Stop() : t.Dispose()
+            ' The program's dialogs are not disposed; done here, on this thread, not by the finalizer.
+            For Each f As Form In Seen
+                f.Dispose()
+            Next
+            Seen.Clear()
         End Try
         Assert.Empty(Steps.Select(Function(s) s.Key))
     End Sub
@@ -29,6 +35,7 @@ Module UI
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible)
         If f Is Nothing Then Return
+        Seen.Add(f)
         If f.GetType().Name = "MessageBoxForm" Then
             Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Dim txt As String = CStr(fi.GetValue(f))

@@ -75,16 +75,12 @@ CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ti
 CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
 CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
   ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
--- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's tax rate, photo, print,
+-- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's (TicketSale) tax rate, photo, print,
 -- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices of a ticket's usage (number
 -- of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
 -- shifts, transactions and the tickets they sold, and the reservations to pick up.
-ALTER TABLE Ticket ADD COLUMN TaxRate REAL DEFAULT 0;
-ALTER TABLE Ticket ADD COLUMN WithPhoto BOOLEAN DEFAULT 0;
-ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
-ALTER TABLE Ticket ADD COLUMN StartSale DATETIME;
-ALTER TABLE Ticket ADD COLUMN EndSale DATETIME;
-ALTER TABLE Ticket ADD COLUMN Caution_Code TEXT;
+CREATE TABLE TicketSale (CompanyCode TEXT, Ticket_Code TEXT, TaxRate REAL DEFAULT 0, WithPhoto BOOLEAN DEFAULT 0,
+  Printable BOOLEAN DEFAULT 1, StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT, PRIMARY KEY (CompanyCode, Ticket_Code));
 CREATE TABLE Price (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, StartDate DATETIME,
   EndDate DATETIME, Amount REAL);
 CREATE TABLE LinkTicket (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, Link_Code TEXT, Link_Usage INTEGER,

@@ -212,7 +212,10 @@ Public Class GGAutomat
 
     ''' <summary>The online server is the access control the host set.</summary>
     Public Function CheckOnlineServer() As Boolean
-        If GSDControl.GAccessControl.CurrentAccessControl Is Nothing Then Return SetError("No online server")
+        Dim ac As GSDControl.GAccessControl = GSDControl.GAccessControl.CurrentAccessControl
+        If ac Is Nothing Then Return SetError("No online server")
+        Dim v As GSDControl.ValidationView = ac.CheckOnlineServer(Cfg.CompanyCode)
+        If Not v.Value Then Return SetError(v.Message)
         Return True
     End Function
 

@@ -54,8 +54,11 @@ Public Class KCView
         End Get
     End Property
 
+    ''' <summary>The carrier was read and is blocked neither on the card nor by the access control the host set.</summary>
     Public Function DTAValidateDataCarrier() As GDeclaration.DTAValidateDataCarrierStatus
         If ReadStatus.Status <> CheckKCStatus.OK Then Aut.SetError("No data carrier read") : Return GDeclaration.DTAValidateDataCarrierStatus.NoDataCarrier
+        Dim ac As GSDControl.GAccessControl = GSDControl.GAccessControl.CurrentAccessControl
+        If ac IsNot Nothing AndAlso Not IsBarcode AndAlso ac.IsDataCarrierBlocked(Aut.Cfg.CompanyCode, New GSDControl.DataCarrierIdView(ReadStatus.DataCarrierId)) = GSDControl.DataCarrierStatusEnum.Blocked Then Blocked = True
         If Blocked Then Aut.SetError("Data carrier " & ReadStatus.DataCarrierId & " is blocked") : Return GDeclaration.DTAValidateDataCarrierStatus.DataCarrierBlocked
         Return GDeclaration.DTAValidateDataCarrierStatus.OK
     End Function

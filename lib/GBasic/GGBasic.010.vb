@@ -1,0 +1,38 @@
+Partial Public Class GGBasic
+    ''' <summary>The season chosen instead of the current one; empty for the current season.</summary>
+    Public ActiveSeasonCode As String = ""
+    ''' <summary>The data base server account that creates data bases.</summary>
+    Public UserName As String = ""
+    Public Password As String = ""
+    Private LastInternalRef As Double
+
+    Public Function IsSeasonCurrent() As Boolean
+        Return ActiveSeasonCode = ""
+    End Function
+
+    Public Function MakeDirectory(ByVal Folder As String) As Boolean
+        System.IO.Directory.CreateDirectory(Folder)
+        Return True
+    End Function
+
+    Public Function CopyFile(ByVal Source As String, ByVal Destination As String, ByVal Overwrite As Boolean) As Boolean
+        If Not System.IO.File.Exists(Source) Then Return False
+        System.IO.File.Copy(Source, Destination, Overwrite)
+        Return True
+    End Function
+
+    Public Function ExistColItem(ByVal Col As Collection, ByVal Key As String) As Boolean
+        Return Col.Contains(Key)
+    End Function
+
+    ''' <summary>
+    ''' A new reference, unique in this program and growing: the time to the millisecond
+    ''' (yyyyMMddHHmmssfff), raised by one when that was already given.
+    ''' </summary>
+    Public Function InternalRef() As Double
+        Dim Ref As Double = CDbl(Now.ToString("yyyyMMddHHmmssfff"))
+        If Ref <= LastInternalRef Then Ref = LastInternalRef + 1
+        LastInternalRef = Ref
+        Return Ref
+    End Function
+End Class

@@ -1,0 +1,3 @@
+Partial Public Class GCashDesk
+    Public CompanyCode As New GBasic.GBString
+End Class

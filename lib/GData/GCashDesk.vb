@@ -1,0 +1,5 @@
+''' <summary>A row of the main data base's GCashDesk table.</summary>
+Public Class GCashDesk
+    Public Code As New GBasic.GBString
+    Public Label As New GBasic.GBString
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' A customer invoiced under a contract.
+''' </summary>
+Public Class GContractCustomer
+    Public CompanyCode As New GBasic.GBString
+    Public Code As New GBasic.GBString
+    Public Contract_CompanyCode As New GBasic.GBString
+    Public Contract_Code As New GBasic.GBString
+End Class

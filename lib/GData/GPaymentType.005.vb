@@ -1,0 +1,3 @@
+Partial Public Class GPaymentType
+    Public CompanyCode As New GBasic.GBString
+End Class

@@ -3,7 +3,7 @@
 ''' GRideShiftMaker.exe AccountingDate [StartDate] bills the contract customers' rides into a
 ''' cash-desk shift, closes it into accounting and mails the log.
 ''' </summary>
-Module GGlobal
+Public Module GGlobal
     Public Config As GBasic.GConfig
     Public Log As GBasic.GLogFile
     Public MyGBasic As New GBasic.GBGlobal
@@ -32,7 +32,12 @@ Module GGlobal
             Return 1
         End If
         Log.Log(Maker.GetMessage(GGRideShiftMaker.ELabel.EStart), True, True)
-        Dim AllIsOK As Boolean = Maker.CheckIfAllIsOK() AndAlso Maker.MakeShifts(AccountingDate, StartDate)
+        Dim AllIsOK As Boolean
+        Try
+            AllIsOK = Maker.CheckIfAllIsOK() AndAlso Maker.MakeShifts(AccountingDate, StartDate)
+        Catch ex As Exception
+            Log.Log(ex.ToString(), True, True)
+        End Try
         Log.Log(Maker.GetMessage(GGRideShiftMaker.ELabel.EEnd), True, True)
         Console.WriteLine(IO.File.ReadAllText(Log.GetFilePath()))
         Dim Mail As GUI.MSMailParam = Maker.InitMailParam(AllIsOK)

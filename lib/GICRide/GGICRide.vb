@@ -9,7 +9,7 @@ Public Class GGICRide
 
     ''' <summary>Opens the company's PPU data base; every GGICRide then reads it.</summary>
     Public Function Init(ByVal CompanyCode As GBasic.GBString) As Boolean
-        Dim FileName As String = (New GBasic.GBGlobal().GB.GPath & "\DB\" & CompanyCode.Value & "\GICRide.mdb").Replace("\", "/")
+        Dim FileName As String = (New GBasic.GBGlobal().GB.GPath & "\Db\" & CompanyCode.Value & "\GICRide.mdb").Replace("\", "/")
         Try
             Dim IsNew As Boolean = Not IO.File.Exists(FileName)
             If IsNew Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(FileName)))

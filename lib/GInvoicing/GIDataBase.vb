@@ -10,7 +10,7 @@ Friend Class GIDataBase
 
     Friend Shared Function Open() As Boolean
         If Connection IsNot Nothing Then Return True
-        Dim FileName As String = (New GBasic.GBGlobal().GB.GPath & "\DB\GInvoicing.mdb").Replace("\", "/")
+        Dim FileName As String = (New GBasic.GBGlobal().GB.GPath & "\Db\GInvoicing.mdb").Replace("\", "/")
         Dim IsNew As Boolean = Not IO.File.Exists(FileName)
         If IsNew Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(FileName)))
         Connection = New SqliteConnection("Data Source=" & FileName)

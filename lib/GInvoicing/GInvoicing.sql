@@ -1,4 +1,4 @@
--- The invoicing data base (GB.GPath\DB\GInvoicing.mdb): invoices, the rides billed against them,
+-- The invoicing data base (GB.GPath\Db\GInvoicing.mdb): invoices, the rides billed against them,
 -- and where the ride shift maker stopped per contract customer.
 CREATE TABLE Invoice (CompanyCode TEXT, Code TEXT, Adjustment BOOLEAN, AdjustmentAmount REAL, Comment TEXT,
   ContractCustomer_CompanyCode TEXT, ContractCustomer_Code TEXT, ContractDiscount REAL, CreationDate DATETIME,

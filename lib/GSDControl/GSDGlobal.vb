@@ -1,12 +1,12 @@
 ''' <summary>
-''' Holder of the one access-control library instance that every caller shares.
+''' Hands out the one GGSDControl of the program, as GBasic.GBGlobal does for GB.
 ''' </summary>
 Public Class GSDGlobal
-    Private Shared ReadOnly SDControl As New GGSDControl
+    Friend Shared ReadOnly Instance As New GGSDControl
 
     Public ReadOnly Property GGSDC() As GGSDControl
         Get
-            Return SDControl
+            Return Instance
         End Get
     End Property
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The cash-desk shift: a till session kept in the shift's own data base
-''' (GB.GPath\DB\Company\Company-User-Model-Desk.mdb) while it is open; stopping it moves it into
+''' (GB.GPath\Db\Company\Company-User-Model-Desk.mdb) while it is open; stopping it moves it into
 ''' the sale data base, where accounting reads it.
 ''' </summary>
 Partial Public Class GGSale
@@ -10,7 +10,7 @@ Partial Public Class GGSale
 
     Private Shared Function ShiftFileName(ByVal CompanyCode As GBasic.GBString, ByVal UserCode As GBasic.GBString, ByVal CashDeskModelCode As GBasic.GBString, ByVal CashDeskCode As GBasic.GBString) As String
         Dim GB As GBasic.GGBasic = New GBasic.GBGlobal().GB
-        Return (GB.GPath & "\DB\" & CompanyCode.Value & "\" & CompanyCode.Value & "-" & UserCode.Value & "-" & CashDeskModelCode.Value & "-" & CashDeskCode.Value & ".mdb").Replace("\", "/")
+        Return (GB.GPath & "\Db\" & CompanyCode.Value & "\" & CompanyCode.Value & "-" & UserCode.Value & "-" & CashDeskModelCode.Value & "-" & CashDeskCode.Value & ".mdb").Replace("\", "/")
     End Function
 
     Private Function OpenShift(ByVal FileName As String) As Boolean
@@ -40,7 +40,7 @@ Partial Public Class GGSale
         If Not OpenShift(ShiftFileName(CompanyCode, UserCode, CashDeskModelCode, CashDeskCode)) Then Return False
         SCashState = New GSCashState
         SCashState.CompanyCode.Value = CompanyCode.Value
-        SCashState.InternalRef.Value = CStr(New GBasic.GBGlobal().GB.InternalRef())
+        SCashState.InternalRef.Value = New GBasic.GBGlobal().GB.InternalRef().ToString("0")
         SCashState.UserCode.Value = UserCode.Value
         SCashState.CashDeskModelCode.Value = CashDeskModelCode.Value
         SCashState.CashDeskCode.Value = CashDeskCode.Value

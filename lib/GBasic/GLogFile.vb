@@ -21,9 +21,4 @@ Public Class GLogFile
         If NewLine Then Text &= Environment.NewLine
         IO.File.AppendAllText(FileName, Text)
     End Sub
-
-    ''' <summary>The file's full path, e.g. to attach it to a mail.</summary>
-    Public Function GetFilePath() As String
-        Return IO.Path.GetFullPath(FileName)
-    End Function
 End Class

@@ -1,9 +1,9 @@
 Partial Public Class GCompany
-    ''' <summary>The mail settings: sender address and the SMTP server that sends the company's mail.</summary>
-    Public Mail As New GBasic.GBString
-    Public MailServerName As New GBasic.GBString
-    Public MailServerPort As Integer
-    Public MailSSL As New GBasic.GBBoolean
-    Public MailServerLogin As New GBasic.GBString
-    Public MailServerPwd As New GBasic.GBString
+    ''' <summary>The features the company's licence allows: codes separated by ";".</summary>
+    Public Rights As New GBasic.GBString
+    Public AutomaticMoreInfoCancel As New GBasic.GBBoolean
+
+    Public Function Allow(ByVal Feature As String) As Boolean
+        Return Array.IndexOf(Rights.Value.Split(";"c), Feature) >= 0
+    End Function
 End Class

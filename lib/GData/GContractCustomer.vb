@@ -4,6 +4,5 @@
 Public Class GContractCustomer
     Public CompanyCode As New GBasic.GBString
     Public Code As New GBasic.GBString
-    Public Contract_CompanyCode As New GBasic.GBString
-    Public Contract_Code As New GBasic.GBString
+    Public Name As New GBasic.GBString
 End Class

@@ -1,6 +1,6 @@
 Partial Public Class GCurrency
-    ''' <summary>The amount with the currency's decimals and its code, e.g. "12.50 EUR".</summary>
+    ''' <summary>The amount as the currency shows it, with its symbol.</summary>
     Public Function FormatCurr(ByVal Amount As Double) As String
-        Return FormatCurrWithPointDouble(Amount).ToString("F" & Decimals, Globalization.CultureInfo.InvariantCulture) & " " & Code.Value
+        Return FormatCurrency(Amount, True)
     End Function
 End Class

@@ -1,6 +1,23 @@
 Partial Public Class GGData
     Private ReadOnly RideContracts As New GDCRide.GGDCRide
 
+    ''' <summary>The company of the data base (table Config).</summary>
+    Public ReadOnly Property CompanyCode() As GBasic.GBString
+        Get
+            Return GDConfig.CompanyCode
+        End Get
+    End Property
+
+    ''' <summary>The settings of the data base (table Config), as they are now.</summary>
+    Public ReadOnly Property GDConfig() As GGDConfig
+        Get
+            Dim Config As New GGDConfig
+            Dim Rows = DataBase.Query("SELECT * FROM Config")
+            If Rows.Count > 0 Then GDDataBase.Fill(Rows(0), Config)
+            Return Config
+        End Get
+    End Property
+
     ''' <summary>The ride contracts of the main data base.</summary>
     Public ReadOnly Property GDCRide() As GDCRide.GGDCRide
         Get

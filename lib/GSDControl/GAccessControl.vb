@@ -1,12 +1,9 @@
 ''' <summary>
-''' The access control the program works with (CurrentAccessControl), e.g. DALTALIN's.
+''' The access-control provider of the program (DTA or ticket control). The host sets the one in
+''' use as CurrentAccessControl; the rest of the program calls it there.
 ''' </summary>
 Public MustInherit Class GAccessControl
-    Public Shared CurrentAccessControl As GAccessControl
+    Public Shared Property CurrentAccessControl As GAccessControl
 
-    ''' <summary>The rides to bill between StartDate and EndDate of the permissions that RideFilters name.</summary>
-    Public MustOverride Function GetRideForInvoicing(ByVal CompanyCode As String, ByVal StartDate As Date, ByVal EndDate As Date, ByVal Mode As IRide.RideForInvoicingModeEnum, ByVal RideFilters As GCollectionGRideFilter) As GCollectionGRideView
-
-    ''' <summary>The cash desk and ticket number a permission id holds.</summary>
-    Public MustOverride Sub DecodePermissionId(ByVal PermissionId As String, ByRef CashDeskCode As Integer, ByRef TicketNumber As Integer)
+    Public MustOverride Function CreateBarcodePermissions(ByVal request As GDevice.GRequest) As GSDControl.CreateBarcodePermissionsView
 End Class

@@ -40,7 +40,7 @@ Partial Public Class GGSale
         If Not OpenShift(ShiftFileName(CompanyCode, UserCode, CashDeskModelCode, CashDeskCode)) Then Return False
         SCashState = New GSCashState
         SCashState.CompanyCode.Value = CompanyCode.Value
-        SCashState.InternalRef.Value = New GBasic.GBGlobal().GB.InternalRef().ToString("0")
+        SCashState.InternalRef.Value = Now.ToString("yyyyMMddHHmmssfff")
         SCashState.UserCode.Value = UserCode.Value
         SCashState.CashDeskModelCode.Value = CashDeskModelCode.Value
         SCashState.CashDeskCode.Value = CashDeskCode.Value

@@ -8,6 +8,11 @@ Imports System.Drawing.Printing
 Public Class GGUI
     Public ReadOnly Translator As New GTranslator
 
+    ''' <summary>The library works in the program's folders: False when they can't be found.</summary>
+    Public Function Init() As Boolean
+        Return New GBasic.GBGlobal().GB.GPath IsNot Nothing
+    End Function
+
     ''' <summary>
     ''' Sends the mail through its SMTP server; an attachment that doesn't exist is left out. A
     ''' failure is recorded in GB.Error and gives False.

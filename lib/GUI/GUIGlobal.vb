@@ -1,12 +1,12 @@
 ''' <summary>
-''' Holder of the one user-interface library instance that every caller shares.
+''' Hands out the one GGUI of the program, as GBasic.GBGlobal does for GB.
 ''' </summary>
 Public Class GUIGlobal
-    Private Shared ReadOnly UI As New GGUI
+    Friend Shared ReadOnly Instance As New GGUI
 
     Public ReadOnly Property GU() As GGUI
         Get
-            Return UI
+            Return Instance
         End Get
     End Property
 End Class

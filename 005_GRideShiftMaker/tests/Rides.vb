@@ -14,6 +14,10 @@ Public Class Rides
         Return Result
     End Function
 
+    Public Overrides Function CreateBarcodePermissions(ByVal Request As GDevice.GRequest) As GSDControl.CreateBarcodePermissionsView
+        Return Nothing
+    End Function
+
     Public Overrides Sub DecodePermissionId(ByVal PermissionId As String, ByRef CashDeskCode As Integer, ByRef TicketNumber As Integer)
         TicketNumber = CInt(PermissionId.Substring(1))
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class GConfig
     Private mFileName As String = ""
 
     Public Sub Init(ByVal FileName As String)
-        mFileName = FileName
+        mFileName = GGBasic.ExistingPath(FileName)
     End Sub
 
     Public ReadOnly Property FileName() As String

@@ -12,7 +12,7 @@ Public Module GGlobal
     Public MyGSDControl As New GSDControl.GSDGlobal
     Public MyGInvoicing As New GInvoicing.GIGlobal
     Public MyGICRide As New GICRide.GGICRide
-    'Public MyGAccount As New GAccount.GAGlobal
+    Public MyGAccount As New GAccount.GAGlobal
 
     ''' <summary>
     ''' Dates as the machine's culture writes them; no start date (or "-") keeps each customer's

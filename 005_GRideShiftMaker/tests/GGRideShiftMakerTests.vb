@@ -49,7 +49,10 @@ Public Class GGRideShiftMakerTests
         ' Per ride a transaction, a sale at the valorisation group's price and its term payment.
         Assert.Equal({"1|25||0", "2|25|VAL|1", "6|25||1", "1|25||0", "2|25|VAL|2", "6|25||2", "1|0||0"},
             Tree.Rows("DB/GSale.mdb", "SELECT OperationType, Amount, PriceGroupCode, NumControlTicket FROM SOperation ORDER BY InternalRef").ToArray())
-        Assert.Equal({"1|2025-03-01 00:00:00"}, Tree.Rows("DB/GSale.mdb", "SELECT Status, AccountingDate FROM SCashState").ToArray())
+        Assert.Equal({"5|2025-03-01 00:00:00"}, Tree.Rows("DB/GSale.mdb", "SELECT Status, AccountingDate FROM SCashState").ToArray())
+        ' Closed into accounting: the shift's two sales and two payments.
+        Dim Shift As String = Tree.Rows("DB/GSale.mdb", "SELECT InternalRef FROM SCashState")(0)
+        Assert.Equal({"2|2"}, Tree.Rows("DB/GAccountC1.mdb", "SELECT (SELECT COUNT(*) FROM SaleOperation WHERE CashState_InternalRef='" & Shift & "'), (SELECT COUNT(*) FROM PaymentOperation WHERE CashState_InternalRef='" & Shift & "')").ToArray())
         Assert.Equal({"CARD1|P1|2025-01-01 10:00:00", "CARD2|P2|2025-01-01 10:00:00"}, Tree.Rows("Db/GInvoicing.mdb", "SELECT SerialNumber, PermissionId, RideDate FROM InvoiceRide ORDER BY SerialNumber").ToArray())
         Assert.Equal({Date.Today.AddDays(1).ToString("yyyy-MM-dd") & " 00:00:00"}, Tree.Rows("Db/GInvoicing.mdb", "SELECT LastShiftDate FROM ShiftMakerFollowUp").ToArray())
         Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(Tree.Root, "Db/C1"), "C1-*"))

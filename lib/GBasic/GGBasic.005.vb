@@ -1,11 +1,4 @@
 Partial Public Class GGBasic
-    ''' <summary>The season chosen instead of the current one; empty for the current season.</summary>
-    Public ActiveSeasonCode As String = ""
-
-    Public Function IsSeasonCurrent() As Boolean
-        Return ActiveSeasonCode = ""
-    End Function
-
     ''' <summary>
     ''' The lock key of this computer, by which its cash desk is registered (the CashDesk row's
     ''' LockKey): the computer's name. False when it can't be read.

@@ -1,23 +1,6 @@
 Partial Public Class GGData
     Private ReadOnly RideContracts As New GDCRide.GGDCRide
 
-    ''' <summary>The company of the data base (table Config).</summary>
-    Public ReadOnly Property CompanyCode() As GBasic.GBString
-        Get
-            Return GDConfig.CompanyCode
-        End Get
-    End Property
-
-    ''' <summary>The settings of the data base (table Config), as they are now.</summary>
-    Public ReadOnly Property GDConfig() As GGDConfig
-        Get
-            Dim Config As New GGDConfig
-            Dim Rows = DataBase.Query("SELECT * FROM Config")
-            If Rows.Count > 0 Then GDDataBase.Fill(Rows(0), Config)
-            Return Config
-        End Get
-    End Property
-
     ''' <summary>The ride contracts of the main data base.</summary>
     Public ReadOnly Property GDCRide() As GDCRide.GGDCRide
         Get
@@ -42,7 +25,7 @@ Partial Public Class GGData
 
     ''' <summary>The rate of a tax on ADate.</summary>
     Public Function FindTaxRate(ByVal CompanyCode As GBasic.GBString, ByVal Code As GBasic.GBString, ByVal ADate As GBasic.GBDate, ByRef Rate As GBasic.GBDouble) As Boolean
-        Dim Rows = DataBase.Query("SELECT Rate FROM TaxRate WHERE CompanyCode=@p0 AND Tax_Code=@p1 AND date(StartDate)<=date(@p2) AND date(EndDate)>=date(@p2)", CompanyCode.Value, Code.Value, ADate.Value)
+        Dim Rows = DataBase.Query("SELECT Rate FROM TaxPeriod WHERE CompanyCode=@p0 AND Tax_Code=@p1 AND date(StartDate)<=date(@p2) AND date(EndDate)>=date(@p2)", CompanyCode.Value, Code.Value, ADate.Value)
         If Rows.Count = 0 Then Return False
         Rate.Value = Convert.ToDouble(Rows(0)("Rate"))
         Return True

@@ -2,7 +2,7 @@
 ''' The client layer's settings: the codes of the information lists that hold client and order labels
 ''' (section [Lists] of INI\GGCLient.ini).
 ''' </summary>
-Public Class GCConfig
+Partial Public Class GCConfig
     Public InfoListCountry As New GBasic.GBString
     Public InfoListNationality As New GBasic.GBString
     Public InfoListIdentity As New GBasic.GBString

@@ -1,5 +1,7 @@
+''' <summary>
+''' The features a company's licence rights allow (Rights: codes separated by ';').
+''' </summary>
 Partial Public Class GCompany
-    ''' <summary>The features the company's licence allows: codes separated by ";".</summary>
     Public Rights As New GBasic.GBString
     Public AutomaticMoreInfoCancel As New GBasic.GBBoolean
 

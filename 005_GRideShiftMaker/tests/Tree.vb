@@ -20,8 +20,8 @@ Public Class Tree
             IO.File.Copy(F, T)
         Next
         Environment.SetEnvironmentVariable("GPATH", Target)
-        ' INI\GData.ini names the ODBC source GMain: its file is this tree's main data base.
-        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GMain").SetValue("DBQ", Target & "/DB/GData.mdb")
+        ' Without an ODBC source (INI\GData.ini) the main data base is the tree's DB\GData.mdb.
+        IO.File.Delete(Target & "/INI/GData.ini")
         Return Target
     End Function
 

@@ -6,7 +6,7 @@
 Module Program
     Function Main(ByVal args() As String) As Integer
         If args.Length < 2 Then
-            Console.WriteLine("usage: GAccount.Example COMPANY load|find|unload|validate-day|validate-month|validate-season|invoice|uninvoice [DATE] [CUSTOMER INVOICE]")
+            Console.WriteLine("usage: GAccount.Example COMPANY load|cancel|find|unload|validate-day|validate-month|validate-season|invoice|uninvoice|filters|moreinfo|erase|stock [DATE] [CUSTOMER INVOICE KIND]")
             Return 2
         End If
         Dim Company As New GBasic.GBString(args(0))
@@ -27,24 +27,28 @@ Module Program
         GA.ConnectingUser.CompanyCode.Value = Company.Value
         GA.ConnectingUser.Code.Value = "U1"
         Select Case Job
-            Case "load"
+            Case "load", "cancel"
+                ' load: a sale of ticket 1001 to client CL1 (badge and permission more-info), its payment and an
+                ' order; cancel: a shift that cancels ticket 1001, loaded, then matched by UpdateSaleCancel.
                 Dim Amount As Double = If(args.Length > 3, CDbl(args(3)), 42.0)
                 Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
                 OK = GSL.CreateCurrentSCashState(Company, New GBasic.GBString("U1"), New GBasic.GBString("M1"), New GBasic.GBString("D1"))
-                Dim Sale As New GSale.GSOperation
-                Sale.InternalRef = 1 : Sale.TransactionCode = 1
-                Sale.OperationType = GSale.GDeclaration.EOperation.Sale
-                Sale.TicketCompanyCode.Value = Company.Value : Sale.TicketCode.Value = "DAY" : Sale.TicketMinUnit = 1
-                Sale.Quantity = 1 : Sale.Amount.Value = Amount : Sale.TaxRate.Value = 10 : Sale.NumFirstTicket = 1001
-                Sale.ContractCustomerCode.Value = "K1" : Sale.MainCurrencyCode.Value = "EUR" : Sale.CurrencyCode.Value = "EUR"
-                Sale.StartValidityDate.Value = Day.Value : Sale.EndValidityDate.Value = Day.Value
-                OK = OK AndAlso GSL.AddNewUpdateSOperation(Sale, 1, True)
-                Dim Payment As New GSale.GSOperation
-                Payment.InternalRef = 2 : Payment.TransactionCode = 1
-                Payment.OperationType = GSale.GDeclaration.EOperation.Payment
-                Payment.Amount.Value = Amount : Payment.PaymentTypeCode.Value = "CASH"
-                Payment.MainCurrencyCode.Value = "EUR" : Payment.CurrencyCode.Value = "EUR"
-                OK = OK AndAlso GSL.AddNewUpdateSOperation(Payment, 1, True)
+                Dim Kinds() As GSale.GDeclaration.EOperation = If(Job = "load", {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale}, {GSale.GDeclaration.EOperation.CancelTicket})
+                For i As Integer = 0 To Kinds.Length - 1
+                    Dim Op As New GSale.GSOperation
+                    Op.InternalRef = i + 1 : Op.TransactionCode = 1 : Op.OperationType = Kinds(i)
+                    Op.TicketCompanyCode.Value = Company.Value : Op.TicketCode.Value = "DAY" : Op.TicketMinUnit = 1 : Op.PriceGroupCode.Value = "ADULT"
+                    Op.Quantity = If(Job = "load", 1, -1) : Op.Amount.Value = Op.Quantity * Amount : Op.TaxRate.Value = 10 : Op.NumFirstTicket = 1001
+                    Op.ContractCustomerCode.Value = "K1" : Op.MainCurrencyCode.Value = "EUR" : Op.CurrencyCode.Value = "EUR" : Op.PaymentTypeCode.Value = "CASH"
+                    Op.ClientCompanyCode.Value = Company.Value : Op.ClientCode.Value = If(Job = "load", "CL1", "")
+                    Op.StartValidityDate.Value = Day.Value : Op.EndValidityDate.Value = Day.Value
+                    OK = OK AndAlso GSL.AddNewUpdateSOperation(Op, 1, True)
+                    For Each Info As String In If(i = 0 And Job = "load", {"CTNUM:B_77", "UPID:P1", "NAME:Smith"}, {})
+                        Dim MI As New GSale.GSSaleMoreInfo
+                        MI.Code.Value = Info.Split(":"c)(0) : MI.Info.Value = Info.Split(":"c)(1) : MI.Quantity = 1 : MI.NumOrder = 1 : MI.Store.Value = True
+                        OK = OK AndAlso Op.AddNewSSaleMoreInfo(MI, True)
+                    Next
+                Next
                 OK = OK AndAlso GSL.StopCashDesk(Day, True)
                 GSL.DisconnectSCashState()
                 Console.WriteLine("shift " & GSL.SCashState.InternalRef.Value & " closed: " & OK)
@@ -53,6 +57,19 @@ Module Program
                 Dim NbCashState, NbCertified, NbSale, NbPayment, NbOrder As Integer
                 OK = GA.LoadSCashStates(SCashStates, False, NbCashState, NbCertified, NbSale, NbPayment, NbOrder)
                 Console.WriteLine("LoadSCashStates: " & OK & ", sessions " & NbCashState & ", certified " & NbCertified & ", sales " & NbSale & ", payments " & NbPayment & ", orders " & NbOrder)
+                If Job = "load" Then
+                    Console.WriteLine("client data base: sales " & CountRows(GD, "ClientSaleOperation") & ", payments " & CountRows(GD, "ClientPaymentOperation") & ", more-info " & CountRows(GD, "ClientSaleMoreInfo") & ", badges " & CountRows(GD, "BadgeHisto"))
+                Else
+                    Dim C As New GData.GCompany
+                    OK = OK AndAlso GD.FindCompany(Company, C) AndAlso GA.UpdateSaleCancel(C, True, Nothing, Nothing)
+                    Console.WriteLine("UpdateSaleCancel: " & OK)
+                    Dim n As Integer
+                    GA.ExecuteQueryWithResult("SELECT NumTicket, SaleInternalRef, (SELECT COUNT(*) FROM SaleMoreInfo WHERE SaleOperation_CashStateRef=CCashState_InternalRef) AS N FROM SaleCancel", rs, n)
+                    While Not rs.EOF
+                        Console.WriteLine("cancel of ticket " & rs("NumTicket").Value & ": sale " & rs("SaleInternalRef").Value & ", more-info copied " & rs("N").Value)
+                        rs.MoveNext()
+                    End While
+                End If
             Case "find", "unload"
                 Dim CashStates As New GAccount.GCollectionGCashState
                 Dim CS As New GAccount.GCashState
@@ -86,17 +103,67 @@ Module Program
                     rs.MoveNext()
                 End While
             Case "invoice", "uninvoice"
+                ' The kind: sale (default), order, payment, discount-sale, discount-order, commission-sale, commission-order.
                 Dim Customer As New GBasic.GBString(If(args.Length > 3, args(3), "K1"))
                 Dim Invoice As New GBasic.GBString(If(args.Length > 4, args(4), "F1"))
-                If Job = "invoice" Then
-                    OK = GA.InvoicingSaleOperation(Company, Invoice, Day, New GBasic.GBDate(Day.Value.AddDays(1)), New GBasic.GBString(""), Customer, "", True)
-                Else
-                    OK = GA.UnInvoicingSaleOperation(Company, Invoice, True)
-                End If
-                Console.WriteLine(Job & " " & Invoice.Value & ": " & OK)
+                Dim Kind As String = If(args.Length > 5, args(5), "sale")
+                Dim Group As New GBasic.GBString(""), Till As New GBasic.GBDate(Day.Value.AddDays(1))
+                Dim Undo As Boolean = (Job = "uninvoice")
+                Select Case Kind
+                    Case "sale" : OK = If(Undo, GA.UnInvoicingSaleOperation(Company, Invoice, True), GA.InvoicingSaleOperation(Company, Invoice, Day, Till, Group, Customer, "", True))
+                    Case "order" : OK = If(Undo, GA.UnInvoicingOrderOperation(Company, Invoice, True), GA.InvoicingOrderOperation(Company, Invoice, Day, Till, Group, Customer, "", True))
+                    Case "payment" : OK = GA.InvoicingPaymentOperation(Company, Invoice, Day, Till, Customer, True)
+                    Case "discount-sale" : OK = If(Undo, GA.UnInvoicingDiscountSaleOperation(Company, Invoice, True), GA.InvoicingDiscountSaleOperation(Company, Invoice, Till, Group, Customer, "", True))
+                    Case "discount-order" : OK = If(Undo, GA.UnInvoicingDiscountOrderOperation(Company, Invoice, True), GA.InvoicingDiscountOrderOperation(Company, Invoice, Till, Group, Customer, "", True))
+                    Case "commission-sale" : OK = GA.InvoicingCommissionSaleOperation(Company, Invoice, Till, Group, Customer, "", True)
+                    Case "commission-order" : OK = GA.InvoicingCommissionOrderOperation(Company, Invoice, Till, Group, Customer, "", True)
+                End Select
+                Console.WriteLine(Job & " " & Kind & " " & Invoice.Value & ": " & OK)
                 Dim n As Integer
-                GA.ExecuteQueryWithResult("SELECT COUNT(*) AS N FROM SaleOperation WHERE BInvoice<>0", rs, n)
-                Console.WriteLine("invoiced sales: " & rs("N").Value)
+                GA.ExecuteQueryWithResult("SELECT (SELECT COUNT(*) FROM SaleOperation WHERE BInvoice<>0) AS S, (SELECT COUNT(*) FROM SaleOperation WHERE BDiscount<>0) AS SD, (SELECT COUNT(*) FROM OrderOperation WHERE BInvoice<>0) AS O, (SELECT COUNT(*) FROM OrderOperation WHERE BDiscount<>0) AS OD, (SELECT COUNT(*) FROM PaymentOperationInvoice) AS P", rs, n)
+                Console.WriteLine("invoiced sales: " & rs("S").Value & ", discounted sales: " & rs("SD").Value & ", invoiced orders: " & rs("O").Value & ", discounted orders: " & rs("OD").Value & ", invoiced payments: " & rs("P").Value)
+            Case "filters"
+                Dim Filter As New GAccount.GInvoicingFilter
+                Dim Found As Boolean = GA.FindFirstInvoicingFilter(New GBasic.GBString(If(args.Length > 3, args(3), "K1")), New GBasic.GBString(If(args.Length > 4, args(4), "ADULT")), Filter)
+                While Found
+                    Console.WriteLine("filter ticket " & Filter.TicketCode.Value & " usage " & Filter.Usage & " price group " & Filter.SalePriceGroup_Code.Value & " serial " & Filter.SerialNumber.Value & " permission " & Filter.PermissionId.Value)
+                    Found = GA.FindNextInvoicingFilter(Filter)
+                End While
+            Case "moreinfo", "erase"
+                ' moreinfo: links a remark to the day's payment 2, renames the sale's NAME info, unlinks the remark;
+                ' erase: overwrites the NAME info of the day's operations.
+                Dim Code As New GBasic.GBString(If(args.Length > 3, args(3), "NAME"))
+                If Job = "erase" Then
+                    OK = GA.DeletePersonalMoreInfo(Company.Value, Code.Value, Day, New GBasic.GBDate(Day.Value.AddDays(1)))
+                    Console.WriteLine("DeletePersonalMoreInfo: " & OK)
+                Else
+                    Dim CS As New GAccount.GCashState, Pay As New GAccount.GPaymentOperation
+                    OK = GA.FindFirstCashState(Company, Day, CS) AndAlso GA.FindPaymentOperation(Company, CS.InternalRef, 2, Pay)
+                    OK = OK AndAlso GA.LinkPaymentMoreInfo(Pay, Company, New GBasic.GBString("REMARK"), 1, New GBasic.GBString("room 12"), True)
+                    Console.WriteLine("LinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "REMARK"))
+                    Dim MoreInfo As New GData.GMoreInfo
+                    MoreInfo.CompanyCode.Value = Company.Value : MoreInfo.Code.Value = Code.Value
+                    OK = OK AndAlso GA.UpdateMoreInfo(MoreInfo, New GBasic.GBString(If(args.Length > 4, args(4), "Smith")), New GBasic.GBString(If(args.Length > 5, args(5), "Smyth")), True)
+                    Console.WriteLine("UpdateMoreInfo: " & OK)
+                    OK = OK AndAlso GA.UnLinkPaymentMoreInfo(Pay, Company, New GBasic.GBString("REMARK"), True)
+                    Console.WriteLine("UnLinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "REMARK"))
+                End If
+                Dim n As Integer
+                GA.ExecuteQueryWithResult("SELECT Info FROM SaleMoreInfo WHERE MoreInfoCode='" & Code.Value.Replace("'", "''") & "'", rs, n)
+                While Not rs.EOF
+                    Console.WriteLine("sale more-info " & Code.Value & ": " & rs("Info").Value)
+                    rs.MoveNext()
+                End While
+            Case "stock"
+                ' The sessions whose sales of the ticket are not yet counted in stock; each is then marked stored.
+                Dim Ticket As New GBasic.GBString(If(args.Length > 3, args(3), "DAY"))
+                Dim List As GAccount.GCollectionGCashState = Nothing
+                OK = GA.GetNotStoredCSList(Company, New GAccount.GCashState, Ticket, 1, Day, New GBasic.GBDate(Day.Value.AddDays(1)), List)
+                Console.WriteLine("GetNotStoredCSList: " & OK & ", sessions " & List.Count)
+                For Each CS As GAccount.GCashState In List
+                    OK = OK AndAlso GA.UpdateIsAlreadyStored(CS, Ticket, 1, New GBasic.GBBoolean(True), True)
+                    Console.WriteLine("session " & CS.InternalRef.Value & " stored: " & OK)
+                Next
             Case Else
                 Console.WriteLine("unknown job " & Job)
                 Return 2
@@ -104,5 +171,17 @@ Module Program
         If Not OK Then Console.WriteLine("error: " & GA.Error.Class & "." & GA.Error.Method & ": " & GA.Error.message.Message & " " & GA.Error.Info)
         GA.DisconnectDB()
         Return If(OK, 0, 1)
+    End Function
+
+    Private Function CountRows(ByVal GD As GData.GGData, ByVal Table As String) As Object
+        Dim rs As GBasic.GMDBResultSet = Nothing
+        GD.MDB.ExecuteQueryWithResultNoNbr("SELECT COUNT(*) AS N FROM " & Table, rs)
+        Return rs("N").Value
+    End Function
+
+    Private Function CountInfo(ByVal GA As GAccount.GGAccount, ByVal Table As String, ByVal Code As String) As Object
+        Dim rs As GBasic.GMDBResultSet = Nothing, n As Integer
+        GA.ExecuteQueryWithResult("SELECT COUNT(*) AS N FROM " & Table & " WHERE MoreInfoCode='" & Code & "'", rs, n)
+        Return rs("N").Value
     End Function
 End Module

@@ -12,6 +12,7 @@ Public Class GGDCComm
             Cmd.Parameters.AddWithValue("@k", Code.Value)
             Using R As Mono.Data.Sqlite.SqliteDataReader = Cmd.ExecuteReader()
                 If Not R.Read() Then Return False
+                Contract = New GContract
                 For Each F As System.Reflection.FieldInfo In GetType(GContract).GetFields()
                     Dim V As Object = R(F.Name)
                     If Not IsDBNull(V) Then F.GetValue(Contract).Value = V

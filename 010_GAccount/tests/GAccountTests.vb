@@ -27,25 +27,46 @@ Public Class GAccountTests
         Return A
     End Function
 
-    ''' <summary>A shift of one sale (contract customer K1) and its payment, closed on Day and loaded.</summary>
-    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer) As String
+    ''' <summary>
+    ''' A shift closed on Day and loaded: a sale of ticket Ticket to client CL1 (badge, permission and name more-info,
+    ''' contract customer K1), its payment and an order; with Cancel, one cancel of ticket Ticket instead.
+    ''' Signed: the session carries the signature of its sales. Returns the session reference.
+    ''' </summary>
+    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0) As String
         Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
         Assert.True(GSL.CreateCurrentSCashState(Company, New GBasic.GBString("U1"), New GBasic.GBString("M1"), New GBasic.GBString("D1")))
-        For i As Integer = 1 To 2
+        Dim Kinds() As GSale.GDeclaration.EOperation = If(Cancel, {GSale.GDeclaration.EOperation.CancelTicket}, {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale})
+        For i As Integer = 1 To Kinds.Length
             Dim Op As New GSale.GSOperation
-            Op.InternalRef = i : Op.TransactionCode = 1 : Op.Amount.Value = 30 : Op.Quantity = 1
-            Op.OperationType = If(i = 1, GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment)
+            Op.InternalRef = i : Op.TransactionCode = 1 : Op.Amount.Value = 30 : Op.Quantity = 1 : Op.NumFirstTicket = Ticket
+            Op.OperationType = Kinds(i - 1) : Op.PriceGroupCode.Value = "ADULT" : Op.TicketMinUnit = 1
             Op.TicketCompanyCode.Value = "C1" : Op.TicketCode.Value = "DAY" : Op.TaxRate.Value = 10 : Op.ContractCustomerCode.Value = "K1"
+            Op.ClientCompanyCode.Value = "C1" : Op.ClientCode.Value = If(Cancel, "", "CL1")
             Op.MainCurrencyCode.Value = "EUR" : Op.CurrencyCode.Value = "EUR" : Op.PaymentTypeCode.Value = "CASH" : Op.StartValidityDate.Value = Day : Op.EndValidityDate.Value = Day
             Assert.True(GSL.AddNewUpdateSOperation(Op, 1, True))
+            For Each Info As String In If(i = 1 And Not Cancel, {"CTNUM:B_77", "UPID:P1", "NAME:Smith"}, {})
+                Dim MI As New GSale.GSSaleMoreInfo
+                MI.Code.Value = Info.Split(":"c)(0) : MI.Info.Value = Info.Split(":"c)(1) : MI.Quantity = 1 : MI.NumOrder = 1 : MI.Store.Value = True
+                Assert.True(Op.AddNewSSaleMoreInfo(MI, True))
+            Next
         Next
         Assert.True(GSL.StopCashDesk(New GBasic.GBDate(Day), True))
+        If Signed Then
+            Dim Sign As New GSale.SignCashState(GSL.SCashState.InternalRef.Value)
+            Sign.AddOperation(1, 30, 10)
+            GSL.SCashState.Signature = GBasic.HashSign.Sign(Sign.GetDataToSign())
+            Assert.True(GSL.SCashState.Update(True, True))
+        End If
         GSL.DisconnectSCashState()
         Dim States As New GSale.GCollectionGSCashState
         States.Add(GSL.SCashState, GSL.SCashState.InternalRef.Value)
-        Dim NbCS, NbPay, NbOrder As Integer
-        Assert.True(GA.LoadSCashStates(States, False, NbCS, NbCertified, NbSale, NbPay, NbOrder))
-        Assert.Equal(1, NbCS)
+        Dim NbPay, NbOrder As Integer
+        Dim Loaded As Boolean = GA.LoadSCashStates(States, False, NbCS, NbCertified, NbSale, NbPay, NbOrder)
+        If GSL.LockDatabase() Then ' not held by another: the session was loaded
+            GSL.UnLockDatabase()
+            Assert.True(Loaded)
+            Assert.Equal(1, NbCS)
+        End If
         Return GSL.SCashState.InternalRef.Value
     End Function
 
@@ -81,7 +102,7 @@ Public Class GAccountTests
     End Sub
 
     <Fact>
-    Public Sub ValidateDayWritesSignedRowsAndMonthSumsThem()
+    Public Sub ValidateDayTwiceAndAMonthWithAnUnvalidatedDay()
         Dim NbSale, NbCertified As Integer
         LoadShift(#3/4/2025#, NbSale, NbCertified)
         Assert.True(GA.ValidateDay(Company, New GBasic.GBDate(#3/4/2025#)))
@@ -91,8 +112,9 @@ Public Class GAccountTests
         Assert.Equal(3, n)
         Assert.Equal(30.0, CDbl(rs("Amount").Value))
         Assert.NotEqual("", CStr(rs("Signature").Value))
+        LoadShift(#3/5/2025#, NbSale, NbCertified) ' a day of the month left unvalidated still counts in the month
         Assert.True(GA.ValidateMonth(Company, New GBasic.GBDate(#3/4/2025#)))
-        Assert.True(Count("SELECT COUNT(*) AS N FROM ValidationJournal WHERE ValidationType=1 AND Amount=30 AND RowType=0") >= 1)
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM ValidationJournal WHERE ValidationType=1 AND StartDate>='2025-03-01' AND StartDate<'2025-03-02' AND Amount=60 AND RowType=0"))
     End Sub
 
     <Fact>
@@ -106,6 +128,96 @@ Public Class GAccountTests
         Assert.True(GA.UnInvoicingSaleOperation(Company, New GBasic.GBString("F45"), True))
         Assert.Equal(0, Count(Sql))
         Assert.Equal(0, Count("SELECT COUNT(*) AS N FROM SaleOperationInvoice WHERE Invoice_Code='F45'"))
+    End Sub
+
+    <Fact>
+    Public Sub LoadWritesTheClientDataBaseAndUpdateSaleCancelMatchesTheCancel()
+        Dim NbSale, NbCertified As Integer
+        Dim SaleRef As String = LoadShift(#5/6/2025#, NbSale, NbCertified, 5006)
+        Dim GD As GData.GGData = (New GData.GDGlobal).GD
+        Dim rs As GBasic.GMDBResultSet = Nothing
+        Assert.True(GD.MDB.ExecuteQueryWithResultNoNbr("SELECT (SELECT COUNT(*) FROM ClientSaleOperation WHERE CashState_InternalRef='" & SaleRef & "') AS S, (SELECT COUNT(*) FROM ClientPaymentOperation WHERE CashState_InternalRef='" & SaleRef & "') AS P, (SELECT COUNT(*) FROM BadgeHisto WHERE NumBadge='77' AND Client_Code='CL1') AS B", rs))
+        Assert.Equal("1 1 1", rs("S").Value & " " & rs("P").Value & " " & rs("B").Value)
+        Dim CancelRef As String = LoadShift(#5/7/2025#, NbSale, NbCertified, 5006, Cancel:=True)
+        Dim C As New GData.GCompany
+        Assert.True(GD.FindCompany(Company, C))
+        Assert.True(GA.UpdateSaleCancel(C, True, Nothing, Nothing))
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM SaleCancel WHERE CCashState_InternalRef='" & CancelRef & "' AND SCashState_InternalRef='" & SaleRef & "' AND SaleInternalRef=1"))
+        Assert.Equal(3, Count("SELECT COUNT(*) AS N FROM SaleMoreInfo WHERE SaleOperation_CashStateRef='" & CancelRef & "'")) ' copied from the sale
+    End Sub
+
+    <Fact>
+    Public Sub InvoicingOrdersPaymentsDiscountsAndCommissionsThenUndoing()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#6/7/2025#, NbSale, NbCertified)
+        Dim D1 As New GBasic.GBDate(#6/7/2025#), D2 As New GBasic.GBDate(#6/8/2025#), G As New GBasic.GBString(""), K As New GBasic.GBString("K1"), F As New GBasic.GBString("F67")
+        Dim Flags As String = "SELECT (SELECT COUNT(*) FROM OrderOperation WHERE BInvoice<>0 AND CashState_InternalRef='" & Ref & "')*100 + (SELECT COUNT(*) FROM SaleOperation WHERE BDiscount<>0 AND CashState_InternalRef='" & Ref & "')*10 + (SELECT COUNT(*) FROM OrderOperation WHERE BDiscount<>0 AND CashState_InternalRef='" & Ref & "') AS N"
+        Assert.True(GA.InvoicingOrderOperation(Company, F, D1, D2, G, K, "", True))
+        Assert.True(GA.InvoicingPaymentOperation(Company, F, D1, D2, K, True))
+        Assert.True(GA.InvoicingDiscountSaleOperation(Company, F, D2, G, K, "", True))
+        Assert.True(GA.InvoicingDiscountOrderOperation(Company, F, D2, G, K, "", True))
+        Assert.Equal(111, Count(Flags))
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM PaymentOperationInvoice WHERE Invoice_Code='F67' AND PaymentOperation_CashStateRef='" & Ref & "'"))
+        Assert.True(GA.UnInvoicingOrderOperation(Company, F, True))
+        Assert.True(GA.UnInvoicingDiscountSaleOperation(Company, F, True))
+        Assert.True(GA.UnInvoicingDiscountOrderOperation(Company, F, True))
+        Assert.Equal(0, Count(Flags))
+        Assert.True(GA.InvoicingCommissionSaleOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
+        Assert.True(GA.InvoicingCommissionOrderOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
+        Assert.Equal(11, Count(Flags))
+    End Sub
+
+    <Fact>
+    Public Sub InvoicingFiltersMoreInfoAndErasingPersonalData()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#7/8/2025#, NbSale, NbCertified)
+        Dim Filter As New GAccount.GInvoicingFilter
+        Assert.True(GA.FindFirstInvoicingFilter(New GBasic.GBString("K1"), New GBasic.GBString("ADULT"), Filter))
+        Assert.Equal("DAY B_77 P1", Filter.TicketCode.Value & " " & Filter.SerialNumber.Value & " " & Filter.PermissionId.Value)
+        Assert.False(GA.FindNextInvoicingFilter(Filter))
+        Dim Pay As New GAccount.GPaymentOperation, Remark As New GBasic.GBString("REMARK")
+        Assert.True(GA.FindPaymentOperation(Company, New GBasic.GBString(Ref), 2, Pay))
+        Dim Infos As String = "SELECT COUNT(*) AS N FROM PaymentMoreInfo WHERE PaymentOperation_CashStateRef='" & Ref & "'"
+        Assert.True(GA.LinkPaymentMoreInfo(Pay, Company, Remark, 1, New GBasic.GBString("room 12"), True))
+        Assert.Equal(1, Count(Infos))
+        Assert.True(GA.UnLinkPaymentMoreInfo(Pay, Company, Remark, True))
+        Assert.Equal(0, Count(Infos))
+        Dim Name As New GData.GMoreInfo
+        Name.CompanyCode.Value = "C1" : Name.Code.Value = "NAME"
+        Assert.True(GA.UpdateMoreInfo(Name, New GBasic.GBString("Smith"), New GBasic.GBString("Smyth"), True))
+        Dim Info As String = "SELECT COUNT(*) AS N FROM SaleMoreInfo WHERE MoreInfoCode='NAME' AND SaleOperation_CashStateRef='" & Ref & "' AND Info="
+        Assert.Equal(1, Count(Info & "'Smyth'"))
+        Assert.True(GA.DeletePersonalMoreInfo("C1", "NAME", New GBasic.GBDate(#7/8/2025#), New GBasic.GBDate(#7/9/2025#)))
+        Assert.Equal(1, Count(Info & "'XXXX'"))
+    End Sub
+
+    <Fact>
+    Public Sub StockTakingListsTheSessionsNotStoredThenMarksThem()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#8/9/2025#, NbSale, NbCertified)
+        Dim D1 As New GBasic.GBDate(#8/9/2025#), D2 As New GBasic.GBDate(#8/10/2025#), Ticket As New GBasic.GBString("DAY")
+        Dim List As GAccount.GCollectionGCashState = Nothing
+        Assert.True(GA.GetNotStoredCSList(Company, New GAccount.GCashState, Ticket, 1, D1, D2, List))
+        Assert.Equal(Ref, Assert.Single(List).InternalRef.Value)
+        Assert.True(GA.UpdateIsAlreadyStored(List(0), Ticket, 1, New GBasic.GBBoolean(True), True))
+        Assert.True(GA.GetNotStoredCSList(Company, New GAccount.GCashState, Ticket, 1, D1, D2, List))
+        Assert.Empty(List)
+    End Sub
+
+    <Fact>
+    Public Sub ASignatureThatVerifiesIsCertifiedAndALockedSaleDataBaseLoadsNothing()
+        Dim NbSale, NbCertified, NbCS As Integer
+        LoadShift(#9/10/2025#, NbSale, NbCertified, Signed:=True)
+        Assert.Equal(1, NbCertified)
+        Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
+        Assert.True(GSL.LockDatabase()) ' another holder has the sale data base
+        Try
+            Dim Ref As String = LoadShift(#9/11/2025#, NbSale, NbCertified, NbCS:=NbCS)
+            Assert.Equal(0, NbCS)
+            Assert.False(GA.FindCashState(Company, New GBasic.GBString(Ref), New GAccount.GCashState))
+        Finally
+            GSL.UnLockDatabase()
+        End Try
     End Sub
 
     <Fact>

@@ -109,6 +109,7 @@ Module Program
                 Dim Kind As String = If(args.Length > 5, args(5), "sale")
                 Dim Group As New GBasic.GBString(""), Till As New GBasic.GBDate(Day.Value.AddDays(1))
                 Dim Undo As Boolean = (Job = "uninvoice")
+                If Undo AndAlso (Kind = "payment" OrElse Kind.StartsWith("commission")) Then Console.WriteLine("the library has no undo for " & Kind) : Return 2
                 Select Case Kind
                     Case "sale" : OK = If(Undo, GA.UnInvoicingSaleOperation(Company, Invoice, True), GA.InvoicingSaleOperation(Company, Invoice, Day, Till, Group, Customer, "", True))
                     Case "order" : OK = If(Undo, GA.UnInvoicingOrderOperation(Company, Invoice, True), GA.InvoicingOrderOperation(Company, Invoice, Day, Till, Group, Customer, "", True))

@@ -26,6 +26,9 @@ Public Module GGlobal
         Dim AccountingDate As New GBasic.GBDate(Date.Parse(Args(0)))
         Dim StartDate As New GBasic.GBDate
         If Args.Length > 1 AndAlso Args(1) <> "-" Then StartDate.Value = Date.Parse(Args(1))
+        ' The access control in use, unless one was handed in: DALTALIN's (the rides come from its
+        ' GetRideForInvoicing).
+        If GSDControl.GAccessControl.CurrentAccessControl Is Nothing Then GSDControl.GAccessControl.CurrentAccessControl = New DALTALIN.GAccessControlDTA
         Dim Maker As New GGRideShiftMaker
         If Not Maker.Init() Then
             Console.Error.WriteLine("Init failed")

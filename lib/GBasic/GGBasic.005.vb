@@ -1,14 +1,5 @@
 Partial Public Class GGBasic
     ''' <summary>
-    ''' The lock key of this computer, by which its cash desk is registered (the CashDesk row's
-    ''' LockKey): the computer's name. False when it can't be read.
-    ''' </summary>
-    Public Function LockKey(ByRef Key As GBString) As Boolean
-        Key.Value = Environment.MachineName
-        Return Not String.IsNullOrEmpty(Key.Value)
-    End Function
-
-    ''' <summary>
     ''' True when FileName exists and no one holds it open (it can be opened alone), so it may be
     ''' written or deleted; Shared True asks only that it can be read.
     ''' </summary>

@@ -11,14 +11,14 @@ Public Class GContract
 
     Public Sub GetSalePriceGroupeList(ByRef SalePriceGroups As GBasic.GCollectionGCodeAndCompany)
         For Each PG As String() In PriceGroups
-            SalePriceGroups.Add(New GBasic.GCodeAndCompany(PG(0), PG(1)), Nothing, Nothing, Nothing)
+            SalePriceGroups.Add(New GBasic.GCodeAndCompany(PG(1), PG(0)), Nothing, Nothing, Nothing)
         Next
     End Sub
 
     ''' <summary>The valorisation group of a sale price group, or Nothing when it has none.</summary>
     Public Function ValorisationPriceGroup(ByVal CompanyCode As GBasic.GBString, ByVal Code As GBasic.GBString) As GBasic.GCodeAndCompany
         For Each PG As String() In PriceGroups
-            If PG(0) = CompanyCode.Value AndAlso PG(1) = Code.Value AndAlso Not String.IsNullOrEmpty(PG(3)) Then Return New GBasic.GCodeAndCompany(PG(2), PG(3))
+            If PG(0) = CompanyCode.Value AndAlso PG(1) = Code.Value AndAlso Not String.IsNullOrEmpty(PG(3)) Then Return New GBasic.GCodeAndCompany(PG(3), PG(2))
         Next
         Return Nothing
     End Function

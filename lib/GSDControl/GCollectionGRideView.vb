@@ -1,6 +1,10 @@
 ''' <summary>
-''' Rides as a VB collection: 1-based Item by index or key.
+''' A list of rides.
 ''' </summary>
 Public Class GCollectionGRideView
-    Inherits GBasic.GGenericCollection(Of GRideView)
+    Inherits List(Of GRideView)
+
+    Public Overloads Sub Add(ByVal Item As GRideView, ByVal Key As Object, ByVal Before As Object, ByVal After As Object)
+        Add(Item)
+    End Sub
 End Class

@@ -1,17 +1,6 @@
 ''' <summary>
-''' The access-control library.
+''' The global state of the access-control library: the settings shared by the providers.
 ''' </summary>
 Public Class GGSDControl
-    Public Function Init() As Boolean
-        Return True
-    End Function
-
-    ''' <summary>
-    ''' The permission's printed serial number: card serial number and permission id, "" when
-    ''' either is missing.
-    ''' </summary>
-    Public Function MakePSNR(ByVal PermissionId As String, ByVal CardSerialNumber As String) As String
-        If String.IsNullOrEmpty(PermissionId) OrElse String.IsNullOrEmpty(CardSerialNumber) Then Return ""
-        Return CardSerialNumber & "-" & PermissionId
-    End Function
+    Public CommonConfig As New GSDCommonConfig
 End Class

@@ -1,13 +1,13 @@
 ''' <summary>
-''' Which rides to read: those of one permission on one card, with the sale it came from.
+''' Which permission's rides to read, and what to show with them.
 ''' </summary>
 Public Class GRideFilter
-    Public CardSerialNumber As String = ""
-    Public PermissionId As String = ""
-    Public PriceGroupCompanyCode As String = ""
-    Public PriceGroupCode As String = ""
-    Public TicketCompanyCode As String = ""
-    Public TicketCode As String = ""
+    Public CardSerialNumber As String
+    Public PermissionId As String
+    Public PermissionSerialNumber As String
+    Public PriceGroupCode As String
+    Public PriceGroupCompanyCode As String
+    Public TicketCode As String
+    Public TicketCompanyCode As String
     Public Usage As Integer
-    Public Voucher As String = ""
 End Class

@@ -1,14 +1,16 @@
 ''' <summary>
-''' One ride of a permission on a card, with the sale the permission came from.
+''' One ride (passage at an access point) of a permission.
 ''' </summary>
 Public Class GRideView
-    Public RideDate As Date
-    Public CardSerialNumber As String = ""
-    Public PermissionId As String = ""
-    Public PriceGroupCompanyCode As String = ""
-    Public PriceGroupCode As String = ""
-    Public TicketCompanyCode As String = ""
-    Public TicketCode As String = ""
+    Public CardSerialNumber As String
+    Public PermissionId As String
+    Public PriceGroupCode As String
+    Public PriceGroupCompanyCode As String
+    Public TicketCode As String
+    Public TicketCompanyCode As String
     Public Usage As Integer
-    Public Voucher As String = ""
+    Public Location As String
+    Public Operation As String
+    Public RideDate As Date
+    Public Remaining As String
 End Class

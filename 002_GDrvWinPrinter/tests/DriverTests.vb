@@ -25,6 +25,16 @@ Public Class DriverTests
         Return If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir, "*.pdf").Length, 0)
     End Function
 
+    ''' <summary>The PDF count once pages still on their way from earlier tests have landed.</summary>
+    Private Shared Function SettledPdfCount() As Integer
+        Dim last As Integer = -1
+        While last <> PdfCount()
+            last = PdfCount()
+            Thread.Sleep(1500)
+        End While
+        Return last
+    End Function
+
     Private Shared Sub WaitPdfs(ByVal Count As Integer)
         For i As Integer = 1 To 100
             If PdfCount() >= Count Then Return
@@ -68,6 +78,7 @@ Public Class DriverTests
         Dim driver = NewDriver("PDF")
         Dim before As Integer = PdfCount()
         Dim r = NewRequest("C1", 4)
+        before = SettledPdfCount()
         Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Cancel(r))
         Assert.Equal(4, r.NumberOfPrinted)
         Thread.Sleep(1500)

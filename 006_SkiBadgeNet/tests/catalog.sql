@@ -8,7 +8,7 @@ INSERT INTO Ticket (CompanyCode, Code, Label, ProductType_Code, CustomerType_Cod
  ('SKI','OLD','Last season','OPT','CH','D'), ('SKI','PLT','Pay later','SKI','AD','D');
 INSERT INTO TicketSale (CompanyCode, Ticket_Code, TaxRate, WithPhoto, Printable, EndSale) VALUES ('SKI','DAY',20,0,1,NULL),
  ('SKI','CHD',20,0,1,NULL), ('SKI','SEA',20,1,1,NULL), ('SKI','INS',0,0,0,NULL), ('SKI','OLD',20,0,1,'2000-01-01'), ('SKI','PLT',0,0,0,NULL);
-INSERT INTO Price VALUES ('SKI','DAY',1,'PUB','2000-01-01','2099-12-31',45), ('SKI','DAY',2,'PUB','2000-01-01','2099-12-31',80),
+INSERT INTO Price (CompanyCode, Ticket_Code, Usage, PriceGroup_Code, StartDate, EndDate, Price) VALUES ('SKI','DAY',1,'PUB','2000-01-01','2099-12-31',45), ('SKI','DAY',2,'PUB','2000-01-01','2099-12-31',80),
  ('SKI','CHD',1,'PUB','2000-01-01','2029-12-31',30), ('SKI','SEA',1,'PUB',NULL,NULL,300), ('SKI','INS',1,'PUB',NULL,NULL,2.5),
  ('SKI','OLD',1,'PUB',NULL,NULL,10), ('SKI','PLT',1,'PL',NULL,NULL,0);
 INSERT INTO LinkTicket VALUES ('SKI','DAY',1,'INS',1,2,1);

@@ -62,10 +62,10 @@ Public Class GTicketInfo
     ''' <summary>The price for a validity date (Price rows whose StartDate..EndDate holds it).</summary>
     Friend Function FindPrice(ByVal ValidityDate As Date, ByRef Amount As Decimal) As Boolean
         If FixedPrice.HasValue Then Amount = FixedPrice.Value : Return True
-        Dim rs As GBasic.GMDBResultSet = Aut.Query("SELECT Amount, StartDate, EndDate FROM Price WHERE CompanyCode=@p0 AND Ticket_Code=@p1 AND Usage=@p2 AND PriceGroup_Code=@p3", Aut.Cfg.CompanyCode, TicketCode, Usage, PriceGroupCode)
+        Dim rs As GBasic.GMDBResultSet = Aut.Query("SELECT Price, StartDate, EndDate FROM Price WHERE CompanyCode=@p0 AND Ticket_Code=@p1 AND Usage=@p2 AND PriceGroup_Code=@p3", Aut.Cfg.CompanyCode, TicketCode, Usage, PriceGroupCode)
         While rs IsNot Nothing AndAlso Not rs.EOF
             If (IsDBNull(rs("StartDate").Value) OrElse CDate(rs("StartDate").Value).Date <= ValidityDate.Date) AndAlso (IsDBNull(rs("EndDate").Value) OrElse CDate(rs("EndDate").Value).Date >= ValidityDate.Date) Then
-                Amount = CDec(rs("Amount").Value)
+                Amount = CDec(rs("Price").Value)
                 Return True
             End If
             rs.MoveNext()

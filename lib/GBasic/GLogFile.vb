@@ -6,6 +6,7 @@ Public Class GLogFile
 
     Public Sub Init(ByVal Path As String)
         FileName = Path.Replace("\", "/")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(FileName)))
     End Sub
 
     ''' <summary>Empties the file.</summary>

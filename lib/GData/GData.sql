@@ -75,14 +75,33 @@ CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ti
 CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
 CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
   ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
+-- 005 (ride shift maker): currency and term payment settings, the customers' ride contracts, the cash desk of a
+-- computer (LockKey), ride mail alerts, ticket usage and tax, tax periods, prices.
+ALTER TABLE Config ADD COLUMN MainCurrency_Code TEXT DEFAULT '';
+ALTER TABLE Config ADD COLUMN TermPayment_CompanyCode TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN Valid BOOLEAN DEFAULT 1;
+ALTER TABLE ContractCustomer ADD COLUMN RideContract_CompanyCode TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN RideContract_Code TEXT DEFAULT '';
+-- RideMailAlert: GCashier.EMailAdvertType (1 always, 2 on success, 3 on failure), NULL for none.
+ALTER TABLE Cashier ADD COLUMN RideMailAlert INTEGER;
+ALTER TABLE CashDesk ADD COLUMN LockKey TEXT;
+ALTER TABLE PaymentType ADD COLUMN CompanyCode TEXT;
+ALTER TABLE Ticket ADD COLUMN Usage INTEGER;
+ALTER TABLE Ticket ADD COLUMN TaxCode TEXT;
+ALTER TABLE Ticket ADD COLUMN Tax_CompanyCode TEXT;
+ALTER TABLE TaxPeriod ADD COLUMN StartDate DATETIME;
+ALTER TABLE TaxPeriod ADD COLUMN EndDate DATETIME;
+CREATE TABLE Price (CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_Code TEXT, Ticket_MinUnit INTEGER, Usage INTEGER,
+  Currency_Code TEXT, StartDate DATETIME, EndDate DATETIME, Price REAL);
+CREATE TABLE RideContract (CompanyCode TEXT, Code TEXT, InvoiceMode INTEGER DEFAULT 0, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE RideContractPriceGroup (Contract_CompanyCode TEXT, Contract_Code TEXT, SalePG_CompanyCode TEXT, SalePG_Code TEXT,
+  ValPG_CompanyCode TEXT, ValPG_Code TEXT);
 -- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's (TicketSale) tax rate, photo, print,
--- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices of a ticket's usage (number
--- of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
+-- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices (Price) of a ticket's usage
+-- (number of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
 -- shifts, transactions and the tickets they sold, and the reservations to pick up.
 CREATE TABLE TicketSale (CompanyCode TEXT, Ticket_Code TEXT, TaxRate REAL DEFAULT 0, WithPhoto BOOLEAN DEFAULT 0,
   Printable BOOLEAN DEFAULT 1, StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT, PRIMARY KEY (CompanyCode, Ticket_Code));
-CREATE TABLE Price (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, StartDate DATETIME,
-  EndDate DATETIME, Amount REAL);
 CREATE TABLE LinkTicket (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, Link_Code TEXT, Link_Usage INTEGER,
   LinkQuantity INTEGER DEFAULT 1, LinkOptional BOOLEAN DEFAULT 0);
 CREATE TABLE Notification (Id INTEGER PRIMARY KEY, Severity TEXT, ValidFrom DATETIME, ValidTo DATETIME, Name TEXT, Description TEXT);

@@ -35,6 +35,8 @@ Public Class GGUI
                     Client.Credentials = New Net.NetworkCredential(Param.MSMail_User, Param.MSMail_Password)
                 End If
                 Client.Send(Mail)
+                ' Mono's MailMessage.Dispose leaves the attachments open.
+                Mail.Attachments.Dispose()
             End Using
             Return True
         Catch ex As Exception

@@ -284,6 +284,9 @@ Public Class GMPermission
                     Dim id As New GSDControl.GenericIdentification(gi.Identificator)
                     permission = New DTAPermissionView(id)
                 End If
+            ElseIf layer Is Nothing Then
+                ' Without a layer (a card without layers, an id, a barcode) the view is of the carrier asked about.
+                permission = New DTAPermissionView(GetDataCarrierIdView(dataCarrier.Identification))
             Else
                 permission = New DTAPermissionView(New DataCarrierIdView(layer.DataCarrier.Descriptor))
             End If
@@ -319,6 +322,14 @@ Public Class GMPermission
         Next attribute
         Return Nothing
 
+    End Function
+
+    Private Shared Function GetDataCarrierIdView(ByVal identification As PermissionService.Identification) As DataCarrierIdView
+        If TypeOf identification Is PermissionService.BarcodeIdentification Then
+            Return New DataCarrierIdView(GDevice.GDeclaration.EChipType.ECT_BARCODE, CType(identification, PermissionService.BarcodeIdentification).Identificator)
+        End If
+        Dim descriptor As PermissionService.DataCarrierDescriptor = identification
+        Return New DataCarrierIdView(CInt(descriptor.ChipId), descriptor.SerialNumber)
     End Function
 
     Private Shared Function GetPermissions(ByVal contractorId As String, ByVal datacarrier As PermissionService.DataCarrier) As PermissionService.GetPermissionsResponse
@@ -2537,7 +2548,7 @@ Public Class GMPermission
     ''' layer path.
     ''' </summary>
     Private Shared Sub GetPermissionViewsFromBarcodeData(ByVal companyCode As String, ByVal barcodeData As String, ByRef result As GBasic.GGenericCollection(Of DTAPermissionView))
-        If GDataProxy.GetConfig.EncodingMode <> GAccessControl.EncodingModeEnum.Layers Then
+        If GDataProxy.GetConfig.EncodingMode <> GAccessControl.EncodingModeEnum.Layers AndAlso GDataProxy.GetConfig.EncodingMode <> GAccessControl.EncodingModeEnum.BarCodeCard Then
             logFile.Log(TraceLevel.TRACE_STANDARD, String.Format("Layer decoding not managed for this encoding mode ({0})", GDataProxy.GetConfig.EncodingMode.ToString))
             Return
         End If

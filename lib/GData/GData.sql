@@ -75,3 +75,25 @@ CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ti
 CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
 CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
   ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
+-- 003_DALTALIN's look-ups: products, price and consumer categories of the access-control catalogue by external
+-- reference (catalogue id-service id), the tickets of a price group, the "Artificial ... Group" groups, more-infos.
+ALTER TABLE Ticket ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
+ALTER TABLE Ticket ADD COLUMN DepositAllowed BOOLEAN DEFAULT 0;
+ALTER TABLE Ticket ADD COLUMN Support_CompanyCode TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN Support_Code TEXT DEFAULT '';
+ALTER TABLE PriceGroup ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE CustomerType ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE CashDesk ADD COLUMN LockKey TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Company ADD COLUMN PriceGroup_CompanyCode TEXT DEFAULT '';
+ALTER TABLE Company ADD COLUMN PriceGroup_Code TEXT DEFAULT '';
+ALTER TABLE GroupTicket ADD COLUMN Group_CompanyCode TEXT;
+ALTER TABLE GroupTicket ADD COLUMN Ticket_CompanyCode TEXT;
+CREATE TABLE ParamTicket (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_CompanyCode TEXT, Ticket_Code TEXT,
+  Ticket_MinUnit INTEGER, ExternalRef TEXT DEFAULT '');
+CREATE TABLE TGroup (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT DEFAULT '', PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE MoreInfo (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT DEFAULT '', DTAKey TEXT DEFAULT '',
+  InfoList_CompanyCode TEXT DEFAULT '', InfoListCode TEXT DEFAULT '', MIType INTEGER, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE PrintingFormat (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Support_CompanyCode TEXT, Support_Code TEXT,
+  PrinterType INTEGER, PFType INTEGER, Code TEXT);

@@ -10,7 +10,7 @@ Partial Public Module GDeclaration
     End Enum
 
     Public Enum EChipType
-        ECT_BARCODE = 255
+        ECT_BARCODE = 12
     End Enum
 
     Public Enum EPrinterType

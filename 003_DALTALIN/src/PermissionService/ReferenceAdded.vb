@@ -1087,7 +1087,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType3
         PermissionId
         PermissionSerialNumber
@@ -1095,7 +1095,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType6
         PermissionId
         PermissionSerialNumber
@@ -1103,7 +1103,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
     Public Enum ItemChoiceType7
         PermissionId
         PermissionSerialNumber
@@ -1111,7 +1111,7 @@ End Enum
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata", IncludeInSchema:=false)>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/permmsgs", IncludeInSchema:=false)>  _
     Public Enum ItemsChoiceType
         PermissionId
         PermissionSerialNumber

@@ -2024,6 +2024,7 @@ End Enum
      System.SerializableAttribute(),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata")>  _
     Public Enum SalesStatusEnum
+        Sold
         Canceled
         CanceledAndRejected
         CanceledAndTransferred

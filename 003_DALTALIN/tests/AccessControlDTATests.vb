@@ -17,8 +17,109 @@ Public Class AccessControlDTATests
         Dim config As DALTALIN.GCConfig = DALTALIN.GDataProxy.GetConfig()
         config.BaseServiceURL = url
         Assert.True(config.Update())
+        ' The host's main data base (data source GMain) in the copy, with the demo products.
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ODBC\ODBC.INI\GMain").SetValue("DBQ", IO.Path.Combine(dir, "Db", "GData.mdb"))
+        Dim gd As GData.GGData = (New GData.GDGlobal).GD
+        Assert.True(gd.Init())
+        Assert.True(gd.MDB.ExecuteQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo.sql"))))
         Return dta
     End Function
+
+    Private Shared Function StartServer() As SoapHost.SoapServer
+        Return SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+    End Function
+
+    Private Shared Sub SetMode(ByVal mode As GSDControl.GAccessControl.EncodingModeEnum)
+        DALTALIN.GDataProxy.GetConfig().EncodingMode = mode
+    End Sub
+
+    Private Shared Function Sale(ByVal ticket As String) As GDevice.GRequest
+        Dim request As New GDevice.GRequest With {.CashDeskCode = "1", .Code = "R" & ticket, .Quantity = 1}
+        request.CompanyCode.Value = "C1"
+        request.PriceGroupCode.Value = "PG1"
+        request.TicketCode.Value = ticket
+        request.RTicketsCodes.Add(New GDevice.GRTicketCode With {.TicketCode = ticket})
+        Return request
+    End Function
+
+    Private Shared Function Card(ByVal serial As ULong) As GKDLibCS.RFDataCarrier
+        Return New GKDLibCS.RFDataCarrier(New GKDLibCS.RFDataCarrierDescriptor(1, serial), 0)
+    End Function
+
+    ''' <summary>A card encoder whose writes fail.</summary>
+    Private Class BrokenEncoder
+        Implements GKDLibCS.IDataCarrierUpdater
+        Public Sub UpdateDataCarrier(ByVal DataCarrier As GKDLibCS.RFDataCarrier) Implements GKDLibCS.IDataCarrierUpdater.UpdateDataCarrier
+            Throw New IO.IOException("card removed")
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub EncodeKeycard_WritesTheLayerThatGetKeycardPermissionsAndGetPermissionsReadBack()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                Dim encoder As New GKDLibCS.BLLDevice(), c As GKDLibCS.RFDataCarrier = Card(1234), request As GDevice.GRequest = Sale("SKI")
+                Assert.True(dta.EncodeKeycard(encoder, c, request, False, True, False).Ok)
+                Assert.Single(encoder.Written("1-1234"))
+                Dim serial As String = request.RTicketsCodes(1).PermissionSerialNumber
+                For Each r As GSDControl.PermissionResponseView In {dta.GetKeycardPermissions("C1", c), dta.GetPermissions("C1", "1-1234")}
+                    Dim p As DALTALIN.DTAPermissionView = Assert.Single(r.Permissions.Cast(Of DALTALIN.DTAPermissionView))
+                    Assert.Equal(serial, p.SerialNumber)
+                    Assert.Equal("SKI1 Day", p.Label)
+                Next
+                Assert.Empty(dta.GetKeycardPermissions("C1", Card(999)).Permissions)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CreateBarcodePermissions_GivesTheBarcodeThatGetBarCodePermissionsReadsBack()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.BarCodeCard)
+                Dim request As GDevice.GRequest = Sale("SKI")
+                Dim view As GSDControl.CreateBarcodePermissionsView = dta.CreateBarcodePermissions(request)
+                Assert.Equal(GSDControl.CreateBarcodePermissionsStatusEnum.Success, view.Status)
+                Assert.Equal(GDevice.GDeclaration.EBarCodeFormat.BCF_I25, CType(view.BarcodePrintData.Format, GDevice.GDeclaration.EBarCodeFormat))
+                Assert.Equal("12-" & view.BarcodePrintData.Info, request.SerialNumber.Value)
+                Dim serial As GSDControl.DataCarrierIdView = Nothing
+                Assert.Equal("SKI1 Day", CType(Assert.Single(dta.GetBarCodePermissions("C1", view.BarcodePrintData.Info, serial).Permissions), DALTALIN.DTAPermissionView).Label)
+                Assert.Single(dta.GetPermissions("C1", request.SerialNumber.Value).Permissions)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rules_SpecimenAndUncontrolledTicketsMakeNoPermission_UnknownTicketFails_AFailedWriteRevokesIt()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.BarCodeCard)
+                Dim specimen As GDevice.GRequest = Sale("SKI")
+                specimen.IsSpecimen = True
+                Assert.Equal(GSDControl.CreateBarcodePermissionsStatusEnum.OK, dta.CreateBarcodePermissions(specimen).Status)
+                Assert.Equal("", specimen.SerialNumber.Value)
+                Assert.Equal(GSDControl.CreateBarcodePermissionsStatusEnum.NoPrintableTickets, dta.CreateBarcodePermissions(Sale("BOOT")).Status)
+                Assert.Equal(GSDControl.CreateBarcodePermissionsStatusEnum.Error, dta.CreateBarcodePermissions(Sale("NOSUCH")).Status)
+                ' Barcodes are read in the barcode mode only; a card in the layer mode only.
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                Assert.Null(dta.GetBarCodePermissions("C1", "904711000001", Nothing))
+                Dim request As GDevice.GRequest = Sale("SKI")
+                Assert.False(dta.EncodeKeycard(New BrokenEncoder(), Card(77), request, False, True, False).Ok)
+                Assert.Equal("card removed", request.StatusText)
+                Assert.Empty(dta.GetPermissions("C1", "1-77").Permissions)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
 
     <Fact>
     Public Sub CheckOnlineServer_AsksTheInventoryServiceForItsVersion()

@@ -3,10 +3,11 @@
 ''' </summary>
 Partial Public Module GDeclaration
     Public Enum EBarCodeFormat
-        BCF_NONE
+        ''' <summary>Interleaved 2 of 5, the format the ticket printer (002) draws (its format 0).</summary>
+        BCF_I25 = 0
         BCF_CODE39
         BCF_CODE128
-        BCF_I25
+        BCF_NONE = -1
     End Enum
 
     Public Enum EChipType

@@ -138,4 +138,34 @@ Public Class AccessControlDTATests
             End Try
         End Using
     End Sub
+    ''' <summary>
+    ''' The ticket printer (002) asks the current access control for the barcode of each ticket it prints: the
+    ''' host sets the DTA provider, and the page is printed on the CUPS PDF queue with the barcode sold.
+    ''' </summary>
+    <Fact>
+    Public Sub PrinterEdit_PrintsTheBarcodeOfTheCurrentAccessControl()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.BarCodeCard)
+                GSDControl.GAccessControl.CurrentAccessControl = dta
+                Dim pdfs As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+                Dim before As Integer = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs, "*.pdf").Length, 0)
+                Dim driver As New GDrvWinPrinter.GGDrvWinPrinter(New GDevice.GPrinter With {.Param = "?PDF,"})
+                Assert.True(driver.Init(True, ""))
+                Dim request As GDevice.GRequest = Sale("SKI")
+                Assert.Equal(GDevice.GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(request, ""))
+                Assert.StartsWith("12-9", request.SerialNumber.Value)
+                Assert.Single(dta.GetPermissions("C1", request.SerialNumber.Value).Permissions)
+                For i As Integer = 1 To 100
+                    If IO.Directory.Exists(pdfs) AndAlso IO.Directory.GetFiles(pdfs, "*.pdf").Length > before Then Exit For
+                    Threading.Thread.Sleep(200)
+                Next
+                Assert.True(IO.Directory.GetFiles(pdfs, "*.pdf").Length > before)
+            Finally
+                GSDControl.GAccessControl.CurrentAccessControl = Nothing
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
 End Class

@@ -19,11 +19,11 @@ INSERT INTO ClientPaymentOperation(CompanyCode, ClientCompanyCode, ClientCode, P
   CurrencyAmount, Amount, Difference, OperationDate, AccountingDate, ContractCustomerCode, Voucher) VALUES('C1', 'C1', 'K1', 'CB', 'EUR', 80, 80, 0, '2024-01-05 10:00:00', '2024-01-05 00:00:00', NULL, NULL),
   ('C1', 'C1', 'K2', 'CA', 'USD', 50, 40, 0.5, '2024-01-09 11:00:00', '2024-01-09 00:00:00', NULL, NULL),
   ('C1', 'C1', 'K1', 'CB', 'EUR', 20, 20, 0, '2024-02-01 09:00:00', '2024-02-01 00:00:00', NULL, NULL);
-INSERT INTO Ticket VALUES('C1', 'DAY', '1', 'Day pass', 'C1', 'SKI', 'C1', 'AD', 'C1', 'D1');
+INSERT INTO Ticket(CompanyCode, Code, MinUnit, Label, ProductType_CompanyCode, ProductType_Code, CustomerType_CompanyCode, CustomerType_Code, Unit_CompanyCode, Unit_Code) VALUES('C1', 'DAY', '1', 'Day pass', 'C1', 'SKI', 'C1', 'AD', 'C1', 'D1');
 INSERT INTO ProductType VALUES('C1', 'SKI', 'Ski');
-INSERT INTO CustomerType VALUES('C1', 'AD', 'Adult');
+INSERT INTO CustomerType(CompanyCode, Code, Label) VALUES('C1', 'AD', 'Adult');
 INSERT INTO Unit VALUES('C1', 'D1', 'One day');
-INSERT INTO PriceGroup VALUES('C1', 'PG1', 'Public');
+INSERT INTO PriceGroup(CompanyCode, Code, Label) VALUES('C1', 'PG1', 'Public');
 INSERT INTO ClientSaleOperation(CompanyCode, InternalRef, CashState_InternalRef, TransactionCode, OperationType, ClientCode,
   AccountingDate, TicketCompanyCode, TicketCode, TicketLabel, TicketMinUnit, TicketUsage, TicketQuantity, TicketPrice, Amount,
   PriceGroupCode, RateTax, ContractCustomerCode, Voucher) VALUES('C1', 'S1', 'CS1', 'T1', 1, 'K1', '2024-01-05 00:00:00', 'C1', 'DAY', 'Day pass', 1, 1, 2, 40, 80, 'PG1', 7.7, NULL, NULL),

@@ -72,7 +72,7 @@ Public Class Tree
             "INSERT INTO CashDesk (CompanyCode, Code, Label, LockKey) VALUES ('C1','D1','Desk','" & Environment.MachineName & "');" &
             "INSERT INTO Ticket (CompanyCode, Code, MinUnit, Usage, Label, TaxCode, Tax_CompanyCode) VALUES ('C1','DAY',1,1,'Day pass','VAT','C1');" &
             "INSERT INTO TaxPeriod (CompanyCode, Tax_Code, StartDate, EndDate, Rate) VALUES ('C1','VAT','2020-01-01','2030-12-31',10);" &
-            "INSERT INTO PaymentType (CompanyCode, Code, Label, DisplayOrder) VALUES ('C1','TERM','Term',1); INSERT INTO PriceGroup VALUES ('C1','VAL','Contract price');" &
+            "INSERT INTO PaymentType (CompanyCode, Code, Label, DisplayOrder) VALUES ('C1','TERM','Term',1); INSERT INTO PriceGroup (CompanyCode, Code, Label) VALUES ('C1','VAL','Contract price');" &
             "INSERT INTO Price VALUES ('C1','VAL','DAY',1,1,'EUR','2020-01-01','2030-12-31',25);" &
             "INSERT INTO RideContract VALUES ('C1','RC1'," & InvoiceMode & "); INSERT INTO RideContractPriceGroup VALUES ('C1','RC1','C1','PUB','C1','VAL');")
         Exec("DB/GSale.mdb", "DELETE FROM SCashState; DELETE FROM SOperation; DELETE FROM SSaleMoreInfo;")

@@ -26,7 +26,7 @@ Partial Public Class GError
         message.Code = Code
     End Sub
 
-    Public Sub InitWithString(ByVal Msg As String, ByVal Level As GDeclaration.EErrorLevel, ByVal ClassName As String, ByVal MethodName As String, Optional ByVal Info As String = "", Optional ByVal Extra As String = "", Optional ByVal Number As Integer = 0, Optional ByVal Other As String = "")
+    Public Sub InitWithString(ByRef Msg As String, ByVal Level As GDeclaration.EErrorLevel, ByVal ClassName As String, ByVal MethodName As String, Optional ByVal Info As String = "", Optional ByVal Extra As String = "", Optional ByVal Number As Integer = 0, Optional ByVal Other As String = "")
         message = New GErrorMessage With {.Message = Msg}
         Me.Level = Level
         Me.Class = ClassName

@@ -8,7 +8,7 @@ namespace GBasicCS
     /// TraceSourceEnum member. Its level and listeners come from the program's .config file
     /// (system.diagnostics/sources); a source that is not configured traces nothing.
     /// </summary>
-    public class GTrace
+    public partial class GTrace
     {
         private readonly TraceSource _source;
 

@@ -1,4 +1,4 @@
-Public Module GDeclaration
+Partial Public Module GDeclaration
     ''' <summary>Orders still open, or done and kept in history.</summary>
     Public Enum EOrderWorkTable
         EOWTCurrent = 0

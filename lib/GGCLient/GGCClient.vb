@@ -4,7 +4,7 @@ Imports GBasic
 ''' The client layer: clients, orders and payments of the company named in INI\GGCLient.ini
 ''' ([Client] CompanyCode), on the main data base of the data layer.
 ''' </summary>
-Public Class GGCClient
+Partial Public Class GGCClient
     Public CompanyCode As New GBString
     Public CConfig As New GCConfig
 
@@ -63,7 +63,11 @@ Public Class GGCClient
         Client = New GClient
         For Each f As Reflection.FieldInfo In GetType(GClient).GetFields()
             Try
-                CallByName(f.GetValue(Client), "SQLToVB", CallType.Method, rs.rdoColumns(f.Name).Value)
+                If f.FieldType.IsEnum Then
+                    f.SetValue(Client, [Enum].ToObject(f.FieldType, CInt(rs.rdoColumns(f.Name).Value)))
+                Else
+                    CallByName(f.GetValue(Client), "SQLToVB", CallType.Method, rs.rdoColumns(f.Name).Value)
+                End If
             Catch ex As Exception
                 ' a column the Client table doesn't have
             End Try

@@ -12,6 +12,8 @@ namespace GarsaRen
         public string PriceGroup_Code;
         public string PriceGroup_CompanyCode;
         public string PriceGroup_ExternalRef;
+        /// <summary>The additional products sold with the ticket.</summary>
+        public GBasic.GGenericCollection<DALTALIN.InventoryService.AdditionalProductItem> LinkedTickets = new GBasic.GGenericCollection<DALTALIN.InventoryService.AdditionalProductItem>();
 
         public new DTicket Clone()
         {
@@ -21,6 +23,7 @@ namespace GarsaRen
         private object MemberwiseCloneDeep()
         {
             var copy = (DTicket)MemberwiseClone();
+            copy.LinkedTickets = new GBasic.GGenericCollection<DALTALIN.InventoryService.AdditionalProductItem>();
             foreach (var f in typeof(GData.GTicket).GetFields())
             {
                 if (f.FieldType.Namespace == "GBasic" && f.GetValue(this) is GBasic.GBString s)

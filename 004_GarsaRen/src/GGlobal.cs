@@ -1,3 +1,6 @@
+// The importer's files import both GData and DALTALIN, which each hold a GDataProxy: the importer's is DALTALIN's.
+global using GDataProxy = DALTALIN.GDataProxy;
+
 namespace GarsaRen
 {
     using System.Collections.Generic;
@@ -17,13 +20,12 @@ namespace GarsaRen
         public static DALTALIN.InventoryService.TorvozoInventoryServicev16 InvServ;
         internal static List<ContractorCatalogue> catalogInfoList;
         /// <summary>The default language of the contractor being imported.</summary>
-        public static string ContractorLanguage = "";
+        public static DALTALIN.InventoryService.LanguageCodeEnum ContractorLanguage;
 
-        /// <summary>The program's language for a service language code ("de", "fr-CH", ...).</summary>
-        public static bool TryGetG7Lang(string languageCode, ref GData.GDeclaration.EListLanguage lang)
+        /// <summary>The program's language for a service language code (de, fr, ...).</summary>
+        public static bool TryGetG7Lang(DALTALIN.InventoryService.LanguageCodeEnum languageCode, ref GData.GDeclaration.EListLanguage lang)
         {
-            if (string.IsNullOrEmpty(languageCode)) return false;
-            string code = languageCode.Split('-', '_')[0].ToLowerInvariant();
+            string code = languageCode.ToString();
             foreach (GData.GDeclaration.EListLanguage l in System.Enum.GetValues(typeof(GData.GDeclaration.EListLanguage)))
             {
                 if (GGlobal.MyGdata.GD.GetLanguageString(l).ToLowerInvariant() == code)
@@ -36,7 +38,7 @@ namespace GarsaRen
         }
 
         /// <summary>The text in the language given, else in the contractor's language, else the first one.</summary>
-        public static string GetText(DALTALIN.InventoryService.LocalizedText[] texts, string languageCode)
+        public static string GetText(DALTALIN.InventoryService.LocalizedText[] texts, DALTALIN.InventoryService.LanguageCodeEnum languageCode)
         {
             if (texts == null || texts.Length == 0) return "";
             foreach (var t in texts) if (t.LanguageCode == languageCode) return t.Text;

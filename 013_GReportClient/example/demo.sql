@@ -1,6 +1,6 @@
 -- Sample rows for the report client's example and tests, on a main data base made from lib/GData/GData.sql.
 INSERT INTO Company(Code, Name) VALUES('C1', 'Snow Co');
-INSERT INTO TCurrency VALUES('EUR', 'Euro', 'EUR', '#,##0.00', 1, 0, 1, 1), ('CHF', 'Franc', 'CHF', '0.00', 1, 1, 0.5, 2), ('USD', 'Dollar', 'USD', '0.00', 0, 1, 0.8, 0);
+INSERT INTO TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType) VALUES('EUR', 'Euro', 'EUR', '#,##0.00', 1, 0, 1, 1), ('CHF', 'Franc', 'CHF', '0.00', 1, 1, 0.5, 2), ('USD', 'Dollar', 'USD', '0.00', 0, 1, 0.8, 0);
 INSERT INTO PaymentType VALUES('CB', 'Card', 1), ('CA', 'Cash', 2);
 INSERT INTO Client(CompanyCode, Code, Name, Surname, ClientType, Town, Country_ListCode) VALUES('C1', 'K1', 'Doe', 'Ann', 'P', 'Ville', 'FR'), ('C1', 'K2', 'Roe', 'Bob', 'E', 'Bourg', NULL);
 INSERT INTO tmpInfoLabel VALUES('C1', 'CTRY', 'FR', 'France', 1);
@@ -19,11 +19,11 @@ INSERT INTO ClientPaymentOperation(CompanyCode, ClientCompanyCode, ClientCode, P
   CurrencyAmount, Amount, Difference, OperationDate, AccountingDate, ContractCustomerCode, Voucher) VALUES('C1', 'C1', 'K1', 'CB', 'EUR', 80, 80, 0, '2024-01-05 10:00:00', '2024-01-05 00:00:00', NULL, NULL),
   ('C1', 'C1', 'K2', 'CA', 'USD', 50, 40, 0.5, '2024-01-09 11:00:00', '2024-01-09 00:00:00', NULL, NULL),
   ('C1', 'C1', 'K1', 'CB', 'EUR', 20, 20, 0, '2024-02-01 09:00:00', '2024-02-01 00:00:00', NULL, NULL);
-INSERT INTO Ticket VALUES('C1', 'DAY', '1', 'Day pass', 'C1', 'SKI', 'C1', 'AD', 'C1', 'D1');
-INSERT INTO ProductType VALUES('C1', 'SKI', 'Ski');
-INSERT INTO CustomerType VALUES('C1', 'AD', 'Adult');
+INSERT INTO Ticket (CompanyCode, Code, MinUnit, Label, ProductType_CompanyCode, ProductType_Code, CustomerType_CompanyCode, CustomerType_Code, Unit_CompanyCode, Unit_Code) VALUES('C1', 'DAY', '1', 'Day pass', 'C1', 'SKI', 'C1', 'AD', 'C1', 'D1');
+INSERT INTO ProductType (CompanyCode, Code, Label) VALUES('C1', 'SKI', 'Ski');
+INSERT INTO CustomerType (CompanyCode, Code, Label) VALUES('C1', 'AD', 'Adult');
 INSERT INTO Unit VALUES('C1', 'D1', 'One day');
-INSERT INTO PriceGroup VALUES('C1', 'PG1', 'Public');
+INSERT INTO PriceGroup (CompanyCode, Code, Label) VALUES('C1', 'PG1', 'Public');
 INSERT INTO ClientSaleOperation(CompanyCode, InternalRef, CashState_InternalRef, TransactionCode, OperationType, ClientCode,
   AccountingDate, TicketCompanyCode, TicketCode, TicketLabel, TicketMinUnit, TicketUsage, TicketQuantity, TicketPrice, Amount,
   PriceGroupCode, RateTax, ContractCustomerCode, Voucher) VALUES('C1', 'S1', 'CS1', 'T1', 1, 'K1', '2024-01-05 00:00:00', 'C1', 'DAY', 'Day pass', 1, 1, 2, 40, 80, 'PG1', 7.7, NULL, NULL),

@@ -19,6 +19,8 @@ Partial Public Class GCurrency
         WithBlank.SQLToVB(rs.rdoColumns("WithBlank").Value)
         SymbolFirst.SQLToVB(rs.rdoColumns("SymbolFirst").Value)
         Rate.SQLToVB(rs.rdoColumns("Rate").Value)
+        CodeIso.SQLToVB(rs.rdoColumns("CodeIso").Value)
+        ExternalRef.SQLToVB(rs.rdoColumns("ExternalRef").Value)
     End Sub
 
     ''' <summary>Amount in this currency converted into Target; False when a rate is missing.</summary>

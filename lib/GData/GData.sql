@@ -75,3 +75,37 @@ CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ti
 CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
 CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
   ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
+-- 004_GarsaRen's catalogue import: external references, sale profiles, groups, supports, labels per language.
+ALTER TABLE Config ADD COLUMN MainCurrency_Code TEXT DEFAULT '';
+ALTER TABLE TCurrency ADD COLUMN CodeIso TEXT;
+ALTER TABLE TCurrency ADD COLUMN CompanyCode TEXT;
+ALTER TABLE TCurrency ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Ticket ADD COLUMN MaxUnit INTEGER;
+ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
+ALTER TABLE Ticket ADD COLUMN DepositAllowed BOOLEAN DEFAULT 0;
+ALTER TABLE Ticket ADD COLUMN Support_CompanyCode TEXT;
+ALTER TABLE Ticket ADD COLUMN Support_Code TEXT;
+ALTER TABLE Validity ADD COLUMN ExternalRef TEXT;
+ALTER TABLE ProductType ADD COLUMN ExternalRef TEXT;
+ALTER TABLE CustomerType ADD COLUMN ExternalRef TEXT;
+ALTER TABLE PriceGroup ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Tax ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Tax ADD COLUMN Rate REAL;
+ALTER TABLE Calendar ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Calendar ADD COLUMN Label TEXT;
+ALTER TABLE CashDeskModel ADD COLUMN ExternalRef TEXT;
+ALTER TABLE CashDeskModel ADD COLUMN Geographic BOOLEAN DEFAULT 0;
+ALTER TABLE CashDeskModel ADD COLUMN LockContractCustomer BOOLEAN DEFAULT 0;
+ALTER TABLE CashDeskModel ADD COLUMN Valid BOOLEAN DEFAULT 1;
+ALTER TABLE GroupTicket ADD COLUMN Group_CompanyCode TEXT;
+ALTER TABLE GroupTicket ADD COLUMN Ticket_CompanyCode TEXT;
+CREATE TABLE TGroup (CompanyCode TEXT, Code TEXT, GroupType_Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE Support (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE ParamTicket (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_CompanyCode TEXT, Ticket_Code TEXT,
+  Ticket_MinUnit INTEGER, Price REAL, Tax_Code TEXT);
+CREATE TABLE CashDeskModelCompany (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, Company_Code TEXT, Subordinate BOOLEAN);
+CREATE TABLE CashDeskModelPriceGroup (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, PriceGroup_CompanyCode TEXT,
+  PriceGroup_Code TEXT);
+CREATE TABLE LocalizedLabel (OwnerTable TEXT, CompanyCode TEXT, Code TEXT, Language INTEGER, Label TEXT);
+ALTER TABLE CashDesk ADD COLUMN LockKey TEXT;

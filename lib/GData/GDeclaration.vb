@@ -52,5 +52,7 @@ Partial Public Module GDeclaration
         ETypeTicket = 1
         Commission = 2
         Incomes = 3
+        cPRODUCT = 4
+        cOTHER = 5
     End Enum
 End Module

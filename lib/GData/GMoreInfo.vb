@@ -15,9 +15,7 @@ Public Class GMoreInfo
         Return GGData.Rows(Of GMoreInfo)("SELECT * FROM MoreInfo WHERE DTAKey=@p0", GGData.Text(DTAKey))
     End Function
 
-    Public Shared Function FindByExternalRef(ByVal ExternalRef As Object) As GMoreInfo
-        Dim found = GGData.Rows(Of GMoreInfo)("SELECT * FROM MoreInfo WHERE ExternalRef=@p0", GGData.Text(ExternalRef))
-        If found.Count = 0 Then Return Nothing
-        Return found(1)
+    Public Shared Function FindByExternalRef(ByVal ExternalRef As Object) As GBasic.GGenericCollection(Of GMoreInfo)
+        Return GGData.Rows(Of GMoreInfo)("SELECT * FROM MoreInfo WHERE ExternalRef=@p0", GGData.Text(ExternalRef))
     End Function
 End Class

@@ -1,0 +1,27 @@
+''' <summary>The members of GValidity that the catalogue importer (004) uses: find by external reference, add, labels per language.</summary>
+Partial Public Class GValidity
+    Public CompanyCode As New GBasic.GBString
+    Public ExternalRef As New GBasic.GBString
+    Public Usage As Integer
+
+    Public Shared Function FindByExternalRef(ByVal ExternalRef As Object) As GBasic.GGenericCollection(Of GValidity)
+        Return GGData.Rows(Of GValidity)("SELECT * FROM Validity WHERE ExternalRef=@p0", GGData.Text(ExternalRef))
+    End Function
+
+    Public Function AddNew(ByRef IsNew As Boolean) As Boolean
+        IsNew = True
+        Return GGData.DataBase.Save("Validity", Me, True)
+    End Function
+
+    Public Function DeleteLocalizedLabel(ByVal Language As GDeclaration.EListLanguage, ByVal InTransaction As Boolean) As Boolean
+        Return GLocalizedLabel.Delete("Validity", CompanyCode.Value, Code.Value, Language)
+    End Function
+
+    Public Function DeleteLocalizedLabels(ByVal InTransaction As Boolean) As Boolean
+        Return GLocalizedLabel.Delete("Validity", CompanyCode.Value, Code.Value, Nothing)
+    End Function
+
+    Public Function AddNewLocalizedLabel(ByVal Label As GLabelView, ByVal InTransaction As Boolean) As Boolean
+        Return GLocalizedLabel.AddNew("Validity", CompanyCode.Value, Code.Value, Label)
+    End Function
+End Class

@@ -1,7 +1,7 @@
 -- Sample rows for the report client's example and tests, on a main data base made from lib/GData/GData.sql.
 INSERT INTO Company(Code, Name) VALUES('C1', 'Snow Co');
 INSERT INTO TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType) VALUES('EUR', 'Euro', 'EUR', '#,##0.00', 1, 0, 1, 1), ('CHF', 'Franc', 'CHF', '0.00', 1, 1, 0.5, 2), ('USD', 'Dollar', 'USD', '0.00', 0, 1, 0.8, 0);
-INSERT INTO PaymentType VALUES('CB', 'Card', 1), ('CA', 'Cash', 2);
+INSERT INTO PaymentType (Code, Label, DisplayOrder) VALUES('CB', 'Card', 1), ('CA', 'Cash', 2);
 INSERT INTO Client(CompanyCode, Code, Name, Surname, ClientType, Town, Country_ListCode) VALUES('C1', 'K1', 'Doe', 'Ann', 'P', 'Ville', 'FR'), ('C1', 'K2', 'Roe', 'Bob', 'E', 'Bourg', NULL);
 INSERT INTO tmpInfoLabel VALUES('C1', 'CTRY', 'FR', 'France', 1);
 INSERT INTO Family(CompanyCode, Code, Label) VALUES('C1', 'F1', 'Doe family');

@@ -75,8 +75,28 @@ CREATE TABLE GroupTicket (CompanyCode TEXT, Group_Type TEXT, Group_Code TEXT, Ti
 CREATE TABLE CConfig (CompanyCode TEXT PRIMARY KEY, SaleHisto BOOLEAN DEFAULT 0, IdClient INTEGER DEFAULT 0);
 CREATE TABLE ClientPaymentMoreInfo (ClientPaymentOperation_CompanyCode TEXT, ClientPaymentOperation_CashStateRef TEXT,
   ClientPaymentOperation_InternalRef INTEGER, MoreInfoCompanyCode TEXT, MoreInfoCode TEXT, InternalRef INTEGER, Info TEXT);
--- 004_GarsaRen's catalogue import: external references, sale profiles, groups, supports, labels per language.
+-- 005 (ride shift maker): currency and term payment settings, the customers' ride contracts, the cash desk of a
+-- computer (LockKey), ride mail alerts, ticket usage and tax, tax periods, prices.
 ALTER TABLE Config ADD COLUMN MainCurrency_Code TEXT DEFAULT '';
+ALTER TABLE Config ADD COLUMN TermPayment_CompanyCode TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN Valid BOOLEAN DEFAULT 1;
+ALTER TABLE ContractCustomer ADD COLUMN RideContract_CompanyCode TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN RideContract_Code TEXT DEFAULT '';
+-- RideMailAlert: GCashier.EMailAdvertType (1 always, 2 on success, 3 on failure), NULL for none.
+ALTER TABLE Cashier ADD COLUMN RideMailAlert INTEGER;
+ALTER TABLE CashDesk ADD COLUMN LockKey TEXT;
+ALTER TABLE PaymentType ADD COLUMN CompanyCode TEXT;
+ALTER TABLE Ticket ADD COLUMN Usage INTEGER;
+ALTER TABLE Ticket ADD COLUMN TaxCode TEXT;
+ALTER TABLE Ticket ADD COLUMN Tax_CompanyCode TEXT;
+ALTER TABLE TaxPeriod ADD COLUMN StartDate DATETIME;
+ALTER TABLE TaxPeriod ADD COLUMN EndDate DATETIME;
+CREATE TABLE Price (CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_Code TEXT, Ticket_MinUnit INTEGER, Usage INTEGER,
+  Currency_Code TEXT, StartDate DATETIME, EndDate DATETIME, Price REAL);
+CREATE TABLE RideContract (CompanyCode TEXT, Code TEXT, InvoiceMode INTEGER DEFAULT 0, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE RideContractPriceGroup (Contract_CompanyCode TEXT, Contract_Code TEXT, SalePG_CompanyCode TEXT, SalePG_Code TEXT,
+  ValPG_CompanyCode TEXT, ValPG_Code TEXT);
+-- 004_GarsaRen's catalogue import: external references, sale profiles, groups, supports, labels per language.
 ALTER TABLE TCurrency ADD COLUMN CodeIso TEXT;
 ALTER TABLE TCurrency ADD COLUMN CompanyCode TEXT;
 ALTER TABLE TCurrency ADD COLUMN ExternalRef TEXT DEFAULT '';
@@ -108,4 +128,3 @@ CREATE TABLE CashDeskModelCompany (CashDeskModel_CompanyCode TEXT, CashDeskModel
 CREATE TABLE CashDeskModelPriceGroup (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, PriceGroup_CompanyCode TEXT,
   PriceGroup_Code TEXT);
 CREATE TABLE LocalizedLabel (OwnerTable TEXT, CompanyCode TEXT, Code TEXT, Language INTEGER, Label TEXT);
-ALTER TABLE CashDesk ADD COLUMN LockKey TEXT;

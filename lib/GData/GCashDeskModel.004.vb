@@ -25,7 +25,7 @@ Partial Public Class GCashDeskModel
     Public Function GetAllowedPGList(ByRef List As GBasic.GCollectionGCodeAndCompany) As Boolean
         List = New GBasic.GCollectionGCodeAndCompany
         For Each Row In GGData.DataBase.Query("SELECT PriceGroup_CompanyCode, PriceGroup_Code FROM CashDeskModelPriceGroup WHERE CashDeskModel_CompanyCode=@p0 AND CashDeskModel_Code=@p1", CompanyCode.Value, Code.Value)
-            List.Add(New GBasic.GCodeAndCompany(CStr(Row("PriceGroup_Code")), CStr(Row("PriceGroup_CompanyCode"))))
+            List.Add(New GBasic.GCodeAndCompany(CStr(Row("PriceGroup_Code")), CStr(Row("PriceGroup_CompanyCode"))), Nothing, Nothing, Nothing)
         Next
         Return True
     End Function

@@ -123,7 +123,7 @@ ALTER TABLE GroupTicket ADD COLUMN Ticket_CompanyCode TEXT;
 CREATE TABLE TGroup (CompanyCode TEXT, Code TEXT, GroupType_Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE Support (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE ParamTicket (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_CompanyCode TEXT, Ticket_Code TEXT,
-  Ticket_MinUnit INTEGER, Price REAL, Tax_Code TEXT);
+  Ticket_MinUnit INTEGER);
 CREATE TABLE CashDeskModelCompany (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, Company_Code TEXT, Subordinate BOOLEAN);
 CREATE TABLE CashDeskModelPriceGroup (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, PriceGroup_CompanyCode TEXT,
   PriceGroup_Code TEXT);

@@ -1,13 +1,8 @@
-''' <summary>The members of GGData that the catalogue importer (004) uses: language codes, price group and currency look-ups.</summary>
+''' <summary>The members of GGData that the catalogue importer (004) uses: language codes, currency look-up.</summary>
 Partial Public Class GGData
     ''' <summary>The two-letter code of a language.</summary>
     Public Function GetLanguageString(ByVal Language As GDeclaration.EListLanguage) As String
         Return {"fr", "en", "de", "it"}(Language)
-    End Function
-
-    Public Function FindPriceGroup(ByVal CompanyCode As GBasic.GBString, ByVal Code As GBasic.GBString, ByRef PriceGroup As GPriceGroup) As Boolean
-        PriceGroup = New GPriceGroup
-        Return PriceGroup.Find(CompanyCode, Code)
     End Function
 
     Public Function FindCurrencyByCodeIso(ByVal CodeIso As GBasic.GBString, ByRef Currency As GCurrency) As Boolean

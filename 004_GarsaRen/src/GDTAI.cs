@@ -15,14 +15,15 @@ namespace GarsaRen
             Reset();
         }
 
-        /// <summary>Takes the main data base's first company (made when the model holds none).</summary>
+        /// <summary>Forgets the company and the connector (the model was made anew).</summary>
         public void Reset()
         {
             Company = null;
             Connector = null;
         }
 
-        internal bool FindCompany()
+        /// <summary>Takes the main data base's first company (made, with the Config table's code, when the model holds none).</summary>
+        public bool FindCompany()
         {
             if (Company != null) return true;
             var all = GData.GCompany.GetAllCompanies();
@@ -32,7 +33,7 @@ namespace GarsaRen
                 return true;
             }
             Company = new GData.GCompany();
-            Company.Code.Value = "1";
+            Company.Code.Value = GGlobal.MyGdata.GD.CompanyCode.Value == "" ? "C1" : GGlobal.MyGdata.GD.CompanyCode.Value;
             Company.Name.Value = "DTA";
             bool h = false;
             return Company.AddNew(ref h);

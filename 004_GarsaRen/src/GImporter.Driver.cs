@@ -2,6 +2,8 @@ namespace GarsaRen
 {
     using System;
     using System.Collections.Generic;
+    using System.Linq;
+    using DALTALIN.InventoryService;
 
     /// <summary>
     /// The importer's driver: its constants, state and events, and the public Import that connects
@@ -88,12 +90,13 @@ namespace GarsaRen
             var cat = GetCatalog(cont.CatalogId);
             if (cat == null) return false;
             MultiplePriceCategories = cat.PriceCategories != null && cat.PriceCategories.Length > 1;
-            if (!CreateSaleProfile(cont) || !CreateGroup(cont, cat) || !ImportValidityCalendar(cont, cat)) return false;
+            if (!CreateSaleProfile(cont) || !CreateGroup(cont, cat) || !ImportValidityCalendar(cont, cat) || !ImportReferences(cont, cat)) return false;
             if (cat.Products != null)
                 foreach (var prod in cat.Products)
                 {
                     MessageEventEvent?.Invoke(GGlobal.MMessage.FindMessage(4, 26) + " " + GetLocText(prod.Name));
-                    MakeTicketCodes(cont, cat, prod, true);
+                    foreach (DTicket t in MakeTicketCodes(cont, cat, prod, true))
+                        if (!SaveTicket(cont, cat, prod, t)) return false;
                 }
             var local = DALTALIN.GContractorCatalogue.GetContractor(GGlobal.GDTAI.Company.Code, new GBasic.GBString(cont.CatalogId));
             string version = CatalogVersion(cont.CatalogId);
@@ -102,6 +105,99 @@ namespace GarsaRen
             local.CatalogVersion.Value = version;
             local.Name.Value = cont.Name;
             return local.Update(true);
+        }
+
+        /// <summary>The external reference of a catalogue's item.</summary>
+        private static GBasic.GBString ExtRef(ContractorCatalogue cont, string id)
+        {
+            return new GBasic.GBString(GBasic.GGBasic.FormatId(new GBasic.GBString(cont.CatalogId), new GBasic.GBString(id)));
+        }
+
+        /// <summary>A new row's code and company, and the row added, when none has its external reference yet.</summary>
+        private bool AddOnce<T>(GBasic.GGenericCollection<T> found, string table, GBasic.GBString extRef, T row, Action<T> label)
+        {
+            if (found != null && found.Count > 0) return true;
+            string code = "";
+            GData.GCodeGenerator.GetNextCode(table, GGlobal.GDTAI.Company, ref code);
+            dynamic r = row;
+            r.Code.Value = code;
+            r.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
+            r.ExternalRef.Value = extRef.Value;
+            bool isNew = false;
+            if (!(row is GData.GGroup g ? g.AddNew(false) : r.AddNew(ref isNew))) return false;
+            label?.Invoke(row);
+            return true;
+        }
+
+        /// <summary>
+        /// The rows the tickets are made of, one per item of the catalogue (made when missing): supports
+        /// of the ticket media, product types of the product categories (and the default one), customer
+        /// types of the consumer categories, price groups and their product groups of the price
+        /// categories (and the default one), validities of the ticket products and packages, taxes.
+        /// </summary>
+        private bool ImportReferences(ContractorCatalogue cont, Catalog cat)
+        {
+            bool ok = true;
+            foreach (var m in cat.TicketMedias ?? new TicketMedia[0])
+                ok &= AddOnce(GData.GSupport.FindByExternalRef(ExtRef(cont, m.Id)), "Support", ExtRef(cont, m.Id), new GData.GSupport { Label = new GBasic.GBString(GetLocText(m.Name)) }, null);
+            DefaultSupport = cat.TicketMedias != null && cat.TicketMedias.Length > 0 ? GetMedium(ExtRef(cont, cat.TicketMedias[0].Id)) : null;
+            foreach (var c in cat.ProductCategories ?? new Category[0])
+                ok &= AddOnce(GData.GProductType.FindByExternalRef(ExtRef(cont, c.Id)), "ProductType", ExtRef(cont, c.Id), new GData.GProductType { Label = new GBasic.GBString(GetLocText(c.Name)) }, pt => LabelProductType(pt, c.Name));
+            ok &= AddOnce(GData.GProductType.FindByExternalRef(ExtRef(cont, DEFPROCAT)), "ProductType", ExtRef(cont, DEFPROCAT), new GData.GProductType { Label = new GBasic.GBString(DEFPROCAT) }, pt => LabelProductType(pt));
+            foreach (var c in cat.ConsumerCategories ?? new Category[0])
+                ok &= AddOnce(GData.GCustomerType.FindByExternalRef(ExtRef(cont, c.Id)), "CustomerType", ExtRef(cont, c.Id), new GData.GCustomerType { Label = new GBasic.GBString(GetLocText(c.Name)) }, ct => LabelCustomer(ct, c.Name));
+            var priceCategories = (cat.PriceCategories ?? new Category[0]).Select(c => new { c.Id, c.Name }).Concat(new[] { new { Id = DEFPRICAT, Name = (LocalizedText[])null } });
+            foreach (var c in priceCategories)
+            {
+                ok &= AddOnce(GData.GPriceGroup.FindByExternalRef(ExtRef(cont, c.Id)), "PriceGroup", ExtRef(cont, c.Id), new GData.GPriceGroup { Label = new GBasic.GBString(c.Name == null ? c.Id : GetLocText(c.Name)) }, pg => { if (c.Name != null) LabelPriceCategory(pg, c.Name); });
+                ok &= AddOnce(GData.GGroup.FindByExternalRef(ExtRef(cont, c.Id)), "TGroup", ExtRef(cont, c.Id), new GData.GGroup { Label = new GBasic.GBString(c.Name == null ? c.Id : GetLocText(c.Name)), GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cPRODUCT) }, null);
+            }
+            foreach (var p in (cat.Products ?? new Product[0]).OfType<MerchandizeProduct>())
+            {
+                var tp = p as TicketProduct;
+                if (tp == null && !(p is PackageProduct)) continue;
+                var vc = tp == null ? null : (cat.ValidityCategories ?? new Category[0]).OfType<ValidityCategory>().FirstOrDefault(v => v.Id == tp.ValidityCategoryId);
+                if (tp != null && vc == null) continue;
+                var validity = new GData.GValidity { Label = new GBasic.GBString(vc == null ? GetLocText(p.Name) : GetLocText(vc.Name)) };
+                validity.Usage = vc == null || vc.MainValidity == null ? 1 : (int)vc.MainValidity.ValidityValue;
+                ok &= AddOnce(GData.GValidity.FindByExternalRef(ExtRef(cont, p.Id)), "Validity", ExtRef(cont, p.Id), validity, v => { if (vc != null) LabelValidity(v, vc.Name); else LabelValidity(v); });
+            }
+            foreach (var t in cat.Taxes ?? new Tax[0])
+            {
+                var tax = new GData.GTax { Label = new GBasic.GBString(t.ShortName) };
+                if (t.TaxRates != null && t.TaxRates.Length > 0) tax.Rate.Value = (double)t.TaxRates[0].Value;
+                ok &= AddOnce(GData.GTax.FindByExternalRef(ExtRef(cont, t.Id)), "Tax", ExtRef(cont, t.Id), tax, null);
+            }
+            return ok;
+        }
+
+        /// <summary>
+        /// The ticket as MakeTicketCodes made it, kept in the model once with its label, tax and deposit,
+        /// and its price in its price group (the catalogue's price for its consumer and price category).
+        /// </summary>
+        private bool SaveTicket(ContractorCatalogue cont, Catalog cat, Product prod, DTicket t)
+        {
+            t.Label.Value = GetLocText(prod.Name) + " " + GetLocText(GetConsumer(cat, t.Consumer_ExternalRef)?.Name);
+            t.ExternalRef.Value = t.Product_ExternalRef;
+            t.DepositAllowed.Value = Deposit && prod is TicketProduct && ((TicketProduct)prod).DepotPossible;
+            var model = cat.TaxModels?.FirstOrDefault(m => m.Id == prod.TaxModelId);
+            var taxId = model?.TaxShortNames?.Select(n => cat.Taxes?.FirstOrDefault(x => x.ShortName == n.TaxShortName)?.Id).FirstOrDefault(id => id != null);
+            GData.GTax tax = null;
+            if (taxId != null && GetTax(cont, taxId, ref tax))
+            {
+                t.TaxCode.Value = tax.Code.Value;
+                t.Tax_CompanyCode.Value = tax.CompanyCode.Value;
+            }
+            decimal price = 0;
+            string priceId = t.PriceGroup_ExternalRef == DEFPRICAT ? "" : t.PriceGroup_ExternalRef;
+            if (!GetPrice(prod, t.Consumer_ExternalRef == CONSCAT ? "" : t.Consumer_ExternalRef, priceId, ref price))
+                MessageEventEvent?.Invoke(GetLocText(prod.Name) + ": no price");
+            bool isNew = false;
+            if (GData.GDataProxy.GetTicket(new GBasic.GTicketCodeUsage(t.CompanyCode.Value, t.Code.Value, t.MinUnit)) == null && !t.AddNew(ref isNew)) return false;
+            LabelTicket(t, prod.Name, GetConsumer(cat, t.Consumer_ExternalRef)?.Name);
+            var pg = new GData.GPriceGroup();
+            return GGlobal.MyGdata.GD.FindPriceGroup(new GBasic.GBString(t.PriceGroup_CompanyCode), new GBasic.GBString(t.PriceGroup_Code), ref pg)
+                && pg.AddTicket(t, (double)price, GGlobal.MyGdata.GD.MainCurrency.Code.Value);
         }
 
         /// <summary>The catalogue's version on the server, or "" when it can't be read.</summary>

@@ -105,6 +105,7 @@ Public Class GDTAConfigurator
 
     ''' <summary>The company the catalogues are imported into.</summary>
     Private Shared Function CompanyCode() As GBString
+        GarsaRen.GGlobal.GDTAI.FindCompany()
         Return GarsaRen.GGlobal.GDTAI.Company.Code
     End Function
 

@@ -1887,8 +1887,9 @@ End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2612.0"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/commondata")>  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/contactdata", IncludeInSchema:=false)>  _
     Public Enum Item1ChoiceType
+        SalesChannelId
         SalesChannelName
     End Enum
     

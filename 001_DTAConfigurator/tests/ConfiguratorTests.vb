@@ -1,0 +1,63 @@
+''' <summary>
+''' The window's jobs through GDTAConfigurator as frmMain calls them, on a temporary copy of data/,
+''' against the DTA stand-in services; then the import rules they rest on.
+''' </summary>
+Public Class ConfiguratorTests
+    Implements IDisposable
+
+    Private ReadOnly server As SoapHost.SoapServer
+    Private ReadOnly Config As SaleChannelConfig
+    Private ReadOnly Device As New DeviceConfig(GDeclaration.EAutPrinterType.Evolis, 3, True, MediaType.L, MediaType.XL, EvoKDModel.KeyDetector, 4)
+
+    Public Sub New()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "dtaconf-" & Guid.NewGuid().ToString("N"))
+        Dim src As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "data"))
+        For Each f As String In IO.Directory.GetFiles(src, "*", IO.SearchOption.AllDirectories)
+            Dim target As String = IO.Path.Combine(dir, f.Substring(src.Length + 1))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
+            IO.File.Copy(f, target)
+        Next
+        ' The main data base in this folder, not a data source another program saved.
+        IO.File.WriteAllText(IO.Path.Combine(dir, "INI", "GData.ini"), "[Database]" & vbLf)
+        Environment.SetEnvironmentVariable("GPATH", dir)
+        server = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+        Config = New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & server.Port, False, "POS1", "G7", False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub Jobs_FromTheWindow()
+        Dim log As New List(Of String)
+        AddHandler GDTAConfigurator.ImportEvent, AddressOf log.Add
+        Try
+            ' Start: the title's folder, the sale channel settings saved before.
+            Assert.Equal(Environment.GetEnvironmentVariable("GPATH"), GDTAConfigurator.GPath)
+            Assert.Equal("DEMO", GDTAConfigurator.GetSaleChannelConfig().ShortName)
+            ' The server's catalogues, none imported yet.
+            Dim infos As Catalog() = Nothing
+            Assert.True(GDTAConfigurator.GetCatalogInfos(Config, infos) = GDTAConfigurator.GetCatalogInfosStatusEnum.Success, GDTAConfigurator.GetLastError())
+            Assert.Equal("WINTER", Assert.Single(infos).Id)
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Yes_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+            ' Import: tickets per consumer and price category with their prices, then nothing left to do.
+            Assert.True(GDTAConfigurator.Import(True, Device, Config, False), GDTAConfigurator.GetLastError())
+            Assert.Contains(log, Function(m) m.Contains("Winter"))
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.No_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+            Dim cats As Catalog() = GDTAConfigurator.GetCatalogs()
+            Assert.Contains(cats, Function(c) c.Id = "WINTER")
+            ' Enable for sale only the checked ones.
+            Assert.True(GDTAConfigurator.SetCatalogsEnabledForSale({"WINTER"}))
+            Assert.All(GDTAConfigurator.GetCatalogs(), Sub(c) Assert.Equal(c.Id = "WINTER", c.SaleEnabled))
+            ' Device configuration kept in GAutomat.ini.
+            Assert.True(GDTAConfigurator.ChangeDeviceConfig(Device, True))
+            Assert.Contains("Type=Evolis", IO.File.ReadAllText(IO.Path.Combine(GDTAConfigurator.GPath, "INI", "GAutomat.ini")))
+            ' Reset: the model made anew, the catalogue to import again.
+            Assert.True(GDTAConfigurator.CreateModel())
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Yes_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+        Finally
+            RemoveHandler GDTAConfigurator.ImportEvent, AddressOf log.Add
+        End Try
+    End Sub
+End Class

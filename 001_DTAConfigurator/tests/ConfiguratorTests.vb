@@ -25,7 +25,27 @@ Public Class ConfiguratorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            server.Stop()
+        Catch ex As ObjectDisposedException
+        End Try
+    End Sub
+
+    Private Shared Function Model(ByVal Sql As String) As Object
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(GDTAConfigurator.GPath, "DB", "GData.mdb")), cmd As New Mono.Data.Sqlite.SqliteCommand(Sql, con)
+            con.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EmptyConfigOrServiceDown_Refused()
+        Dim infos As Catalog() = Nothing
+        Dim empty As New SaleChannelConfig("", "", "", "", False, "", "", False)
+        Assert.False(GDTAConfigurator.Import(False, Device, empty, False))
+        Assert.Equal("The sale channel configuration is empty", GDTAConfigurator.GetLastError())
         server.Stop()
+        Assert.Equal(GDTAConfigurator.GetCatalogInfosStatusEnum.ServiceFailed, GDTAConfigurator.GetCatalogInfos(Config, infos))
     End Sub
 
     <Fact>
@@ -45,6 +65,10 @@ Public Class ConfiguratorTests
             Assert.True(GDTAConfigurator.Import(True, Device, Config, False), GDTAConfigurator.GetLastError())
             Assert.Contains(log, Function(m) m.Contains("Winter"))
             Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.No_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+            Assert.Equal(2, GData.GTicket.FindByExternalRef("WINTER-DAY").Count)
+            ' The season's weekends (And of the season range and a Saturday-Sunday series): 19 periods.
+            Assert.Equal(19L, Model("SELECT COUNT(*) FROM Period p JOIN Calendar c ON c.Code=p.Calendar_Code WHERE c.ExternalRef='WINTER-SEASONWE'"))
+            Assert.Equal(50.0, Model("SELECT Price FROM Price p JOIN Ticket t ON t.Code=p.Ticket_Code WHERE t.ExternalRef='WINTER-DAY' AND t.Label LIKE '%Adulte'"))
             Dim cats As Catalog() = GDTAConfigurator.GetCatalogs()
             Assert.Contains(cats, Function(c) c.Id = "WINTER")
             ' Enable for sale only the checked ones.

@@ -178,7 +178,7 @@ namespace GarsaRen
         private bool SaveTicket(ContractorCatalogue cont, Catalog cat, Product prod, DTicket t)
         {
             t.Label.Value = GetLocText(prod.Name) + " " + GetLocText(GetConsumer(cat, t.Consumer_ExternalRef)?.Name);
-            t.ExternalRef.Value = t.Product_ExternalRef;
+            t.ExternalRef.Value = ExtRef(cont, prod.Id).Value;
             t.DepositAllowed.Value = Deposit && prod is TicketProduct && ((TicketProduct)prod).DepotPossible;
             var model = cat.TaxModels?.FirstOrDefault(m => m.Id == prod.TaxModelId);
             var taxId = model?.TaxShortNames?.Select(n => cat.Taxes?.FirstOrDefault(x => x.ShortName == n.TaxShortName)?.Id).FirstOrDefault(id => id != null);

@@ -9,7 +9,8 @@ Public Class ConfiguratorTests
     Private ReadOnly Config As SaleChannelConfig
     Private ReadOnly Device As New DeviceConfig(GDeclaration.EAutPrinterType.Evolis, 3, True, MediaType.L, MediaType.XL, EvoKDModel.KeyDetector, 4)
 
-    Public Sub New()
+    ''' <summary>One copy of data/ for the run: the program's folder is read once a process.</summary>
+    Shared Sub New()
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "dtaconf-" & Guid.NewGuid().ToString("N"))
         Dim src As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "data"))
         For Each f As String In IO.Directory.GetFiles(src, "*", IO.SearchOption.AllDirectories)
@@ -20,6 +21,9 @@ Public Class ConfiguratorTests
         ' The main data base in this folder, not a data source another program saved.
         IO.File.WriteAllText(IO.Path.Combine(dir, "INI", "GData.ini"), "[Database]" & vbLf)
         Environment.SetEnvironmentVariable("GPATH", dir)
+    End Sub
+
+    Public Sub New()
         server = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
         Config = New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & server.Port, False, "POS1", "G7", False)
     End Sub
@@ -43,9 +47,28 @@ Public Class ConfiguratorTests
         Dim infos As Catalog() = Nothing
         Dim empty As New SaleChannelConfig("", "", "", "", False, "", "", False)
         Assert.False(GDTAConfigurator.Import(False, Device, empty, False))
-        Assert.Equal("The sale channel configuration is empty", GDTAConfigurator.GetLastError())
+        Assert.True("The sale channel configuration is empty" = GDTAConfigurator.GetLastError(), GDTAConfigurator.GetLastError())
         server.Stop()
         Assert.Equal(GDTAConfigurator.GetCatalogInfosStatusEnum.ServiceFailed, GDTAConfigurator.GetCatalogInfos(Config, infos))
+    End Sub
+
+    <Fact>
+    Public Sub ContractorWithoutCurrency_NotImported()
+        Dim data As XDocument = XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaCatalog.xml"))
+        data.Descendants().Where(Function(e) e.Name.LocalName = "SupportedCurrencies" OrElse e.Name.LocalName = "DefaultCurrency").Remove()
+        Dim file As String = IO.Path.Combine(GDTAConfigurator.GPath, "NoCurrency.xml")
+        data.Save(file)
+        Environment.SetEnvironmentVariable("DTA_CATALOG", file)
+        Try
+            Using other As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+                Dim cfg As New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & other.Port, False, "POS1", "G7", False)
+                Assert.False(GDTAConfigurator.Import(True, Device, cfg, False))
+                Assert.Equal("The contractor has no currency", GDTAConfigurator.GetLastError())
+                Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Check_Failed, GDTAConfigurator.CheckImportNeeded())
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("DTA_CATALOG", Nothing)
+        End Try
     End Sub
 
     <Fact>

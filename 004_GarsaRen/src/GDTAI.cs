@@ -29,7 +29,7 @@ namespace GarsaRen
             var all = GData.GCompany.GetAllCompanies();
             if (all != null && all.Count > 0)
             {
-                Company = all[0];
+                Company = all[1];
                 return true;
             }
             Company = new GData.GCompany();

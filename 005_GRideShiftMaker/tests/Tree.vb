@@ -65,14 +65,14 @@ Public Class Tree
         Exec("DB/GData.mdb", "DELETE FROM Config; DELETE FROM TCurrency; DELETE FROM Company; DELETE FROM ContractCustomer; DELETE FROM Cashier; DELETE FROM CashDesk;" &
             "DELETE FROM Ticket; DELETE FROM TaxPeriod; DELETE FROM PaymentType; DELETE FROM PriceGroup; DELETE FROM Price; DELETE FROM RideContract; DELETE FROM RideContractPriceGroup;" &
             "INSERT INTO Config (CompanyCode, StartDate, MainCurrency_Code, TermPayment_CompanyCode, TermPayment_Code) VALUES ('C1','2025-01-01','EUR','C1','TERM');" &
-            "INSERT INTO TCurrency VALUES ('EUR','Euro','EUR','0.00',1,0,1,1);" &
+            "INSERT INTO TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType) VALUES ('EUR','Euro','EUR','0.00',1,0,1,1);" &
             "INSERT INTO Company (Code, Rights, Mail, MailServerName) VALUES ('C1','SFRideContract','shifts@example.org','127.0.0.1');" &
             "INSERT INTO ContractCustomer (CompanyCode, Code, Name, Valid, RideContract_CompanyCode, RideContract_Code) VALUES ('C1','B1','Acme',1,'C1','RC1');" &
             "INSERT INTO Cashier (CompanyCode, Code, Mail, RideMailAlert) VALUES ('C1','U1','anna@example.org',2), ('C1','U2','ben@example.org',3), ('C1','U3','chef@example.org',1);" &
             "INSERT INTO CashDesk (CompanyCode, Code, Label, LockKey) VALUES ('C1','D1','Desk','" & Environment.MachineName & "');" &
             "INSERT INTO Ticket (CompanyCode, Code, MinUnit, Usage, Label, TaxCode, Tax_CompanyCode) VALUES ('C1','DAY',1,1,'Day pass','VAT','C1');" &
             "INSERT INTO TaxPeriod (CompanyCode, Tax_Code, StartDate, EndDate, Rate) VALUES ('C1','VAT','2020-01-01','2030-12-31',10);" &
-            "INSERT INTO PaymentType (CompanyCode, Code, Label, DisplayOrder) VALUES ('C1','TERM','Term',1); INSERT INTO PriceGroup VALUES ('C1','VAL','Contract price');" &
+            "INSERT INTO PaymentType (CompanyCode, Code, Label, DisplayOrder) VALUES ('C1','TERM','Term',1); INSERT INTO PriceGroup (CompanyCode, Code, Label) VALUES ('C1','VAL','Contract price');" &
             "INSERT INTO Price VALUES ('C1','VAL','DAY',1,1,'EUR','2020-01-01','2030-12-31',25);" &
             "INSERT INTO RideContract VALUES ('C1','RC1'," & InvoiceMode & "); INSERT INTO RideContractPriceGroup VALUES ('C1','RC1','C1','PUB','C1','VAL');")
         Exec("DB/GSale.mdb", "DELETE FROM SCashState; DELETE FROM SOperation; DELETE FROM SSaleMoreInfo;")

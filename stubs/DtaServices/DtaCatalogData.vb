@@ -11,10 +11,10 @@ Public Class DtaCatalogData
 
     Private Shared cache As DtaCatalogData
 
-    ''' <summary>DtaCatalog.xml beside the served assemblies, read once.</summary>
+    ''' <summary>The file DTA_CATALOG names, else DtaCatalog.xml beside the served assemblies, read once.</summary>
     Public Shared Function Load() As DtaCatalogData
         If cache Is Nothing Then
-            Using s As IO.Stream = IO.File.OpenRead(IO.Path.Combine(Web.HttpRuntime.BinDirectory, "DtaCatalog.xml"))
+            Using s As IO.Stream = IO.File.OpenRead(IO.Path.Combine(Web.HttpRuntime.BinDirectory, If(Environment.GetEnvironmentVariable("DTA_CATALOG"), "DtaCatalog.xml")))
                 cache = CType(New XmlSerializer(GetType(DtaCatalogData)).Deserialize(s), DtaCatalogData)
             End Using
         End If

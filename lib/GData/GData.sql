@@ -96,20 +96,51 @@ CREATE TABLE Price (CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_Code TEXT, Ti
 CREATE TABLE RideContract (CompanyCode TEXT, Code TEXT, InvoiceMode INTEGER DEFAULT 0, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE RideContractPriceGroup (Contract_CompanyCode TEXT, Contract_Code TEXT, SalePG_CompanyCode TEXT, SalePG_Code TEXT,
   ValPG_CompanyCode TEXT, ValPG_Code TEXT);
+-- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's (TicketSale) tax rate, photo, print,
+-- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices (Price) of a ticket's usage
+-- (number of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
+-- shifts, transactions and the tickets they sold, and the reservations to pick up.
+CREATE TABLE TicketSale (CompanyCode TEXT, Ticket_Code TEXT, TaxRate REAL DEFAULT 0, WithPhoto BOOLEAN DEFAULT 0,
+  Printable BOOLEAN DEFAULT 1, StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT, PRIMARY KEY (CompanyCode, Ticket_Code));
+CREATE TABLE LinkTicket (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, Link_Code TEXT, Link_Usage INTEGER,
+  LinkQuantity INTEGER DEFAULT 1, LinkOptional BOOLEAN DEFAULT 0);
+CREATE TABLE Notification (Id INTEGER PRIMARY KEY, Severity TEXT, ValidFrom DATETIME, ValidTo DATETIME, Name TEXT, Description TEXT);
+CREATE TABLE CashDeskShift (Id INTEGER PRIMARY KEY, OpenDate DATETIME, CloseDate DATETIME);
+CREATE TABLE SaleTransaction (Id INTEGER PRIMARY KEY, Shift_Id INTEGER, TransactionDate DATETIME, CashAmount REAL,
+  CustomerAmount REAL, Data TEXT, Ordered BOOLEAN DEFAULT 0);
+CREATE TABLE SaleTicket (Transaction_Id INTEGER, TicketNumber INTEGER, Ticket_Code TEXT, Usage INTEGER, Label TEXT,
+  UnitPrice REAL, TaxRate REAL, Deferred BOOLEAN, Printed BOOLEAN, ValidityDate DATETIME);
+CREATE TABLE Reservation (Code TEXT, Ticket_Code TEXT, Usage INTEGER, PriceGroup_Code TEXT, Quantity INTEGER,
+  ValidityDate DATETIME, SurName TEXT, Name TEXT, BirthDate DATETIME, PickedUp BOOLEAN DEFAULT 0);
+
+-- 003_DALTALIN's look-ups: products, price and consumer categories of the access-control catalogue by external
+-- reference (catalogue id-service id), the tickets of a price group, the "Artificial ... Group" groups, more-infos.
+ALTER TABLE Ticket ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
+ALTER TABLE Ticket ADD COLUMN DepositAllowed BOOLEAN DEFAULT 0;
+ALTER TABLE Ticket ADD COLUMN Support_CompanyCode TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN Support_Code TEXT DEFAULT '';
+ALTER TABLE PriceGroup ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE CustomerType ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE ContractCustomer ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Company ADD COLUMN PriceGroup_CompanyCode TEXT DEFAULT '';
+ALTER TABLE Company ADD COLUMN PriceGroup_Code TEXT DEFAULT '';
+ALTER TABLE GroupTicket ADD COLUMN Group_CompanyCode TEXT;
+ALTER TABLE GroupTicket ADD COLUMN Ticket_CompanyCode TEXT;
+CREATE TABLE ParamTicket (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_CompanyCode TEXT, Ticket_Code TEXT,
+  Ticket_MinUnit INTEGER, ExternalRef TEXT DEFAULT '');
+CREATE TABLE TGroup (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT DEFAULT '', PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE MoreInfo (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT DEFAULT '', DTAKey TEXT DEFAULT '',
+  InfoList_CompanyCode TEXT DEFAULT '', InfoListCode TEXT DEFAULT '', MIType INTEGER, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE PrintingFormat (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Support_CompanyCode TEXT, Support_Code TEXT,
+  PrinterType INTEGER, PFType INTEGER, Code TEXT);
 -- 004_GarsaRen's catalogue import: external references, sale profiles, groups, supports, labels per language.
 ALTER TABLE TCurrency ADD COLUMN CodeIso TEXT;
 ALTER TABLE TCurrency ADD COLUMN CompanyCode TEXT;
 ALTER TABLE TCurrency ADD COLUMN ExternalRef TEXT DEFAULT '';
-ALTER TABLE Ticket ADD COLUMN ExternalRef TEXT;
 ALTER TABLE Ticket ADD COLUMN MaxUnit INTEGER;
-ALTER TABLE Ticket ADD COLUMN Printable BOOLEAN DEFAULT 1;
-ALTER TABLE Ticket ADD COLUMN DepositAllowed BOOLEAN DEFAULT 0;
-ALTER TABLE Ticket ADD COLUMN Support_CompanyCode TEXT;
-ALTER TABLE Ticket ADD COLUMN Support_Code TEXT;
 ALTER TABLE Validity ADD COLUMN ExternalRef TEXT;
 ALTER TABLE ProductType ADD COLUMN ExternalRef TEXT;
-ALTER TABLE CustomerType ADD COLUMN ExternalRef TEXT;
-ALTER TABLE PriceGroup ADD COLUMN ExternalRef TEXT;
 ALTER TABLE Tax ADD COLUMN ExternalRef TEXT;
 ALTER TABLE Tax ADD COLUMN Rate REAL;
 ALTER TABLE Calendar ADD COLUMN ExternalRef TEXT;
@@ -118,12 +149,8 @@ ALTER TABLE CashDeskModel ADD COLUMN ExternalRef TEXT;
 ALTER TABLE CashDeskModel ADD COLUMN Geographic BOOLEAN DEFAULT 0;
 ALTER TABLE CashDeskModel ADD COLUMN LockContractCustomer BOOLEAN DEFAULT 0;
 ALTER TABLE CashDeskModel ADD COLUMN Valid BOOLEAN DEFAULT 1;
-ALTER TABLE GroupTicket ADD COLUMN Group_CompanyCode TEXT;
-ALTER TABLE GroupTicket ADD COLUMN Ticket_CompanyCode TEXT;
-CREATE TABLE TGroup (CompanyCode TEXT, Code TEXT, GroupType_Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
+ALTER TABLE TGroup ADD COLUMN GroupType_Code TEXT;
 CREATE TABLE Support (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
-CREATE TABLE ParamTicket (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_CompanyCode TEXT, Ticket_Code TEXT,
-  Ticket_MinUnit INTEGER);
 CREATE TABLE CashDeskModelCompany (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, Company_Code TEXT, Subordinate BOOLEAN);
 CREATE TABLE CashDeskModelPriceGroup (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, PriceGroup_CompanyCode TEXT,
   PriceGroup_Code TEXT);

@@ -1,8 +1,8 @@
 -- A small catalogue in the data model (as the import writes it) for the tests and for a try.
-INSERT INTO ProductType VALUES ('SKI','SKI','Ski pass'), ('SKI','OPT','Options');
-INSERT INTO CustomerType VALUES ('SKI','AD','Adult'), ('SKI','CH','Child');
+INSERT INTO ProductType (CompanyCode, Code, Label) VALUES ('SKI','SKI','Ski pass'), ('SKI','OPT','Options');
+INSERT INTO CustomerType (CompanyCode, Code, Label) VALUES ('SKI','AD','Adult'), ('SKI','CH','Child');
 INSERT INTO Unit VALUES ('SKI','D','Day');
-INSERT INTO PriceGroup VALUES ('SKI','PUB','Public'), ('SKI','PL','Pay later');
+INSERT INTO PriceGroup (CompanyCode, Code, Label) VALUES ('SKI','PUB','Public'), ('SKI','PL','Pay later');
 INSERT INTO Ticket (CompanyCode, Code, Label, ProductType_Code, CustomerType_Code, Unit_Code) VALUES ('SKI','DAY','Adult day','SKI','AD','D'),
  ('SKI','CHD','Child day','SKI','CH','D'), ('SKI','SEA','Season','SKI','AD','D'), ('SKI','INS','Insurance','OPT','AD','D'),
  ('SKI','OLD','Last season','OPT','CH','D'), ('SKI','PLT','Pay later','SKI','AD','D');

@@ -65,7 +65,7 @@ Public Class Tree
         Exec("DB/GData.mdb", "DELETE FROM Config; DELETE FROM TCurrency; DELETE FROM Company; DELETE FROM ContractCustomer; DELETE FROM Cashier; DELETE FROM CashDesk;" &
             "DELETE FROM Ticket; DELETE FROM TaxPeriod; DELETE FROM PaymentType; DELETE FROM PriceGroup; DELETE FROM Price; DELETE FROM RideContract; DELETE FROM RideContractPriceGroup;" &
             "INSERT INTO Config (CompanyCode, StartDate, MainCurrency_Code, TermPayment_CompanyCode, TermPayment_Code) VALUES ('C1','2025-01-01','EUR','C1','TERM');" &
-            "INSERT INTO TCurrency VALUES ('EUR','Euro','EUR','0.00',1,0,1,1);" &
+            "INSERT INTO TCurrency (Code, Label, CodeAlpha, Format, WithBlank, SymbolFirst, Rate, CurrencyType) VALUES ('EUR','Euro','EUR','0.00',1,0,1,1);" &
             "INSERT INTO Company (Code, Rights, Mail, MailServerName) VALUES ('C1','SFRideContract','shifts@example.org','127.0.0.1');" &
             "INSERT INTO ContractCustomer (CompanyCode, Code, Name, Valid, RideContract_CompanyCode, RideContract_Code) VALUES ('C1','B1','Acme',1,'C1','RC1');" &
             "INSERT INTO Cashier (CompanyCode, Code, Mail, RideMailAlert) VALUES ('C1','U1','anna@example.org',2), ('C1','U2','ben@example.org',3), ('C1','U3','chef@example.org',1);" &

@@ -1,5 +1,5 @@
 -- A small catalogue in the data model (as the import writes it) for the tests and for a try.
-INSERT INTO ProductType VALUES ('SKI','SKI','Ski pass'), ('SKI','OPT','Options');
+INSERT INTO ProductType (CompanyCode, Code, Label) VALUES ('SKI','SKI','Ski pass'), ('SKI','OPT','Options');
 INSERT INTO CustomerType (CompanyCode, Code, Label) VALUES ('SKI','AD','Adult'), ('SKI','CH','Child');
 INSERT INTO Unit VALUES ('SKI','D','Day');
 INSERT INTO PriceGroup (CompanyCode, Code, Label) VALUES ('SKI','PUB','Public'), ('SKI','PL','Pay later');

@@ -134,3 +134,24 @@ CREATE TABLE MoreInfo (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT
   InfoList_CompanyCode TEXT DEFAULT '', InfoListCode TEXT DEFAULT '', MIType INTEGER, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE PrintingFormat (PriceGroup_CompanyCode TEXT, PriceGroup_Code TEXT, Support_CompanyCode TEXT, Support_Code TEXT,
   PrinterType INTEGER, PFType INTEGER, Code TEXT);
+-- 004_GarsaRen's catalogue import: external references, sale profiles, groups, supports, labels per language.
+ALTER TABLE TCurrency ADD COLUMN CodeIso TEXT;
+ALTER TABLE TCurrency ADD COLUMN CompanyCode TEXT;
+ALTER TABLE TCurrency ADD COLUMN ExternalRef TEXT DEFAULT '';
+ALTER TABLE Ticket ADD COLUMN MaxUnit INTEGER;
+ALTER TABLE Validity ADD COLUMN ExternalRef TEXT;
+ALTER TABLE ProductType ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Tax ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Tax ADD COLUMN Rate REAL;
+ALTER TABLE Calendar ADD COLUMN ExternalRef TEXT;
+ALTER TABLE Calendar ADD COLUMN Label TEXT;
+ALTER TABLE CashDeskModel ADD COLUMN ExternalRef TEXT;
+ALTER TABLE CashDeskModel ADD COLUMN Geographic BOOLEAN DEFAULT 0;
+ALTER TABLE CashDeskModel ADD COLUMN LockContractCustomer BOOLEAN DEFAULT 0;
+ALTER TABLE CashDeskModel ADD COLUMN Valid BOOLEAN DEFAULT 1;
+ALTER TABLE TGroup ADD COLUMN GroupType_Code TEXT;
+CREATE TABLE Support (CompanyCode TEXT, Code TEXT, Label TEXT, ExternalRef TEXT, PRIMARY KEY (CompanyCode, Code));
+CREATE TABLE CashDeskModelCompany (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, Company_Code TEXT, Subordinate BOOLEAN);
+CREATE TABLE CashDeskModelPriceGroup (CashDeskModel_CompanyCode TEXT, CashDeskModel_Code TEXT, PriceGroup_CompanyCode TEXT,
+  PriceGroup_Code TEXT);
+CREATE TABLE LocalizedLabel (OwnerTable TEXT, CompanyCode TEXT, Code TEXT, Language INTEGER, Label TEXT);

@@ -1,0 +1,110 @@
+''' <summary>
+''' The window's jobs through GDTAConfigurator as frmMain calls them, on a temporary copy of data/,
+''' against the DTA stand-in services; then the import rules they rest on.
+''' </summary>
+Public Class ConfiguratorTests
+    Implements IDisposable
+
+    Private ReadOnly server As SoapHost.SoapServer
+    Private ReadOnly Config As SaleChannelConfig
+    Private ReadOnly Device As New DeviceConfig(GDeclaration.EAutPrinterType.Evolis, 3, True, MediaType.L, MediaType.XL, EvoKDModel.KeyDetector, 4)
+
+    ''' <summary>One copy of data/ for the run: the program's folder is read once a process.</summary>
+    Shared Sub New()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "dtaconf-" & Guid.NewGuid().ToString("N"))
+        Dim src As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "data"))
+        For Each f As String In IO.Directory.GetFiles(src, "*", IO.SearchOption.AllDirectories)
+            Dim target As String = IO.Path.Combine(dir, f.Substring(src.Length + 1))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
+            IO.File.Copy(f, target)
+        Next
+        ' The main data base in this folder, not a data source another program saved.
+        IO.File.WriteAllText(IO.Path.Combine(dir, "INI", "GData.ini"), "[Database]" & vbLf)
+        Environment.SetEnvironmentVariable("GPATH", dir)
+    End Sub
+
+    Public Sub New()
+        server = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+        Config = New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & server.Port, False, "POS1", "G7", False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            server.Stop()
+        Catch ex As ObjectDisposedException
+        End Try
+    End Sub
+
+    Private Shared Function Model(ByVal Sql As String) As Object
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(GDTAConfigurator.GPath, "DB", "GData.mdb")), cmd As New Mono.Data.Sqlite.SqliteCommand(Sql, con)
+            con.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EmptyConfigOrServiceDown_Refused()
+        Dim infos As Catalog() = Nothing
+        Dim empty As New SaleChannelConfig("", "", "", "", False, "", "", False)
+        Assert.False(GDTAConfigurator.Import(False, Device, empty, False))
+        Assert.True("The sale channel configuration is empty" = GDTAConfigurator.GetLastError(), GDTAConfigurator.GetLastError())
+        server.Stop()
+        Assert.Equal(GDTAConfigurator.GetCatalogInfosStatusEnum.ServiceFailed, GDTAConfigurator.GetCatalogInfos(Config, infos))
+    End Sub
+
+    <Fact>
+    Public Sub ContractorWithoutCurrency_NotImported()
+        Dim data As XDocument = XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaCatalog.xml"))
+        data.Descendants().Where(Function(e) e.Name.LocalName = "SupportedCurrencies" OrElse e.Name.LocalName = "DefaultCurrency").Remove()
+        Dim file As String = IO.Path.Combine(GDTAConfigurator.GPath, "NoCurrency.xml")
+        data.Save(file)
+        Environment.SetEnvironmentVariable("DTA_CATALOG", file)
+        Try
+            Using other As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+                Dim cfg As New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & other.Port, False, "POS1", "G7", False)
+                Assert.False(GDTAConfigurator.Import(True, Device, cfg, False))
+                Assert.Equal("The contractor has no currency", GDTAConfigurator.GetLastError())
+                Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Check_Failed, GDTAConfigurator.CheckImportNeeded())
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("DTA_CATALOG", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Jobs_FromTheWindow()
+        Dim log As New List(Of String)
+        AddHandler GDTAConfigurator.ImportEvent, AddressOf log.Add
+        Try
+            ' Start: the title's folder, the sale channel settings saved before.
+            Assert.Equal(Environment.GetEnvironmentVariable("GPATH"), GDTAConfigurator.GPath)
+            Assert.Equal("DEMO", GDTAConfigurator.GetSaleChannelConfig().ShortName)
+            ' The server's catalogues, none imported yet.
+            Dim infos As Catalog() = Nothing
+            Assert.True(GDTAConfigurator.GetCatalogInfos(Config, infos) = GDTAConfigurator.GetCatalogInfosStatusEnum.Success, GDTAConfigurator.GetLastError())
+            Assert.Equal("WINTER", Assert.Single(infos).Id)
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Yes_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+            ' Import: tickets per consumer and price category with their prices, then nothing left to do.
+            Assert.True(GDTAConfigurator.Import(True, Device, Config, False), GDTAConfigurator.GetLastError())
+            Assert.Contains(log, Function(m) m.Contains("Winter"))
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.No_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+            Assert.Equal(2, GData.GTicket.FindByExternalRef("WINTER-DAY").Count)
+            ' The season's weekends (And of the season range and a Saturday-Sunday series): 19 periods.
+            Assert.Equal(19L, Model("SELECT COUNT(*) FROM Period p JOIN Calendar c ON c.Code=p.Calendar_Code WHERE c.ExternalRef='WINTER-SEASONWE'"))
+            Assert.Equal(50.0, Model("SELECT Price FROM Price p JOIN Ticket t ON t.Code=p.Ticket_Code WHERE t.ExternalRef='WINTER-DAY' AND t.Label LIKE '%Adulte'"))
+            Dim cats As Catalog() = GDTAConfigurator.GetCatalogs()
+            Assert.Contains(cats, Function(c) c.Id = "WINTER")
+            ' Enable for sale only the checked ones.
+            Assert.True(GDTAConfigurator.SetCatalogsEnabledForSale({"WINTER"}))
+            Assert.All(GDTAConfigurator.GetCatalogs(), Sub(c) Assert.Equal(c.Id = "WINTER", c.SaleEnabled))
+            ' Device configuration kept in GAutomat.ini.
+            Assert.True(GDTAConfigurator.ChangeDeviceConfig(Device, True))
+            Assert.Contains("Type=Evolis", IO.File.ReadAllText(IO.Path.Combine(GDTAConfigurator.GPath, "INI", "GAutomat.ini")))
+            ' Reset: the model made anew, the catalogue to import again.
+            Assert.True(GDTAConfigurator.CreateModel())
+            Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Yes_Import_Needed, GDTAConfigurator.CheckImportNeeded())
+        Finally
+            RemoveHandler GDTAConfigurator.ImportEvent, AddressOf log.Add
+        End Try
+    End Sub
+End Class

@@ -6,7 +6,7 @@
 Module Program
     Function Main(ByVal args() As String) As Integer
         If args.Length < 2 Then
-            Console.WriteLine("usage: GAccount.Example COMPANY load|cancel|find|unload|validate-day|validate-month|validate-season|invoice|uninvoice|filters|moreinfo|erase|stock [DATE] [CUSTOMER INVOICE KIND]")
+            Console.WriteLine("usage: GAccount.Example COMPANY load|cancel|find|unload|validate-day|validate-month|validate-season|invoice|uninvoice|filters|moreinfo|erase|stock|entity [DATE] [CUSTOMER INVOICE KIND]")
             Return 2
         End If
         Dim Company As New GBasic.GBString(args(0))
@@ -50,6 +50,7 @@ Module Program
                     Next
                 Next
                 OK = OK AndAlso GSL.StopCashDesk(Day, True)
+                If Job = "load" Then OK = OK AndAlso AddSupplies(GSL.SCashState, Day)
                 GSL.DisconnectSCashState()
                 Console.WriteLine("shift " & GSL.SCashState.InternalRef.Value & " closed: " & OK)
                 Dim SCashStates As New GSale.GCollectionGSCashState
@@ -58,6 +59,8 @@ Module Program
                 OK = GA.LoadSCashStates(SCashStates, False, NbCashState, NbCertified, NbSale, NbPayment, NbOrder)
                 Console.WriteLine("LoadSCashStates: " & OK & ", sessions " & NbCashState & ", certified " & NbCertified & ", sales " & NbSale & ", payments " & NbPayment & ", orders " & NbOrder)
                 If Job = "load" Then
+                    Dim Ref As String = "CashState_InternalRef='" & GSL.SCashState.InternalRef.Value & "'"
+                    Console.WriteLine("stock " & CountInfo(GA, "Stock", Ref) & ", paper " & CountInfo(GA, "PaperManagement", Ref) & ", credits " & CountInfo(GA, "CreditTemposki", Ref) & ", recycled key cards " & CountInfo(GA, "RecycledKeycard", "S" & Ref))
                     Console.WriteLine("client data base: sales " & CountRows(GD, "ClientSaleOperation") & ", payments " & CountRows(GD, "ClientPaymentOperation") & ", more-info " & CountRows(GD, "ClientSaleMoreInfo") & ", badges " & CountRows(GD, "BadgeHisto"))
                 Else
                     Dim C As New GData.GCompany
@@ -141,13 +144,13 @@ Module Program
                     Dim CS As New GAccount.GCashState, Pay As New GAccount.GPaymentOperation
                     OK = GA.FindFirstCashState(Company, Day, CS) AndAlso GA.FindPaymentOperation(Company, CS.InternalRef, 2, Pay)
                     OK = OK AndAlso GA.LinkPaymentMoreInfo(Pay, Company, New GBasic.GBString("REMARK"), 1, New GBasic.GBString("room 12"), True)
-                    Console.WriteLine("LinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "REMARK"))
+                    Console.WriteLine("LinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "MoreInfoCode='REMARK'"))
                     Dim MoreInfo As New GData.GMoreInfo
                     MoreInfo.CompanyCode.Value = Company.Value : MoreInfo.Code.Value = Code.Value
                     OK = OK AndAlso GA.UpdateMoreInfo(MoreInfo, New GBasic.GBString(If(args.Length > 4, args(4), "Smith")), New GBasic.GBString(If(args.Length > 5, args(5), "Smyth")), True)
                     Console.WriteLine("UpdateMoreInfo: " & OK)
                     OK = OK AndAlso GA.UnLinkPaymentMoreInfo(Pay, Company, New GBasic.GBString("REMARK"), True)
-                    Console.WriteLine("UnLinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "REMARK"))
+                    Console.WriteLine("UnLinkPaymentMoreInfo: " & OK & ", payment more-info " & CountInfo(GA, "PaymentMoreInfo", "MoreInfoCode='REMARK'"))
                 End If
                 Dim n As Integer
                 GA.ExecuteQueryWithResult("SELECT Info FROM SaleMoreInfo WHERE MoreInfoCode='" & Code.Value.Replace("'", "''") & "'", rs, n)
@@ -165,6 +168,61 @@ Module Program
                     OK = OK AndAlso GA.UpdateIsAlreadyStored(CS, Ticket, 1, New GBasic.GBBoolean(True), True)
                     Console.WriteLine("session " & CS.InternalRef.Value & " stored: " & OK)
                 Next
+            Case "entity"
+                ' The entity classes' own calls on the day's first session: a sale, an order and a transaction
+                ' added, linked, found, updated and deleted; a stock block and a paper run added.
+                Dim CS As New GAccount.GCashState
+                OK = GA.FindFirstCashState(Company, Day, CS)
+                Dim Sale As New GAccount.GSaleOperation
+                Console.WriteLine("sale without company AddNew: " & Sale.AddNew(True) & " (" & GA.Error.Class & "." & GA.Error.Method & ")")
+                OK = OK AndAlso GA.FindSaleOperation(Company, CS.InternalRef, 1, Sale) ' sale 1, added again as sale 11
+                Sale.InternalRef = 11
+                Dim MICompany As New GBasic.GBString(Company.Value), MICode As New GBasic.GBString("NOTE"), Info As New GBasic.GBString("first"), Qty As Short = 1, NumOrder As Short = 1, Ref As Double
+                OK = OK AndAlso Sale.AddNew(True) AndAlso Sale.LinkSaleMoreInfo(MICompany, MICode, 1, Info, Qty, NumOrder, True) AndAlso Sale.LinkSaleMoreInfo(MICompany, New GBasic.GBString("SEAT"), 2, New GBasic.GBString("12B"), Qty, NumOrder, True)
+                OK = OK AndAlso Sale.LinkSaleSupport(MICompany, New GBasic.GBString("CARD"), MICompany, New GBasic.GBString("P80"), NumOrder, 1, Qty, Qty, True)
+                Dim SError As New GSale.GSError
+                SError.CompanyCode.Value = Company.Value : SError.SCashState_InternalRef.Value = CS.InternalRef.Value : SError.InternalRef = 11 : SError.ErrorDate.Value = Day.Value : SError.ErrorCode = 7 : SError.Label.Value = "paper out"
+                OK = OK AndAlso Sale.LinkSError(SError, True)
+                Sale.Amount.Value = 18
+                OK = OK AndAlso Sale.Update(True)
+                Dim Found As Boolean = Sale.FindFirstLinkSaleMoreInfo(MICompany, MICode, Info, Qty, NumOrder)
+                While Found
+                    Console.WriteLine("sale 11 more-info " & MICode.Value & ": " & Info.Value)
+                    Found = Sale.FindNextLinkSaleMoreInfo(MICompany, MICode, Info, Qty, NumOrder)
+                End While
+                Found = Sale.FindLinkSaleMoreInfoByCodeAndNumOrder(New GBasic.GBString("SEAT"), 1, Ref, Info, Qty)
+                Dim Again As New GAccount.GSaleOperation
+                Console.WriteLine("sale 11: " & OK & ", amount " & If(GA.FindSaleOperation(Company, CS.InternalRef, 11, Again), Again.Amount.Value, "-") & ", SEAT " & Found & " " & Info.Value & ", supports " & CountInfo(GA, "SaleSupport", "SaleOperation_InternalRef=11") & ", errors " & CountInfo(GA, "SErrors", "InternalRef=11"))
+                OK = OK AndAlso Sale.UnLinkSaleMoreInfo(MICompany, New GBasic.GBString("SEAT"), True) AndAlso Sale.DeleteAllLinkSaleMoreInfo(True) AndAlso Sale.DeleteAllLinkSaleSupport(True) AndAlso Sale.DeleteAllLinkSErrors(True) AndAlso Sale.Delete(True)
+                Console.WriteLine("sale 11 unlinked and deleted: " & OK & ", found " & GA.FindSaleOperation(Company, CS.InternalRef, 11, New GAccount.GSaleOperation) & ", more-info " & CountInfo(GA, "SaleMoreInfo", "SaleOperation_InternalRef=11"))
+                Dim Order As New GAccount.GOrderOperation
+                Order.CompanyCode.Value = Company.Value : Order.CashState_InternalRef.Value = CS.InternalRef.Value : Order.InternalRef = 12
+                Order.OperationDate.Value = Day.Value : Order.OperationType = GSale.GDeclaration.EOperation.ReportOrder : Order.TicketCode.Value = "DAY" : Order.Amount.Value = 20
+                MICode.Value = "NOTE"
+                OK = OK AndAlso Order.AddNew(True) AndAlso Order.LinkOrderMoreInfo(MICompany, MICode, 1, New GBasic.GBString("pick up"), Qty, NumOrder, True)
+                Order.Amount.Value = 25
+                OK = OK AndAlso Order.Update(True) AndAlso Order.FindFirstLinkOrderMoreInfo(MICompany, MICode, Info, Qty, NumOrder)
+                Console.WriteLine("order 12: " & OK & ", rows of amount 25: " & CountInfo(GA, "OrderOperation", "InternalRef=12 AND Amount=25") & ", more-info " & MICode.Value & ": " & Info.Value & ", next " & Order.FindNextLinkOrderMoreInfo(MICompany, MICode, Info, Qty, NumOrder) & ", by code " & Order.FindLinkOrderMoreInfoByCodeAndNumOrder(MICode, 1, Ref, Info, Qty))
+                OK = OK AndAlso Order.UnLinkOrderMoreInfo(MICompany, MICode, True) AndAlso Order.DeleteAllLinkOrderMoreInfo(True) AndAlso Order.Delete(True)
+                Console.WriteLine("order 12 deleted: " & OK & ", rows " & CountInfo(GA, "OrderOperation", "InternalRef=12"))
+                Dim Trans As New GAccount.GTransactionOperation
+                Trans.CompanyCode.Value = Company.Value : Trans.CashState_InternalRef.Value = CS.InternalRef.Value : Trans.InternalRef.Value = 13
+                Trans.OperationDate.Value = Day.Value : Trans.TransactionCode = 1 : Trans.Amount.Value = 42 : Trans.Difference.Value = 0
+                OK = OK AndAlso Trans.AddNew(True)
+                Trans.Amount.Value = 40
+                OK = OK AndAlso Trans.Update(True)
+                Dim T As New GAccount.GTransactionOperation
+                Console.WriteLine("transaction 13: " & OK & ", amount " & If(GA.FindTransactionOperation(Company, CS.InternalRef, Trans.InternalRef, T), T.Amount.Value, "-"))
+                OK = OK AndAlso Trans.Delete(True)
+                Console.WriteLine("transaction 13 deleted: " & OK & ", found " & GA.FindTransactionOperation(Company, CS.InternalRef, Trans.InternalRef, New GAccount.GTransactionOperation))
+                Dim Stock As New GAccount.GStock, Paper As New GAccount.GPaperManagement
+                Stock.CashState_CompanyCode.Value = Company.Value : Stock.CashState_InternalRef.Value = CS.InternalRef.Value : Stock.PaperCompanyCode.Value = Company.Value : Stock.PaperCode.Value = "P80"
+                Stock.InternalRef = 14 : Stock.StartNum = 2001 : Stock.EndNum = 2050 : Stock.Quantity = 50
+                Paper.CashState_CompanyCode.Value = Company.Value : Paper.CashState_InternalRef.Value = CS.InternalRef.Value : Paper.PaperCompanyCode.Value = Company.Value : Paper.PaperCode.Value = "P80"
+                Paper.InternalRef = 14 : Paper.StartNum = 2001 : Paper.EndNum = 2050 : Paper.Quantity = 50
+                OK = OK AndAlso Stock.AddNew(True) AndAlso Paper.AddNew(True)
+                Dim Where As String = "CashState_InternalRef='" & CS.InternalRef.Value & "'"
+                Console.WriteLine("stock and paper added: " & OK & ", session stock " & CountInfo(GA, "Stock", Where) & ", paper " & CountInfo(GA, "PaperManagement", Where))
             Case Else
                 Console.WriteLine("unknown job " & Job)
                 Return 2
@@ -174,15 +232,30 @@ Module Program
         Return If(OK, 0, 1)
     End Function
 
+    ''' <summary>
+    ''' The session's stock, paper, credit and recycled key card rows, written into the sale data base beside
+    ''' it (GSale has no calls that write them): a stock block, a paper run, a card credit and a recycled card.
+    ''' </summary>
+    Private Function AddSupplies(ByVal SCashState As GSale.GSCashState, ByVal Day As GBasic.GBDate) As Boolean
+        Using Sale As New GBasic.GMDB
+            Dim Co As String = SCashState.CompanyCode.Value, Ref As String = SCashState.InternalRef.Value
+            Return Sale.Init("DB\GSale.mdb") AndAlso
+                Sale.ExecuteParamQuery("INSERT INTO SStock VALUES (@p0,@p1,@p0,'P80',1,1001,1100,100,2,'jammed')", Co, Ref) AndAlso
+                Sale.ExecuteParamQuery("INSERT INTO SPaperManagement VALUES (@p0,@p1,@p0,'P80',1,1001,1100,100)", Co, Ref) AndAlso
+                Sale.ExecuteParamQuery("INSERT INTO SCreditTemposki VALUES (@p0,@p1,4,1,@p2,5001,'KC5001',20)", Co, Ref, Day.Value) AndAlso
+                Sale.ExecuteParamQuery("INSERT INTO SRecycledKeycard VALUES (@p0,@p1,1,'KC4711',@p2)", Co, Ref, Day.Value)
+        End Using
+    End Function
+
     Private Function CountRows(ByVal GD As GData.GGData, ByVal Table As String) As Object
         Dim rs As GBasic.GMDBResultSet = Nothing
         GD.MDB.ExecuteQueryWithResultNoNbr("SELECT COUNT(*) AS N FROM " & Table, rs)
         Return rs("N").Value
     End Function
 
-    Private Function CountInfo(ByVal GA As GAccount.GGAccount, ByVal Table As String, ByVal Code As String) As Object
+    Private Function CountInfo(ByVal GA As GAccount.GGAccount, ByVal Table As String, ByVal Where As String) As Object
         Dim rs As GBasic.GMDBResultSet = Nothing, n As Integer
-        GA.ExecuteQueryWithResult("SELECT COUNT(*) AS N FROM " & Table & " WHERE MoreInfoCode='" & Code & "'", rs, n)
+        GA.ExecuteQueryWithResult("SELECT COUNT(*) AS N FROM " & Table & " WHERE " & Where, rs, n)
         Return rs("N").Value
     End Function
 End Module

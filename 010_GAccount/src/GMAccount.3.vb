@@ -58,7 +58,7 @@ Partial Public Class GMAccount
         ' turns a NULL column back into ZeroDouble, so a real reference of 0 cannot be told apart
         ' from no reference. Keep both sides in step when changing this.
         If OrderOperation.MOrderOperation_InternalRef = ZeroDouble Then
-            MyUpdate = MyUpdate & ", MOrderOperation_InternalRef IS NULL"
+            MyUpdate = MyUpdate & ", MOrderOperation_InternalRef = NULL"
         Else
             MyUpdate = MyUpdate & ", MOrderOperation_InternalRef = " & OrderOperation.MOrderOperation_InternalRef
         End If
@@ -67,14 +67,14 @@ Partial Public Class GMAccount
         ' Same zero-for-NULL rule as MOrderOperation_InternalRef. It is matched by the read in
         ' FindOrderOperation.
         If OrderOperation.PaymentOperation_InternalRef = ZeroDouble Then
-            MyUpdate = MyUpdate & ", PaymentOperation_InternalRef IS NULL"
+            MyUpdate = MyUpdate & ", PaymentOperation_InternalRef = NULL"
         Else
             MyUpdate = MyUpdate & ", PaymentOperation_InternalRef = " & OrderOperation.PaymentOperation_InternalRef
         End If
         ' TaxAmount keeps a separate null flag, so NULL and 0 stay distinct. FindOrderOperation
         ' restores the flag with SetNull.
         If OrderOperation.TaxAmount.DoubleIsNull Then
-            MyUpdate = MyUpdate & ", TaxAmount IS NULL"
+            MyUpdate = MyUpdate & ", TaxAmount = NULL"
         Else
             MyUpdate = MyUpdate & ", TaxAmount = " & OrderOperation.TaxAmount.VBtoSQL
         End If
@@ -454,7 +454,7 @@ Partial Public Class GMAccount
             Else
                 transactionOperation.CompanyCode.SQLToVB(MyResult.rdoColumns("CompanyCode").Value)
                 transactionOperation.CashState_InternalRef.SQLToVB(MyResult.rdoColumns("CashState_InternalRef").Value)
-                transactionOperation.InternalRef = MyResult.rdoColumns("InternalRef").Value
+                transactionOperation.InternalRef.Value = MyResult.rdoColumns("InternalRef").Value
                 transactionOperation.CashDeskCode.SQLToVB(MyResult.rdoColumns("CashDeskCode").Value)
                 transactionOperation.CashDeskModelCode.SQLToVB(MyResult.rdoColumns("CashDeskModelCode").Value)
                 transactionOperation.UserCode.SQLToVB(MyResult.rdoColumns("UserCode").Value)

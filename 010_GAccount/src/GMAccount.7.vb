@@ -328,9 +328,9 @@ Partial Public Class GMAccount
         Dim aSQL As String
         Retour = True
         aSQL = " DELETE FROM SErrors "
-        aSQL = aSQL & " WHERE SaleOperation_CompanyCode" & SaleOperation.CompanyCode.VBtoSQLEgal
-        aSQL = aSQL & " AND SaleOperation_CashStateRef" & SaleOperation.CashState_InternalRef.VBtoSQLEgal
-        aSQL = aSQL & " AND SaleOperation_InternalRef=" & SaleOperation.InternalRef
+        aSQL = aSQL & " WHERE CompanyCode" & SaleOperation.CompanyCode.VBtoSQLEgal
+        aSQL = aSQL & " AND SCashState_InternalRef" & SaleOperation.CashState_InternalRef.VBtoSQLEgal
+        aSQL = aSQL & " AND InternalRef=" & SaleOperation.InternalRef
         If GCommit = True Then
             Retour = GGlobal.MDB.BeginTransaction()
         End If

@@ -32,7 +32,7 @@ Public Class GAccountTests
     ''' contract customer K1), its payment and an order; with Cancel, one cancel of ticket Ticket instead.
     ''' Signed: the session carries the signature of its sales. Returns the session reference.
     ''' </summary>
-    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0) As String
+    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0, Optional ByVal Supplies As Boolean = False) As String
         Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
         Assert.True(GSL.CreateCurrentSCashState(Company, New GBasic.GBString("U1"), New GBasic.GBString("M1"), New GBasic.GBString("D1")))
         Dim Kinds() As GSale.GDeclaration.EOperation = If(Cancel, {GSale.GDeclaration.EOperation.CancelTicket}, {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale})
@@ -51,6 +51,15 @@ Public Class GAccountTests
             Next
         Next
         Assert.True(GSL.StopCashDesk(New GBasic.GBDate(Day), True))
+        If Supplies Then ' the session's stock block, paper run, card credit and recycled card, beside it in the sale data base
+            Using Sale As New GBasic.GMDB
+                Dim Co As String = "C1", Ref As String = GSL.SCashState.InternalRef.Value
+                Assert.True(Sale.Init("DB\GSale.mdb") AndAlso Sale.ExecuteParamQuery("INSERT INTO SStock VALUES (@p0,@p1,@p0,'P80',1,1001,1100,100,2,'')", Co, Ref) AndAlso
+                    Sale.ExecuteParamQuery("INSERT INTO SPaperManagement VALUES (@p0,@p1,@p0,'P80',1,1001,1100,100)", Co, Ref) AndAlso
+                    Sale.ExecuteParamQuery("INSERT INTO SCreditTemposki VALUES (@p0,@p1,4,1,@p2,5001,'KC5001',20)", Co, Ref, Day) AndAlso
+                    Sale.ExecuteParamQuery("INSERT INTO SRecycledKeycard VALUES (@p0,@p1,1,'KC4711',@p2)", Co, Ref, Day))
+            End Using
+        End If
         If Signed Then
             Dim Sign As New GSale.SignCashState(GSL.SCashState.InternalRef.Value)
             Sign.AddOperation(1, 30, 10)
@@ -227,5 +236,36 @@ Public Class GAccountTests
         Dsn.Save()
         Assert.False(New GBasic.GMDB().Init("GAccountNone"))
         Assert.False(IO.File.Exists(GBasic.GSQLServer.DataBaseFile("GAccountNone")))
+    End Sub
+    <Fact>
+    Public Sub LoadCarriesTheSuppliesAndTheEntityClassesAddLinkFindUpdateDelete()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#10/12/2025#, NbSale, NbCertified, Supplies:=True)
+        Dim Where As String = " WHERE CashState_InternalRef='" & Ref & "'"
+        Assert.Equal(4, Count("SELECT (SELECT COUNT(*) FROM Stock" & Where & ")+(SELECT COUNT(*) FROM PaperManagement" & Where & ")+(SELECT COUNT(*) FROM CreditTemposki" & Where & ")+(SELECT COUNT(*) FROM RecycledKeycard WHERE S" & Where.Substring(7) & ") AS N"))
+        Dim Key As New GBasic.GBString(Ref)
+        Assert.False(New GAccount.GSaleOperation().AddNew(True)) ' no company: Mandatory refuses it
+        Dim Sale As New GAccount.GSaleOperation
+        Assert.True(GA.FindSaleOperation(Company, Key, 1, Sale))
+        Sale.InternalRef = 11
+        Dim SError As New GSale.GSError
+        SError.CompanyCode.Value = "C1" : SError.SCashState_InternalRef.Value = Ref : SError.InternalRef = 11
+        Assert.True(Sale.AddNew(True) AndAlso Sale.LinkSError(SError, True) AndAlso Sale.DeleteAllLinkSErrors(True) AndAlso Sale.Delete(True))
+        Assert.Equal(0, Count("SELECT COUNT(*) AS N FROM SErrors WHERE InternalRef=11"))
+        Dim Order As New GAccount.GOrderOperation
+        Order.CompanyCode.Value = "C1" : Order.CashState_InternalRef.Value = Ref : Order.InternalRef = 12 : Order.OperationDate.Value = #10/12/2025#
+        Dim Code As New GBasic.GBString("NOTE"), Info As New GBasic.GBString("pick up"), Qty As Short = 1, NumOrder As Short = 1
+        Assert.True(Order.AddNew(True) AndAlso Order.Update(True) AndAlso Order.LinkOrderMoreInfo(Company, Code, 1, Info, Qty, NumOrder, True))
+        Info.Value = ""
+        Assert.True(Order.FindFirstLinkOrderMoreInfo(New GBasic.GBString, Code, Info, Qty, NumOrder))
+        Assert.Equal("pick up", Info.Value)
+        Dim Trans As New GAccount.GTransactionOperation, Found As New GAccount.GTransactionOperation
+        Trans.CompanyCode.Value = "C1" : Trans.CashState_InternalRef.Value = Ref : Trans.InternalRef.Value = 13 : Trans.OperationDate.Value = #10/12/2025# : Trans.Amount.Value = 40 : Trans.Difference.Value = 0
+        Assert.True(Trans.AddNew(True) AndAlso GA.FindTransactionOperation(Company, Key, Trans.InternalRef, Found) AndAlso Trans.Delete(True))
+        Assert.Equal(40.0, Found.Amount.Value)
+        Dim Stock As New GAccount.GStock, Paper As New GAccount.GPaperManagement
+        Stock.CashState_CompanyCode.Value = "C1" : Stock.CashState_InternalRef.Value = Ref : Paper.CashState_CompanyCode.Value = "C1" : Paper.CashState_InternalRef.Value = Ref
+        Assert.True(Stock.AddNew(True) AndAlso Paper.AddNew(True))
+        Assert.Equal(2, Count("SELECT COUNT(*) AS N FROM Stock" & Where))
     End Sub
 End Class

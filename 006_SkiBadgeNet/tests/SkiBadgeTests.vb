@@ -15,7 +15,7 @@ Public Class SkiBadgeTests
         Dim d As String = Path.Combine(Path.GetTempPath(), "skibadge-" & Guid.NewGuid.ToString("N"))
         For Each f As String In Directory.GetFiles(Path.Combine(src.FullName, "data"), "*", SearchOption.AllDirectories)
             Dim rel As String = f.Substring(src.FullName.Length + 6)
-            If Not (rel.StartsWith("INI") OrElse rel.StartsWith("SkiBadge") OrElse rel.StartsWith("Devices") OrElse rel = "skibadge.ini") Then Continue For
+            If Not (rel.StartsWith("INI") OrElse rel.StartsWith("SkiBadge") OrElse rel.StartsWith("Devices") OrElse rel.StartsWith("Db") OrElse rel.StartsWith("Message") OrElse rel = "skibadge.ini") Then Continue For
             Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(d, rel)))
             File.Copy(f, Path.Combine(d, rel))
         Next
@@ -58,6 +58,30 @@ Public Class SkiBadgeTests
         Assert.Contains("Dont TVA        : 15", Receipt)
         Assert.Contains("TOTAL 100.00", File.ReadAllText(Dev("Fiscal.log")))
         Assert.Equal(printed + 2, PrintedDay1())
+    End Sub
+
+    <Fact>
+    Public Sub CatalogueImportedBy001IsSoldAtItsPriceAndVAT()
+        Dim server As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+        Dim company As String = Aut.Cfg.CompanyCode
+        Try
+            Dim channel As New GAutomat.SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & server.Port, False, "POS1", "G7", False)
+            Dim device As New GAutomat.DeviceConfig(GAutomat.GDeclaration.EAutPrinterType.Evolis, 3, True, GAutomat.MediaType.L, GAutomat.MediaType.XL, GAutomat.EvoKDModel.KeyDetector, 4)
+            Assert.True(GAutomat.GDTAConfigurator.Import(False, device, channel, False), GAutomat.GDTAConfigurator.GetLastError())
+            ' The company the import made in a model that held none.
+            Aut.Cfg.CompanyCode = "C1"
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdCB"),
+                Pick("frmProductList", "lstDisplay", "Forfait ski"), Pick("frmProductList", "lstDisplay", "Adulte"), Pick("frmProductList", "lstDisplay", "(11)"),
+                Confirm(1), Answer(DialogResult.No), Answer(DialogResult.OK), ReadReceipt(),
+                Click("frmMainMenu", "cmdQuit"))
+            Assert.Contains("Montant au comptant : 50", Receipt)
+            Assert.Contains("Dont TVA        : 3.57", Receipt)
+        Finally
+            Aut.Cfg.CompanyCode = company
+            GSDControl.GAccessControl.CurrentAccessControl = Nothing
+            server.Stop()
+        End Try
     End Sub
 
     <Fact>

@@ -75,9 +75,9 @@ Public Class GGAutomat
     ''' <summary>The tickets priced in a price group (one per ticket and usage), or one ticket's.</summary>
     Friend Function FindTickets(ByVal PriceGroup As String, Optional ByVal Code As String = Nothing, Optional ByVal Usage As Short = 0) As List(Of GTicketInfo)
         Dim l As New List(Of GTicketInfo)
-        Dim rs As GBasic.GMDBResultSet = Query("SELECT DISTINCT t.Code, t.Label, t.ProductType_Code, t.CustomerType_Code, t.Unit_Code, s.TaxRate, s.WithPhoto, s.Printable, s.StartSale, s.EndSale, s.Caution_Code, p.Usage, p.PriceGroup_Code, pt.Label AS ProductLabel, ct.Label AS CustomerLabel, u.Label AS UnitLabel " &
+        Dim rs As GBasic.GMDBResultSet = Query("SELECT DISTINCT t.Code, t.Label, t.ProductType_Code, t.CustomerType_Code, t.Unit_Code, x.Rate AS TaxRate, s.WithPhoto, t.Printable, s.StartSale, s.EndSale, s.Caution_Code, p.Usage, p.PriceGroup_Code, pt.Label AS ProductLabel, ct.Label AS CustomerLabel, u.Label AS UnitLabel " &
             "FROM Ticket t JOIN Price p ON p.CompanyCode=t.CompanyCode AND p.Ticket_Code=t.Code LEFT JOIN TicketSale s ON s.CompanyCode=t.CompanyCode AND s.Ticket_Code=t.Code LEFT JOIN ProductType pt ON pt.CompanyCode=t.CompanyCode AND pt.Code=t.ProductType_Code " &
-            "LEFT JOIN CustomerType ct ON ct.CompanyCode=t.CompanyCode AND ct.Code=t.CustomerType_Code LEFT JOIN Unit u ON u.CompanyCode=t.CompanyCode AND u.Code=t.Unit_Code " &
+            "LEFT JOIN CustomerType ct ON ct.CompanyCode=t.CompanyCode AND ct.Code=t.CustomerType_Code LEFT JOIN Validity u ON u.CompanyCode=t.CompanyCode AND u.Code=t.Unit_Code LEFT JOIN Tax x ON x.CompanyCode=t.CompanyCode AND x.Code=t.TaxCode " &
             "WHERE t.CompanyCode=@p0 AND p.PriceGroup_Code=@p1 AND (@p2 IS NULL OR t.Code=@p2) AND (@p3=0 OR p.Usage=@p3) ORDER BY t.Code, p.Usage", Cfg.CompanyCode, PriceGroup, Code, Usage)
         While rs IsNot Nothing AndAlso Not rs.EOF
             l.Add(New GTicketInfo(Me, rs))

@@ -96,12 +96,13 @@ CREATE TABLE Price (CompanyCode TEXT, PriceGroup_Code TEXT, Ticket_Code TEXT, Ti
 CREATE TABLE RideContract (CompanyCode TEXT, Code TEXT, InvoiceMode INTEGER DEFAULT 0, PRIMARY KEY (CompanyCode, Code));
 CREATE TABLE RideContractPriceGroup (Contract_CompanyCode TEXT, Contract_Code TEXT, SalePG_CompanyCode TEXT, SalePG_Code TEXT,
   ValPG_CompanyCode TEXT, ValPG_Code TEXT);
--- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's (TicketSale) tax rate, photo, print,
--- sale period (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices (Price) of a ticket's usage
+-- The sale (GAutomat, 006) reads the data model that the catalogue import writes: a ticket's tax (Ticket.TaxCode: Tax.Rate),
+-- print (Ticket.Printable), validity (Ticket.Unit_Code: Validity); a ticket's (TicketSale) photo, sale period
+-- (StartSale..EndSale, NULL: no bound) and deposit ticket (Caution_Code); prices (Price) of a ticket's usage
 -- (number of units) in a price group for validity dates StartDate..EndDate; link tickets. Then the cash desk's notifications,
 -- shifts, transactions and the tickets they sold, and the reservations to pick up.
-CREATE TABLE TicketSale (CompanyCode TEXT, Ticket_Code TEXT, TaxRate REAL DEFAULT 0, WithPhoto BOOLEAN DEFAULT 0,
-  Printable BOOLEAN DEFAULT 1, StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT, PRIMARY KEY (CompanyCode, Ticket_Code));
+CREATE TABLE TicketSale (CompanyCode TEXT, Ticket_Code TEXT, WithPhoto BOOLEAN DEFAULT 0,
+  StartSale DATETIME, EndSale DATETIME, Caution_Code TEXT, PRIMARY KEY (CompanyCode, Ticket_Code));
 CREATE TABLE LinkTicket (CompanyCode TEXT, Ticket_Code TEXT, Usage INTEGER, Link_Code TEXT, Link_Usage INTEGER,
   LinkQuantity INTEGER DEFAULT 1, LinkOptional BOOLEAN DEFAULT 0);
 CREATE TABLE Notification (Id INTEGER PRIMARY KEY, Severity TEXT, ValidFrom DATETIME, ValidTo DATETIME, Name TEXT, Description TEXT);

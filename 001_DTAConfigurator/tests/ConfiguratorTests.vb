@@ -72,6 +72,29 @@ Public Class ConfiguratorTests
     End Sub
 
     <Fact>
+    Public Sub ValidityFromOrAndNotNodes()
+        ' The day pass issued off peak (Not of the season Or the weekends), the weekend pass at peak.
+        Dim file As String = IO.Path.Combine(GDTAConfigurator.GPath, "OrNot.xml")
+        IO.File.WriteAllText(file, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaCatalog.xml")).Replace(">SEASON</IssueValidityPeriodId>", ">OFFPEAK</IssueValidityPeriodId>").Replace(">SEASONWE</IssueValidityPeriodId>", ">PEAK</IssueValidityPeriodId>"))
+        Environment.SetEnvironmentVariable("DTA_CATALOG", file)
+        Try
+            Using other As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+                Dim cfg As New SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & other.Port, False, "POS1", "G7", False)
+                Assert.True(GDTAConfigurator.Import(True, Device, cfg, False), GDTAConfigurator.GetLastError())
+            End Using
+            Const Periods As String = "SELECT COUNT(*) FROM Period p JOIN Calendar c ON c.Code=p.Calendar_Code WHERE c.ExternalRef="
+            ' The season joined with the weekends it overlaps: 5 weekends before it, the season, 3 after.
+            Assert.Equal(9L, Model(Periods & "'WINTER-PEAK'"))
+            ' Off peak: the gaps between those 9 in the weekend series' window, one from the season's end to the next Saturday.
+            Assert.Equal(10L, Model(Periods & "'WINTER-OFFPEAK'"))
+            Assert.Equal(1L, Model(Periods & "'WINTER-OFFPEAK' AND p.StartDate='2027-04-15 00:00:00' AND p.EndDate='2027-04-17 08:00:00'"))
+        Finally
+            Environment.SetEnvironmentVariable("DTA_CATALOG", Nothing)
+            GDTAConfigurator.CreateModel()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Jobs_FromTheWindow()
         Dim log As New List(Of String)
         AddHandler GDTAConfigurator.ImportEvent, AddressOf log.Add

@@ -21,6 +21,7 @@ Module Program
             Dim company As String = gd.CompanyCode.Value
             Dim encoder As New GKDLibCS.BLLDevice()
             Dim cards As New Dictionary(Of String, GKDLibCS.RFDataCarrier)
+            Dim reservation As New DALTALIN.GOrder()
             Dim jobs As New Queue(Of String)(If(args.Length = 0, {"CheckOnlineServer"}, args))
             While jobs.Count > 0
                 Dim job As String = jobs.Dequeue()
@@ -51,6 +52,90 @@ Module Program
                         PrintPermissions("GetBarCodePermissions", dta.GetBarCodePermissions(company, jobs.Dequeue(), serial))
                     Case "Permissions"
                         PrintPermissions("GetPermissions", dta.GetPermissions(company, jobs.Dequeue()))
+                    Case "CancelById"
+                        Dim id As String = jobs.Dequeue()
+                        Console.WriteLine("CancelPermissionById: " & dta.CancelPermissionById(company, New GSDControl.DataCarrierIdView(id), jobs.Dequeue(), Date.Now).Value)
+                    Case "Cancel"
+                        For Each p As GSDControl.PermissionView In dta.GetPermissions(company, jobs.Dequeue()).Permissions
+                            Console.WriteLine("CancelPermission " & p.Id & ": " & dta.CancelPermission(company, p).Value)
+                        Next
+                    Case "CancelKeycard"
+                        Dim card As GKDLibCS.RFDataCarrier = CardOf(cards, jobs.Dequeue())
+                        Dim request As New GDevice.GRequest()
+                        request.CompanyCode.Value = company
+                        For Each p As GSDControl.PermissionView In dta.GetKeycardPermissions(company, card).Permissions
+                            request.RTicketsCodes.Add(New GDevice.GRTicketCode With {.PermissionUPID = p.Id})
+                        Next
+                        Console.WriteLine("CancelKeycard: " & dta.CancelKeycard(encoder, card, request) & ", layers on the card " & card.Layers.Length)
+                    Case "BlockCarrier"
+                        Console.WriteLine("BlockDataCarrier: " & dta.BlockDataCarrier(company, New GSDControl.DataCarrierIdView(jobs.Dequeue()), Date.Now, Date.Now.AddDays(1), "").Value)
+                    Case "UnblockCarrier"
+                        Console.WriteLine("UnblockDataCarrier: " & dta.UnblockDataCarrier(company, New GSDControl.DataCarrierIdView(jobs.Dequeue())).Value)
+                    Case "BlockPermissions"
+                        Dim permissions As New GSDControl.GPermissionCollection()
+                        For Each p As GSDControl.PermissionView In dta.GetPermissions(company, jobs.Dequeue()).Permissions
+                            permissions.Add(p)
+                        Next
+                        Console.WriteLine("BlockPermissions: " & permissions.Count & " permission(s), " & dta.BlockPermissions(company, permissions, Date.Now, Date.Now.AddDays(1), "").Value)
+                    Case "UnblockPermission"
+                        Dim id As String = jobs.Dequeue()
+                        Console.WriteLine("UnblockPermission: " & dta.UnblockPermission(company, New GSDControl.DataCarrierIdView(id), jobs.Dequeue()).Value)
+                    Case "Recycle"
+                        Dim card As GKDLibCS.RFDataCarrier = CardOf(cards, jobs.Dequeue())
+                        Console.WriteLine("RecycleDataCarrier: " & dta.RecycleDataCarrier(company, encoder, New GKDLibCS.Directory With {.Descriptor = card.Descriptor}).Value)
+                    Case "Revoke"
+                        Dim v As GSDControl.ValidationView = dta.RevokePermission(jobs.Dequeue(), "example")
+                        Console.WriteLine("RevokePermission: " & v.Value & " " & v.Message)
+                    Case "Validate"
+                        Dim result As DALTALIN.SalesService.IdentificationValidationEnum
+                        Dim v As GSDControl.ValidationView = dta.ValidateDataCarrier(company, New GSDControl.DataCarrierIdView(jobs.Dequeue()), result)
+                        Console.WriteLine("ValidateDataCarrier: " & v.Value & " " & v.Message & ", " & result.ToString())
+                    Case "Reserve"
+                        Console.WriteLine("CreateReservedOrder (the web shop): confirmation number " & Reserve(jobs.Dequeue(), CInt(jobs.Dequeue())))
+                    Case "Reservation"
+                        reservation = dta.GetReservation(company, jobs.Dequeue(), False)
+                        Console.WriteLine("GetReservation: " & reservation.ErrorCode.ToString() & If(reservation.Id Is Nothing, "", ", order " & reservation.Id & " total " & reservation.TotalPrice))
+                        For Each item As DALTALIN.GOrderItem In reservation.OrderItems
+                            Console.WriteLine("  " & item.Id & " " & item.Ticket.Code.Value & " x" & item.Operation.Quantity & ", ticket items " & String.Join(" ", item.TicketItems.Select(Function(t) t.Id)))
+                        Next
+                    Case "UpdateBarcode"
+                        Dim item As DALTALIN.GOrderItem = reservation.OrderItems(0)
+                        Dim barcode As String = jobs.Dequeue()
+                        item.BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = ReservedPermissionId(reservation), .SerialNumber = barcode}}
+                        Console.WriteLine("UpdateBarcodeId: " & dta.UpdateBarcodeId(reservation).Value & ", permission " & item.BarcodeIds(0).PermissionId & " barcode " & barcode)
+                    Case "Commit"
+                        Console.WriteLine("CommitReservedOrder: " & dta.CommitReservedOrder(reservation).Value)
+                    Case "Notifications"
+                        Dim ns As DALTALIN.SalesMessageService.Notification() = dta.GetNotification()
+                        Console.WriteLine("GetNotification: " & If(ns Is Nothing, "failed", ns.Length & " notification(s)") & ", LastCall " & DALTALIN.GDataProxy.GetNotificationConfig().LastCall)
+                        For Each n As DALTALIN.SalesMessageService.Notification In If(ns, {})
+                            Console.WriteLine("  " & n.Name & ": " & n.Description(0).Text)
+                        Next
+                    Case "Pass"
+                        Dim serial As String = jobs.Dequeue()
+                        Console.WriteLine("PassGate (the turnstile): " & New DtaServices.DtaGate(config.BaseServiceURL).PassGate(serial, jobs.Dequeue()).ToString())
+                    Case "Rides"
+                        Dim rides As GSDControl.GCollectionGRideView = dta.GetRideHistory(company, Date.Today, Date.Today.AddDays(1), New GSDControl.GRideFilter With {.PermissionSerialNumber = jobs.Dequeue()}, False)
+                        Console.WriteLine("GetRideHistory: " & rides.Count & " ride(s)")
+                        For Each r As GSDControl.GRideView In rides
+                            Console.WriteLine("  " & r.RideDate & " " & r.Location & " " & r.Operation)
+                        Next
+                    Case "PointOfSale"
+                        Dim pos As DALTALIN.SalesConfigurationService.PointOfSale = DALTALIN.GAccessControlDTA.GetPointOfSaleByName(jobs.Dequeue())
+                        Console.WriteLine("GetPointOfSaleByName: " & If(pos Is Nothing, "none", pos.Id & " " & pos.Name))
+                    Case "SaleChannel"
+                        Dim channel As DALTALIN.SalesConfigurationService.NamedClient = DALTALIN.GAccessControlDTA.GetSaleChannelByName(jobs.Dequeue())
+                        Console.WriteLine("GetSaleChannelByName: " & If(channel Is Nothing, "none", channel.Name & " " & channel.Type.ToString()))
+                    Case "PaymentType"
+                        Dim pt As DALTALIN.PaymentConfigurationService.PaymentType = DALTALIN.GAccessControlDTA.GetDefaultElectronicPaymentType()
+                        Console.WriteLine("GetDefaultElectronicPaymentType: " & If(pt Is Nothing, "none", pt.Id & " " & pt.ShortName))
+                    Case "Lookups"
+                        Dim product As String = jobs.Dequeue()
+                        Dim catalog As String = DALTALIN.GDataProxy.GetCatalogId(company, product)
+                        Dim ticket As GData.GTicket = DALTALIN.GDataProxy.GetProduct(company, product, "AD")
+                        Console.WriteLine("GDataProxy: catalogue " & catalog & ", contractor " & DALTALIN.GDataProxy.GetContractorByCatalogueId(company, catalog).ContractorId.Value &
+                            ", ticket " & If(ticket Is Nothing, "none", ticket.Code.Value & " " & DALTALIN.GDataProxy.GetProductObjectType(ticket).ToString()) &
+                            ", consumer AD " & DALTALIN.GDataProxy.GetConsumerCategory(company, "AD").Code.Value & ", price category PC1 " & DALTALIN.GDataProxy.GetPriceCategory(company, "PC1").Code.Value)
                     Case Else
                         Console.WriteLine("unknown job " & job)
                 End Select
@@ -80,9 +165,22 @@ Module Program
         If r Is Nothing Then Console.WriteLine(job & ": not in this encoding mode") : Return
         Console.WriteLine(job & ": " & r.RequestStatus.Value & " " & r.RequestStatus.Message & ", " & r.Permissions.Count & " permission(s)")
         For Each p As DALTALIN.DTAPermissionView In r.Permissions
-            Console.WriteLine("  " & p.SerialNumber & " " & p.Label & " on " & p.DataCarrierId.ToString() & ", valid " & p.StartValididityDate & " - " & p.EndValidityDate & ", " & p.InfoDetail)
+            Console.WriteLine("  " & p.SerialNumber & " " & p.Label & " on " & p.DataCarrierId.ToString() & ", valid " & p.StartValididityDate & " - " & p.EndValidityDate & ", " & p.InfoDetail & If(p.IsBlocked, ", blocked", "") & If(p.IsCanceled, ", cancelled", ""))
         Next
     End Sub
+
+    ''' <summary>The web shop's part: a reservation of QUANTITY tickets of the DTA product PRODUCT (adult, price category PC1), its confirmation number.</summary>
+    Private Function Reserve(ByVal product As String, ByVal quantity As Integer) As String
+        Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = product, .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = quantity,
+            .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
+        Dim order As New DALTALIN.SalesService.Order With {.[Date] = Date.Now, .OrderItems = {item}}
+        Return DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {.Order = order}).ConfirmationNumber
+    End Function
+
+    ''' <summary>The permission of the first ticket item of a reservation.</summary>
+    Private Function ReservedPermissionId(ByVal reservation As DALTALIN.GOrder) As String
+        Return reservation.OrderItems(0).TicketItems(0).Id & "-P"
+    End Function
 
     Private Sub LoadDemo()
         Call (New GData.GDGlobal).GD.MDB.ExecuteQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo.sql")))

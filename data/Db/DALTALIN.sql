@@ -6,3 +6,4 @@ CREATE TABLE ContractorCatalogue (CompanyCode TEXT, ContractorId TEXT, CatalogId
 INSERT INTO ContractorCatalogue VALUES ('C1', '4711', 'CAT1', 'Demo lifts', 1, '1');
 CREATE TABLE TicketAttributes (CatalogId TEXT, ProductId TEXT, ConsumerId TEXT, PriceCatId TEXT, PKey TEXT, AttributeTypeId TEXT, StrValue TEXT, PType INTEGER);
 CREATE TABLE Notification (ShortName TEXT, UserName TEXT, Password TEXT, ConfigurationServiceURL TEXT, LastCall DATETIME);
+INSERT INTO Notification (LastCall) VALUES ('2000-01-01 00:00:00');

@@ -17,7 +17,8 @@ Public Class DTAPermissionServiceInterfacePort
         Dim r As CreatePermissionRequest = CreatePermissionRequest
         SyncLock DtaStore.Lock
             Dim n As Integer = DtaStore.Permissions.Count + 1
-            Dim p As New DtaStore.SoldPermission With {.Id = Guid.NewGuid().ToString(), .SerialNumber = r.ContractorId & n.ToString("D6"), .ContractorId = r.ContractorId,
+            ' The permission's id is its serial number, as GMPermission's cancel paths read one for the other.
+            Dim p As New DtaStore.SoldPermission With {.Id = r.ContractorId & n.ToString("D6"), .SerialNumber = r.ContractorId & n.ToString("D6"), .ContractorId = r.ContractorId,
                 .ValidFrom = r.PermissionStartDate, .ValidTo = r.PermissionStartDate.ToLocalTime().Date.AddDays(1).AddSeconds(-1)}
             Dim carrier As New DataCarrier With {.Identification = r.DataCarrier.Identification}
             If TypeOf carrier.Identification Is BarcodeIdentification Then

@@ -40,9 +40,12 @@ Public Class DTASalesServiceInterfacePort
                 If Not String.IsNullOrEmpty(c.VoucherNumber) AndAlso c.VoucherNumber <> p.Order.VoucherNumber Then Continue For
                 found.Add(p.Order)
             Next
+            ' Reservations once committed are orders like the others.
+            found.AddRange(DtaStore.ReservedOrders.Where(Function(o) Not DtaStore.IsReserved(o) AndAlso (String.IsNullOrEmpty(c.ConfirmationNumber) OrElse c.ConfirmationNumber = o.ConfirmationNumber) AndAlso
+                (String.IsNullOrEmpty(c.VoucherNumber) OrElse c.VoucherNumber = o.VoucherNumber) AndAlso String.IsNullOrEmpty(c.PermissionSerialNumber)))
         End SyncLock
         Dim first As Integer = 0, size As Integer = found.Count
         If c.PagingRequest IsNot Nothing Then first = CInt(c.PagingRequest.FirstRow) : size = CInt(c.PagingRequest.BlockSize)
-        Return New GetOrdersResponse With {.OrderList = found.Skip(first).Take(size).ToArray()}
+        Return New GetOrdersResponse With {.OrderList = found.Skip(first).Take(size).ToArray(), .PagingResult = New PagingResult With {.TotalRows = found.Count}}
     End Function
 End Class

@@ -6,6 +6,7 @@ Imports DALTALIN
 Public Class DtaCatalogData
     Public SaleChannels As SalesConfigurationService.NamedClient()
     Public PointOfSales As SalesConfigurationService.PointOfSale()
+    Public PaymentTypes As PaymentConfigurationService.PaymentType()
     Public Contractor As InventoryService.Contractor
     Public Catalogs As DtaCatalogEntry()
 

@@ -462,6 +462,7 @@ End Enum
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v16/salesmsgs")>  _
     Public Partial Class CreateReservedOrderRequest
+        Public Order As Order
     End Class
     
     '''<remarks/>

@@ -99,10 +99,13 @@ Module Program
                             Console.WriteLine("  " & item.Id & " " & item.Ticket.Code.Value & " x" & item.Operation.Quantity & ", ticket items " & String.Join(" ", item.TicketItems.Select(Function(t) t.Id)))
                         Next
                     Case "UpdateBarcode"
-                        Dim item As DALTALIN.GOrderItem = reservation.OrderItems(0)
                         Dim barcode As String = jobs.Dequeue()
+                        If reservation.OrderItems.Count = 0 Then Console.WriteLine("UpdateBarcodeId: no reservation read") : Continue While
+                        Dim item As DALTALIN.GOrderItem = reservation.OrderItems(0)
                         item.BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = ReservedPermissionId(reservation), .SerialNumber = barcode}}
                         Console.WriteLine("UpdateBarcodeId: " & dta.UpdateBarcodeId(reservation).Value & ", permission " & item.BarcodeIds(0).PermissionId & " barcode " & barcode)
+                        Dim stored As DALTALIN.SalesService.TicketItem = CType(DALTALIN.GAccessControlDTA.GetSalesService().GetOrder(New DALTALIN.SalesService.GetOrderRequest With {.OrderId = reservation.Id}).Order.OrderItems(0), DALTALIN.SalesService.TicketOrderItem).TicketItems(0)
+                        Console.WriteLine("  the service's order now: ticket item " & stored.Id & " on barcode " & CType(stored.Identifications(0), DALTALIN.SalesService.BarcodeIdentification).Identificator)
                     Case "Commit"
                         Console.WriteLine("CommitReservedOrder: " & dta.CommitReservedOrder(reservation).Value)
                     Case "Notifications"

@@ -1,0 +1,148 @@
+''' <summary>
+''' The DTA provider's cancel, block, validation, reservation, notification, ride and look-up jobs, as the host
+''' joins it (see AccessControlDTATests), against the stand-in services.
+''' </summary>
+Partial Public Class AccessControlDTATests
+    Private Shared Function Encode(ByVal dta As DALTALIN.GAccessControlDTA, ByVal c As GKDLibCS.RFDataCarrier) As String
+        Dim request As GDevice.GRequest = Sale("SKI")
+        Assert.True(dta.EncodeKeycard(New GKDLibCS.BLLDevice(), c, request, False, True, False).Ok)
+        Return request.RTicketsCodes(1).PermissionSerialNumber
+    End Function
+
+    ''' <summary>Runs SQL on the DALTALIN data base between a disconnect and a connect of the provider.</summary>
+    Private Shared Function ConfigDB(ByVal dta As DALTALIN.GAccessControlDTA, ByVal sql As String) As Boolean
+        dta.DisconnectDB()
+        Dim db As New GBasic.GMDB()
+        Dim ok As Boolean = db.Init("DALTALIN") AndAlso db.ExecuteQuery(sql)
+        db.Dispose()
+        Return ok And dta.ConnectDB()
+    End Function
+
+    <Fact>
+    Public Sub CancelRecycleAndRevoke_LeaveNoPermissionOnTheCarrier()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                Encode(dta, Card(1))
+                Dim p As GSDControl.PermissionView = Assert.Single(dta.GetPermissions("C1", "1-1").Permissions.Cast(Of GSDControl.PermissionView))
+                Assert.True(dta.CancelPermission("C1", p).Value)
+                Assert.Empty(dta.GetPermissions("C1", "1-1").Permissions)
+                Assert.True(dta.CancelPermissionById("C1", New GSDControl.DataCarrierIdView("1-2"), Encode(dta, Card(2)), Date.Now).Value)
+                Assert.Empty(dta.GetPermissions("C1", "1-2").Permissions)
+                Dim c3 As GKDLibCS.RFDataCarrier = Card(3), request As New GDevice.GRequest()
+                request.CompanyCode.Value = "C1"
+                request.RTicketsCodes.Add(New GDevice.GRTicketCode With {.PermissionUPID = Encode(dta, c3)})
+                Assert.True(dta.CancelKeycard(New GKDLibCS.BLLDevice(), c3, request))
+                Assert.Empty(c3.Layers)
+                Dim c4 As GKDLibCS.RFDataCarrier = Card(4)
+                Encode(dta, c4)
+                Assert.True(dta.RecycleDataCarrier("C1", New GKDLibCS.BLLDevice(), New GKDLibCS.Directory With {.Descriptor = c4.Descriptor}).Value)
+                Assert.Empty(dta.GetPermissions("C1", "1-4").Permissions)
+                Assert.True(dta.RevokePermission(Encode(dta, Card(5)), "test").Value)
+                Assert.Empty(dta.GetPermissions("C1", "1-5").Permissions)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Blocks read back: a blocked carrier fails validation and is refused at the gate (the ride history
+    ''' and the notifications show it); a blocked permission reads as blocked.</summary>
+    <Fact>
+    Public Sub BlockedCarrierAndPermission_ReadBackInValidationRidesAndNotifications()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                Dim serial As String = Encode(dta, Card(1)), id As New GSDControl.DataCarrierIdView("1-1")
+                Dim result As DALTALIN.SalesService.IdentificationValidationEnum
+                Assert.Empty(dta.GetNotification())
+                Dim lastCall As Date = DALTALIN.GDataProxy.GetNotificationConfig().LastCall
+                Assert.True(dta.BlockDataCarrier("C1", id, Date.Now, Date.Now, "").Value)
+                Assert.True(dta.ValidateDataCarrier("C1", id, result).Value)
+                Assert.Equal(DALTALIN.SalesService.IdentificationValidationEnum.IdentificationBlocked, result)
+                Assert.Equal(DALTALIN.PermissionService.AccessInfoEnum.BLOCKED, New DtaServices.DtaGate("http://127.0.0.1:" & server.Port).PassGate(serial, "Summit"))
+                Assert.True(dta.UnblockDataCarrier("C1", id).Value)
+                dta.ValidateDataCarrier("C1", id, result)
+                Assert.Equal(DALTALIN.SalesService.IdentificationValidationEnum.OK, result)
+                Dim rides As GSDControl.GCollectionGRideView = dta.GetRideHistory("C1", Date.Today, Date.Today, New GSDControl.GRideFilter With {.PermissionSerialNumber = serial}, False)
+                Assert.Equal("Summit", Assert.Single(rides.Cast(Of GSDControl.GRideView)).Location)
+                Assert.Equal({"Block", "Unblock"}, dta.GetNotification().Select(Function(n) n.Name))
+                Assert.True(DALTALIN.GDataProxy.GetNotificationConfig().LastCall > lastCall)
+                Dim permissions As New GSDControl.GPermissionCollection()
+                permissions.Add(dta.GetPermissions("C1", "1-1").Permissions(0))
+                Assert.True(dta.BlockPermissions("C1", permissions, Date.Now, Date.Now, "").Value)
+                Assert.True(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
+                Assert.True(dta.UnblockPermission("C1", id, serial).Value)
+                Assert.False(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A reservation the web shop took is read, given its barcode and committed; then it is produced, and
+    ''' a second commit is refused by the service. A number in the wrong format is not looked up.</summary>
+    <Fact>
+    Public Sub Reservation_IsReadUpdatedAndCommittedOnce()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1,
+                    .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
+                Dim number As String = DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {
+                    .Order = New DALTALIN.SalesService.Order With {.OrderItems = {item}}}).ConfirmationNumber
+                Assert.Equal(DALTALIN.GetOrderError.ErrInvalidConfirmationNumber, dta.GetReservation("C1", number.Substring(1), False).ErrorCode)
+                Dim order As DALTALIN.GOrder = dta.GetReservation("C1", number, False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Equal("SKI", Assert.Single(order.OrderItems).Ticket.Code.Value)
+                order.OrderItems(0).BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = order.OrderItems(0).TicketItems(0).Id & "-P", .SerialNumber = "900000000017"}}
+                Assert.True(dta.UpdateBarcodeId(order).Value)
+                Assert.True(dta.CommitReservedOrder(order).Value)
+                Assert.Equal(DALTALIN.GetOrderError.ErrAlreadyProduced, dta.GetReservation("C1", number, False).ErrorCode)
+                Dim again As GSDControl.ValidationView = dta.CommitReservedOrder(order)
+                Assert.False(again.Value)
+                Assert.Contains("ReservedOrderNotFound", again.Message)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Lookups_FindThePointOfSaleSaleChannelPaymentTypeAndProduct()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Assert.Equal("POS1", DALTALIN.GAccessControlDTA.GetPointOfSaleByName("pos1").Id)
+                Assert.Null(DALTALIN.GAccessControlDTA.GetPointOfSaleByName("none"))
+                Assert.Equal("DEMO", DALTALIN.GAccessControlDTA.GetSaleChannelByName("demo").Name)
+                ' The default electronic type among the active ones (PT1 is default but inactive).
+                Assert.Equal("PT3", DALTALIN.GAccessControlDTA.GetDefaultElectronicPaymentType().Id)
+                Assert.Equal("CAT1", DALTALIN.GDataProxy.GetCatalogId("C1", "P1"))
+                Assert.Equal("SKI", DALTALIN.GDataProxy.GetProduct("C1", "P1", "AD").Code.Value)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Without a Config row no service is asked: the look-up answers nothing, the calls fail.</summary>
+    <Fact>
+    Public Sub EmptyConfig_NoServiceIsAsked()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Assert.True(ConfigDB(dta, "CREATE TABLE ConfigKept AS SELECT * FROM Config; DELETE FROM Config"))
+                Assert.Null(DALTALIN.GAccessControlDTA.GetDefaultElectronicPaymentType())
+                Assert.Throws(Of Exception)(Function() DALTALIN.GAccessControlDTA.GetSalesService())
+                Assert.Equal("Missing DALTALIN configuration", dta.CheckOnlineServer("C1").Message)
+            Finally
+                ' The data folder is the one of the process's first test: the row comes back for the others.
+                ConfigDB(dta, "INSERT INTO Config SELECT * FROM ConfigKept; DROP TABLE ConfigKept")
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+End Class

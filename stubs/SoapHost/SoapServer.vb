@@ -71,7 +71,11 @@ Public Class SoapServer
     End Function
 
     Public Sub [Stop]()
-        host.Stop()
+        Try
+            host.Stop()
+        Catch ex As AppDomainUnloadedException
+            ' The web application's domain is gone already (stopped before, or unloaded by the runtime).
+        End Try
         Try
             Directory.Delete(siteDir, True)
         Catch ex As IOException

@@ -12,11 +12,12 @@ asms=$(ls -1 */tests/bin/Debug/net48/*.Tests.dll 2>/dev/null || true)
 i=0
 for a in $asms; do
   i=$((i+1))
-  # An assembly whose run hangs (seen now and then with the in-process SOAP host under Mono) is run once more.
+  # An assembly whose run hangs or dies before its results are written (seen now and then with the in-process
+  # SOAP host under Mono) is run once more.
   for try in 1 2; do
     rc=0; (cd "$(dirname "$a")" && timeout 300 xvfb-run -a mono "$runner" "$(basename "$a")" -noshadow -parallel none -xml "$out/$i.xml") || rc=$?
-    [ "$rc" = 124 ] || break
-    echo "$a: timed out (try $try)"; rm -f "$out/$i.xml"
+    [ "$rc" = 124 ] || [ ! -s "$out/$i.xml" ] || break
+    echo "$a: no result, exit code $rc (try $try)"; rm -f "$out/$i.xml"
   done
   [ -s "$out/$i.xml" ] || { echo "$a: no result (crashed or timed out)"; echo "$a" > "$out/$i.missing"; }
 done

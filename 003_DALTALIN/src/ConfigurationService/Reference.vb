@@ -10,11 +10,6 @@ Imports System.Xml.Serialization
 
 Namespace ConfigurationService
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="ConfigurationServiceBinding", [Namespace]:="http://www.torvozo.com/dta/management/v10/configurationmsg"),  _
-     System.Xml.Serialization.XmlIncludeAttribute(GetType(ClientSearchCriteria))>  _
     Partial Public Class ConfigurationService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

@@ -1,5 +1,5 @@
 ''' <summary>The rows the catalogue importer (004) writes: a row of an object's public fields that the table has.</summary>
-Partial Friend Class GDDataBase
+Partial Class GDDataBase
     Friend Function Columns(ByVal Table As String) As HashSet(Of String)
         Dim Names As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For Each Row In Query("PRAGMA table_info(" & Table & ")")

@@ -1,23 +1,26 @@
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' The main data base behind GD, a SQLite file created from GData.sql on first use. Rows are read
-''' into objects whose public fields carry the column names.
+''' A SQLite data base file created from its schema script on first use: the main data base behind GD
+''' (GData.sql) or the shift's sale data base (GSale's GSale.sql). Rows are read into objects whose public
+''' fields carry the column names.
 ''' </summary>
-Friend Class GDDataBase
-    Friend Connection As SqliteConnection
-    Friend Transaction As SqliteTransaction
+Public Class GDDataBase
+    Public Connection As SqliteConnection
+    Public Transaction As SqliteTransaction
 
-    Friend Function Open(ByVal FileName As String) As Boolean
+    ''' <summary>Opens FileName, creating it from SchemaFile (default: GData.sql beside this library) when missing.</summary>
+    Public Function Open(ByVal FileName As String, Optional ByVal SchemaFile As String = Nothing) As Boolean
         Dim IsNew As Boolean = Not System.IO.File.Exists(FileName)
         If IsNew Then System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(FileName)))
         Connection = New SqliteConnection("Data Source=" & FileName)
         Connection.Open()
-        If IsNew Then Execute(System.IO.File.ReadAllText(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(GDDataBase).Assembly.Location), "GData.sql")))
+        If SchemaFile Is Nothing Then SchemaFile = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(GDDataBase).Assembly.Location), "GData.sql")
+        If IsNew Then Execute(System.IO.File.ReadAllText(SchemaFile))
         Return True
     End Function
 
-    Friend Function Execute(ByVal Sql As String, ByVal ParamArray Values() As Object) As Boolean
+    Public Function Execute(ByVal Sql As String, ByVal ParamArray Values() As Object) As Boolean
         Using Cmd As SqliteCommand = Command(Sql, Values)
             Cmd.ExecuteNonQuery()
         End Using
@@ -27,7 +30,7 @@ Friend Class GDDataBase
     ''' <summary>
     ''' Rows of a SELECT as dictionaries of column name to value (DBNull kept).
     ''' </summary>
-    Friend Function Query(ByVal Sql As String, ByVal ParamArray Values() As Object) As List(Of Dictionary(Of String, Object))
+    Public Function Query(ByVal Sql As String, ByVal ParamArray Values() As Object) As List(Of Dictionary(Of String, Object))
         Dim Rows As New List(Of Dictionary(Of String, Object))
         Using Cmd As SqliteCommand = Command(Sql, Values), R As SqliteDataReader = Cmd.ExecuteReader()
             While R.Read()
@@ -54,7 +57,7 @@ Friend Class GDDataBase
     ''' <summary>
     ''' Copies a row into the public fields of Target that have a column: GB values through Value.
     ''' </summary>
-    Friend Shared Sub Fill(ByVal Row As Dictionary(Of String, Object), ByVal Target As Object)
+    Public Shared Sub Fill(ByVal Row As Dictionary(Of String, Object), ByVal Target As Object)
         For Each F As System.Reflection.FieldInfo In Target.GetType().GetFields()
             If Not Row.ContainsKey(F.Name) Then Continue For
             Dim V As Object = Row(F.Name)
@@ -72,7 +75,7 @@ Friend Class GDDataBase
     ''' <summary>
     ''' The column values of Target's public fields, for an INSERT of those columns.
     ''' </summary>
-    Friend Function Insert(ByVal Table As String, ByVal Target As Object) As Boolean
+    Public Function Insert(ByVal Table As String, ByVal Target As Object) As Boolean
         Dim Names As New List(Of String), Values As New List(Of Object)
         For Each F As System.Reflection.FieldInfo In Target.GetType().GetFields()
             Dim V As Object = F.GetValue(Target)

@@ -4,8 +4,8 @@
 ''' the sale data base, where accounting reads it.
 ''' </summary>
 Partial Public Class GGSale
-    Private Central As GSDataBase
-    Private Shift As GSDataBase
+    Private Central As GData.GDDataBase
+    Private Shift As GData.GDDataBase
     Private ShiftFile As String
 
     Private Shared Function ShiftFileName(ByVal CompanyCode As GBasic.GBString, ByVal UserCode As GBasic.GBString, ByVal CashDeskModelCode As GBasic.GBString, ByVal CashDeskCode As GBasic.GBString) As String
@@ -17,10 +17,10 @@ Partial Public Class GGSale
         If Not Init() Then Return False
         DisconnectSCashState()
         Central = DataBase
-        Shift = New GSDataBase
+        Shift = New GData.GDDataBase
         ShiftFile = FileName
         DataBase = Shift
-        Return Shift.Open(FileName)
+        Return Shift.Open(FileName, SchemaFile)
     End Function
 
     ''' <summary>Makes the open session of this user, model and desk the current one; False when there is none.</summary>
@@ -31,7 +31,7 @@ Partial Public Class GGSale
             CompanyCode.Value, UserCode.Value, CashDeskModelCode.Value, CashDeskCode.Value, CInt(GDeclaration.ECashStateStatus.Validated))
         If Rows.Count = 0 Then Return False
         SCashState = New GSCashState
-        GSDataBase.Fill(Rows(0), SCashState)
+        GData.GDDataBase.Fill(Rows(0), SCashState)
         Return True
     End Function
 
@@ -87,7 +87,7 @@ Partial Public Class GGSale
     Public Function FindLastOperation(ByRef SOperation As GSOperation) As Boolean
         Dim Rows = DataBase.Query("SELECT * FROM SOperation WHERE CompanyCode=@p0 AND SCashState_InternalRef=@p1 ORDER BY InternalRef DESC LIMIT 1", SCashState.CompanyCode.Value, SCashState.InternalRef.Value)
         If Rows.Count = 0 Then Return False
-        GSDataBase.Fill(Rows(0), SOperation)
+        GData.GDDataBase.Fill(Rows(0), SOperation)
         Return True
     End Function
 

@@ -3,7 +3,9 @@
 ''' (GB.GPath\DB\GSale.mdb, a SQLite file made from GSale.sql on first use).
 ''' </summary>
 Public Class GGSale
-    Friend DataBase As GSDataBase
+    Friend DataBase As GData.GDDataBase
+    ''' <summary>The sale data base's schema, GSale.sql beside this library.</summary>
+    Friend Shared ReadOnly SchemaFile As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(GGSale).Assembly.Location), "GSale.sql")
     Public SCashState As New GSCashState
     Private ReadOnly Recycled As New GSCursor
     Private Locked As Boolean
@@ -14,8 +16,8 @@ Public Class GGSale
     Public Function Init() As Boolean
         If DataBase IsNot Nothing Then Return True
         Dim GB As GBasic.GGBasic = New GBasic.GBGlobal().GB
-        DataBase = New GSDataBase
-        Return DataBase.Open(GB.GPath & "\DB\GSale.mdb")
+        DataBase = New GData.GDDataBase
+        Return DataBase.Open(GB.GPath & "\DB\GSale.mdb", SchemaFile)
     End Function
 
     ''' <summary>
@@ -26,7 +28,7 @@ Public Class GGSale
         Dim Rows = DataBase.Query("SELECT * FROM SCashState WHERE CompanyCode=@p0 AND AccountingDate=@p1 AND UserCode=@p2 AND CashDeskModelCode=@p3 AND CashDeskCode=@p4 AND PositionNumber=@p5", CompanyCode.Value, AccountingDate.Value.Date, UserCode.Value, CashDeskModelCode.Value, CashDeskCode.Value, PositionNumber)
         If Rows.Count <> 1 Then Return False
         SCashState = New GSCashState
-        GSDataBase.Fill(Rows(0), SCashState)
+        GData.GDDataBase.Fill(Rows(0), SCashState)
         Return True
     End Function
 

@@ -15,7 +15,7 @@ Friend Class GSCursor
         If Rows Is Nothing Then Return False
         Index += 1
         If Index >= Rows.Count Then Return False
-        GSDataBase.Fill(Rows(Index), Target)
+        GData.GDDataBase.Fill(Rows(Index), Target)
         Return True
     End Function
 End Class

@@ -28,7 +28,7 @@ Partial Public Class GSOperation
 
     ''' <summary>Adds a more-info token to the operation, numbered after its others.</summary>
     Public Function AddNewSSaleMoreInfo(ByVal MoreInfo As GSSaleMoreInfo, ByVal GCommit As Boolean) As Boolean
-        Dim DB As GSDataBase = GSLGlobal.Sale.DataBase
+        Dim DB As GData.GDDataBase = GSLGlobal.Sale.DataBase
         Dim Rows = DB.Query("SELECT COALESCE(MAX(InternalRef),0) AS Last FROM SSaleMoreInfo" & Key, CompanyCode.Value, SCashState_InternalRef.Value, InternalRef)
         MoreInfo.CompanyCode.Value = CompanyCode.Value
         MoreInfo.InternalRef = Convert.ToDouble(Rows(0)("Last")) + 1

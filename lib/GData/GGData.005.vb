@@ -10,7 +10,7 @@ Partial Public Class GGData
     End Property
 
     Public Function FindAllContractCustomer(ByVal CompanyCode As GBasic.GBString, ByRef ContractCustomers As List(Of GContractCustomer)) As Boolean
-        ContractCustomers = FindRows(Of GContractCustomer)("SELECT * FROM ContractCustomer WHERE CompanyCode=@p0 ORDER BY Code", CompanyCode.Value)
+        ContractCustomers = ReadAll(Of GContractCustomer)("SELECT * FROM ContractCustomer WHERE CompanyCode=@p0 ORDER BY Code", CompanyCode.Value)
         Return True
     End Function
 
@@ -42,16 +42,6 @@ Partial Public Class GGData
 
     ''' <summary>The company's cashiers whose ride mail alert is AllTime or the given type, by code.</summary>
     Public Function GetCashiersWithRideMailAlert(ByVal CompanyCode As GBasic.GBString, ByVal AdvertType As GCashier.EMailAdvertType) As List(Of GCashier)
-        Return FindRows(Of GCashier)("SELECT * FROM Cashier WHERE CompanyCode=@p0 AND RideMailAlert IN (@p1, @p2) ORDER BY Code", CompanyCode.Value, CInt(GCashier.EMailAdvertType.AllTime), CInt(AdvertType))
-    End Function
-
-    Private Function FindRows(Of T As New)(ByVal Sql As String, ByVal ParamArray Values() As Object) As List(Of T)
-        Dim Result As New List(Of T)
-        For Each Row In DataBase.Query(Sql, Values)
-            Dim Item As New T
-            GDDataBase.Fill(Row, Item)
-            Result.Add(Item)
-        Next
-        Return Result
+        Return ReadAll(Of GCashier)("SELECT * FROM Cashier WHERE CompanyCode=@p0 AND RideMailAlert IN (@p1, @p2) ORDER BY Code", CompanyCode.Value, CInt(GCashier.EMailAdvertType.AllTime), CInt(AdvertType))
     End Function
 End Class

@@ -71,11 +71,20 @@ Public Class SoapServer
     End Function
 
     Public Sub [Stop]()
-        Try
-            host.Stop()
-        Catch ex As AppDomainUnloadedException
-            ' The web application's domain is gone already (stopped before, or unloaded by the runtime).
-        End Try
+        ' Stopped from a thread of its own: under Mono, unloading the web application's domain can abort the
+        ' thread that last called into it, later and anywhere (seen in a File.Copy of the next Start).
+        Dim stopper As New Threading.Thread(
+            Sub()
+                Try
+                    host.Stop()
+                Catch ex As AppDomainUnloadedException
+                    ' The web application's domain is gone already (stopped before, or unloaded by the runtime).
+                Catch ex As Threading.ThreadAbortException
+                    Threading.Thread.ResetAbort()
+                End Try
+            End Sub)
+        stopper.Start()
+        stopper.Join(30000)
         Try
             Directory.Delete(siteDir, True)
         Catch ex As IOException

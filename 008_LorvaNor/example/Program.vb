@@ -10,7 +10,8 @@ Module Program
         "  CancelItems ORDERID ITEMID | CancelTicketItems ORDERID TICKETITEMID" & vbLf &
         "  BlockIdentifications BARCODE | UnblockIdentifications BARCODE" & vbLf &
         "  BlockPermissions SERIAL... | UnblockPermissions SERIAL... | UpdatePermissions SERIAL DISPLAYTEXT" & vbLf &
-        "  GetPermission SERIAL | GetPermissions BARCODE|- [FROM|- [TO|- [valid]]] | CheckOrderConsumptionStatus SERIAL..."
+        "  GetPermission SERIAL | GetPermissions BARCODE|- [FROM|- [TO|- [valid]]] | CheckOrderConsumptionStatus SERIAL..." & vbLf &
+        "  Pass SERIAL ACCESSLOCATIONID (the stand-in turnstile, ContractorSystem.ContractorGate)"
 
     Function Main(ByVal args As String()) As Integer
         If args.Length < 5 Then
@@ -59,7 +60,7 @@ Module Program
                 Return s.BlockIdentifications(New BlockIdentificationCallItem() {New BlockIdentificationCallItem With {.Identification = Barcode(a(0)), .BlockingReason = BlockingReasonEnum.User}})
             Case "UnblockIdentifications" : Return s.UnblockIdentifications(New Identification() {Barcode(a(0))})
             Case "BlockPermissions"
-                Return s.BlockPermissions(a.Select(Function(x) New BlockPermissionCallItem With {.PermissionSerialNumber = x, .BlockingReason = BlockingReasonEnum.User}).ToArray())
+                Return s.BlockPermissions(a.Select(Function(x) New BlockPermissionCallItem With {.PermissionSerialNumber = x, .BlockingReason = BlockingReasonEnum.User, .BlockingReasonSpecified = True}).ToArray())
             Case "UnblockPermissions" : Return s.UnblockPermissions(a)
             Case "UpdatePermissions" : Return s.UpdatePermissions(New UpdatePermissionCallItem() {New UpdatePermissionCallItem With {.PermissionSerialNumber = a(0), .NewDisplayText = a(1)}})
             Case "GetPermission" : Return s.GetPermission(a(0))
@@ -69,6 +70,7 @@ Module Program
                                         If(given(2), Date.Parse(a(2)), Date.MinValue), given(2), a.Length > 3 AndAlso a(3) = "valid")
             Case "CheckOrderConsumptionStatus"
                 Return s.CheckOrderConsumptionStatus(a.Select(Function(x) New ConsumptionIdentifier With {.PermissionSerialNumber = x}).ToArray())
+            Case "Pass" : Return New ContractorSystem.ContractorGate(s.Url).PassGate(a(0), a(1))
         End Select
         Return Nothing
     End Function

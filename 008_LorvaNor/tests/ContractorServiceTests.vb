@@ -90,8 +90,9 @@ Public Class ContractorServiceTests
     <Fact>
     Public Sub BlocksUpdatesAndUnblocksPermissions()
         Dim serial As String = Book(Date.Today, "perm-1").TicketItems(0).PermissionSerialNumber
-        Assert.Empty(s.BlockPermissions({New BlockPermissionCallItem With {.PermissionSerialNumber = serial, .BlockingReason = BlockingReasonEnum.Refund}}))
+        Assert.Empty(s.BlockPermissions({New BlockPermissionCallItem With {.PermissionSerialNumber = serial, .BlockingReason = BlockingReasonEnum.Refund, .BlockingReasonSpecified = True}}))
         Assert.True(s.GetPermission(serial).Blocked)
+        Assert.Equal(BlockingReasonEnum.Refund, s.GetPermission(serial).BlockingReason)
         Assert.Empty(s.UpdatePermissions({New UpdatePermissionCallItem With {.PermissionSerialNumber = serial, .NewDisplayText = "Hello",
             .NewValidityEndDate = New Date(2040, 1, 1), .NewValidityEndDateSpecified = True}}))
         Assert.Equal("Hello", s.GetPermission(serial).DisplayText)
@@ -104,11 +105,19 @@ Public Class ContractorServiceTests
 
     <Fact>
     Public Sub QueriesConsumptionOnlineStatusAndVersion()
-        Dim serial As String = Book(Date.Today, "query-1").TicketItems(0).PermissionSerialNumber
-        Dim items As ConsumptionItem() = s.CheckOrderConsumptionStatus({New ConsumptionIdentifier With {.PermissionSerialNumber = serial}, New ConsumptionIdentifier With {.PermissionSerialNumber = "404"}})
+        Dim c As OrderConfirmation = Book(Date.Today, "query-1", "query-2")
+        Dim gate As New ContractorSystem.ContractorGate(standIn.Server.Url("ContractorSystemService"))
+        Dim before As Date = Date.Now
+        Assert.True(gate.PassGate(c.TicketItems(0).PermissionSerialNumber, "G1"))
+        Assert.True(gate.PassGate(c.TicketItems(0).PermissionSerialNumber, "G2"))
+        Dim items As ConsumptionItem() = s.CheckOrderConsumptionStatus(c.TicketItems.Select(Function(t) t.PermissionSerialNumber).Concat({"404"}).
+            Select(Function(x) New ConsumptionIdentifier With {.PermissionSerialNumber = x}).ToArray())
         Assert.Null(items(0).ErrorInformation)
-        Assert.False(items(0).Consumed)
-        Assert.Equal("UnknownPermission", items(1).ErrorInformation.ErrorCode)
+        Assert.True(items(0).Consumed)
+        Assert.InRange(items(0).FirstUsage, before, Date.Now)
+        Assert.Equal(DirectCast(s.GetPermission(c.TicketItems(0).PermissionSerialNumber).HistoryEntries(1), AccessHistoryEntry).UsageTime, items(0).FirstUsage)
+        Assert.False(items(1).Consumed)
+        Assert.Equal("UnknownPermission", items(2).ErrorInformation.ErrorCode)
         Assert.All(s.CheckOnlineStatus(), Sub(l) Assert.True(l.SystemOnlineFlag))
         Assert.Equal(9, s.GetVersion().Major)
     End Sub
@@ -127,6 +136,7 @@ Public Class ContractorServiceTests
     Public Sub GetPermissionsOnlyValidOnesLeavesBlockedOut()
         Dim serial As String = Book(Date.Today, "valid-1").TicketItems(0).PermissionSerialNumber
         s.BlockPermissions({New BlockPermissionCallItem With {.PermissionSerialNumber = serial}})
+        Assert.False(s.GetPermission(serial).BlockingReasonSpecified)
         Assert.Single(s.GetPermissions(Card("valid-1"), Date.MinValue, False, Date.MinValue, False, False))
         Assert.Empty(s.GetPermissions(Card("valid-1"), Date.MinValue, False, Date.MinValue, False, True))
     End Sub

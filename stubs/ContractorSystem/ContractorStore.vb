@@ -207,7 +207,7 @@ Public Module ContractorStore
         Return ForEachSerial(contractorId, callItems.Select(Function(c) c.PermissionSerialNumber),
             Function(n, p)
                 If p.Cancelled Then Return "The permission is cancelled"
-                p.Blocked = True : p.BlockingReason = callItems(n).BlockingReason : p.BlockingReasonSpecified = True
+                p.Blocked = True : p.BlockingReason = callItems(n).BlockingReason : p.BlockingReasonSpecified = callItems(n).BlockingReasonSpecified
                 Return Nothing
             End Function)
     End Function
@@ -259,11 +259,34 @@ Public Module ContractorStore
         End SyncLock
     End Function
 
+    ''' <summary>A permission is consumed once it passed an access point (PassGate); FirstUsage is its first passage.</summary>
     Public Function CheckOrderConsumptionStatus(ByVal contractorId As String, ByVal identifiers As ConsumptionIdentifier()) As ConsumptionItem()
+        Dim result As New List(Of ConsumptionItem)
         SyncLock gate
-            ' No access point of this stand-in ever lets a permission through, so none is consumed.
-            Return If(identifiers, New ConsumptionIdentifier() {}).Select(Function(i) New ConsumptionItem With {.PermissionSerialNumber = i.PermissionSerialNumber,
-                .ErrorInformation = If(Find(contractorId, i.PermissionSerialNumber) Is Nothing, NewError(Of ErrorInformation)("UnknownPermission", "Unknown permission serial number " & i.PermissionSerialNumber), Nothing)}).ToArray()
+            For Each i As ConsumptionIdentifier In If(identifiers, New ConsumptionIdentifier() {})
+                Dim p As Permission = Find(contractorId, i.PermissionSerialNumber)
+                Dim first As AccessHistoryEntry = If(p Is Nothing, Nothing, p.HistoryEntries.OfType(Of AccessHistoryEntry)().FirstOrDefault())
+                result.Add(New ConsumptionItem With {.PermissionSerialNumber = i.PermissionSerialNumber, .Consumed = first IsNot Nothing,
+                    .FirstUsage = If(first Is Nothing, Date.MinValue, first.UsageTime), .FirstUsageSpecified = first IsNot Nothing,
+                    .ErrorInformation = If(p Is Nothing, NewError(Of ErrorInformation)("UnknownPermission", "Unknown permission serial number " & i.PermissionSerialNumber), Nothing)})
+            Next
+        End SyncLock
+        Return result.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The turnstile of the contractor's access location given (Contractor.xml): a permission that is neither cancelled
+    ''' nor blocked passes within its validity, and the passage is written in its history; answers whether it passed.
+    ''' </summary>
+    Public Function PassGate(ByVal serial As String, ByVal accessLocationId As String) As Boolean
+        Dim location As LocationDescriptor = GetContractorData(Nothing).AccessLocations.FirstOrDefault(Function(l) l.Id = accessLocationId)
+        SyncLock gate
+            Dim p As Permission = permissions.FirstOrDefault(Function(x) x.SerialNumber = serial)
+            If location Is Nothing OrElse p Is Nothing OrElse p.Cancelled OrElse p.Blocked OrElse Date.Now < p.ValidityStartDate OrElse Date.Now > p.ValidityEndDate Then Return False
+            Dim passages As Integer = p.HistoryEntries.OfType(Of AccessHistoryEntry)().Count()
+            p.HistoryEntries = p.HistoryEntries.Concat({New AccessHistoryEntry With {.Id = "A" & serial & "-" & (passages + 1), .UsageTime = Date.Now,
+                .Usage = UsageEnum.Entry, .PassageCounter = CULng(passages + 1), .EnteredLocationName = location.Name}}).ToArray()
+            Return True
         End SyncLock
     End Function
 

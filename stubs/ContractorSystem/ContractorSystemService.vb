@@ -142,4 +142,10 @@ Public Class ContractorSystemService
         ContractorStore.Authenticate(Me.AuthenticationHeaderValue)
         Return ContractorStore.GetVersion(Me.AuthenticationHeaderValue.ContractorId)
     End Function
+
+    ''' <summary>The stand-in turnstile (client ContractorGate); see ContractorStore.PassGate.</summary>
+    <WebMethod()>
+    Public Function PassGate(ByVal SerialNumber As String, ByVal AccessLocationId As String) As Boolean
+        Return ContractorStore.PassGate(SerialNumber, AccessLocationId)
+    End Function
 End Class

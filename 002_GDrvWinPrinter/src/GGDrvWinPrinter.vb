@@ -289,7 +289,7 @@ EditEnd:
             End If
             sFileName = UpgradeSupport.GBasicGBGlobal_definst.GB.GLocalPath & "\PRINT\PHOTO\" & sFileName
             Try
-                objImage = Image.FromFile(sFileName)
+                objImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sFileName)))
             Catch ex As Exception
                 Return False
             End Try
@@ -426,7 +426,7 @@ EditEnd:
         End Select
 
         Try
-            MyGraphics.DrawImage(objBitMap, XPos, YPos)
+            MyGraphics.DrawImage(objBitMap, XPos, YPos, CSng(objBitMap.Width / nLogPixelX * 25.4), CSng(objBitMap.Height / nLogPixelY * 25.4))
         Catch ex As Exception
             GGlobal.Trace(GBasicCS.TraceLevel.Error, "Erreur DrawBarcode x={0} y={1} : {2}", XPos, YPos, ex)
         End Try

@@ -73,6 +73,34 @@ Public Class DriverTests
         Assert.Equal(3, stored.NumberOfPrinted)
     End Sub
 
+    Private Shared Function Run(ByVal Tool As String, ByVal Args As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(Tool, Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output
+    End Function
+
+    ''' <summary>
+    ''' pdfimages lists the photo at the size asked (200 x 80 pixels on 40 x 16 mm: 127 ppi). pdftotext's box of a
+    ''' word runs from its font's ascent to its descent, taken from the glyphs printed: for "Hg" nearly the whole
+    ''' height asked (10 mm, 28.3 pt).
+    ''' </summary>
+    <Fact>
+    Public Sub Edit_PagePrintsThePhotoAndTextAtTheHeightAsked()
+        Dim driver = NewDriver("PDF")
+        Dim before As Integer = SettledPdfCount()
+        Dim known() As String = If(before = 0, New String() {}, Directory.GetFiles(PdfDir, "*.pdf"))
+        Dim r = NewRequest("P1", 1,
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldImage, .Info = "LOGO", .XPos = 10, .YPos = 10, .XDim = 40, .YDim = 16},
+            New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldString, .Info = "Hg", .XPos = 60, .YPos = 10, .YDim = 10})
+        Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(r, ""))
+        WaitPdfs(before + 1)
+        Dim page As String = """" & Directory.GetFiles(PdfDir, "*.pdf").Except(known).First() & """"
+        Assert.Matches("image +200 +80 .* 127 +127 ", Run("pdfimages", "-list " & page))
+        Dim box = Text.RegularExpressions.Regex.Match(Run("pdftotext", "-bbox " & page & " -"), "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">Hg<")
+        Assert.InRange(Double.Parse(box.Groups(2).Value, Globalization.CultureInfo.InvariantCulture) - Double.Parse(box.Groups(1).Value, Globalization.CultureInfo.InvariantCulture), 0.8 * 28.35, 1.2 * 28.35)
+    End Sub
+
     <Fact>
     Public Sub Cancel_MarksEveryCopyPrintedWithoutPrinting()
         Dim driver = NewDriver("PDF")

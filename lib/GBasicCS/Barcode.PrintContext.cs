@@ -29,7 +29,8 @@ namespace GBasicCS
             {
                 // Under Mono (libgdiplus) the device context of a printed page is the page's own
                 // Graphics, held busy while its context is out: it is freed for the drawing, taken
-                // again after it, and released with the page, not here.
+                // again after it, and released with the page, not here. There a font's pixel is a
+                // point of the page whatever its resolution.
                 bool mono = Type.GetType("Mono.Runtime") != null;
                 if (mono) GdipReleaseDC(hdc, hdc);
                 Graphics g = Graphics.FromHdc(hdc);
@@ -41,7 +42,7 @@ namespace GBasicCS
                     g.ResetTransform();
                     g.TranslateTransform(X0 + location.X * Scale, Y0 + location.Y * Scale);
                     g.RotateTransform(-param.Direction);
-                    using (var font = new Font(param.FontName, param.Height * Scale, param.Style, GraphicsUnit.Pixel))
+                    using (var font = new Font(param.FontName, param.Height * (mono ? 72 / 25.4f : Scale), param.Style, GraphicsUnit.Pixel))
                     {
                         if (!transparent)
                             g.FillRectangle(Brushes.White, new RectangleF(PointF.Empty, g.MeasureString(text, font)));

@@ -7,12 +7,14 @@ Public Class GGDevice
     Private ConfigFN As String
     Private ReadOnly InProcess As New Dictionary(Of String, GRequest)
 
-    ''' <summary>Finds the device settings file. False when there is none.</summary>
+    ''' <summary>Finds the device settings file. False, with GB's Error telling why, when there is none.</summary>
     Public Function Init() As Boolean
-        Dim GPath As String = New GBasic.GBGlobal().GB.GPath
-        If GPath Is Nothing Then Return False
-        ConfigFN = Path.Combine(Path.Combine(GPath, "INI"), "GDevice.ini")
-        Return File.Exists(ConfigFN)
+        Dim GB As GBasic.GGBasic = New GBasic.GBGlobal().GB
+        If Not GB.Init(True) Then Return False
+        ConfigFN = Path.Combine(Path.Combine(GB.GPath, "INI"), "GDevice.ini")
+        If File.Exists(ConfigFN) Then Return True
+        GB.ErrorInitMessage(GBasic.GGBasic.MessageForInit(GBasic.GGBasic.EInitMessages.MsgNotFoundIni) & " " & ConfigFN, "GGDevice", "Init")
+        Return False
     End Function
 
     ''' <summary>Reads section [Camera] (DirectShow = 0/1, NumDriver). False when no camera is set.</summary>

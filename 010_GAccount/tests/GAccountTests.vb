@@ -29,22 +29,24 @@ Public Class GAccountTests
 
     ''' <summary>
     ''' A shift closed on Day and loaded: a sale of ticket Ticket to client CL1 (badge, permission and name more-info,
-    ''' contract customer K1), its payment and an order; with Cancel, one cancel of ticket Ticket instead.
+    ''' contract customer K1), its payment and an order, and with NextSaleDay a second such sale on that day;
+    ''' with Cancel, one cancel of ticket Ticket instead.
     ''' Signed: the session carries the signature of its sales. Returns the session reference.
     ''' </summary>
-    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0, Optional ByVal Supplies As Boolean = False) As String
+    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0, Optional ByVal Supplies As Boolean = False, Optional ByVal NextSaleDay As Date = Nothing) As String
         Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
         Assert.True(GSL.CreateCurrentSCashState(Company, New GBasic.GBString("U1"), New GBasic.GBString("M1"), New GBasic.GBString("D1")))
-        Dim Kinds() As GSale.GDeclaration.EOperation = If(Cancel, {GSale.GDeclaration.EOperation.CancelTicket}, {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale})
-        For i As Integer = 1 To Kinds.Length
+        Dim Kinds As New List(Of GSale.GDeclaration.EOperation)(If(Cancel, {GSale.GDeclaration.EOperation.CancelTicket}, {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale}))
+        If NextSaleDay <> Nothing Then Kinds.Add(GSale.GDeclaration.EOperation.Sale)
+        For i As Integer = 1 To Kinds.Count
             Dim Op As New GSale.GSOperation
             Op.InternalRef = i : Op.TransactionCode = 1 : Op.Amount.Value = 30 : Op.Quantity = 1 : Op.NumFirstTicket = Ticket
             Op.OperationType = Kinds(i - 1) : Op.PriceGroupCode.Value = "ADULT" : Op.TicketMinUnit = 1
             Op.TicketCompanyCode.Value = "C1" : Op.TicketCode.Value = "DAY" : Op.TaxRate.Value = 10 : Op.ContractCustomerCode.Value = "K1"
             Op.ClientCompanyCode.Value = "C1" : Op.ClientCode.Value = If(Cancel, "", "CL1")
-            Op.MainCurrencyCode.Value = "EUR" : Op.CurrencyCode.Value = "EUR" : Op.PaymentTypeCode.Value = "CASH" : Op.StartValidityDate.Value = Day : Op.EndValidityDate.Value = Day
+            Op.MainCurrencyCode.Value = "EUR" : Op.CurrencyCode.Value = "EUR" : Op.PaymentTypeCode.Value = "CASH" : Op.StartValidityDate.Value = If(i = 4, NextSaleDay, Day) : Op.EndValidityDate.Value = Op.StartValidityDate.Value
             Assert.True(GSL.AddNewUpdateSOperation(Op, 1, True))
-            For Each Info As String In If(i = 1 And Not Cancel, {"CTNUM:B_77", "UPID:P1", "NAME:Smith"}, {})
+            For Each Info As String In If(Kinds(i - 1) = GSale.GDeclaration.EOperation.Sale, {"CTNUM:B_77", "UPID:P1", "NAME:Smith"}, {})
                 Dim MI As New GSale.GSSaleMoreInfo
                 MI.Code.Value = Info.Split(":"c)(0) : MI.Info.Value = Info.Split(":"c)(1) : MI.Quantity = 1 : MI.NumOrder = 1 : MI.Store.Value = True
                 Assert.True(Op.AddNewSSaleMoreInfo(MI, True))
@@ -194,10 +196,25 @@ Public Class GAccountTests
         Dim Name As New GData.GMoreInfo
         Name.CompanyCode.Value = "C1" : Name.Code.Value = "NAME"
         Assert.True(GA.UpdateMoreInfo(Name, New GBasic.GBString("Smith"), New GBasic.GBString("Smyth"), True))
-        Dim Info As String = "SELECT COUNT(*) AS N FROM SaleMoreInfo WHERE MoreInfoCode='NAME' AND SaleOperation_CashStateRef='" & Ref & "' AND Info="
-        Assert.Equal(1, Count(Info & "'Smyth'"))
-        Assert.True(GA.DeletePersonalMoreInfo("C1", "NAME", New GBasic.GBDate(#7/8/2025#), New GBasic.GBDate(#7/9/2025#)))
-        Assert.Equal(1, Count(Info & "'XXXX'"))
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM SaleMoreInfo WHERE MoreInfoCode='NAME' AND SaleOperation_CashStateRef='" & Ref & "' AND Info='Smyth'"))
+    End Sub
+
+    <Fact>
+    Public Sub ErasingPersonalDataMasksTheSalesOfItsDaysOnly()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#7/14/2025#, NbSale, NbCertified, NextSaleDay:=#7/16/2025#) ' more-info of two days, written in one go
+        Assert.True(GA.DeletePersonalMoreInfo("C1", "NAME", New GBasic.GBDate(#7/14/2025#), New GBasic.GBDate(#7/15/2025#)))
+        Dim Name As String = "SELECT COUNT(*) AS N FROM SaleMoreInfo WHERE MoreInfoCode='NAME' AND SaleOperation_CashStateRef='" & Ref & "' AND SaleOperation_InternalRef="
+        Assert.Equal(1, Count(Name & "1 AND Info='XXXX'"))
+        Assert.Equal(1, Count(Name & "4 AND Info='Smith'")) ' the sale of the 16th keeps its name
+    End Sub
+
+    <Fact>
+    Public Sub ASecondShiftOfADayTakesTheNextPositionAndLoads()
+        Dim NbSale, NbCertified As Integer
+        Dim First As String = LoadShift(#11/13/2025#, NbSale, NbCertified)
+        Dim Second As String = LoadShift(#11/13/2025#, NbSale, NbCertified) ' LoadShift asserts that it loaded
+        Assert.Equal(2, Count("SELECT COUNT(*) AS N FROM CashState WHERE (InternalRef='" & First & "' AND PositionNumber=1) OR (InternalRef='" & Second & "' AND PositionNumber=2)"))
     End Sub
 
     <Fact>

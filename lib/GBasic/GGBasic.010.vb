@@ -18,10 +18,11 @@ Partial Public Class GGBasic
 
     ''' <summary>
     ''' A new reference, unique in this program and growing: the time to the millisecond
-    ''' (yyyyMMddHHmmssfff), raised by one when that was already given.
+    ''' (yyMMddHHmmssfff: fifteen digits, which a Double and its CStr hold exactly), raised by one
+    ''' when that was already given.
     ''' </summary>
     Public Function InternalRef() As Double
-        Dim Ref As Double = CDbl(Now.ToString("yyyyMMddHHmmssfff"))
+        Dim Ref As Double = CDbl(Now.ToString("yyMMddHHmmssfff"))
         If Ref <= LastInternalRef Then Ref = LastInternalRef + 1
         LastInternalRef = Ref
         Return Ref

@@ -50,17 +50,21 @@ Partial Public Class GGSale
     End Function
 
     ''' <summary>
-    ''' Closes the current session under AccountingDate; Transfer moves it, with its operations and
-    ''' their more-info, into the sale data base, which becomes the current one again.
+    ''' Closes the current session under AccountingDate, at the next free position of its user, model
+    ''' and desk on that day; Transfer moves it, with its operations and their more-info, into the sale
+    ''' data base, which becomes the current one again.
     ''' </summary>
     Public Function StopCashDesk(ByVal AccountingDate As GBasic.GBDate, ByVal Transfer As Boolean) As Boolean
         If Shift Is Nothing Then Return False
         SCashState.AccountingDate.Value = AccountingDate.Value.Date
+        Dim Last = Central.Query("SELECT COALESCE(MAX(PositionNumber),0) AS P FROM SCashState WHERE CompanyCode=@p0 AND UserCode=@p1 AND CashDeskModelCode=@p2 AND CashDeskCode=@p3 AND AccountingDate=@p4 AND InternalRef<>@p5",
+            SCashState.CompanyCode.Value, SCashState.UserCode.Value, SCashState.CashDeskModelCode.Value, SCashState.CashDeskCode.Value, SCashState.AccountingDate.Value, SCashState.InternalRef.Value)
+        SCashState.PositionNumber = CShort(Convert.ToInt32(Last(0)("P")) + 1)
         SCashState.Status = SCashState.Status Or GDeclaration.ECashStateStatus.Validated
         Dim Rows = DataBase.Query("SELECT COALESCE(MIN(NumFirstTicket),0) AS F, COALESCE(MAX(NumFirstTicket),0) AS L FROM SOperation WHERE CompanyCode=@p0 AND SCashState_InternalRef=@p1 AND OperationType=@p2", SCashState.CompanyCode.Value, SCashState.InternalRef.Value, CInt(GDeclaration.EOperation.Sale))
         SCashState.NumFirstTicket = Convert.ToDouble(Rows(0)("F"))
         SCashState.NumLastTicket = Convert.ToDouble(Rows(0)("L"))
-        DataBase.Execute("UPDATE SCashState SET AccountingDate=@p0, Status=@p1, NumFirstTicket=@p2, NumLastTicket=@p3 WHERE CompanyCode=@p4 AND InternalRef=@p5", SCashState.AccountingDate.Value, SCashState.Status, SCashState.NumFirstTicket, SCashState.NumLastTicket, SCashState.CompanyCode.Value, SCashState.InternalRef.Value)
+        DataBase.Execute("UPDATE SCashState SET AccountingDate=@p0, Status=@p1, NumFirstTicket=@p2, NumLastTicket=@p3, PositionNumber=@p6 WHERE CompanyCode=@p4 AND InternalRef=@p5", SCashState.AccountingDate.Value, SCashState.Status, SCashState.NumFirstTicket, SCashState.NumLastTicket, SCashState.CompanyCode.Value, SCashState.InternalRef.Value, SCashState.PositionNumber)
         If Not Transfer Then Return True
         DataBase = Central
         DataBase.Execute("ATTACH DATABASE @p0 AS shift", ShiftFile)

@@ -26,13 +26,14 @@ Partial Public Class GSOperation
         Return GSLGlobal.Sale.AddNewUpdateSOperation(Me, 1, GCommit)
     End Function
 
-    ''' <summary>Adds a more-info token to the operation, numbered after its others.</summary>
+    ''' <summary>
+    ''' Adds a more-info token to the operation under a reference of its own (GB.InternalRef), unique
+    ''' across operations and days: accounting finds a more-info row by that reference alone.
+    ''' </summary>
     Public Function AddNewSSaleMoreInfo(ByVal MoreInfo As GSSaleMoreInfo, ByVal GCommit As Boolean) As Boolean
-        Dim DB As GData.GDDataBase = GSLGlobal.Sale.DataBase
-        Dim Rows = DB.Query("SELECT COALESCE(MAX(InternalRef),0) AS Last FROM SSaleMoreInfo" & Key, CompanyCode.Value, SCashState_InternalRef.Value, InternalRef)
         MoreInfo.CompanyCode.Value = CompanyCode.Value
-        MoreInfo.InternalRef = Convert.ToDouble(Rows(0)("Last")) + 1
-        Return DB.Execute("INSERT INTO SSaleMoreInfo (CompanyCode, SCashState_InternalRef, SOperation_InternalRef, Code, InternalRef, Info, Quantity, NumOrder, Store) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)",
+        MoreInfo.InternalRef = New GBasic.GBGlobal().GB.InternalRef()
+        Return GSLGlobal.Sale.DataBase.Execute("INSERT INTO SSaleMoreInfo (CompanyCode, SCashState_InternalRef, SOperation_InternalRef, Code, InternalRef, Info, Quantity, NumOrder, Store) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)",
             CompanyCode.Value, SCashState_InternalRef.Value, InternalRef, MoreInfo.Code.Value, MoreInfo.InternalRef, MoreInfo.Info.Value, MoreInfo.Quantity, MoreInfo.NumOrder, MoreInfo.Store.Value)
     End Function
 End Class

@@ -35,8 +35,8 @@ Public Class ConfiguratorTests
         End Try
     End Sub
 
-    Private Shared Function Model(ByVal Sql As String) As Object
-        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(GDTAConfigurator.GPath, "DB", "GData.mdb")), cmd As New Mono.Data.Sqlite.SqliteCommand(Sql, con)
+    Private Shared Function Model(ByVal Sql As String, Optional ByVal File As String = "DB/GData.mdb") As Object
+        Using con As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(GDTAConfigurator.GPath, File)), cmd As New Mono.Data.Sqlite.SqliteCommand(Sql, con)
             con.Open()
             Return cmd.ExecuteScalar()
         End Using
@@ -106,10 +106,21 @@ Public Class ConfiguratorTests
             Dim infos As Catalog() = Nothing
             Assert.True(GDTAConfigurator.GetCatalogInfos(Config, infos) = GDTAConfigurator.GetCatalogInfosStatusEnum.Success, GDTAConfigurator.GetLastError())
             Assert.Equal("WINTER", Assert.Single(infos).Id)
+            ' A read with the box unchecked keeps DALTALIN's BarCodeCard (1).
+            Assert.Equal(1L, Model("SELECT EncodingMode FROM Config", "Db/DALTALIN.db"))
             Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.Yes_Import_Needed, GDTAConfigurator.CheckImportNeeded())
             ' Import: tickets per consumer and price category with their prices, then nothing left to do.
             Assert.True(GDTAConfigurator.Import(True, Device, Config, False), GDTAConfigurator.GetLastError())
             Assert.Contains(log, Function(m) m.Contains("Winter"))
+            ' The merchandise product gets its own product type: its ticket and price are imported, no error.
+            Assert.Contains("Import done, errors: 0", log)
+            Assert.Equal(20.0, Model("SELECT Price FROM Price p JOIN Ticket t ON t.Code=p.Ticket_Code WHERE t.ExternalRef='WINTER-CAP'"))
+            Assert.Equal(1L, Model("SELECT EncodingMode FROM Config", "Db/DALTALIN.db"))
+            ' Checked: Keycard (3); unchecked again turns Keycard into Layers (0).
+            Assert.Equal(GDTAConfigurator.GetCatalogInfosStatusEnum.Success, GDTAConfigurator.GetCatalogInfos(New SaleChannelConfig("DEMO", "cashier", "secret", Config.BaseURL, True, "POS1", "G7", False), infos))
+            Assert.Equal(3L, Model("SELECT EncodingMode FROM Config", "Db/DALTALIN.db"))
+            Assert.Equal(GDTAConfigurator.GetCatalogInfosStatusEnum.Success, GDTAConfigurator.GetCatalogInfos(Config, infos))
+            Assert.Equal(0L, Model("SELECT EncodingMode FROM Config", "Db/DALTALIN.db"))
             Assert.Equal(GDTAConfigurator.CheckImportNeededEnum.No_Import_Needed, GDTAConfigurator.CheckImportNeeded())
             Assert.Equal(2, GData.GTicket.FindByExternalRef("WINTER-DAY").Count)
             ' The season's weekends (And of the season range and a Saturday-Sunday series): 19 periods.

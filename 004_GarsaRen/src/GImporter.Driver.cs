@@ -144,6 +144,8 @@ namespace GarsaRen
             foreach (var c in cat.ProductCategories ?? new Category[0])
                 ok &= AddOnce(GData.GProductType.FindByExternalRef(ExtRef(cont, c.Id)), "ProductType", ExtRef(cont, c.Id), new GData.GProductType { Label = new GBasic.GBString(GetLocText(c.Name)) }, pt => LabelProductType(pt, c.Name));
             ok &= AddOnce(GData.GProductType.FindByExternalRef(ExtRef(cont, DEFPROCAT)), "ProductType", ExtRef(cont, DEFPROCAT), new GData.GProductType { Label = new GBasic.GBString(DEFPROCAT) }, pt => LabelProductType(pt));
+            foreach (var p in (cat.Products ?? new Product[0]).Where(x => x is MerchandizeProduct and not TicketProduct and not PackageProduct))
+                ok &= AddOnce(GData.GProductType.FindByExternalRef(ExtRef(cont, p.Id)), "ProductType", ExtRef(cont, p.Id), new GData.GProductType { Label = new GBasic.GBString(GetLocText(p.Name)) }, pt => LabelProductType(pt, p.Name, cat.ProductCategories?.FirstOrDefault(c => c.Id == p.ProductCategoryId)?.Name));
             foreach (var c in cat.ConsumerCategories ?? new Category[0])
                 ok &= AddOnce(GData.GCustomerType.FindByExternalRef(ExtRef(cont, c.Id)), "CustomerType", ExtRef(cont, c.Id), new GData.GCustomerType { Label = new GBasic.GBString(GetLocText(c.Name)) }, ct => LabelCustomer(ct, c.Name));
             var priceCategories = (cat.PriceCategories ?? new Category[0]).Select(c => new { c.Id, c.Name }).Concat(new[] { new { Id = DEFPRICAT, Name = (LocalizedText[])null } });

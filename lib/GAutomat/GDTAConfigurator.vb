@@ -78,7 +78,7 @@ Public Class GDTAConfigurator
         cfg.BaseServiceURL = Config.BaseURL
         cfg.PointOfSaleName = Config.PointOfSaleName
         cfg.WorkingClient = Config.WorkingClient
-        cfg.EncodingMode = If(Config.EncodeAtReader, GSDControl.GAccessControl.EncodingModeEnum.Keycard, GSDControl.GAccessControl.EncodingModeEnum.Layers)
+        If Config.EncodeAtReader OrElse cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.Keycard Then cfg.EncodingMode = If(Config.EncodeAtReader, GSDControl.GAccessControl.EncodingModeEnum.Keycard, GSDControl.GAccessControl.EncodingModeEnum.Layers)
         If Not cfg.Update() Then Return Fail("Config update failed: " & GB.Error.message.Message)
         Return True
     End Function
@@ -116,18 +116,25 @@ Public Class GDTAConfigurator
         If Not ChangeDeviceConfig(Device, Config.ReadSerialNumberOnly) Then Return False
         Dim importer As New GarsaRen.GImporter(Deposit)
         AddHandler importer.MessageEvent, AddressOf OnImportMessage
+        AddHandler importer.ErrorEvent, AddressOf OnImportError
         Try
             If Not importer.Import() Then Return Fail(GarsaRen.GGlobal.GDTAI.Error.message.Message)
         Catch ex As Exception
             Return Fail(ex.ToString())
         Finally
             RemoveHandler importer.MessageEvent, AddressOf OnImportMessage
+            RemoveHandler importer.ErrorEvent, AddressOf OnImportError
         End Try
         Return True
     End Function
 
     Private Shared Sub OnImportMessage(ByVal message As String)
         RaiseEvent ImportEvent(message)
+    End Sub
+
+    ''' <summary>A critical error of the import (the item it stopped at and why), for the caller's log.</summary>
+    Private Shared Sub OnImportError(ByVal Err As GError)
+        RaiseEvent ImportEvent("Error: " & Err.Info & ": " & Err.message.Message)
     End Sub
 
     ''' <summary>Makes the local model anew: the main data base from its script, no catalogue imported.</summary>
@@ -181,6 +188,7 @@ Public Class GDTAConfigurator
         If Not Init() Then Return CheckImportNeededEnum.Init_Failed
         Dim importer As New GarsaRen.GImporter(False)
         AddHandler importer.MessageEvent, AddressOf OnImportMessage
+        AddHandler importer.ErrorEvent, AddressOf OnImportError
         Try
             If Not importer.Connect() Then
                 LastError = GarsaRen.GGlobal.GDTAI.Error.message.Message
@@ -193,6 +201,7 @@ Public Class GDTAConfigurator
             Return CheckImportNeededEnum.Check_Failed
         Finally
             RemoveHandler importer.MessageEvent, AddressOf OnImportMessage
+            RemoveHandler importer.ErrorEvent, AddressOf OnImportError
         End Try
     End Function
 

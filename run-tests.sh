@@ -7,6 +7,9 @@ export MONO_IOMAP=all
 dotnet build BackEnd.sln -c Debug -nologo -v q -clp:ErrorsOnly
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 out=$(mktemp -d)
+# The ODBC data sources that the tests save (GMain, GReportClient, ...) stay in a registry of this run, not in
+# Mono's machine registry (/etc/mono/registry), where programs started later would find them.
+export MONO_REGISTRY_PATH="$out/registry"
 asms=$(ls -1 */tests/bin/Debug/net48/*.Tests.dll 2>/dev/null || true)
 [ -n "$asms" ] || { echo "0 passed, 0 failed"; echo "no test assembly"; exit 1; }
 i=0

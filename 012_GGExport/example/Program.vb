@@ -27,10 +27,8 @@ Module Program
         Select Case Job
             Case "sql"
                 Dim Db As GBasic.GMDB = GGlobal.MDB
-                If Args(3) = "GData" Then
-                    Db = New GBasic.GMDB
-                    Db.Init(New GBasic.GBGlobal().GB.GPath & "\DB\GData.mdb")
-                End If
+                ' GData: the main data base that GD.Init opened (the file of the ODBC source of INI\GData.ini when it is registered).
+                If Args(3) = "GData" Then Db = New GData.GDGlobal().GD.MDB
                 OK = Db.ExecuteQuery(IO.File.ReadAllText(Args(4)))
             Case "mailconfig"
                 Dim M As New GMMailConfig, Conf As New GMailConfig

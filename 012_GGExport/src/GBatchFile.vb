@@ -6,7 +6,9 @@ Friend Class GBatchFile
     ''' <summary>Creates the file (or appends to it); False, with the error set, on failure.</summary>
     Public Function Open(ByVal Path As String, ByVal Append As Boolean) As Boolean
         Try
-            mWriter = New IO.StreamWriter(Path, Append, Text.Encoding.Default)
+            ' Encoding.Default is the ANSI code page on Windows; under Mono it is UTF-8, whose byte order mark
+            ' would come before the first field: the same characters are written without it.
+            mWriter = New IO.StreamWriter(Path, Append, If(Text.Encoding.Default.CodePage = 65001, New Text.UTF8Encoding(False), Text.Encoding.Default))
             FilePath = Path
             Return True
         Catch ex As Exception

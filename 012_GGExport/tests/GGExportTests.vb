@@ -112,6 +112,8 @@ Public Class GGExportTests
         Assert.True(New GWTD3VExcelSheet().Run(Table))
         GGlobal.BatchFile.Close()
         Assert.Equal({"C001  ;DEC;00000200;00000400", "C001  ;JANVIER;00000400;00000800"}, File.ReadAllLines(Out))
+        ' The file starts with its first field (no byte order mark).
+        Assert.Equal(CByte(AscW("C"c)), File.ReadAllBytes(Out)(0))
         Assert.Contains("D3VL: Suivi Excel non trouvé (Valley Bank) (C002)", GGlobal.Traces)
     End Sub
 

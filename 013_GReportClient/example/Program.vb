@@ -2,8 +2,8 @@
 ' GReportClient at the SQLite files given (making the work data base from data/Db/GReportClient.sql
 ' when it is missing), runs Init and InitCR, makes the report named on the command line and prints
 ' where the report engine wrote it. The history reports take the period and then Name=Value pairs
-' naming their Make/Header/Edit parameters: a criteria list (Codes=K1,K2; a leading ! for "not"),
-' calendarcode, grp1..grp3 (enum member names), NbGrp, Detail, DetailGroup.
+' naming their Make/Header/Edit parameters: a criteria list (Codes=K1,K2; a leading ! for "not";
+' Nothing when not named), calendarcode, grp1..grp3 (enum member names), NbGrp, Detail, DetailGroup.
 '   GReportClient.Example <main.db> <work.db> clients|families|followup <client>|dupbadge <from> <to>
 '     |salehisto|orderhisto|paymenthisto|paymentorderhisto|milehisto <from> <to> [Name=Value...]
 '     |orderlist|paymentorderlist <select> <code>|mailing
@@ -31,8 +31,9 @@ Module Program
             Dim v As String = Nothing
             Args.TryGetValue(p.Name.ToLower(), v)
             If t Is GetType(GCollectionGCriteria) Then
-                Dim c As New GCollectionGCriteria
+                Dim c As GCollectionGCriteria = Nothing
                 If v IsNot Nothing Then
+                    c = New GCollectionGCriteria
                     For Each x As String In v.Split(","c)
                         Dim cr As New GCriteria
                         cr.Egality.Value = Not x.StartsWith("!")

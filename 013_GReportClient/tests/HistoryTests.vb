@@ -22,14 +22,14 @@ Partial Public Class ReportTests
     Private Function PaymentHisto(ByVal Codes As GCollectionGCriteria, ByVal DateEnd As GBDate, ByVal Calendar As GBString) As String
         Dim r As New GReportClient.GReportPaymentHisto
         Dim g As EPaymentHistoGrpCriteria = EPaymentHistoGrpCriteria.EPHGCClientCode
-        Assert.True(r.Make(C1, L(), Codes, L(), L(), L(), L(), Jan1, DateEnd, Calendar, g, g, g, 1, False, True, New GUI.GStatusBar))
+        Assert.True(r.Make(C1, Nothing, Codes, Nothing, Nothing, Nothing, Nothing, Jan1, DateEnd, Calendar, g, g, g, 1, False, True, New GUI.GStatusBar))
         r.Edit(Dest, g, g, g, 1, False, True, NoTitle, Calendar)
         Return S.Output("PaymentHisto")
     End Function
 
     <Fact>
     Public Sub PaymentHistoryGroupsByClientInMainAndSecondCurrency()
-        Dim o As String = PaymentHisto(L(), Jan31, Nothing)
+        Dim o As String = PaymentHisto(Nothing, Jan31, Nothing)
         ' 40 EUR (rate 1) is 80 CHF (rate 0.5); the USD payment keeps its own amount and format.
         Assert.Contains("CA | Cash | 2 | 1 | 40 | 80 | 0.5 |  | 50 | 0.00 | USD | K2", o)
         Assert.Contains("CB | Card | 1 | 1 | 80 | 160 | 0 |", o)
@@ -42,7 +42,7 @@ Partial Public Class ReportTests
         Assert.DoesNotContain("| K1 |", o)
         Assert.Contains("| K2 |", o)
         ' The February payment lies in no period of calendar CAL, so it is left out.
-        o = PaymentHisto(L(), Feb29, New GBString("CAL"))
+        o = PaymentHisto(Nothing, Feb29, New GBString("CAL"))
         Assert.Contains("CB | Card | 1 | 1 | 80 | 160 | 0 |", o)
         Assert.Contains("| 2024-01-01 00:00:00 | 2024-01-31 23:59:59 | January", o)
         Assert.DoesNotContain("| 20 |", o)
@@ -52,7 +52,7 @@ Partial Public Class ReportTests
     Public Sub PaymentOrderHistoryJoinsCurrentAndEncashedOrders()
         Dim r As New GReportClient.GReportPaymentOrderHisto
         Dim g As EPaymentHistoGrpCriteria = EPaymentHistoGrpCriteria.EPHGCPaymentType
-        Assert.True(r.Make(C1, L(), L(), L(), L(), L(), L(), L(), Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
+        Assert.True(r.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
         r.Edit(Dest, g, g, g, 1, False, True, NoTitle, Nothing)
         Dim o As String = S.Output("PaymentOrderHisto")
         Assert.Matches("C1 \| P2 \| 0 \| .*CB \| Card", o)
@@ -63,16 +63,20 @@ Partial Public Class ReportTests
     Public Sub SaleOrderAndMileHistoriesFillTheirWorkTables()
         Dim g As EJounalGrpCriteria = EJounalGrpCriteria.EJGCClientCode
         Dim sale As New GReportClient.GReportSaleHisto
-        Assert.True(sale.Make(C1, L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
+        Assert.True(sale.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
         sale.Edit(Dest, g, g, g, 1, False, True, NoTitle, Nothing)
-        Assert.Contains("C1 | DAY01 | PG1 | Day pass | 2 | 40 | 80 | 80 | 160 | 1 | K1", S.Output("SaleHistoSimple"))
+        Dim o As String = S.Output("SaleHistoSimple")
+        Assert.Contains("title Sale history by client code", o)
+        Assert.Contains("C1 | DAY01 | PG1 | Day pass | 2 | 40 | 80 | 80 | 160 | 1 | K1", o)
+        ' K2's sale has no badge or card details: a plain sale, listed when no badge or card list is given.
+        Assert.Contains("C1 | DAY01 | PG1 | Day pass | 1 | 40 | 80 | 40 | 80 | 1 | K2", o)
         Dim order As New GReportClient.GReportOrderHisto
-        Assert.True(order.Make(C1, L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), L(), Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
+        Assert.True(order.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
         order.Edit(CShort(Dest), g, g, g, 1, False, True, NoTitle, Nothing)
         Assert.Contains("C1 | O1 | 0 | DAY01 | PG1 | Day pass | 3 | 40 | 80 | 120 | 240 | 1 | K1", S.Output("OrderHistoSimple"))
         Dim m As EJounalMilesGrpCriteria = EJounalMilesGrpCriteria.EJGCClientCode
         Dim mile As New GReportClient.GReportMileHisto
-        Assert.True(mile.Make(C1, L(), L(), L(), L(), L(), L(), L(), L(), L(), Jan1, Jan31, Nothing, m, m, m, 1, False, True, New GUI.GStatusBar))
+        Assert.True(mile.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, m, m, m, 1, False, True, New GUI.GStatusBar))
         mile.Edit(Dest, m, m, m, 1, False, True, NoTitle, Nothing)
         Assert.Matches("C1 \| DAY01 \| PG1 \| Day pass \| 2 .*\| 120", S.Output("MileHistoSimple"))
     End Sub

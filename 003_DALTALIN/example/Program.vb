@@ -22,6 +22,8 @@ Module Program
             Dim encoder As New GKDLibCS.BLLDevice()
             Dim cards As New Dictionary(Of String, GKDLibCS.RFDataCarrier)
             Dim reservation As New DALTALIN.GOrder()
+            ' The web shop's last contact, the reservation's ticket items still to produce (with their ticket) and the permission last produced.
+            Dim contact As String = Nothing, toProduce As New Queue(Of KeyValuePair(Of String, GDevice.GTicketItem)), produced As String = Nothing
             Dim jobs As New Queue(Of String)(If(args.Length = 0, {"CheckOnlineServer"}, args))
             While jobs.Count > 0
                 Dim job As String = jobs.Dequeue()
@@ -36,16 +38,20 @@ Module Program
                         config.EncodingMode = [Enum].Parse(GetType(GSDControl.GAccessControl.EncodingModeEnum), jobs.Dequeue())
                         config.Update()
                         Console.WriteLine("EncodingMode: " & dta.EncodingMode().ToString())
-                    Case "Encode"
+                    Case "Encode", "ProduceKeycard"
                         Dim card As GKDLibCS.RFDataCarrier = CardOf(cards, jobs.Dequeue())
-                        Dim request As GDevice.GRequest = NewRequest(company, jobs.Dequeue())
+                        Dim request As GDevice.GRequest = If(job = "Encode", NewRequest(company, jobs.Dequeue()), ReservedRequest(company, toProduce))
+                        If request Is Nothing Then Console.WriteLine(job & ": no reserved ticket left to produce") : Continue While
                         Dim r As GSDControl.EncodeKeycardResponseView = dta.EncodeKeycard(encoder, card, request, False, True, False)
+                        produced = request.RTicketsCodes(1).PermissionUPID
                         Console.WriteLine("EncodeKeycard: " & r.Ok & " " & request.StatusText & ", layers on the card " & card.Layers.Length & ", permission " & request.RTicketsCodes(1).PermissionSerialNumber & " valid to " & request.StopValidityDate.Value)
                     Case "Keycard"
                         PrintPermissions("GetKeycardPermissions", dta.GetKeycardPermissions(company, CardOf(cards, jobs.Dequeue())))
-                    Case "Barcode"
-                        Dim request As GDevice.GRequest = NewRequest(company, jobs.Dequeue())
+                    Case "Barcode", "ProduceBarcode"
+                        Dim request As GDevice.GRequest = If(job = "Barcode", NewRequest(company, jobs.Dequeue()), ReservedRequest(company, toProduce))
+                        If request Is Nothing Then Console.WriteLine(job & ": no reserved ticket left to produce") : Continue While
                         Dim r As GSDControl.CreateBarcodePermissionsView = dta.CreateBarcodePermissions(request)
+                        produced = request.RTicketsCodes(1).PermissionUPID
                         Console.WriteLine("CreateBarcodePermissions: " & r.Status.ToString() & If(r.BarcodePrintData Is Nothing, "", " barcode " & r.BarcodePrintData.Info & " format " & r.BarcodePrintData.Format & ", serial number " & request.SerialNumber.Value & ", valid to " & request.StopValidityDate.Value))
                     Case "BarcodePermissions"
                         Dim serial As GSDControl.DataCarrierIdView = Nothing
@@ -90,21 +96,29 @@ Module Program
                         Dim result As DALTALIN.SalesService.IdentificationValidationEnum
                         Dim v As GSDControl.ValidationView = dta.ValidateDataCarrier(company, New GSDControl.DataCarrierIdView(jobs.Dequeue()), result)
                         Console.WriteLine("ValidateDataCarrier: " & v.Value & " " & v.Message & ", " & result.ToString())
+                    Case "Contact"
+                        Dim person As New DALTALIN.ContactService.Contact With {.FirstName = jobs.Dequeue(), .LastName = jobs.Dequeue()}
+                        Dim photo As String = jobs.Dequeue()
+                        contact = New DtaServices.DtaWebShop(config.BaseServiceURL).SaveContact(person, If(photo = "-", Nothing, IO.File.ReadAllBytes(photo)))
+                        Console.WriteLine("SaveContact (the web shop): contact " & contact & " " & person.FirstName & " " & person.LastName)
                     Case "Reserve"
-                        Console.WriteLine("CreateReservedOrder (the web shop): confirmation number " & Reserve(jobs.Dequeue(), CInt(jobs.Dequeue())))
+                        Console.WriteLine("CreateReservedOrder (the web shop): confirmation number " & Reserve(jobs.Dequeue(), CInt(jobs.Dequeue()), contact))
                     Case "Reservation"
                         reservation = dta.GetReservation(company, jobs.Dequeue(), False)
-                        Console.WriteLine("GetReservation: " & reservation.ErrorCode.ToString() & If(reservation.Id Is Nothing, "", ", order " & reservation.Id & " total " & reservation.TotalPrice))
+                        Console.WriteLine("GetReservation: " & reservation.ErrorCode.ToString() & If(reservation.Id Is Nothing, "", ", order " & reservation.Id & " total " & reservation.TotalPrice) &
+                            If(reservation.Client Is Nothing, "", ", client " & reservation.Client.SurName.Value & " " & reservation.Client.Name.Value))
+                        toProduce.Clear()
                         For Each item As DALTALIN.GOrderItem In reservation.OrderItems
-                            Console.WriteLine("  " & item.Id & " " & item.Ticket.Code.Value & " x" & item.Operation.Quantity & ", ticket items " & String.Join(" ", item.TicketItems.Select(Function(t) t.Id)))
+                            Console.WriteLine("  " & item.Id & " " & item.Ticket.Code.Value & " x" & item.Operation.Quantity & ", ticket items " & String.Join(" ", item.TicketItems.Select(Function(t) t.Id)) & If(String.IsNullOrEmpty(item.PhotoPath), "", ", photo " & item.PhotoPath))
+                            item.TicketItems.ForEach(Sub(t) toProduce.Enqueue(New KeyValuePair(Of String, GDevice.GTicketItem)(item.Ticket.Code.Value, t)))
                         Next
                     Case "UpdateBarcode"
                         Dim barcode As String = jobs.Dequeue()
-                        If reservation.OrderItems.Count = 0 Then Console.WriteLine("UpdateBarcodeId: no reservation read") : Continue While
+                        If String.IsNullOrEmpty(produced) Then Console.WriteLine("UpdateBarcodeId: no reserved ticket produced") : Continue While
                         Dim item As DALTALIN.GOrderItem = reservation.OrderItems(0)
-                        item.BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = ReservedPermissionId(reservation), .SerialNumber = barcode}}
-                        Console.WriteLine("UpdateBarcodeId: " & dta.UpdateBarcodeId(reservation).Value & ", permission " & item.BarcodeIds(0).PermissionId & " barcode " & barcode)
-                        Dim stored As DALTALIN.SalesService.TicketItem = CType(DALTALIN.GAccessControlDTA.GetSalesService().GetOrder(New DALTALIN.SalesService.GetOrderRequest With {.OrderId = reservation.Id}).Order.OrderItems(0), DALTALIN.SalesService.TicketOrderItem).TicketItems(0)
+                        item.BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = produced, .SerialNumber = barcode}}
+                        Console.WriteLine("UpdateBarcodeId: " & dta.UpdateBarcodeId(reservation).Value & ", permission " & produced & " barcode " & barcode)
+                        Dim stored As DALTALIN.SalesService.TicketItem = CType(DALTALIN.GAccessControlDTA.GetSalesService().GetOrder(New DALTALIN.SalesService.GetOrderRequest With {.OrderId = reservation.Id}).Order.OrderItems(0), DALTALIN.SalesService.TicketOrderItem).TicketItems.First(Function(t) t.PermissionId = produced)
                         Console.WriteLine("  the service's order now: ticket item " & stored.Id & " on barcode " & CType(stored.Identifications(0), DALTALIN.SalesService.BarcodeIdentification).Identificator)
                     Case "Commit"
                         Console.WriteLine("CommitReservedOrder: " & dta.CommitReservedOrder(reservation).Value)
@@ -136,7 +150,8 @@ Module Program
                         Dim product As String = jobs.Dequeue()
                         Dim catalog As String = DALTALIN.GDataProxy.GetCatalogId(company, product)
                         Dim ticket As GData.GTicket = DALTALIN.GDataProxy.GetProduct(company, product, "AD")
-                        Console.WriteLine("GDataProxy: catalogue " & catalog & ", contractor " & DALTALIN.GDataProxy.GetContractorByCatalogueId(company, catalog).ContractorId.Value &
+                        Dim contractor As DALTALIN.GContractorCatalogue = DALTALIN.GDataProxy.GetContractorByCatalogueId(company, catalog)
+                        Console.WriteLine("GDataProxy: catalogue " & catalog & ", contractor " & If(contractor Is Nothing, "none", contractor.ContractorId.Value) &
                             ", ticket " & If(ticket Is Nothing, "none", ticket.Code.Value & " " & DALTALIN.GDataProxy.GetProductObjectType(ticket).ToString()) &
                             ", consumer AD " & DALTALIN.GDataProxy.GetConsumerCategory(company, "AD").Code.Value & ", price category PC1 " & DALTALIN.GDataProxy.GetPriceCategory(company, "PC1").Code.Value)
                     Case Else
@@ -172,17 +187,22 @@ Module Program
         Next
     End Sub
 
-    ''' <summary>The web shop's part: a reservation of QUANTITY tickets of the DTA product PRODUCT (adult, price category PC1), its confirmation number.</summary>
-    Private Function Reserve(ByVal product As String, ByVal quantity As Integer) As String
+    ''' <summary>The web shop's part: a reservation of QUANTITY tickets of the DTA product PRODUCT (adult, price category PC1)
+    ''' for the contact (Nothing: none), its confirmation number.</summary>
+    Private Function Reserve(ByVal product As String, ByVal quantity As Integer, ByVal contact As String) As String
         Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = product, .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = quantity,
-            .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
-        Dim order As New DALTALIN.SalesService.Order With {.[Date] = Date.Now, .OrderItems = {item}}
+            .ContactId = contact, .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
+        Dim order As New DALTALIN.SalesService.Order With {.[Date] = Date.Now, .ContactId = contact, .OrderItems = {item}}
         Return DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {.Order = order}).ConfirmationNumber
     End Function
 
-    ''' <summary>The permission of the first ticket item of a reservation.</summary>
-    Private Function ReservedPermissionId(ByVal reservation As DALTALIN.GOrder) As String
-        Return reservation.OrderItems(0).TicketItems(0).Id & "-P"
+    ''' <summary>A sale of the next reserved ticket item to produce (Nothing when none is left): its ticket, with the item.</summary>
+    Private Function ReservedRequest(ByVal company As String, ByVal toProduce As Queue(Of KeyValuePair(Of String, GDevice.GTicketItem))) As GDevice.GRequest
+        If toProduce.Count = 0 Then Return Nothing
+        Dim reserved As KeyValuePair(Of String, GDevice.GTicketItem) = toProduce.Dequeue()
+        Dim request As GDevice.GRequest = NewRequest(company, reserved.Key)
+        request.RTicketsCodes(1).TicketItem = reserved.Value
+        Return request
     End Function
 
     Private Sub LoadDemo()

@@ -37,7 +37,7 @@ Friend Class WebServiceTraceExtension
 
         ' The loaded collection is read-only. Clearing the private bReadOnly flag allows Add, and
         ' this depends on that field name inside System.Configuration.
-        GetType(System.Configuration.ConfigurationElementCollection).GetField("bReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(webConfig.SoapExtensionTypes, False)
+        GetType(System.Configuration.ConfigurationElementCollection).GetField("bReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance)?.SetValue(webConfig.SoapExtensionTypes, False)
 
         ' Priority 1 in the low priority group.
         webConfig.SoapExtensionTypes.Add(New SoapExtensionTypeElement(GetType(WebServiceTraceExtension), 1, PriorityGroup.Low))

@@ -82,28 +82,94 @@ Partial Public Class AccessControlDTATests
         End Using
     End Sub
 
-    ''' <summary>A reservation the web shop took is read, given its barcode and committed; then it is produced, and
-    ''' a second commit is refused by the service. A number in the wrong format is not looked up.</summary>
+    ''' <summary>The web shop's reservation of SKI (product P1) for the contact (Nothing: none); its confirmation number.</summary>
+    Private Shared Function Reserve(ByVal quantity As Integer, ByVal contact As String) As String
+        Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = quantity,
+            .ContactId = contact, .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
+        Return DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {
+            .Order = New DALTALIN.SalesService.Order With {.ContactId = contact, .OrderItems = {item}}}).ConfirmationNumber
+    End Function
+
+    ''' <summary>The request the cash desk makes to produce a reserved ticket item: a sale of its ticket with the item.</summary>
+    Private Shared Function Produce(ByVal item As GDevice.GTicketItem) As GDevice.GRequest
+        Dim request As GDevice.GRequest = Sale("SKI")
+        request.RTicketsCodes(1).TicketItem = item
+        Return request
+    End Function
+
+    ''' <summary>A reservation the web shop took is read, its ticket produced on a barcode, the barcode of that permission
+    ''' updated and the reservation committed; then it is produced, and a second commit is refused by the service. A
+    ''' number in the wrong format is not looked up.</summary>
     <Fact>
-    Public Sub Reservation_IsReadUpdatedAndCommittedOnce()
+    Public Sub Reservation_IsReadProducedOnABarcodeUpdatedAndCommittedOnce()
         Using server As SoapHost.SoapServer = StartServer()
             Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
             Try
-                Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1,
-                    .UnitPrice = New DALTALIN.SalesService.Price With {.AmountGross = 45, .AmountGrossSpecified = True}}
-                Dim number As String = DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {
-                    .Order = New DALTALIN.SalesService.Order With {.OrderItems = {item}}}).ConfirmationNumber
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.BarCodeCard)
+                Dim number As String = Reserve(1, Nothing)
                 Assert.Equal(DALTALIN.GetOrderError.ErrInvalidConfirmationNumber, dta.GetReservation("C1", number.Substring(1), False).ErrorCode)
                 Dim order As DALTALIN.GOrder = dta.GetReservation("C1", number, False)
                 Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
                 Assert.Equal("SKI", Assert.Single(order.OrderItems).Ticket.Code.Value)
-                order.OrderItems(0).BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = order.OrderItems(0).TicketItems(0).Id & "-P", .SerialNumber = "900000000017"}}
+                Dim request As GDevice.GRequest = Produce(order.OrderItems(0).TicketItems(0))
+                Dim view As GSDControl.CreateBarcodePermissionsView = dta.CreateBarcodePermissions(request)
+                Assert.Equal(GSDControl.CreateBarcodePermissionsStatusEnum.Success, view.Status)
+                Dim permission As String = request.RTicketsCodes(1).PermissionUPID
+                Assert.Equal(permission, CType(Assert.Single(dta.GetBarCodePermissions("C1", view.BarcodePrintData.Info, Nothing).Permissions), DALTALIN.DTAPermissionView).SerialNumber)
+                order.OrderItems(0).BarcodeIds = {New DALTALIN.GBarcodeId With {.PermissionId = permission, .SerialNumber = "900000000017"}}
                 Assert.True(dta.UpdateBarcodeId(order).Value)
+                Dim stored As DALTALIN.SalesService.TicketItem = CType(DALTALIN.GAccessControlDTA.GetSalesService().GetOrder(New DALTALIN.SalesService.GetOrderRequest With {.OrderId = order.Id}).Order.OrderItems(0), DALTALIN.SalesService.TicketOrderItem).TicketItems(0)
+                Assert.Equal("900000000017", CType(Assert.Single(stored.Identifications), DALTALIN.SalesService.BarcodeIdentification).Identificator)
                 Assert.True(dta.CommitReservedOrder(order).Value)
                 Assert.Equal(DALTALIN.GetOrderError.ErrAlreadyProduced, dta.GetReservation("C1", number, False).ErrorCode)
                 Dim again As GSDControl.ValidationView = dta.CommitReservedOrder(order)
                 Assert.False(again.Value)
                 Assert.Contains("ReservedOrderNotFound", again.Message)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A reserved ticket produced on a key card: the layer written holds its permission, which the card reads
+    ''' back and the reservation's ticket item names; a ticket item the service doesn't hold fails and writes nothing.</summary>
+    <Fact>
+    Public Sub ReservedTicket_IsProducedOnAKeycard_AnUnknownItemFails()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                Dim order As DALTALIN.GOrder = dta.GetReservation("C1", Reserve(2, Nothing), False)
+                Dim c As GKDLibCS.RFDataCarrier = Card(7), request As GDevice.GRequest = Produce(order.OrderItems(0).TicketItems(1))
+                Assert.True(dta.EncodeKeycard(New GKDLibCS.BLLDevice(), c, request, False, True, False).Ok)
+                Assert.Single(c.Layers)
+                Dim permission As String = request.RTicketsCodes(1).PermissionUPID
+                Assert.Equal(permission, CType(Assert.Single(dta.GetKeycardPermissions("C1", c).Permissions), DALTALIN.DTAPermissionView).SerialNumber)
+                Dim stored As DALTALIN.SalesService.TicketOrderItem = DALTALIN.GAccessControlDTA.GetSalesService().GetOrder(New DALTALIN.SalesService.GetOrderRequest With {.OrderId = order.Id}).Order.OrderItems(0)
+                Assert.Equal({Nothing, permission}, stored.TicketItems.Select(Function(t) t.PermissionId))
+                Dim c8 As GKDLibCS.RFDataCarrier = Card(8), unknown As GDevice.GRequest = Produce(New GDevice.GTicketItem("R9-1-T1", 0))
+                Assert.False(dta.EncodeKeycard(New GKDLibCS.BLLDevice(), c8, unknown, False, True, False).Ok)
+                Assert.Empty(c8.Layers)
+                Assert.Equal("", unknown.RTicketsCodes(1).PermissionUPID)
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A reservation naming a contact the web shop registered is read with its client and the client's photo.</summary>
+    <Fact>
+    Public Sub Reservation_WithAContact_IsReadWithItsClientAndPhoto()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Dim photo As Byte() = {&HFF, &HD8, &HFF, &HE0, 1, 2, 3}
+                Dim contact As String = New DtaServices.DtaWebShop("http://127.0.0.1:" & server.Port).SaveContact(New DALTALIN.ContactService.Contact With {
+                    .FirstName = "Anna", .LastName = "Muster", .Gender = DALTALIN.ContactService.GenderTypeEnum.Female, .GenderSpecified = True, .Email = "anna@example.test"}, photo)
+                Dim order As DALTALIN.GOrder = dta.GetReservation("C1", Reserve(1, contact), False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Equal({"Anna", "Muster", "F", "anna@example.test"}, {order.Client.SurName.Value, order.Client.Name.Value, order.Client.Sex.Value, order.Client.Mail.Value})
+                Assert.Equal(photo, IO.File.ReadAllBytes(order.OrderItems(0).PhotoPath))
             Finally
                 dta.DisconnectDB()
             End Try

@@ -53,7 +53,7 @@ Public Class DTAPermissionServiceInterfacePort
         Dim found As New List(Of PermissionInfo)
         SyncLock DtaStore.Lock
             For Each p As DtaStore.SoldPermission In DtaStore.Permissions
-                If p.Revoked OrElse p.ContractorId <> r.ContractorId Then Continue For
+                If p.Revoked OrElse Not p.IsOf(r.ContractorId) Then Continue For
                 If If(serials.Count > 0, Not serials.Contains(p.SerialNumber), p.Carrier <> carrier) Then Continue For
                 If r.OnlyValidOnes AndAlso p.ValidTo < Date.Now Then Continue For
                 found.Add(New PermissionInfo With {.Identification = {r.DataCarrier.Identification}, .Permission = New PermissionDetails With {

@@ -69,7 +69,7 @@ Partial Public Class DTASalesServiceInterfacePort
                 item.SalesStatus = SalesStatusEnum.Reserved : item.SalesStatusSpecified = True
                 If item.UnitPrice IsNot Nothing Then total += item.UnitPrice.AmountGross * item.Quantity
                 If TypeOf item Is TicketOrderItem AndAlso CType(item, TicketOrderItem).TicketItems Is Nothing Then
-                    CType(item, TicketOrderItem).TicketItems = Enumerable.Range(1, CInt(item.Quantity)).Select(Function(i) New TicketItem With {.Id = item.Id & "-T" & i, .PermissionId = item.Id & "-T" & i & "-P",
+                    CType(item, TicketOrderItem).TicketItems = Enumerable.Range(1, CInt(item.Quantity)).Select(Function(i) New TicketItem With {.Id = item.Id & "-T" & i,
                         .SalesStatus = SalesStatusEnum.Reserved, .SalesStatusSpecified = True}).ToArray()
                 End If
             Next

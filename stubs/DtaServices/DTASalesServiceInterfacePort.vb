@@ -32,7 +32,7 @@ Public Class DTASalesServiceInterfacePort
         Dim found As New List(Of Order)
         SyncLock DtaStore.Lock
             For Each p As DtaStore.SoldPermission In DtaStore.Permissions
-                If Not String.IsNullOrEmpty(c.ContractorId) AndAlso c.ContractorId <> p.ContractorId Then Continue For
+                If Not String.IsNullOrEmpty(c.ContractorId) AndAlso Not p.IsOf(c.ContractorId) Then Continue For
                 If Not String.IsNullOrEmpty(c.PermissionSerialNumber) AndAlso c.PermissionSerialNumber <> p.SerialNumber Then Continue For
                 If c.IdentificationSearchCriteria IsNot Nothing AndAlso Not String.IsNullOrEmpty(c.IdentificationSearchCriteria.AllIdentificators) AndAlso
                     p.Carrier <> c.IdentificationSearchCriteria.AllIdentificators AndAlso Not p.Carrier.EndsWith("-" & c.IdentificationSearchCriteria.AllIdentificators) Then Continue For

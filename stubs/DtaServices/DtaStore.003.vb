@@ -1,5 +1,6 @@
-' The memory of the DTA stand-in (see DtaStore.vb), for the cancel, block, reservation, notification and ride
-' calls: the carriers blocked, the reserved orders taken, the notifications sent and each permission's history.
+' The memory of the DTA stand-in (see DtaStore.vb), for the cancel, block, reservation, notification, ride and contact
+' calls: the carriers blocked, the reserved orders taken, the notifications sent, each permission's history and the
+' contacts registered.
 Imports DALTALIN
 
 Partial Public Class DtaStore
@@ -7,6 +8,12 @@ Partial Public Class DtaStore
         Public Blocked As Boolean
         ''' <summary>The gate passages (AccessTransaction) of the permission, oldest first.</summary>
         Public ReadOnly History As New List(Of PermissionService.PermissionHistoryEntry)
+
+        ''' <summary>Whether the permission is the contractor's. A reserved ticket's permission has none (the web shop's
+        ''' reservation names no contractor): it is any contractor's.</summary>
+        Public Function IsOf(ByVal ContractorId As String) As Boolean
+            Return Me.ContractorId Is Nothing OrElse Me.ContractorId = ContractorId
+        End Function
     End Class
 
     ''' <summary>The carrier keys (see CarrierOf) that BlockIdentification blocked.</summary>
@@ -14,6 +21,9 @@ Partial Public Class DtaStore
     ''' <summary>The orders CreateReservedOrder took; committed ones stay, with no item reserved.</summary>
     Public Shared ReadOnly ReservedOrders As New List(Of SalesService.Order)
     Public Shared ReadOnly Notifications As New List(Of SalesMessageService.Notification)
+    ''' <summary>The contacts the web shop registered, by id, and their photos (Nothing: none).</summary>
+    Public Shared ReadOnly Contacts As New Dictionary(Of String, ContactService.Contact)
+    Public Shared ReadOnly ContactPhotos As New Dictionary(Of String, Byte())
 
     ''' <summary>A notification of the sales message service about what was just done, valid from now.</summary>
     Public Shared Sub Notify(ByVal Name As String, ByVal Text As String)

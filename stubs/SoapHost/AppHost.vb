@@ -35,8 +35,12 @@ Public Class AppHost
         loopThread.Start()
     End Sub
 
+    ''' <summary>The web application's domain, for the caller to unload.</summary>
+    Public Function Domain() As AppDomain
+        Return AppDomain.CurrentDomain
+    End Function
+
     Public Sub [Stop]()
         listener.Close()
-        HttpRuntime.UnloadAppDomain()
     End Sub
 End Class

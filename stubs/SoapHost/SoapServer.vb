@@ -71,12 +71,16 @@ Public Class SoapServer
     End Function
 
     Public Sub [Stop]()
-        ' Stopped from a thread of its own: under Mono, unloading the web application's domain can abort the
-        ' thread that last called into it, later and anywhere (seen in a File.Copy of the next Start).
+        ' The web application's domain is unloaded from a thread of its own, which waits for the unload to end: under
+        ' Mono an unload still running when the process ends hangs its exit ("Domain unloader"), and HttpRuntime's own
+        ' unload, run later from inside the domain, can abort the thread that last called into it (seen in a File.Copy
+        ' of the next Start).
         Dim stopper As New Threading.Thread(
             Sub()
                 Try
+                    Dim domain As AppDomain = host.Domain()
                     host.Stop()
+                    AppDomain.Unload(domain)
                 Catch ex As AppDomainUnloadedException
                     ' The web application's domain is gone already (stopped before, or unloaded by the runtime).
                 Catch ex As Threading.ThreadAbortException
@@ -84,7 +88,7 @@ Public Class SoapServer
                 End Try
             End Sub)
         stopper.Start()
-        stopper.Join(30000)
+        stopper.Join()
         Try
             Directory.Delete(siteDir, True)
         Catch ex As IOException

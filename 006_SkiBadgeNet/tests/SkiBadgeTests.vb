@@ -60,14 +60,23 @@ Public Class SkiBadgeTests
         Assert.Equal(printed + 2, PrintedDay1())
     End Sub
 
+    ''' <summary>The sale's access control (DALTALIN) asks the DTA stand-in, in the barcode mode.</summary>
+    Private Shared Sub PointDtaAt(ByVal server As SoapHost.SoapServer)
+        Dim cfg As DALTALIN.GCConfig = DALTALIN.GDataProxy.GetConfig()
+        cfg.BaseServiceURL = "http://127.0.0.1:" & server.Port
+        cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.BarCodeCard
+        Assert.True(cfg.Update())
+    End Sub
+
     <Fact>
-    Public Sub CatalogueImportedBy001IsSoldAtItsPriceAndVAT()
+    Public Sub CatalogueImportedBy001IsSoldAtItsPriceAndVATWithTheDTABarcode()
         Dim server As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
         Dim company As String = Aut.Cfg.CompanyCode
         Try
             Dim channel As New GAutomat.SaleChannelConfig("DEMO", "cashier", "secret", "http://127.0.0.1:" & server.Port, False, "POS1", "G7", False)
             Dim device As New GAutomat.DeviceConfig(GAutomat.GDeclaration.EAutPrinterType.Evolis, 3, True, GAutomat.MediaType.L, GAutomat.MediaType.XL, GAutomat.EvoKDModel.KeyDetector, 4)
             Assert.True(GAutomat.GDTAConfigurator.Import(False, device, channel, False), GAutomat.GDTAConfigurator.GetLastError())
+            PointDtaAt(server)
             ' The company the import made in a model that held none.
             Aut.Cfg.CompanyCode = "C1"
             Run(AddressOf Cycle.DoCycle,
@@ -77,10 +86,72 @@ Public Class SkiBadgeTests
                 Click("frmMainMenu", "cmdQuit"))
             Assert.Contains("Montant au comptant : 50", Receipt)
             Assert.Contains("Dont TVA        : 3.57", Receipt)
+            ' The printed ticket carries the barcode of the permission the DTA sold, its serial number that barcode's.
+            Assert.Matches("ticket 12-(\w+) 1111 .*FieldBarCode:\1$", File.ReadAllLines(Dev("Printer.log")).Last())
         Finally
             Aut.Cfg.CompanyCode = company
-            GSDControl.GAccessControl.CurrentAccessControl = Nothing
             server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KeyCardIsValidatedThroughTheDTAOnceBlockedRefused()
+        Dim server As SoapHost.SoapServer = SoapHost.SoapServer.Start(0, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DtaServices.dll"))
+        Dim company As String = Aut.Cfg.CompanyCode, shown As New List(Of String)
+        Dim validate As Action(Of Form) = Sub(f)
+                                              CType(Ctl(f, "cmdValidateDataCarrier"), Button).PerformClick()
+                                              shown.Add(Ctl(f, "txtDisplay").Text)
+                                          End Sub
+        Try
+            PointDtaAt(server)
+            Aut.Cfg.CompanyCode = "C1" : Aut.Cfg.DynamicPricingMode = True
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), [Step]("frmReload", validate),
+                [Step]("frmReload", Sub(f)
+                                        ' As 003's example blocks a carrier.
+                                        GSDControl.GAccessControl.CurrentAccessControl.BlockDataCarrier("C1", New GSDControl.DataCarrierIdView("1-2345"), Date.Now, Date.Now.AddDays(1), "")
+                                        validate(f)
+                                    End Sub), Click("frmReload", "cmdCancel"),
+                Click("frmMainMenu", "cmdQuit"))
+            Assert.EndsWith("DTAValidateDataCarrier: OK" & vbCrLf, shown(0))
+            Assert.Contains("DTAValidateDataCarrier failed: DataCarrierBlocked - Data carrier 1-2345 is blocked", shown(1))
+        Finally
+            Aut.Cfg.CompanyCode = company : Aut.Cfg.DynamicPricingMode = False
+            server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeviceChosenIn001IsTheOneTheSaleDrives()
+        Dim ini As String = Path.Combine(Root, "INI", "GAutomat.ini")
+        Dim saved As String = File.ReadAllText(ini)
+        Try
+            For Each model As GAutomat.EvoKDModel In {GAutomat.EvoKDModel.KeyDetectorEvoMAX, GAutomat.EvoKDModel.KeyDetector}
+                Assert.True(GAutomat.GDTAConfigurator.ChangeDeviceConfig(New GAutomat.DeviceConfig(GAutomat.GDeclaration.EAutPrinterType.Zebra_P430_P330, 3, False, GAutomat.MediaType.L, GAutomat.MediaType.XL, model, 4), False))
+                Dim a As New GAutomat.GGAutomat
+                Assert.True(a.Init(False, False), a.GetLastError())
+                ' The reload antenna at the gate port is the EvoMAX's only.
+                Assert.Equal(model = GAutomat.EvoKDModel.KeyDetectorEvoMAX, a.CheckKC().IsExternalAntenna)
+            Next
+        Finally
+            File.WriteAllText(ini, saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MagneticCardSaleAboveTheBalanceIsRefusedBeforeTheIssue()
+        Dim card As String = Path.Combine(Config.MagneticCardSamplePath, "low.txt")
+        File.WriteAllText(card, "4970100000000003;10.00;2030-12-31")
+        Try
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdMagCard"), Pick("frmMagCard", "lstMagCard", "low.txt"),
+                Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D2)"),
+                Confirm(1), Click("frmMainMenu", "cmdQuit"))
+            Assert.Empty(Messages)
+            Assert.Equal("Credit 10.00 is short of 80.00", Aut.GetLastError())
+            Assert.False(File.Exists(Path.Combine(Config.MagneticCardSamplePath, "low_1.txt")))
+        Finally
+            File.Delete(card)
         End Try
     End Sub
 
@@ -105,6 +176,25 @@ Public Class SkiBadgeTests
             Click("frmMainMenu", "cmdQuit"))
         Assert.Contains("1 x PLT1", Receipt)
         Assert.Contains("PayLater=0", File.ReadAllText(Dev("KeyCard.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub KeyCardReloadAndExtensionOfAPrintablePassAreWrittenOnTheCard()
+        Dim card As String = File.ReadAllText(Dev("KeyCard.txt"))
+        Try
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), Click("frmReload", "cmdReload"),
+                Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D1)"),
+                Answer(DialogResult.No), Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+                Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), Click("frmReload", "cmdExtension"),
+                Pick("frmProductList", "lstDisplay", "(D2)"), Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+                Click("frmMainMenu", "cmdQuit"))
+            Dim written As String = File.ReadAllText(Dev("KeyCard.txt"))
+            Assert.Contains("Permission=DAY;1;Adult day;" & Date.Today.ToString("yyyy-MM-dd") & ";", written)
+            Assert.Contains("Permission=DAY;1;Adult day;2030-01-12;", written)
+        Finally
+            File.WriteAllText(Dev("KeyCard.txt"), card)
+        End Try
     End Sub
 
     <Fact>

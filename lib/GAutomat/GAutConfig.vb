@@ -1,7 +1,9 @@
 ''' <summary>
 ''' The sale automaton's settings, from INI\GAutomat.ini: [Sale] the company sold for, dynamic
-''' pricing, the product list's display mode, the languages, the pay-later price group;
-''' [Devices] the drivers (type names) of the ticket printer, key-card encoder and fiscal device.
+''' pricing, the product list's display mode, the languages, the pay-later price group; the devices
+''' as the configurator (001) writes them: [Printer] Type, [KeyDetector] Model and GateExtPort (the
+''' EvoMAX's reload antenna, 0 if none); [Devices] the driver (type name) of each model, the
+''' printer's parameter and the fiscal device's driver.
 ''' </summary>
 Public Class GAutConfig
     Public DynamicPricingMode As Boolean
@@ -26,10 +28,11 @@ Public Class GAutConfig
             Languages.Add(CType([Enum].Parse(GetType(GDeclaration.ELanguageAutomat), l.Trim), GDeclaration.ELanguageAutomat))
         Next
         c.ReadString("Sale", "PayLaterPriceGroup", "", PayLaterPriceGroup)
-        c.ReadString("Devices", "Printer", "", PrinterDriver)
+        c.ReadString("Printer", "Type", "", v) : c.ReadString("Devices", v, "", PrinterDriver)
         c.ReadString("Devices", "PrinterParam", "", PrinterParam)
-        c.ReadString("Devices", "KeyCard", "", KeyCardDriver)
-        c.ReadString("Devices", "ExternalAntenna", "0", v) : ExternalAntenna = (v = "1")
+        c.ReadString("KeyDetector", "GateExtPort", "0", v) : ExternalAntenna = (Val(v) <> 0)
+        c.ReadString("KeyDetector", "Model", "", v) : c.ReadString("Devices", v, "", KeyCardDriver)
+        ExternalAntenna = ExternalAntenna AndAlso v = EvoKDModel.KeyDetectorEvoMAX.ToString()
         c.ReadString("Devices", "FiscalDevice", "", FiscalDevice)
     End Sub
 End Class

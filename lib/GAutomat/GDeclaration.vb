@@ -39,6 +39,7 @@ Partial Public Module GDeclaration
         NoDataCarrier
         DataCarrierBlocked
         TicketNotSellable
+        NotValidated
     End Enum
 
     Public Enum EWriteTransactionMode

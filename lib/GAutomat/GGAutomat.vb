@@ -27,6 +27,12 @@ Public Class GGAutomat
         GD = (New GData.GDGlobal).GD
         Try
             If Not GD.Init() Then Return SetError("The main data base could not be opened")
+            ' The access control of the sale, unless the host handed one in: DALTALIN's, as the configurator's.
+            If GSDControl.GAccessControl.CurrentAccessControl Is Nothing Then
+                Dim ac As New DALTALIN.GAccessControlDTA
+                If Not ac.Init() Then Return SetError("DALTALIN init failed: " & gb.Error.message.Message)
+                GSDControl.GAccessControl.CurrentAccessControl = ac
+            End If
             If Cfg.PrinterDriver <> "" Then
                 Printer = CType(Activator.CreateInstance(Type.GetType(Cfg.PrinterDriver, True), New GDevice.GPrinter With {.Param = Cfg.PrinterParam}), GDevice.GPrinterDriver)
                 Dim err As String = ""
@@ -111,9 +117,14 @@ Public Class GGAutomat
         Return New GSaleInfo(Me, Ticket, Context, ValidityDate)
     End Function
 
-    Friend Sub AddSaleOperation(ByVal si As GSaleInfo)
+    ''' <summary>Adds the ticket to the sale; a monetic card must cover all that it pays.</summary>
+    Friend Function AddSaleOperation(ByVal si As GSaleInfo) As Boolean
         SaleOps.Add(si)
-    End Sub
+        Dim amount As Decimal = DeferredAmount(True)
+        If Card Is Nothing OrElse amount <= Card.Balance Then Return True
+        SaleOps.Remove(si)
+        Return SetError("Credit " & FormatCurr(Card.Balance) & " is short of " & FormatCurr(amount))
+    End Function
 
     Public Function GetSaleOperations() As GSaleInfo()
         Return SaleOps.ToArray()
@@ -125,10 +136,13 @@ Public Class GGAutomat
         ReservationCode = Nothing
     End Sub
 
-    Friend Function MakeRequest(ByVal si As GSaleInfo, ByVal Ope As GSaleOpe, ByRef UTID As String, ByRef UPID As String) As GDevice.GRequest
+    Friend Function MakeRequest(ByVal si As GSaleInfo, ByVal Ope As GSaleOpe, ByRef Number As Integer, ByRef UTID As String, ByRef UPID As String) As GDevice.GRequest
         LastTicketNumber += 1
+        Number = LastTicketNumber
         Dim r As New GDevice.GRequest With {.Code = Ope.ProductCode & Ope.ProductUsage, .Quantity = 1}
         r.SerialNumber.Value = CStr(LastTicketNumber)
+        r.CompanyCode.Value = Cfg.CompanyCode : r.PriceGroupCode.Value = si.TicketInfo.PriceGroupCode : r.TicketCode.Value = Ope.ProductCode
+        r.RTicketsCodes.Add(New GDevice.GRTicketCode With {.TicketCode = Ope.ProductCode})
         r.RFields.Add(New GDevice.GRField With {.FieldType = GDevice.GDeclaration.EFieldType.ETFieldString, .Info = Ope.ProductLabel, .XPos = 5, .YPos = 5, .YDim = 4})
         r.RFields.Add(New GDevice.GRField With {.FieldType = GDevice.GDeclaration.EFieldType.ETFieldString, .Info = si.ValidityDate.ToShortDateString & "  " & FormatCurr(Ope.ProductUnitPrice + Ope.CautionPrice), .XPos = 5, .YPos = 12, .YDim = 3})
         r.RFields.Add(New GDevice.GRField With {.FieldType = GDevice.GDeclaration.EFieldType.ETFieldString, .Info = "N° " & LastTicketNumber, .XPos = 5, .YPos = 18, .YDim = 3})
@@ -176,6 +190,10 @@ Public Class GGAutomat
         Next
     End Sub
 
+    Private Function DeferredAmount(ByVal bAll As Boolean) As Decimal
+        Return AllOperations().Where(Function(o) IsDeferred(o)).Sum(Function(o) o.Amount(bAll))
+    End Function
+
     Public Function GetVATAmount(ByVal bAll As Boolean, ByVal bDeferred As Boolean) As Decimal
         Return AllOperations().Where(Function(o) IsDeferred(o) = bDeferred).Sum(Function(o) o.VAT(bAll))
     End Function
@@ -203,8 +221,9 @@ Public Class GGAutomat
         Return True
     End Function
 
-    ''' <summary>An order for the transaction (dynamic pricing): the transaction is marked ordered.</summary>
+    ''' <summary>An order for the transaction (dynamic pricing): the transaction is marked ordered (none is kept under noaccount).</summary>
     Public Function CreateOrder(ByVal TransactionCode As Integer) As Boolean
+        If NoAccount Then Return True
         Dim rs As GBasic.GMDBResultSet = Query("SELECT Id FROM SaleTransaction WHERE Id=@p0", TransactionCode)
         If rs Is Nothing OrElse rs.EOF Then Return SetError("Transaction " & TransactionCode & " not found")
         Return Execute("UPDATE SaleTransaction SET Ordered=1 WHERE Id=@p0", TransactionCode)
@@ -232,7 +251,7 @@ Public Class GGAutomat
             lines.Add(String.Format("{0} x {1} {2} {3}", o.NumberOfPrintedTickets, o.ProductCode & o.ProductUsage, o.ProductLabel, FormatCurr(o.Amount(False))))
         Next
         For Each g In AllOperations().GroupBy(Function(x) x.TaxRate)
-            lines.Add(String.Format("VAT {0}% {1}", g.Key, FormatCurr(g.Sum(Function(x) x.VAT(False)))))
+            lines.Add(String.Format("VAT {0:0.##}% {1}", g.Key, FormatCurr(g.Sum(Function(x) x.VAT(False)))))
         Next
         Dim nb As Short, cash, customer As Decimal
         GetInfoTransaction(False, nb, cash, customer)
@@ -356,7 +375,7 @@ Public Class GGAutomat
     Public Function UpdateMagCard(ByRef Data As String, ByVal bTicketSold As Boolean, ByRef bRewriteFile As Boolean) As Boolean
         bRewriteFile = False
         If Card Is Nothing Then Return SetError("No monetic card")
-        Dim amount As Decimal = AllOperations().Where(Function(o) IsDeferred(o)).Sum(Function(o) o.Amount(bTicketSold))
+        Dim amount As Decimal = DeferredAmount(bTicketSold)
         If amount > Card.Balance Then Return SetError("Credit " & FormatCurr(Card.Balance) & " is short of " & FormatCurr(amount))
         Card.Balance -= amount
         Data = String.Join(";", Card.CardId, Card.Balance.ToString("0.00", Globalization.CultureInfo.InvariantCulture), Card.ExpiryDate.ToString("yyyy-MM-dd"))

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' One ticket of the sale (its main product and link tickets) from PrepareSale to its issue:
-''' StartIssuing sends each printable unit to the ticket printer, UpdateIssuing polls it.
+''' StartIssuing sends each printable unit to the ticket printer (the main one of a key card's
+''' reload, extension or pay later goes on the card), UpdateIssuing polls it.
 ''' </summary>
 Public Class GSaleInfo
     Public ReadOnly TicketInfo As GTicketInfo
@@ -14,6 +15,7 @@ Public Class GSaleInfo
     Private Request As GDevice.GRequest
     Private RequestOpe As GSaleOpe
     Private UTID, UPID As String
+    Private Number As Integer
     Private ErrorDetail As New GPrintErrorDetail
 
     Friend Sub New(ByVal Aut As GGAutomat, ByVal Ticket As GTicketInfo, ByVal Context As GDeclaration.EContext, ByVal ValidityDate As Date)
@@ -36,8 +38,7 @@ Public Class GSaleInfo
         For Each l As GSaleOpeLink In Main.StatusAdditionalProducts
             l.Quantity = Quantity * l.LinkQuantity
         Next
-        Aut.AddSaleOperation(Me)
-        Return True
+        Return Aut.AddSaleOperation(Me)
     End Function
 
     ''' <summary>Reads the prices again, as they stand now, for the validity date.</summary>
@@ -68,7 +69,7 @@ Public Class GSaleInfo
         Pending.Clear()
         For Each o As GSaleOpe In Operations()
             For i As Integer = o.NumberOfPrintedTickets + 1 To o.Quantity
-                If o.IsPrintable Then Pending.Add(o) Else Aut.IssueUnprinted(Me, o)
+                If o.IsPrintable AndAlso Not (o Is Main AndAlso {GDeclaration.EContext.Reload, GDeclaration.EContext.Extension, GDeclaration.EContext.PayLater}.Contains(Context)) Then Pending.Add(o) Else Aut.IssueUnprinted(Me, o)
             Next
         Next
         Return NextPrint()
@@ -86,7 +87,7 @@ Public Class GSaleInfo
         If Pending.Count = 0 Then Return GDeclaration.EStatePrintTicket.COMPLETED
         RequestOpe = Pending(0)
         Pending.RemoveAt(0)
-        Request = Aut.MakeRequest(Me, RequestOpe, UTID, UPID)
+        Request = Aut.MakeRequest(Me, RequestOpe, Number, UTID, UPID)
         Dim s As GDevice.GDeclaration.ERequestStatus = Aut.Printer.Edit(Request, "")
         If s = GDevice.GDeclaration.ERequestStatus.EPrintError OrElse s = GDevice.GDeclaration.ERequestStatus.EPrinterCouldNotPrint Then Return Fail(s)
         Return GDeclaration.EStatePrintTicket.IN_PROGRESS
@@ -97,7 +98,7 @@ Public Class GSaleInfo
         Dim s As GDevice.GDeclaration.ERequestStatus = Aut.Printer.GetStatus()
         Select Case s
             Case GDevice.GDeclaration.ERequestStatus.EPrintFinished
-                RequestOpe.AddIssued(CInt(Request.SerialNumber.Value), UTID, UPID)
+                RequestOpe.AddIssued(Number, UTID, UPID)
                 Request = Nothing
                 Return NextPrint()
             Case GDevice.GDeclaration.ERequestStatus.EPrintError, GDevice.GDeclaration.ERequestStatus.EPrinterCouldNotPrint

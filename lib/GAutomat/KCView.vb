@@ -54,11 +54,16 @@ Public Class KCView
         End Get
     End Property
 
-    ''' <summary>The carrier was read and is blocked neither on the card nor by the access control the host set.</summary>
+    ''' <summary>The carrier was read, is not blocked on the card and the DTA (DALTALIN, the access control set) validates it.</summary>
     Public Function DTAValidateDataCarrier() As GDeclaration.DTAValidateDataCarrierStatus
         If ReadStatus.Status <> CheckKCStatus.OK Then Aut.SetError("No data carrier read") : Return GDeclaration.DTAValidateDataCarrierStatus.NoDataCarrier
-        Dim ac As GSDControl.GAccessControl = GSDControl.GAccessControl.CurrentAccessControl
-        If ac IsNot Nothing AndAlso Not IsBarcode AndAlso ac.IsDataCarrierBlocked(Aut.Cfg.CompanyCode, New GSDControl.DataCarrierIdView(ReadStatus.DataCarrierId)) = GSDControl.DataCarrierStatusEnum.Blocked Then Blocked = True
+        Dim dta As DALTALIN.GAccessControlDTA = TryCast(GSDControl.GAccessControl.CurrentAccessControl, DALTALIN.GAccessControlDTA)
+        If dta IsNot Nothing AndAlso Not IsBarcode AndAlso Not Blocked Then
+            Dim r As DALTALIN.SalesService.IdentificationValidationEnum
+            Dim v As GSDControl.ValidationView = dta.ValidateDataCarrier(Aut.Cfg.CompanyCode, New GSDControl.DataCarrierIdView(ReadStatus.DataCarrierId), r)
+            If Not v.Value Then Aut.SetError("ValidateDataCarrier: " & v.Message) : Return GDeclaration.DTAValidateDataCarrierStatus.NotValidated
+            Blocked = r = DALTALIN.SalesService.IdentificationValidationEnum.IdentificationBlocked
+        End If
         If Blocked Then Aut.SetError("Data carrier " & ReadStatus.DataCarrierId & " is blocked") : Return GDeclaration.DTAValidateDataCarrierStatus.DataCarrierBlocked
         Return GDeclaration.DTAValidateDataCarrierStatus.OK
     End Function

@@ -2,8 +2,9 @@ Imports GBasic
 
 ''' <summary>The look-ups of GDataProxy that the DTA provider (003) uses: by ticket key, price group, customer type, more-info, company.</summary>
 Partial Public Class GDataProxy
+    ''' <summary>By code (and usage), or by a number: the minimum unit, or the code of that number (the import makes such codes).</summary>
     Public Shared Function GetTicket(ByVal Key As GTicketCodeUsage) As GTicket
-        Dim found = GGData.Rows(Of GTicket)("SELECT * FROM Ticket WHERE CompanyCode=@p0 AND (Code=@p1 OR (@p1='' AND MinUnit=@p2)) AND (@p2=0 OR MinUnit=@p2)", Key.CompanyCode, Key.Code, Key.Usage)
+        Dim found = GGData.Rows(Of GTicket)("SELECT * FROM Ticket WHERE CompanyCode=@p0 AND ((Code=@p1 OR (@p1='' AND MinUnit=@p2)) AND (@p2=0 OR MinUnit=@p2) OR @p1='' AND Code=CAST(@p2 AS TEXT))", Key.CompanyCode, Key.Code, Key.Usage)
         If found.Count = 0 Then Return Nothing
         Return found(1)
     End Function

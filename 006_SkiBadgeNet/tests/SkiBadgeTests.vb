@@ -80,7 +80,7 @@ Public Class SkiBadgeTests
             ' The company the import made in a model that held none.
             Aut.Cfg.CompanyCode = "C1"
             Run(AddressOf Cycle.DoCycle,
-                Click("frmMainMenu", "cmdCB"),
+                Click("frmMainMenu", "cmdCB"), Pick("frmPriceCategory", "lstDisplay", "Public"),
                 Pick("frmProductList", "lstDisplay", "Forfait ski"), Pick("frmProductList", "lstDisplay", "Adulte"), Pick("frmProductList", "lstDisplay", "(11)"),
                 Confirm(1), Answer(DialogResult.No), Answer(DialogResult.OK), ReadReceipt(),
                 Click("frmMainMenu", "cmdQuit"))

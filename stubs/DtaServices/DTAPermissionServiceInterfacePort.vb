@@ -22,8 +22,8 @@ Public Class DTAPermissionServiceInterfacePort
                 .ValidFrom = r.PermissionStartDate, .ValidTo = r.PermissionStartDate.ToLocalTime().Date.AddDays(1).AddSeconds(-1)}
             Dim carrier As New DataCarrier With {.Identification = r.DataCarrier.Identification}
             If TypeOf carrier.Identification Is BarcodeIdentification Then
-                ' A new barcode: the permission's serial number, printed as Interleaved 2 of 5.
-                Dim code As String = "9" & p.SerialNumber.PadLeft(11, "0"c)
+                ' A new barcode: the digits of the permission's serial number, printed as Interleaved 2 of 5.
+                Dim code As String = "9" & New String(p.SerialNumber.Where(AddressOf Char.IsDigit).ToArray()).PadLeft(11, "0"c)
                 carrier.Identification = New BarcodeIdentification(code, BarcodeSymbologyEnum.Interleaved_2Of5)
                 carrier.Layers = {New BarcodeLayer With {.LayerAction = LayerActionEnum.Create, .Blocks = {New BarcodeBlock With {
                     .BarcodeSymbology = BarcodeSymbologyEnum.Interleaved_2Of5, .Data = Text.Encoding.ASCII.GetBytes(code), .XPosition = 100, .YPosition = 50, .Height = 100, .HeightSpecified = True}}}}

@@ -78,7 +78,12 @@ Public Class GDTAConfigurator
         cfg.BaseServiceURL = Config.BaseURL
         cfg.PointOfSaleName = Config.PointOfSaleName
         cfg.WorkingClient = Config.WorkingClient
-        If Config.EncodeAtReader OrElse cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.Keycard Then cfg.EncodingMode = If(Config.EncodeAtReader, GSDControl.GAccessControl.EncodingModeEnum.Keycard, GSDControl.GAccessControl.EncodingModeEnum.Layers)
+        ' The box says Keycard or not: checked sets Keycard, unchecked turns only Keycard into Layers (BarCodeCard stays).
+        If Config.EncodeAtReader Then
+            cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.Keycard
+        ElseIf cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.Keycard Then
+            cfg.EncodingMode = GSDControl.GAccessControl.EncodingModeEnum.Layers
+        End If
         If Not cfg.Update() Then Return Fail("Config update failed: " & GB.Error.message.Message)
         Return True
     End Function

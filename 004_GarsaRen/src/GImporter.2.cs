@@ -326,10 +326,10 @@ namespace GarsaRen
 
                     if (!string.IsNullOrEmpty(p.DefaultTicketMediaId))
                     {
-                        StrFormatedId = new GBString(GBasic.GGBasic.FormatId(new GBString(ContCat.CatalogId), new GBString(p.DefaultTicketMediaId)));
+                        GBString MediaFormatedId = new GBString(GBasic.GGBasic.FormatId(new GBString(ContCat.CatalogId), new GBString(p.DefaultTicketMediaId)));
                         // The ticket's own medium is used when one is set; otherwise the default
                         // support is applied below.
-                        Support = GetMedium(StrFormatedId);
+                        Support = GetMedium(MediaFormatedId);
                     }
                 }
                 else if (Prod is DALTALIN.InventoryService.PackageProduct)

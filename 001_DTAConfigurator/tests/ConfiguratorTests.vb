@@ -125,6 +125,8 @@ Public Class ConfiguratorTests
             Assert.Equal(2, GData.GTicket.FindByExternalRef("WINTER-DAY").Count)
             ' The season's weekends (And of the season range and a Saturday-Sunday series): 19 periods.
             Assert.Equal(19L, Model("SELECT COUNT(*) FROM Period p JOIN Calendar c ON c.Code=p.Calendar_Code WHERE c.ExternalRef='WINTER-SEASONWE'"))
+            ' Each stored period finds its period type on its calendar.
+            Assert.Equal(19L, Model("SELECT COUNT(*) FROM Period p JOIN PeriodType pt ON pt.Calendar_Code=p.Calendar_Code AND pt.Code=p.PeriodType_Code JOIN Calendar c ON c.Code=p.Calendar_Code WHERE c.ExternalRef='WINTER-SEASONWE'"))
             Assert.Equal(50.0, Model("SELECT Price FROM Price p JOIN Ticket t ON t.Code=p.Ticket_Code WHERE t.ExternalRef='WINTER-DAY' AND t.Label LIKE '%Adulte'"))
             Dim cats As Catalog() = GDTAConfigurator.GetCatalogs()
             Assert.Contains(cats, Function(c) c.Id = "WINTER")

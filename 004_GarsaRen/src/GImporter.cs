@@ -508,6 +508,17 @@ namespace GarsaRen
 					PerType.CompanyCode.Value = calendar.CompanyCode.Value;
 					PerType.ExternalRef.Value = calendar.ExternalRef.Value;
 					PerType.Label.Value = "GESKI";
+					IsNew = false;
+					if (!PerType.AddNew(ref IsNew))
+					{
+						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
+						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
+						if (eventErrorEvent != null)
+						{
+							eventErrorEvent(GGlobal.GDTAI.Error);
+						}
+						return false;
+					}
 
 					//To write a periods in a GDTA DB
 					foreach (TmpPeriod tmpPer in allPeriods)

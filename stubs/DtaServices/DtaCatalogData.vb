@@ -1,4 +1,4 @@
-' Stand-in data of the DTA services (see DTAInventoryServiceInterfacePort.004.vb): what DtaCatalog.xml
+' Stand-in data of the DTA services (see DTAInventoryServiceInterfacePort.Catalog.vb): what DtaCatalog.xml
 ' holds - the sale channels and points of sale of the sales configuration, the contractor, and each
 ' catalogue with its version and the prices its products cost.
 Imports DALTALIN

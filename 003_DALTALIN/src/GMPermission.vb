@@ -1378,11 +1378,11 @@ Public Class GMPermission
     Private Shared Function MakeBarCodeCollection(ByVal Order As GOrder) As Dictionary(Of String, DataCarrierIdView)
         Dim Barcolist As New Dictionary(Of String, DataCarrierIdView)()
 
-        For Each Ogply As GOrderItem In Order.OrderItems
+        For Each orderItem As GOrderItem In Order.OrderItems
 
-            If Not Ogply.BarcodeIds Is Nothing Then
+            If Not orderItem.BarcodeIds Is Nothing Then
 
-                For Each barid As GBarcodeId In Ogply.BarcodeIds
+                For Each barid As GBarcodeId In orderItem.BarcodeIds
                     If Not String.IsNullOrEmpty(barid.PermissionId) Then
                         Barcolist.Add(barid.PermissionId, New DataCarrierIdView(GDevice.GDeclaration.EChipType.ECT_BARCODE, barid.SerialNumber))
                     End If
@@ -1390,10 +1390,10 @@ Public Class GMPermission
 
             End If
 
-            If Not Ogply.LinkedOperations Is Nothing Then
-                For Each OdplyLinked As GOrderItem In Ogply.LinkedOperations
-                    If Not OdplyLinked.BarcodeIds Is Nothing Then
-                        For Each barid As GBarcodeId In OdplyLinked.BarcodeIds
+            If Not orderItem.LinkedOperations Is Nothing Then
+                For Each linkedItem As GOrderItem In orderItem.LinkedOperations
+                    If Not linkedItem.BarcodeIds Is Nothing Then
+                        For Each barid As GBarcodeId In linkedItem.BarcodeIds
                             If Not String.IsNullOrEmpty(barid.PermissionId) Then
                                 Barcolist.Add(barid.PermissionId, New DataCarrierIdView(GDevice.GDeclaration.EChipType.ECT_BARCODE, barid.SerialNumber))
                             End If

@@ -1,4 +1,4 @@
-' Member of the generated ContactService message type that 004_GarsaRen's connection test sets (rebuilt from its use).
+' Member of the generated ContactService message type that 004_GarsaRen's connection test sets.
 Option Strict Off
 Option Explicit On
 

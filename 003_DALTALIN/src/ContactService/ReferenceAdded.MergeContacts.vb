@@ -1,4 +1,4 @@
-' Generated types of the v10 TorvozoContactService proxy that no file of the first commit declares (rebuilt from their uses).
+' Generated types of the v10 TorvozoContactService proxy that its other pieces use.
 Option Strict Off
 Option Explicit On
 

@@ -1,4 +1,4 @@
-' Members of generated InventoryService message types that 004_GarsaRen's import reads and sets (rebuilt from their uses).
+' Members of generated InventoryService message types that 004_GarsaRen's import reads and sets.
 Option Strict Off
 Option Explicit On
 

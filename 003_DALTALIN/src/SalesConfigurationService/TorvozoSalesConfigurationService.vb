@@ -7,7 +7,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-' The proxy class of this service, which no file of the first commit holds: only the operations the
+' The proxy class of this service: only the operations the
 ' program calls, in the style of the other generated proxies.
 Namespace SalesConfigurationService
     

@@ -57,7 +57,7 @@ Module GGlobal
 
     Friend Function GetPermissionMessage(ByVal code As PermissionMessageEnum) As String
         ' Domain 0 is GMPermission, the first member of MessageDomainEnum.
-        Return MMessage.FindMessage(0, code)
+        Return MMessage.FindMessage(MessageDomainEnum.GMPermission, code)
     End Function
 
     Public Enum MessageDomainEnum

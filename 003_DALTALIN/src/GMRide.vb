@@ -144,7 +144,7 @@ Public Class GMRide
     End Function
 
     Private Shared Function GetMessage(ByVal code As MessagesEnum) As String
-        Return GGlobal.MMessage.FindMessage(1, code)
+        Return GGlobal.MMessage.FindMessage(GGlobal.MessageDomainEnum.GMRide, code)
     End Function
 
     ''' <summary>

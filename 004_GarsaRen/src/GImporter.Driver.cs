@@ -65,7 +65,7 @@ namespace GarsaRen
             ErrCpt = 0;
             if (!CheckContractors(true, ref nothingToDo))
             {
-                if (nothingToDo && MessageEventEvent != null) MessageEventEvent(GGlobal.MMessage.FindMessage(4, 49));
+                if (nothingToDo && MessageEventEvent != null) MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblVersionOK));
                 return nothingToDo;
             }
             UpdateCompany(GetSaleChanelName());
@@ -77,7 +77,7 @@ namespace GarsaRen
                 if (TestVersion(cont.CatalogId)) continue;
                 if (!ImportCatalogue(cont)) return false;
             }
-            string summary = GGlobal.MMessage.FindMessage(4, ErrCpt == 0 ? 58 : 59) + " " + ErrCpt;
+            string summary = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)(ErrCpt == 0 ? GImporter_Text.LblSummary : GImporter_Text.LblErrorSummary)) + " " + ErrCpt;
             GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceAlways, summary);
             MessageEventEvent?.Invoke(summary);
             return true;
@@ -86,7 +86,7 @@ namespace GarsaRen
         private bool ImportCatalogue(ContractorCatalogue cont)
         {
             GGlobal.ContractorLanguage = cont.contractor.DefaultLanguageCode;
-            MessageEventEvent?.Invoke(GGlobal.MMessage.FindMessage(4, 20) + " " + cont.Name);
+            MessageEventEvent?.Invoke(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblImportContractor) + " " + cont.Name);
             var cat = GetCatalog(cont.CatalogId);
             if (cat == null) return false;
             MultiplePriceCategories = cat.PriceCategories != null && cat.PriceCategories.Length > 1;
@@ -94,7 +94,7 @@ namespace GarsaRen
             if (cat.Products != null)
                 foreach (var prod in cat.Products)
                 {
-                    MessageEventEvent?.Invoke(GGlobal.MMessage.FindMessage(4, 26) + " " + GetLocText(prod.Name));
+                    MessageEventEvent?.Invoke(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProduct) + " " + GetLocText(prod.Name));
                     foreach (DTicket t in MakeTicketCodes(cont, cat, prod, true))
                         if (!SaveTicket(cont, cat, prod, t)) return false;
                 }

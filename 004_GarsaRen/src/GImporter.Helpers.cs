@@ -124,7 +124,7 @@ namespace GarsaRen
             ct.Code.Value = code;
             ct.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
             ct.ExternalRef.Value = GGBasic.FormatId(new GBString(ContCat.CatalogId), new GBString(CONSCAT));
-            ct.Label.Value = GGlobal.MMessage.FindMessage(4, (int)GImporter_Text.LblNone);
+            ct.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblNone);
             bool isNew = false;
             if (!ct.AddNew(ref isNew)) return false;
             LabelCustomer(ct);

@@ -148,13 +148,13 @@ namespace GarsaRen
             // Error code 1 matches EConfigEmpty: a required setting is missing.
             if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ConfigUrl))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             // Error code 2 matches EBadUrl. Relative URLs also pass this check.
             if (!Uri.IsWellFormedUriString(this.ConfigUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             GGlobal.ConfigServ = DALTALIN.GAccessControlDTA.GetSalesConfigurationService();
@@ -184,12 +184,12 @@ namespace GarsaRen
         {
             if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ContactUrl))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             if (!Uri.IsWellFormedUriString(this.ContactUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             GGlobal.ContactServ = DALTALIN.GAccessControlDTA.GetContactService(-1);
@@ -221,12 +221,12 @@ namespace GarsaRen
         {
             if ((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || (string.IsNullOrEmpty(this.Password) || string.IsNullOrEmpty(this.InventoryUrl)))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 1, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             if (!Uri.IsWellFormedUriString(this.InventoryUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, 1, 2, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, this.InventoryUrl, "", 0, "");
+                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, this.InventoryUrl, "", 0, "");
                 return false;
             }
             string str;

@@ -88,7 +88,7 @@ namespace GarsaRen
                 {
                     // Any product kind other than ticket, package or merchandise is rejected, and
                     // its runtime type name goes into the message.
-                    sError = GGlobal.MMessage.FindMessage(4, 57) + " (" + Prod.GetType().FullName + ") : " + GetLocText(Prod.Name);
+                    sError = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + Prod.GetType().FullName + ") : " + GetLocText(Prod.Name);
                     GGlobal.GDTAI.Error.InitWithString(ref sError, GBasic.GDeclaration.EErrorLevel.elWarning, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     if (ErrorEventEvent != null)
                     {
@@ -126,7 +126,7 @@ namespace GarsaRen
                 if (ProdTypes.Count != 1)
                 {
                     // no unambiguous DTA Product type for the DTP product
-                    sMessage = GGlobal.MMessage.FindMessage(4, 4);
+                    sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountProductType);
                     GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                     if (ErrorEventEvent != null)
@@ -205,7 +205,7 @@ namespace GarsaRen
                                     if (CustomerTypes.Count == 0)
                                     {
                                         // no DTA customer type found
-                                        sMessage = GGlobal.MMessage.FindMessage(4, 5);
+                                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountConsumer);
                                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                         if (ErrorEventEvent != null)
@@ -271,7 +271,7 @@ namespace GarsaRen
                     if (CustomerTypes.Count == 0)
                     {
                         // no DTA customer type found
-                        sMessage = GGlobal.MMessage.FindMessage(4, 5);
+                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountConsumer);
                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                         if (ErrorEventEvent != null)
@@ -375,7 +375,7 @@ namespace GarsaRen
                 if (Validities == null)
                 {
                     // critical error
-                    sMessage = GGlobal.MMessage.FindMessage(4, 55);
+                    sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrTicketWitoutValidity);
                     GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message + " (" + GetLocText(Prod.Name) + ")");
                     if (ErrorEventEvent != null)
@@ -392,7 +392,7 @@ namespace GarsaRen
                     if (Validities.Count != 1)
                     {
                         // critical error
-                        sMessage = GGlobal.MMessage.FindMessage(4, 6);
+                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountValidity);
                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message );
                         if (ErrorEventEvent != null)
@@ -497,7 +497,7 @@ namespace GarsaRen
                                             if (PriceGroups.Count == 0)
                                             {
                                                 // no PriceGroup found
-                                                sMessage = GGlobal.MMessage.FindMessage(4, 7);
+                                                sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountPriceGroup);
                                                 GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                                 GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                                 if (ErrorEventEvent != null)
@@ -550,7 +550,7 @@ namespace GarsaRen
                                     if (PriceGroups.Count == 0)
                                     {
                                         // no PriceGroup found
-                                        sMessage = GGlobal.MMessage.FindMessage(4, 7);
+                                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountPriceGroup);
                                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                         if (ErrorEventEvent != null)

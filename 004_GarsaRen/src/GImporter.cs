@@ -61,14 +61,14 @@ namespace GarsaRen
 					// default is used instead.
 					if (string.IsNullOrEmpty(saleProfile.Label.Value))
 					{
-						saleProfile.Label.Value = GGlobal.MMessage.FindMessage(4, 1);
+						saleProfile.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCashDeskModel);
 					}
 					saleProfile.Geographic.Value = false;
 					saleProfile.LockContractCustomer.Value = false;
 					saleProfile.Valid.Value = true;
 					bool h = false;
 					bool r = saleProfile.AddNew(ref h);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 22) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
 					//Link with the company
 					GBasic.GBBoolean isSubordinned = new GBBoolean(true);
 					h = false;
@@ -112,7 +112,7 @@ namespace GarsaRen
 								{
 									bool h = false;
 									rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
-									GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 23) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
+									GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
 								}
 							}
 						}
@@ -242,7 +242,7 @@ namespace GarsaRen
 						group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 						group.ExternalRef.Value = extRef.Value;
 						group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cPRODUCT);
-						group.Label.Value = GGlobal.MMessage.FindMessage(4, 2);
+						group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblGroupOfSellableProduct);
 
 						// With several contractors, the contractor name is added to the label so
 						// the product groups can be told apart.
@@ -252,7 +252,7 @@ namespace GarsaRen
 						}
 
 						bool h = group.AddNew(false);
-						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 					}
 					else
 					{
@@ -270,7 +270,7 @@ namespace GarsaRen
 					// An existing group gets its label refreshed, which keeps it in line with the
 					// current contractor count and name.
 					group = groups[1];
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 2);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblGroupOfSellableProduct);
 
 					if (NumberOfContractors > 1)
 					{
@@ -278,7 +278,7 @@ namespace GarsaRen
 					}
 
 					bool h = group.Update(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 25) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 			}
 
@@ -307,9 +307,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 54);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblMerchandize);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -346,9 +346,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 53);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPaperTicket);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -385,9 +385,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 52);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblControlledTicket);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -424,9 +424,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 61);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPackage);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -613,7 +613,7 @@ namespace GarsaRen
 						// null is returned, so no calendar is made for them.
 						if (MessageEventEvent != null)
 						{
-							MessageEventEvent(GGlobal.MMessage.FindMessage(4, 57) + " (" + mtps.GetType().FullName + ") : " + GetLocText(time.Name));
+							MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + mtps.GetType().FullName + ") : " + GetLocText(time.Name));
 						}
 					}
 					else if (time is YearlyTimePeriodSeries)
@@ -621,7 +621,7 @@ namespace GarsaRen
 						YearlyTimePeriodSeries ytps = (YearlyTimePeriodSeries)time;
 						if (MessageEventEvent != null)
 						{
-							MessageEventEvent(GGlobal.MMessage.FindMessage(4, 57) + " (" + ytps.GetType().FullName + ") : " + GetLocText(time.Name));
+							MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + ytps.GetType().FullName + ") : " + GetLocText(time.Name));
 						}
 					}
 				}

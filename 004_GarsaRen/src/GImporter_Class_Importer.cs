@@ -33,9 +33,9 @@ namespace GarsaRen
                         // false.
                         if (TestVersion(cont.CatalogId))
                         {
-                            GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceAlways, GGlobal.MMessage.FindMessage(4, 49) + " " + cont.Name);
+                            GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceAlways, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblVersionOK) + " " + cont.Name);
                             if (MessageEventEvent != null)
-                                MessageEventEvent(GGlobal.MMessage.FindMessage(4, 49) + " " + cont.Name);
+                                MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblVersionOK) + " " + cont.Name);
                             continue;
                         }
 
@@ -47,8 +47,8 @@ namespace GarsaRen
                     GGlobal.ContractorLanguage = cont.contractor.DefaultLanguageCode;
 
                     if (MessageEventEvent != null)
-                        MessageEventEvent(GGlobal.MMessage.FindMessage(4, 47) + " " + cont.Name);
-                    GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceAlways, GGlobal.MMessage.FindMessage(4, 47) + " " + cont.Name);
+                        MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCheckContractor) + " " + cont.Name);
+                    GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceAlways, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCheckContractor) + " " + cont.Name);
                     // The first contractor whose catalogue, currency or catalogue check fails
                     // stops the whole loop. Contractors already processed keep whatever they
                     // wrote.
@@ -89,9 +89,9 @@ namespace GarsaRen
             bool ProductTicket;
             if (Cat is null)
             {
-                string message = GGlobal.MMessage.FindMessage(4, 9);
+                string message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrEmptyCatalog);
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage(4, 9));
+                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrEmptyCatalog));
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
                 returnValue = false;
@@ -111,9 +111,9 @@ namespace GarsaRen
 
                 if (ProductTicket)
                 {
-                    GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceWarning, GGlobal.MMessage.FindMessage(4, 51));
+                    GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceWarning, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoPrintMask));
                     if (MessageEventEvent != null)
-                        MessageEventEvent(GGlobal.MMessage.FindMessage(4, 51));
+                        MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoPrintMask));
                 }
 
                 returnValue = true;
@@ -133,9 +133,9 @@ namespace GarsaRen
             string message;
             if (Contractor.SupportedCurrencies is null || Contractor.SupportedCurrencies.Length == 0)
             {
-                message = GGlobal.MMessage.FindMessage(4, 12);
+                message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoCurrency);
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage(4, 12));
+                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoCurrency));
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
                 returnValue = false;
@@ -163,7 +163,7 @@ namespace GarsaRen
 
             if (Curr is null)
             {
-                message = GGlobal.MMessage.FindMessage(4, 12);
+                message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoCurrency);
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, "Currency check failed");
                 if (ErrorEventEvent != null)
@@ -266,7 +266,7 @@ namespace GarsaRen
             bool returnValue;
             if (Catalogue is null || Catalogue.Products is null)
             {
-                string message = GGlobal.MMessage.FindMessage(4, 9);
+                string message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrEmptyCatalog);
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.GDTAI.Error.message.Message);
                 if (ErrorEventEvent != null)
@@ -332,7 +332,7 @@ namespace GarsaRen
             }
             else
             {
-                returnValue = GGlobal.MMessage.FindMessageWithLanguage(4, Convert.ToInt32(Code), str);
+                returnValue = GGlobal.MMessage.FindMessageWithLanguage((int)GDeclaration.EGarsaRenDomain.EGimporter, Convert.ToInt32(Code), str);
             }
 
             return returnValue;
@@ -596,7 +596,7 @@ namespace GarsaRen
             }
             else if (Groups.Count == 0)
             {
-                string message = GGlobal.MMessage.FindMessage(4, 7);
+                string message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountPriceGroup);
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, GroupId, "", 0, "");
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.GDTAI.Error.message.Message);
                 if (ErrorEventEvent != null)

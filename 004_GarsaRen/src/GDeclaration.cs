@@ -5,10 +5,8 @@ namespace GarsaRen
     [StandardModule]
     internal sealed class GDeclaration
     {
-        // Nested Types
         public enum EGarsaRenDomain
         {
-            // Fields
             EB2BExporter = 2,
             EConnector = 1,
             EGimporter = 4,

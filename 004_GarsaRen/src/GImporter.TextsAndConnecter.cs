@@ -17,7 +17,6 @@ namespace GarsaRen
         /// </summary>
         private enum GImporter_Text
         {
-            // Fields
             ErrBooleanAttribute = 3,
             ErrEmptyCatalog = 9,
             ErrNoCurrency = 12,
@@ -97,7 +96,6 @@ namespace GarsaRen
     /// </summary>
     public class GConnecter
     {
-        // Fields
         private string ClientName;
         private string ConfigUrl;
         private string ContactUrl;
@@ -107,7 +105,6 @@ namespace GarsaRen
         private string PointOfSaleName;
         private string UserName;
 
-        // Methods
         public GConnecter()
         {
             // Settings are only loaded for DTA access control; otherwise every field stays null
@@ -148,13 +145,13 @@ namespace GarsaRen
             // Error code 1 matches EConfigEmpty: a required setting is missing.
             if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ConfigUrl))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             // Error code 2 matches EBadUrl. Relative URLs also pass this check.
             if (!Uri.IsWellFormedUriString(this.ConfigUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             GGlobal.ConfigServ = DALTALIN.GAccessControlDTA.GetSalesConfigurationService();
@@ -164,12 +161,11 @@ namespace GarsaRen
                 // a working connection.
                 GGlobal.ConfigServ.GetVersion(new DALTALIN.SalesConfigurationService.GetVersionRequest());
             }
-            catch (System.Exception exception1)
+            catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                System.Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
-                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 ProjectData.ClearProjectError();
                 return false;
             }
@@ -184,12 +180,12 @@ namespace GarsaRen
         {
             if (((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || string.IsNullOrEmpty(this.Password)) || string.IsNullOrEmpty(this.ContactUrl))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             if (!Uri.IsWellFormedUriString(this.ContactUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             GGlobal.ContactServ = DALTALIN.GAccessControlDTA.GetContactService(-1);
@@ -201,12 +197,11 @@ namespace GarsaRen
             {
                 GGlobal.ContactServ.GetContacts(request);
             }
-            catch (System.Exception exception1)
+            catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                System.Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
-                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 ProjectData.ClearProjectError();
                 return false;
             }
@@ -221,12 +216,12 @@ namespace GarsaRen
         {
             if ((string.IsNullOrEmpty(this.ClientName) || string.IsNullOrEmpty(this.UserName)) || (string.IsNullOrEmpty(this.Password) || string.IsNullOrEmpty(this.InventoryUrl)))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EConfigEmpty, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 return false;
             }
             if (!Uri.IsWellFormedUriString(this.InventoryUrl, UriKind.RelativeOrAbsolute))
             {
-                GGlobal.GDTAI.@Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, this.InventoryUrl, "", 0, "");
+                GGlobal.GDTAI.Error.Init(ref GGlobal.MMessage, (int)GDeclaration.EGarsaRenDomain.EConnector, (int)EError_Code.EBadUrl, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, this.InventoryUrl, "", 0, "");
                 return false;
             }
             string str;
@@ -246,42 +241,37 @@ namespace GarsaRen
                 if ((response.CatalogInfos == null) || (response.CatalogInfos.Length == 0))
                 {
                     str = "No catalog found";
-                    GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
+                    GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
                     return false;
                 }
-                CatalogInfo[] catalogInfos = response.CatalogInfos;
-                int index = 0;
                 // Any catalogue whose contractor cannot be loaded stops the whole load and returns
                 // false, leaving only the catalogues read before it in the list.
-                while (index < catalogInfos.Length)
+                foreach (CatalogInfo info in response.CatalogInfos)
                 {
-                    CatalogInfo info = catalogInfos[index];
                     // Makes one inventory service call per catalogue through the service just
                     // assigned to GGlobal.InvServ, so that assignment has to come first.
                     Contractor contractor = this.getContractor(info.ContractorId);
                     if (contractor == null)
                     {
                         str = "GetContractor failed";
-                        GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext + " ContractorId=" + info.ContractorId, "", 0, "");
+                        GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext + " ContractorId=" + info.ContractorId, "", 0, "");
                         return false;
                     }
                     // The contractor must be non-null here, because the ContractorCatalogue
                     // constructor reads its first name entry.
                     GGlobal.catalogInfoList.Add(new ContractorCatalogue(contractor, info.CatalogId, info.Name));
-                    index++;
                 }
             }
-            catch (System.Exception exception1)
+            catch (System.Exception exception)
             {
                 // Exceptions are reported through the shared error facility and the project error
                 // is cleared again, so the caller only sees the false result.
-                ProjectData.SetProjectError(exception1);
-                System.Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 GGlobal.Trace.Print(TraceLevel.Level_1, "Error ConnectInventory:" + exception.ToString());
                 // The full exception text, including the stack, goes to the error message here,
                 // whereas the other connect methods pass only the exception message.
                 str = exception.ToString();
-                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
+                GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
                 ProjectData.ClearProjectError();
                 return false;
             }
@@ -295,20 +285,17 @@ namespace GarsaRen
         internal DALTALIN.InventoryService.Contractor getContractor(string contractorId)
         {
             GetContractorRequest request = new GetContractorRequest();
-            // An empty response is created first so a reference exists, but on failure null is
-            // returned instead of it.
-            GetContractorResponse response = new GetContractorResponse();
+            GetContractorResponse response;
             request.ContractorId = contractorId;
             try
             {
                 response = GGlobal.InvServ.GetContractor(request);
             }
-            catch (System.Exception exception1)
+            catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                System.Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
-                GGlobal.GDTAI.@Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
+                GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(TraceLevel.Level_1, exception.ToString());
                 ProjectData.ClearProjectError();
                 return null;
@@ -318,7 +305,6 @@ namespace GarsaRen
             return response.Contractor;
         }
 
-        // Properties
         internal GSDControl.GAccessControl.EncodingModeEnum EncodingMode
         {
             get
@@ -335,10 +321,8 @@ namespace GarsaRen
             }
         }
 
-        // Nested Types
         private enum EError_Code
         {
-            // Fields
             EBadUrl = 2,
             EConfigEmpty = 1
         }
@@ -349,13 +333,11 @@ namespace GarsaRen
     /// </summary>
     internal class ContractorCatalogue
     {
-        // Fields
         public string CatalogId;
         public string CatalogName;
         public DALTALIN.InventoryService.Contractor contractor;
         public string Name;
 
-        // Methods
         public ContractorCatalogue(DALTALIN.InventoryService.Contractor contractor, string catalogId, string catalogName)
         {
             this.CatalogId = catalogId;

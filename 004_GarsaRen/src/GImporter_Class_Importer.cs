@@ -14,7 +14,6 @@ namespace GarsaRen
         /// </summary>
         public bool CheckContractors(bool WithVersionCheck, ref bool NothingToDo)
         {
-            bool returnValue = default;
             // With a version check, the default assumption is that nothing needs importing, until
             // some contractor fails TestVersion. Without a version check, NothingToDo starts
             // false, so the method returns true unless a check fails.
@@ -55,28 +54,24 @@ namespace GarsaRen
                     var catalog = GetCatalog(cont.CatalogId);
                     if (catalog is null)
                     {
-                        returnValue = false;
-                        return returnValue;
+                        return false;
                     }
 
                     if (!CheckContractor(cont.contractor, catalog))
                     {
-                        returnValue = false;
-                        return returnValue;
+                        return false;
                     }
 
                     if (!CheckCatalog(cont.CatalogId, catalog))
                     {
-                        returnValue = false;
-                        return returnValue;
+                        return false;
                     }
                 }
             }
 
             // A null catalogInfoList with WithVersionCheck true returns false and leaves
             // NothingToDo true. With WithVersionCheck false it returns true.
-            returnValue = !NothingToDo;
-            return returnValue;
+            return !NothingToDo;
         }
 
         /// <summary>
@@ -85,7 +80,6 @@ namespace GarsaRen
         /// </summary>
         private bool CheckCatalog(string ContractorId, InventoryService.Catalog Cat)
         {
-            bool returnValue;
             bool ProductTicket;
             if (Cat is null)
             {
@@ -94,7 +88,7 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrEmptyCatalog));
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = false;
+                return false;
             }
             else
             {
@@ -116,10 +110,8 @@ namespace GarsaRen
                         MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoPrintMask));
                 }
 
-                returnValue = true;
+                return true;
             }
-
-            return returnValue;
         }
 
         /// <summary>
@@ -129,7 +121,6 @@ namespace GarsaRen
         /// </summary>
         private bool CheckContractor(InventoryService.Contractor Contractor, InventoryService.Catalog Cat)
         {
-            bool returnValue;
             string message;
             if (Contractor.SupportedCurrencies is null || Contractor.SupportedCurrencies.Length == 0)
             {
@@ -138,8 +129,7 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNoCurrency));
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = false;
-                return returnValue;
+                return false;
             }
 
             InventoryService.Currency Curr = null;
@@ -168,8 +158,7 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, "Currency check failed");
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = false;
-                return returnValue;
+                return false;
             }
 
             GData.GCurrency gCurr = new GData.GCurrency();
@@ -197,8 +186,7 @@ namespace GarsaRen
                         GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.GDTAI.Error.message.Message);
                         if (ErrorEventEvent != null)
                             ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                        returnValue = false;
-                        return returnValue;
+                        return false;
                     }
 
                     gCurr.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
@@ -221,8 +209,7 @@ namespace GarsaRen
                     GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                     if (ErrorEventEvent != null)
                         ErrorEventEvent(GGlobal.GDTAI.Error);
-                    returnValue = false;
-                    return returnValue;
+                    return false;
                 }
 
                 DefaultCurrency = currCode.Value;
@@ -235,8 +222,7 @@ namespace GarsaRen
                     GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                     if (ErrorEventEvent != null)
                         ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                    returnValue = false;
-                    return returnValue;
+                    return false;
                 }
 
                 DefaultCurrency = Curr.CurrencyCode.ToString();
@@ -248,12 +234,10 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, "Contractor currency " + Curr.CurrencyCode.ToString() + " don't match previously imported " + GGlobal.MyGdata.GD.MainCurrency.CodeIso.Value);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = false;
-                return returnValue;
+                return false;
             }
 
-            returnValue = true;
-            return returnValue;
+            return true;
         }
 
         /// <summary>
@@ -263,7 +247,6 @@ namespace GarsaRen
         /// </summary>
         private bool CheckCurrency(string ContractorId, InventoryService.Catalog Catalogue, InventoryService.Currency curr)
         {
-            bool returnValue;
             if (Catalogue is null || Catalogue.Products is null)
             {
                 string message = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrEmptyCatalog);
@@ -271,7 +254,7 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.GDTAI.Error.message.Message);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = false;
+                return false;
             }
             else
             {
@@ -307,16 +290,13 @@ namespace GarsaRen
                         // nothing to price.
                         if (found == false && prod.PriceMaps.Length > 0)
                         {
-                            returnValue = false;
-                            return returnValue;
+                            return false;
                         }
                     }
                 }
 
-                returnValue = true;
+                return true;
             }
-
-            return returnValue;
         }
 
         /// <summary>
@@ -324,18 +304,15 @@ namespace GarsaRen
         /// </summary>
         private string GetMessage(GImporter_Text Code, GData.GDeclaration.EListLanguage Language)
         {
-            string returnValue;
             string str = GGlobal.MyGdata.GD.GetLanguageString(Language);
             if (Operators.CompareString(str, "", false) == 0)
             {
-                returnValue = "";
+                return "";
             }
             else
             {
-                returnValue = GGlobal.MMessage.FindMessageWithLanguage((int)GDeclaration.EGarsaRenDomain.EGimporter, Convert.ToInt32(Code), str);
+                return GGlobal.MMessage.FindMessageWithLanguage((int)GDeclaration.EGarsaRenDomain.EGimporter, Convert.ToInt32(Code), str);
             }
-
-            return returnValue;
         }
 
         private void LabelTicket(GData.GTicket Ticket, InventoryService.LocalizedText[] dtaProduct) => LabelTicket(Ticket, dtaProduct, null);
@@ -583,7 +560,6 @@ namespace GarsaRen
 
         private GData.GGroup GetGdataGroup(string ContractorId, string GroupId)
         {
-            GData.GGroup returnValue;
             // The external reference is built from the contractor id and the group id, and must
             // match what was stored at creation.
             var Groups = GData.GGroup.FindByExternalRef(new GBasic.GBString(GBasic.GGBasic.FormatId(new GBasic.GBString(ContractorId), new GBasic.GBString(GroupId))));
@@ -592,7 +568,7 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                returnValue = null;
+                return null;
             }
             else if (Groups.Count == 0)
             {
@@ -601,23 +577,20 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.GDTAI.Error.message.Message);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.GDTAI.Error);
-                returnValue = null;
+                return null;
             }
             else
             {
                 // The collection is 1-based, so [1] is the first match. When there are several
                 // matches, the rest are ignored.
-                returnValue = Groups[1];
+                return Groups[1];
             }
-
-            return returnValue;
         }
 
         private InventoryService.Catalog GetCatalog(string CatalogId)
         {
-            InventoryService.GetCatalogRequest request = default;
-            InventoryService.GetCatalogResponse response = new InventoryService.GetCatalogResponse();
-            request = new InventoryService.GetCatalogRequest();
+            InventoryService.GetCatalogResponse response;
+            InventoryService.GetCatalogRequest request = new InventoryService.GetCatalogRequest();
             request.CatalogId = CatalogId;
             // Special use cases are explicitly excluded. The Specified flag is needed so that the
             // false value is actually serialized.
@@ -630,12 +603,11 @@ namespace GarsaRen
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex1 = ex;
-                string message = ex1.Message;
+                string message = ex.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, ex1.ToString());
+                GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, ex.ToString());
                 if (MessageEventEvent != null)
-                    MessageEventEvent(ex1.ToString());
+                    MessageEventEvent(ex.ToString());
                 ProjectData.ClearProjectError();
                 return null;
             }
@@ -709,9 +681,6 @@ namespace GarsaRen
 
         private GData.GMoreInfo GetMoreInfoFromAttributeKey(ContractorCatalogue ContCat, InventoryService.Catalog Cat, string AttributeKey)
         {
-            new GBasic.GBString();
-            new GData.GMoreInfo();
-            GData.GMoreInfo returnValue;
             var More = new GBasic.GGenericCollection<GData.GMoreInfo>();
             if (Cat.Products is not null && Cat.Products.Length > 0)
             {
@@ -736,13 +705,11 @@ namespace GarsaRen
                                         GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                                         if (ErrorEventEvent != null)
                                             ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                                        returnValue = null;
-                                        return returnValue;
+                                        return null;
                                     }
                                     else if (More.Count == 1)
                                     {
-                                        returnValue = More[1];
-                                        return returnValue;
+                                        return More[1];
                                     }
                                 }
                             }
@@ -751,8 +718,7 @@ namespace GarsaRen
                 }
             }
 
-            returnValue = null;
-            return returnValue;
+            return null;
         }
 
         private InventoryService.PrintMask GetPrintMask(InventoryService.Catalog Catalog, string PrintMaskId)
@@ -773,7 +739,6 @@ namespace GarsaRen
 
         private bool GetTax(ContractorCatalogue ContCat, string TaxId, ref GData.GTax Tax)
         {
-            bool returnValue;
             // The tax reference is keyed by catalogue id and tax id. Only exactly one match counts
             // as found. Zero or duplicate matches return false with no error event.
             var TaxList = GData.GTax.FindByExternalRef(new GBasic.GBString(GBasic.GGBasic.FormatId(new GBasic.GBString(ContCat.CatalogId), new GBasic.GBString(TaxId))));
@@ -782,24 +747,21 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                returnValue = false;
+                return false;
             }
             else if (TaxList.Count == 1)
             {
                 Tax = TaxList[1];
-                returnValue = true;
+                return true;
             }
             else
             {
-                returnValue = false;
+                return false;
             }
-
-            return returnValue;
         }
 
         private bool GetMainProductGroup(ContractorCatalogue ContCat, ref GData.GGroup group)
         {
-            bool returnValue;
             // The main product group uses the fixed MAINPROD id under the catalogue. As with
             // taxes, a duplicate match is treated as not found.
             var GroupList = GData.GGroup.FindByExternalRef(new GBasic.GBString(GBasic.GGBasic.FormatId(new GBasic.GBString(ContCat.CatalogId), new GBasic.GBString(MAINPROD))));
@@ -808,19 +770,17 @@ namespace GarsaRen
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, GGlobal.MyGdata.GD.Error.message.Message);
                 if (ErrorEventEvent != null)
                     ErrorEventEvent(GGlobal.MyGdata.GD.Error);
-                returnValue = false;
+                return false;
             }
             else if (GroupList.Count == 1)
             {
                 group = GroupList[1];
-                returnValue = true;
+                return true;
             }
             else
             {
-                returnValue = false;
+                return false;
             }
-
-            return returnValue;
         }
     }
 }

@@ -214,7 +214,7 @@ namespace GarsaRen
 
                 DefaultCurrency = currCode.Value;
             }
-            else if (Operators.CompareString(Curr.CurrencyCode.ToString(), GGlobal.MyGdata.GD.MainCurrency.CodeIso.Value, false) == 0)
+            else if (Curr.CurrencyCode.ToString() == GGlobal.MyGdata.GD.MainCurrency.CodeIso.Value)
             {
                 TransfertCurrency(Curr, ref GGlobal.MyGdata.GD.MainCurrency);
                 if (!GGlobal.MyGdata.GD.MainCurrency.Update(false))
@@ -305,7 +305,7 @@ namespace GarsaRen
         private string GetMessage(GImporter_Text Code, GData.GDeclaration.EListLanguage Language)
         {
             string str = GGlobal.MyGdata.GD.GetLanguageString(Language);
-            if (Operators.CompareString(str, "", false) == 0)
+            if (string.IsNullOrEmpty(str))
             {
                 return "";
             }
@@ -384,7 +384,7 @@ namespace GarsaRen
                 foreach (GData.GDeclaration.EListLanguage lang in Enum.GetValues(typeof(GData.GDeclaration.EListLanguage)))
                 {
                     var msg = GetMessage(GImporter_Text.LblNone, lang);
-                    if (Operators.CompareString(msg, "", false) != 0)
+                    if (!string.IsNullOrEmpty(msg))
                         Consumer.AddNewLocalizedLabel(new GData.GLabelView(msg, lang), false);
                 }
             }
@@ -451,7 +451,7 @@ namespace GarsaRen
                 foreach (GData.GDeclaration.EListLanguage lang in Enum.GetValues(typeof(GData.GDeclaration.EListLanguage)))
                 {
                     var msg = GetMessage(GImporter_Text.LblProductType, lang);
-                    if (Operators.CompareString(msg, "", false) != 0)
+                    if (!string.IsNullOrEmpty(msg))
                         productType.AddNewLocalizedLabel(new GData.GLabelView(msg, lang), false);
                 }
             }
@@ -527,7 +527,7 @@ namespace GarsaRen
                 foreach (GData.GDeclaration.EListLanguage lang in Enum.GetValues(typeof(GData.GDeclaration.EListLanguage)))
                 {
                     var msg = GetMessage(GImporter_Text.LblNone, lang);
-                    if (Operators.CompareString(msg, "", false) != 0)
+                    if (!string.IsNullOrEmpty(msg))
                         Validity.AddNewLocalizedLabel(new GData.GLabelView(msg, lang), false);
                 }
             }
@@ -695,7 +695,7 @@ namespace GarsaRen
                             // one record, wins.
                             if (attI.Value.Attribute.IsVariable == true && attI is not null && !string.IsNullOrEmpty(attI.Value.Attribute.Key))
                             {
-                                if (Operators.CompareString(attI.Value.Attribute.Key, AttributeKey, false) == 0)
+                                if (attI.Value.Attribute.Key == AttributeKey)
                                 {
                                     // The external reference uses the catalogue id, not the
                                     // contractor id, together with the attribute type and key.

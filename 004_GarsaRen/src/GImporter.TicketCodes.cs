@@ -220,7 +220,7 @@ namespace GarsaRen
                                         return new GGenericCollection<DTicket>();
                                     }
 
-                                    CustomerType = (GCustomerType)CustomerTypes[1];
+                                    CustomerType = CustomerTypes[1];
 
                                     // This code is provisional: it is replaced by the generated
                                     // code once the validity is known.
@@ -286,7 +286,7 @@ namespace GarsaRen
                         return new GGenericCollection<DTicket>();
                     }
 
-                    CustomerType = (GCustomerType)CustomerTypes[1];
+                    CustomerType = CustomerTypes[1];
 
                     TicketCodeDTA = new DTicket();
                     TicketCodeDTA.Code.Value = ProdType.Code.Value + CustomerType.Code.Value;
@@ -309,7 +309,7 @@ namespace GarsaRen
                 {
                     // Only additional-only merchandise skips the price category handling and takes
                     // the company's default price group instead.
-                    IsMerchandize = ((DALTALIN.InventoryService.Product)((DALTALIN.InventoryService.MerchandizeProduct)Prod)).IsAdditionalProductOnly;
+                    IsMerchandize = Prod.IsAdditionalProductOnly;
                 }
                 Support = null;
 
@@ -366,7 +366,7 @@ namespace GarsaRen
                     }
                     else if (Validities.Count == 1)
                     {
-                        Validity = (GValidity)Validities[1];
+                        Validity = Validities[1];
                     }
                 }
 
@@ -510,7 +510,7 @@ namespace GarsaRen
                                                 return new GGenericCollection<DTicket>();
                                             }
 
-                                            PriceGroup = (GPriceGroup)PriceGroups[1];
+                                            PriceGroup = PriceGroups[1];
                                             foreach (DTicket T in TicketCodesCreated)
                                             {
                                                 // Each created ticket is cloned once per matching
@@ -564,7 +564,7 @@ namespace GarsaRen
                                         return new GGenericCollection<DTicket>();
                                     }
 
-                                    PriceGroup = (GPriceGroup)PriceGroups[1];
+                                    PriceGroup = PriceGroups[1];
                                     foreach (DTicket T in TicketCodesCreated)
                                     {
                                         DTicket G = T.Clone();
@@ -652,10 +652,10 @@ namespace GarsaRen
                         {
                             DALTALIN.InventoryService.TicketProduct product = (DALTALIN.InventoryService.TicketProduct)Prod;
 
-                            if (((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems != null
-                                && ((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems.Length > 0)
+                            if (product.AdditionalProductItems != null
+                                && product.AdditionalProductItems.Length > 0)
                             {
-                                foreach (DALTALIN.InventoryService.AdditionalProductItemMapItem map in ((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems)
+                                foreach (DALTALIN.InventoryService.AdditionalProductItemMapItem map in product.AdditionalProductItems)
                                 {
                                     foreach (DTicket T in TicketCodesFilled)
                                     {

@@ -457,7 +457,7 @@ namespace GarsaRen
 
 			foreach (KeyValuePair<string, TimePeriod> daPer in slots)
 			{
-				TimePeriod per = (TimePeriod)daPer.Value;
+				TimePeriod per = daPer.Value;
 				List<TmpPeriod> allPeriods = MakeFlexiblePeriods(per, cat);
 
 				if (allPeriods != null && allPeriods.Count > 0)

@@ -26,8 +26,6 @@ namespace GarsaRen
 		/// </summary>
 		private bool CreateSaleProfile(ContractorCatalogue ContCat)
 		{
-			IEnumerator enu;
-
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(GGlobal.GDTAI.Company.Code, new GBString(DEFSALPROF)));
 			GData.GCashDeskModel saleProfile = new GData.GCashDeskModel();
 			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles = new GBasic.GGenericCollection<GData.GCashDeskModel>();
@@ -95,35 +93,21 @@ namespace GarsaRen
 				bool rp = saleProfile.GetAllowedPGList(ref codePGList);
 				if (rp)
 				{
-					enu = codePGList.GetEnumerator();
-					try
+					foreach (GBasic.GCodeAndCompany codeComp in codePGList)
 					{
-						while (enu.MoveNext())
+						GData.GPriceGroup pg = new GData.GPriceGroup();
+						GBasic.GBString pgCompany = new GBasic.GBString(codeComp.CompanyCode);
+						GBasic.GBString pgCode = new GBasic.GBString(codeComp.Code);
+						bool b = pg.Find(ref pgCompany, ref pgCode);
+						if (b)
 						{
-							GBasic.GCodeAndCompany codeComp = (GBasic.GCodeAndCompany)enu.Current;
-							GData.GPriceGroup pg = new GData.GPriceGroup();
-							GBasic.GBString pgCompany = new GBasic.GBString(codeComp.CompanyCode);
-							GBasic.GBString pgCode = new GBasic.GBString(codeComp.Code);
-							bool b = pg.Find(ref pgCompany, ref pgCode);
-							if (b)
+							//remove only the cat link
+							if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
 							{
-								//remove only the cat link
-								if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
-								{
-									bool h = false;
-									rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
-									GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
-								}
+								bool h = false;
+								rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
+								GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
 							}
-						}
-					}
-					finally
-					{
-						// Disposes the enumerator the same way a foreach loop would.
-						IDisposable disposable = enu as IDisposable;
-						if (disposable != null)
-						{
-							disposable.Dispose();
 						}
 					}
 				}
@@ -574,19 +558,16 @@ namespace GarsaRen
 				}
 				else if (time is AndTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					AndTimePeriodNode andNode = (AndTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromAndNode(andNode, Cat);
 				}
 				else if (time is OrTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					OrTimePeriodNode orNode = (OrTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromOrNode(orNode, Cat);
 				}
 				else if (time is NotTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					NotTimePeriodNode notNode = (NotTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromNotNode(notNode, Cat);
 				}

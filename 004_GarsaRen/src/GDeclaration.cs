@@ -1,9 +1,6 @@
 namespace GarsaRen
 {
-    using Microsoft.VisualBasic.CompilerServices;
-
-    [StandardModule]
-    internal sealed class GDeclaration
+    internal static class GDeclaration
     {
         public enum EGarsaRenDomain
         {

@@ -12,7 +12,7 @@ Public Class SaleManager
     Public Function BlockPermission(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal DatacarrierId As DataCarrierIdView, ByVal PermissionId As String, ByVal StartDate As Date, ByVal EndDate As Date, ByVal Message As String) As ValidationView Implements IDTASale.BlockPermission
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim myPermission As New GPermission
@@ -51,7 +51,7 @@ Public Class SaleManager
     Public Function UnblockPermission(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal DatacarrierId As DataCarrierIdView, ByVal PermissionId As String) As ValidationView Implements IDTASale.UnblockPermission
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim myPermission As New GPermission
@@ -83,7 +83,7 @@ Public Class SaleManager
     Public Function UnblockDataCarrier(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal DatacarrierId As DataCarrierIdView) As ValidationView Implements IDTASale.UnblockDataCarrier
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim myBlackListRecord As New GBlackListRecord
@@ -118,7 +118,7 @@ Public Class SaleManager
     Public Function BlockDataCarrier(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal DatacarrierId As DataCarrierIdView, ByVal StartDate As Date, ByVal EndDate As Date, ByVal Message As String) As ValidationView Implements IDTASale.BlockDataCarrier
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim myBlackListRecord As New GBlackListRecord
@@ -153,7 +153,7 @@ Public Class SaleManager
     Public Function BookOrderItem(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal OrderItem As GDTASaleAPI.OrderItemView) As ValidationView Implements IDTASale.BookOrderItem
         Dim myRes As ValidationView = ValidateDataCarrier(OrderItem.DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myOrderItem As New OrderItemView(OrderItem)
         ' SetLocalValue must run before ActiveSeasonCode is read. An empty code stops here with
@@ -213,7 +213,7 @@ Public Class SaleManager
         Dim myRes As ValidationView = ValidateDataCarrier(OrderItem.DatacarrierId)
         If myRes.Value = False Then Return myRes
 
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
 
@@ -269,7 +269,7 @@ Public Class SaleManager
     End Function
 
     Public Function CheckOnlineDTALocations(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView) As List(Of LocationStatusView) Implements IDTASale.CheckOnlineDTALocations
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myPortcountersColl As New List(Of LocationStatusView)
         Dim myPortCounter As New LocationStatusView
@@ -293,7 +293,7 @@ Public Class SaleManager
         Dim myRes As ValidationView = ValidateDataCarrier(OrderItem.DatacarrierId)
         If myRes.Value = False Then Return myRes
 
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
 
@@ -428,7 +428,7 @@ Public Class SaleManager
     Public Function GetPermission(ByVal AccessControlCommunicationData As GDTASaleAPI.AccessControlCommunicationView, ByVal DatacarrierId As DataCarrierIdView, ByVal PermissionId As String, ByRef PermissionWithRides As PermissionView) As ValidationView Implements IDTASale.GetPermission
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim UTID As String = GGlobal.MakeUTID(DatacarrierId.ChipID, DatacarrierId.SerialNumber)
@@ -487,7 +487,7 @@ Public Class SaleManager
         Dim myRes As ValidationView = ValidateDataCarrier(DatacarrierId)
         If myRes.Value = False Then Return myRes
 
-        Dim AccCommView As AccessControlCommunicationView = CType(AccessControlCommunicationData, AccessControlCommunicationView)
+        Dim AccCommView As AccessControlCommunicationView = AccessControlCommunicationData
         Dim myConfig As GConfig = AccCommView.Translate()
         Dim myReq As New GRequest(AccCommView.IssuerID, AccCommView.ReceiverID)
         Dim HS2Inquiries As GInquiry

@@ -311,7 +311,7 @@ namespace GarsaRen
             }
             else
             {
-                return GGlobal.MMessage.FindMessageWithLanguage((int)GDeclaration.EGarsaRenDomain.EGimporter, Convert.ToInt32(Code), str);
+                return GGlobal.MMessage.FindMessageWithLanguage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)Code, str);
             }
         }
 

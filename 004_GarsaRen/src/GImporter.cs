@@ -26,8 +26,6 @@ namespace GarsaRen
 		/// </summary>
 		private bool CreateSaleProfile(ContractorCatalogue ContCat)
 		{
-			IEnumerator enu;
-
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(GGlobal.GDTAI.Company.Code, new GBString(DEFSALPROF)));
 			GData.GCashDeskModel saleProfile = new GData.GCashDeskModel();
 			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles = new GBasic.GGenericCollection<GData.GCashDeskModel>();
@@ -61,14 +59,14 @@ namespace GarsaRen
 					// default is used instead.
 					if (string.IsNullOrEmpty(saleProfile.Label.Value))
 					{
-						saleProfile.Label.Value = GGlobal.MMessage.FindMessage(4, 1);
+						saleProfile.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCashDeskModel);
 					}
 					saleProfile.Geographic.Value = false;
 					saleProfile.LockContractCustomer.Value = false;
 					saleProfile.Valid.Value = true;
 					bool h = false;
 					bool r = saleProfile.AddNew(ref h);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 22) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
 					//Link with the company
 					GBasic.GBBoolean isSubordinned = new GBBoolean(true);
 					h = false;
@@ -95,35 +93,21 @@ namespace GarsaRen
 				bool rp = saleProfile.GetAllowedPGList(ref codePGList);
 				if (rp)
 				{
-					enu = codePGList.GetEnumerator();
-					try
+					foreach (GBasic.GCodeAndCompany codeComp in codePGList)
 					{
-						while (enu.MoveNext())
+						GData.GPriceGroup pg = new GData.GPriceGroup();
+						GBasic.GBString pgCompany = new GBasic.GBString(codeComp.CompanyCode);
+						GBasic.GBString pgCode = new GBasic.GBString(codeComp.Code);
+						bool b = pg.Find(ref pgCompany, ref pgCode);
+						if (b)
 						{
-							GBasic.GCodeAndCompany codeComp = (GBasic.GCodeAndCompany)enu.Current;
-							GData.GPriceGroup pg = new GData.GPriceGroup();
-							GBasic.GBString pgCompany = new GBasic.GBString(codeComp.CompanyCode);
-							GBasic.GBString pgCode = new GBasic.GBString(codeComp.Code);
-							bool b = pg.Find(ref pgCompany, ref pgCode);
-							if (b)
+							//remove only the cat link
+							if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
 							{
-								//remove only the cat link
-								if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
-								{
-									bool h = false;
-									rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
-									GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 23) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
-								}
+								bool h = false;
+								rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
+								GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
 							}
-						}
-					}
-					finally
-					{
-						// Disposes the enumerator the same way a foreach loop would.
-						IDisposable disposable = enu as IDisposable;
-						if (disposable != null)
-						{
-							disposable.Dispose();
 						}
 					}
 				}
@@ -242,7 +226,7 @@ namespace GarsaRen
 						group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 						group.ExternalRef.Value = extRef.Value;
 						group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cPRODUCT);
-						group.Label.Value = GGlobal.MMessage.FindMessage(4, 2);
+						group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblGroupOfSellableProduct);
 
 						// With several contractors, the contractor name is added to the label so
 						// the product groups can be told apart.
@@ -252,7 +236,7 @@ namespace GarsaRen
 						}
 
 						bool h = group.AddNew(false);
-						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 					}
 					else
 					{
@@ -270,7 +254,7 @@ namespace GarsaRen
 					// An existing group gets its label refreshed, which keeps it in line with the
 					// current contractor count and name.
 					group = groups[1];
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 2);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblGroupOfSellableProduct);
 
 					if (NumberOfContractors > 1)
 					{
@@ -278,7 +262,7 @@ namespace GarsaRen
 					}
 
 					bool h = group.Update(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 25) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 			}
 
@@ -307,9 +291,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 54);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblMerchandize);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -346,9 +330,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 53);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPaperTicket);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -385,9 +369,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 52);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblControlledTicket);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -424,9 +408,9 @@ namespace GarsaRen
 					group.CompanyCode.Value = GGlobal.GDTAI.Company.Code.Value;
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
-					group.Label.Value = GGlobal.MMessage.FindMessage(4, 61);
+					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPackage);
 					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage(4, 24) + " " + group.Label.Value + " ==> " + h.ToString());
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
 				}
 				else
 				{
@@ -457,7 +441,7 @@ namespace GarsaRen
 
 			foreach (KeyValuePair<string, TimePeriod> daPer in slots)
 			{
-				TimePeriod per = (TimePeriod)daPer.Value;
+				TimePeriod per = daPer.Value;
 				List<TmpPeriod> allPeriods = MakeFlexiblePeriods(per, cat);
 
 				if (allPeriods != null && allPeriods.Count > 0)
@@ -574,19 +558,16 @@ namespace GarsaRen
 				}
 				else if (time is AndTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					AndTimePeriodNode andNode = (AndTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromAndNode(andNode, Cat);
 				}
 				else if (time is OrTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					OrTimePeriodNode orNode = (OrTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromOrNode(orNode, Cat);
 				}
 				else if (time is NotTimePeriodNode)
 				{
-					lstPeriod = new List<TmpPeriod>();
 					NotTimePeriodNode notNode = (NotTimePeriodNode)time;
 					lstPeriod = MakePeriodsFromNotNode(notNode, Cat);
 				}
@@ -613,7 +594,7 @@ namespace GarsaRen
 						// null is returned, so no calendar is made for them.
 						if (MessageEventEvent != null)
 						{
-							MessageEventEvent(GGlobal.MMessage.FindMessage(4, 57) + " (" + mtps.GetType().FullName + ") : " + GetLocText(time.Name));
+							MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + mtps.GetType().FullName + ") : " + GetLocText(time.Name));
 						}
 					}
 					else if (time is YearlyTimePeriodSeries)
@@ -621,7 +602,7 @@ namespace GarsaRen
 						YearlyTimePeriodSeries ytps = (YearlyTimePeriodSeries)time;
 						if (MessageEventEvent != null)
 						{
-							MessageEventEvent(GGlobal.MMessage.FindMessage(4, 57) + " (" + ytps.GetType().FullName + ") : " + GetLocText(time.Name));
+							MessageEventEvent(GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + ytps.GetType().FullName + ") : " + GetLocText(time.Name));
 						}
 					}
 				}

@@ -88,7 +88,7 @@ namespace GarsaRen
                 {
                     // Any product kind other than ticket, package or merchandise is rejected, and
                     // its runtime type name goes into the message.
-                    sError = GGlobal.MMessage.FindMessage(4, 57) + " (" + Prod.GetType().FullName + ") : " + GetLocText(Prod.Name);
+                    sError = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrUnmanagedDataType) + " (" + Prod.GetType().FullName + ") : " + GetLocText(Prod.Name);
                     GGlobal.GDTAI.Error.InitWithString(ref sError, GBasic.GDeclaration.EErrorLevel.elWarning, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     if (ErrorEventEvent != null)
                     {
@@ -126,7 +126,7 @@ namespace GarsaRen
                 if (ProdTypes.Count != 1)
                 {
                     // no unambiguous DTA Product type for the DTP product
-                    sMessage = GGlobal.MMessage.FindMessage(4, 4);
+                    sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountProductType);
                     GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                     if (ErrorEventEvent != null)
@@ -205,7 +205,7 @@ namespace GarsaRen
                                     if (CustomerTypes.Count == 0)
                                     {
                                         // no DTA customer type found
-                                        sMessage = GGlobal.MMessage.FindMessage(4, 5);
+                                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountConsumer);
                                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                         if (ErrorEventEvent != null)
@@ -220,7 +220,7 @@ namespace GarsaRen
                                         return new GGenericCollection<DTicket>();
                                     }
 
-                                    CustomerType = (GCustomerType)CustomerTypes[1];
+                                    CustomerType = CustomerTypes[1];
 
                                     // This code is provisional: it is replaced by the generated
                                     // code once the validity is known.
@@ -271,7 +271,7 @@ namespace GarsaRen
                     if (CustomerTypes.Count == 0)
                     {
                         // no DTA customer type found
-                        sMessage = GGlobal.MMessage.FindMessage(4, 5);
+                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountConsumer);
                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                         if (ErrorEventEvent != null)
@@ -286,7 +286,7 @@ namespace GarsaRen
                         return new GGenericCollection<DTicket>();
                     }
 
-                    CustomerType = (GCustomerType)CustomerTypes[1];
+                    CustomerType = CustomerTypes[1];
 
                     TicketCodeDTA = new DTicket();
                     TicketCodeDTA.Code.Value = ProdType.Code.Value + CustomerType.Code.Value;
@@ -309,7 +309,7 @@ namespace GarsaRen
                 {
                     // Only additional-only merchandise skips the price category handling and takes
                     // the company's default price group instead.
-                    IsMerchandize = ((DALTALIN.InventoryService.Product)((DALTALIN.InventoryService.MerchandizeProduct)Prod)).IsAdditionalProductOnly;
+                    IsMerchandize = Prod.IsAdditionalProductOnly;
                 }
                 Support = null;
 
@@ -366,7 +366,7 @@ namespace GarsaRen
                     }
                     else if (Validities.Count == 1)
                     {
-                        Validity = (GValidity)Validities[1];
+                        Validity = Validities[1];
                     }
                 }
 
@@ -375,7 +375,7 @@ namespace GarsaRen
                 if (Validities == null)
                 {
                     // critical error
-                    sMessage = GGlobal.MMessage.FindMessage(4, 55);
+                    sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrTicketWitoutValidity);
                     GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                     GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message + " (" + GetLocText(Prod.Name) + ")");
                     if (ErrorEventEvent != null)
@@ -392,7 +392,7 @@ namespace GarsaRen
                     if (Validities.Count != 1)
                     {
                         // critical error
-                        sMessage = GGlobal.MMessage.FindMessage(4, 6);
+                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountValidity);
                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message );
                         if (ErrorEventEvent != null)
@@ -497,7 +497,7 @@ namespace GarsaRen
                                             if (PriceGroups.Count == 0)
                                             {
                                                 // no PriceGroup found
-                                                sMessage = GGlobal.MMessage.FindMessage(4, 7);
+                                                sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountPriceGroup);
                                                 GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                                 GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                                 if (ErrorEventEvent != null)
@@ -510,7 +510,7 @@ namespace GarsaRen
                                                 return new GGenericCollection<DTicket>();
                                             }
 
-                                            PriceGroup = (GPriceGroup)PriceGroups[1];
+                                            PriceGroup = PriceGroups[1];
                                             foreach (DTicket T in TicketCodesCreated)
                                             {
                                                 // Each created ticket is cloned once per matching
@@ -550,7 +550,7 @@ namespace GarsaRen
                                     if (PriceGroups.Count == 0)
                                     {
                                         // no PriceGroup found
-                                        sMessage = GGlobal.MMessage.FindMessage(4, 7);
+                                        sMessage = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.ErrNotFountPriceGroup);
                                         GGlobal.GDTAI.Error.InitWithString(ref sMessage, GBasic.GDeclaration.EErrorLevel.elCritical, GetType().Name, System.Reflection.MethodInfo.GetCurrentMethod().Name, GetLocText(Prod.Name), "", 0, "");
                                         GGlobal.Trace.Print(TraceLevel.tlCritical, GGlobal.GDTAI.Error.message.Message);
                                         if (ErrorEventEvent != null)
@@ -564,7 +564,7 @@ namespace GarsaRen
                                         return new GGenericCollection<DTicket>();
                                     }
 
-                                    PriceGroup = (GPriceGroup)PriceGroups[1];
+                                    PriceGroup = PriceGroups[1];
                                     foreach (DTicket T in TicketCodesCreated)
                                     {
                                         DTicket G = T.Clone();
@@ -652,10 +652,10 @@ namespace GarsaRen
                         {
                             DALTALIN.InventoryService.TicketProduct product = (DALTALIN.InventoryService.TicketProduct)Prod;
 
-                            if (((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems != null
-                                && ((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems.Length > 0)
+                            if (product.AdditionalProductItems != null
+                                && product.AdditionalProductItems.Length > 0)
                             {
-                                foreach (DALTALIN.InventoryService.AdditionalProductItemMapItem map in ((DALTALIN.InventoryService.MerchandizeProduct)product).AdditionalProductItems)
+                                foreach (DALTALIN.InventoryService.AdditionalProductItemMapItem map in product.AdditionalProductItems)
                                 {
                                     foreach (DTicket T in TicketCodesFilled)
                                     {

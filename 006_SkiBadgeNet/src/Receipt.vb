@@ -21,14 +21,14 @@ Friend Module Receipt
         txt.Append("      Dont TVA        : " & GGlobal.Aut.GetVATAmount(False, True) & vbCrLf)
         txt.Append(vbCrLf)
 
-        For Each label As GETicket In GGlobal.ETickets
-            Dim msope = label.SaleInfo.GetStatusMainProduct
+        For Each ticket As GETicket In GGlobal.ETickets
+            Dim msope = ticket.SaleInfo.GetStatusMainProduct
 
             AppendSaleOpe(txt, msope)
 
             ' Additional products follow their main product. AppendSaleOpe drops any line with no
             ' printed tickets.
-            For Each lsope In label.SaleInfo.GetStatusMainProduct.StatusAdditionalProducts
+            For Each lsope In ticket.SaleInfo.GetStatusMainProduct.StatusAdditionalProducts
                 AppendSaleOpe(txt, lsope)
             Next
         Next
@@ -40,8 +40,8 @@ Friend Module Receipt
         txt.Append("==========")
         txt.Append(vbCrLf + vbCrLf)
 
-        For Each label As GETicket In GGlobal.ETickets
-            Dim msope = label.SaleInfo.GetStatusMainProduct
+        For Each ticket As GETicket In GGlobal.ETickets
+            Dim msope = ticket.SaleInfo.GetStatusMainProduct
 
             ' Only printable operations get duplicates. Additional products that are not printable
             ' are folded into their main product's duplicate.

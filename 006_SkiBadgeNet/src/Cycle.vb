@@ -341,8 +341,6 @@ Module Cycle
             Return True ' OK
         End If
 
-        Dim ticksTimeout As Date = Date.Now
-
         Dim msg As String = ""
         Thread.Sleep(5000)
 

@@ -102,7 +102,6 @@ Friend Class frmReload
 
         ' Debug infos
         For Each Permission As GPermission In CurrentKCView.Permissions
-            Dim k As Integer = Array.IndexOf(CurrentKCView.Permissions, Permission)
             Call Display(Permission.TicketLabel + " (" + Permission.TicketCode + CType(Permission.TicketUsage, String) + ") " + CType(Permission.EndValidity, String))
 
             If Permission.bExtensionOK Then

@@ -14,7 +14,6 @@ Friend Module MagCard
 
     Public Function SelectMagCard(ByVal strFilename As String) As Boolean
         Dim hdlFile As Short
-        Dim bRes As Boolean
 
         CurrentMagCardFilename = strFilename
 
@@ -26,8 +25,7 @@ Friend Module MagCard
         FileClose(hdlFile)
 
         strDataMagCard = Trim(strDataMagCard)
-        bRes = ShowMagCard(False)
-        Return bRes
+        Return ShowMagCard(False)
 
     End Function
 

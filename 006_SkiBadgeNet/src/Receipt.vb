@@ -112,12 +112,7 @@ Friend Module Receipt
             ' A line is written only for indexes that have both a UTID and a UPID. Extra entries
             ' in either array are ignored.
             If t < sope.UTIDs.Length AndAlso t < sope.UPIDs.Length Then
-                Dim UTID As String
-                Dim UPID As String
-
-                UTID = sope.UTIDs(t)
-                UPID = sope.UPIDs(t)
-                st.Append(New String(" "c, MCODE) & UTID & " - " & UPID & vbCrLf)
+                st.Append(New String(" "c, MCODE) & sope.UTIDs(t) & " - " & sope.UPIDs(t) & vbCrLf)
 
             End If
         Next

@@ -216,7 +216,7 @@ EditEnd:
                     ' e.g. "A-B-C" gives "A", "B", "C", or "A-B" for StockPermission. Any other
                     ' part count prints the whole formatted value.
                     objField.Info = FormatSerialNumberWithLuhnKey(CurrentEditRequest.SerialNumber.Value, True)
-                    Dim SerialNumber() As String = objField.Info.Split(CChar("-"))
+                    Dim SerialNumber() As String = objField.Info.Split("-"c)
 
                     Select Case objField.FieldType
                         Case GDeclaration.EFieldType.ETFieldAccessControlSerialNumberPermission

@@ -98,7 +98,7 @@ Friend Module Receipt
         st.Append(New String(" "c, MCODE) & "NUM=")
 
         For i As Integer = 0 To sope.TicketNumbers.Length - 1
-            If i <> 0 Then st.Append(CChar(","))
+            If i <> 0 Then st.Append(","c)
             st.Append(sope.TicketNumbers(i).ToString())
         Next
 
@@ -130,7 +130,7 @@ Friend Module Receipt
                 Dim msope As GAutomat.GSaleOpeMain = DirectCast(sope, GAutomat.GSaleOpeMain)
                 For Each lsope As GAutomat.GSaleOpeLink In msope.StatusAdditionalProducts
                     If lsope.IsPrintable = False Then
-                        ticketlineprice += CDec(lsope.ProductUnitPrice) * lsope.LinkQuantity
+                        ticketlineprice += lsope.ProductUnitPrice * lsope.LinkQuantity
                     End If
                 Next
             End If

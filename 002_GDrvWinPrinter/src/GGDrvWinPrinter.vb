@@ -357,7 +357,7 @@ EditEnd:
 
         If String.IsNullOrEmpty(field.Info) Then Exit Sub
 
-        If field.Format <> 0 And field.Format <> 10 Then Exit Sub
+        If field.Format <> GDeclaration.EBarCodeFormat.BCF_I25 And field.Format <> 10 Then Exit Sub
         Dim Largeur, Hauteur As Single
         Dim nSize As Double
         Dim bInvertForRotation As Boolean = False

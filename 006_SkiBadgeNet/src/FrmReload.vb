@@ -174,8 +174,8 @@ Friend Class frmReload
         ' only set by the read buttons.
         status = CurrentKCView.DTAValidateDataCarrier()
         Cursor = Cursors.Default
-        ' Any non-zero status counts as a failure; only 0 is success.
-        If CInt(status) <> 0 Then
+        ' Any status but OK counts as a failure.
+        If status <> GAutomat.GDeclaration.DTAValidateDataCarrierStatus.OK Then
             Call Display("DTAValidateDataCarrier failed: " + status.ToString + " - " + Aut.GetLastError)
         Else
             Call Display("DTAValidateDataCarrier: OK")

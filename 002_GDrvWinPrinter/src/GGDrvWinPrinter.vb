@@ -216,7 +216,7 @@ EditEnd:
                     ' e.g. "A-B-C" gives "A", "B", "C", or "A-B" for StockPermission. Any other
                     ' part count prints the whole formatted value.
                     objField.Info = FormatSerialNumberWithLuhnKey(CurrentEditRequest.SerialNumber.Value, True)
-                    Dim SerialNumber() As String = objField.Info.Split(CChar("-"))
+                    Dim SerialNumber() As String = objField.Info.Split("-"c)
 
                     Select Case objField.FieldType
                         Case GDeclaration.EFieldType.ETFieldAccessControlSerialNumberPermission
@@ -357,7 +357,7 @@ EditEnd:
 
         If String.IsNullOrEmpty(field.Info) Then Exit Sub
 
-        If field.Format <> 0 And field.Format <> 10 Then Exit Sub
+        If field.Format <> GDeclaration.EBarCodeFormat.BCF_I25 And field.Format <> 10 Then Exit Sub
         Dim Largeur, Hauteur As Single
         Dim nSize As Double
         Dim bInvertForRotation As Boolean = False

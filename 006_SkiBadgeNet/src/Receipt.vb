@@ -21,14 +21,14 @@ Friend Module Receipt
         txt.Append("      Dont TVA        : " & GGlobal.Aut.GetVATAmount(False, True) & vbCrLf)
         txt.Append(vbCrLf)
 
-        For Each label As GETicket In GGlobal.ETickets
-            Dim msope = label.SaleInfo.GetStatusMainProduct
+        For Each ticket As GETicket In GGlobal.ETickets
+            Dim msope = ticket.SaleInfo.GetStatusMainProduct
 
             AppendSaleOpe(txt, msope)
 
             ' Additional products follow their main product. AppendSaleOpe drops any line with no
             ' printed tickets.
-            For Each lsope In label.SaleInfo.GetStatusMainProduct.StatusAdditionalProducts
+            For Each lsope In ticket.SaleInfo.GetStatusMainProduct.StatusAdditionalProducts
                 AppendSaleOpe(txt, lsope)
             Next
         Next
@@ -40,8 +40,8 @@ Friend Module Receipt
         txt.Append("==========")
         txt.Append(vbCrLf + vbCrLf)
 
-        For Each label As GETicket In GGlobal.ETickets
-            Dim msope = label.SaleInfo.GetStatusMainProduct
+        For Each ticket As GETicket In GGlobal.ETickets
+            Dim msope = ticket.SaleInfo.GetStatusMainProduct
 
             ' Only printable operations get duplicates. Additional products that are not printable
             ' are folded into their main product's duplicate.
@@ -98,7 +98,7 @@ Friend Module Receipt
         st.Append(New String(" "c, MCODE) & "NUM=")
 
         For i As Integer = 0 To sope.TicketNumbers.Length - 1
-            If i <> 0 Then st.Append(CChar(","))
+            If i <> 0 Then st.Append(","c)
             st.Append(sope.TicketNumbers(i).ToString())
         Next
 
@@ -112,12 +112,7 @@ Friend Module Receipt
             ' A line is written only for indexes that have both a UTID and a UPID. Extra entries
             ' in either array are ignored.
             If t < sope.UTIDs.Length AndAlso t < sope.UPIDs.Length Then
-                Dim UTID As String
-                Dim UPID As String
-
-                UTID = sope.UTIDs(t)
-                UPID = sope.UPIDs(t)
-                st.Append(New String(" "c, MCODE) & UTID & " - " & UPID & vbCrLf)
+                st.Append(New String(" "c, MCODE) & sope.UTIDs(t) & " - " & sope.UPIDs(t) & vbCrLf)
 
             End If
         Next
@@ -135,7 +130,7 @@ Friend Module Receipt
                 Dim msope As GAutomat.GSaleOpeMain = DirectCast(sope, GAutomat.GSaleOpeMain)
                 For Each lsope As GAutomat.GSaleOpeLink In msope.StatusAdditionalProducts
                     If lsope.IsPrintable = False Then
-                        ticketlineprice += CDec(lsope.ProductUnitPrice) * lsope.LinkQuantity
+                        ticketlineprice += lsope.ProductUnitPrice * lsope.LinkQuantity
                     End If
                 Next
             End If

@@ -410,7 +410,7 @@ namespace Torvozo.AddOnMIREREX
                     if (string.IsNullOrEmpty(f.FileName))
                         return;
 
-                    FileStream s = (FileStream)f.OpenFile();
+                    Stream s = f.OpenFile();
 
                     try
                     {

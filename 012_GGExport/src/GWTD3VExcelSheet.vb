@@ -113,7 +113,7 @@ Friend Class GWTD3VExcelSheet
             Next
         Finally
             ' The reader is disposed even when Open, formatting or a write fails.
-            CType(reader, IDisposable).Dispose()
+            reader.Dispose()
         End Try
 
 

@@ -17,7 +17,7 @@ Friend Class GBatchFile
         End Try
     End Function
 
-    Public Function WriteLine_Renamed(ByVal Text As String) As Boolean
+    Public Function WriteLine(ByVal Text As String) As Boolean
         Try
             mWriter.WriteLine(Text)
             Return True

@@ -107,7 +107,7 @@ Friend Class GWTD3VExcelSheet
                     End If
                     text.Append(ColExp.Val.Value)
                 Next
-                If Not GGlobal.BatchFile.WriteLine_Renamed(text.ToString()) Then
+                If Not GGlobal.BatchFile.WriteLine(text.ToString()) Then
                     Throw FatalException.FromError()
                 End If
             Next

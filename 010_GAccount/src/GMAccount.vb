@@ -12,7 +12,6 @@ Imports GBasic.GBInteger
 Imports GBasic.GBDouble
 Imports GSale.GDeclaration
 Imports GAccount.GDeclaration
-Imports GAccount.GMAccountTTT
 Imports GData.GCalendar
 
 Partial Public Class GMAccount

@@ -851,9 +851,6 @@ Module GGlobal
     Function ValidateValueInFilter(ByVal value As String,
                             ByVal criteriaCodesEqual As List(Of String),
                             ByVal criteriaCodesNotEqual As List(Of String)) As Boolean
-        Dim result As Boolean
-        result = True
-
         ' An empty inclusion list places no restriction.
         If criteriaCodesEqual IsNot Nothing AndAlso criteriaCodesEqual.Count > 0 Then
             If Not criteriaCodesEqual.Contains(value) Then
@@ -869,7 +866,7 @@ Module GGlobal
             End If
         End If
 
-        Return result
+        Return True
     End Function
 
 End Module

@@ -316,11 +316,9 @@ Public Class GReportMileHisto
     ''' </summary>
     Private Function RegroupBy(ByVal grp As GDeclaration.EJounalMilesGrpCriteria, ByVal Field As GDeclaration.ESerialNumber, ByVal isSelectClause As Boolean, ByVal isInitialOrManual As Boolean) As String
         Dim TextOut1 As String
-        Dim nil As String
 
         '-- 1st group by
-        nil = ""
-        TextOut1 = nil
+        TextOut1 = ""
 
         Select Case grp
 

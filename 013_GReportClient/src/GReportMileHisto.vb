@@ -396,16 +396,16 @@ Public Class GReportMileHisto
         ' Header writes slots 0 to 4, so Edit's formulas start at 6. Slot numbers here and in
         ' Header must not overlap.
         Ind = 6
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 0), "FGH1Company='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 26)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 1), "FGH1Ticket='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 27)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 2), "FGH1Label='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 28)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 3), "FGH1Price='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 29)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 4), "FGH1Quantity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 30)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 5), "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 31)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 6), "FGH1Miles='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 37)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 7), "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 32)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 0), "FGH1Company='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LCompany)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 1), "FGH1Ticket='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LTicket)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 2), "FGH1Label='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLabel)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 3), "FGH1Price='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPrice)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 4), "FGH1Quantity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LQuantity)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 5), "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LAmount)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 6), "FGH1Miles='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LMiles)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 7), "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LTotal)) & "'")
 
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 8), "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 33)) & "'") 'General
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 8), "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LGeneral)) & "'") 'General
 
         '-- Money format
         string1 = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR
@@ -458,8 +458,8 @@ Public Class GReportMileHisto
 
         If Not GDataGDGlobal_definst.GD.SecondCurrency Is Nothing Then
             ' Second-currency captions are set only when a second currency exists.
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 19), "FGH1EuroPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 34) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 20), "FGH1AmountEuro='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 35) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 19), "FGH1EuroPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPriceEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 20), "FGH1AmountEuro='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LAmountEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
         End If
 
         '-- Select file and open it
@@ -468,15 +468,15 @@ Public Class GReportMileHisto
 
         If Detail Then
             ok = GGlobal.Config.ReadString("MileHisto", "Report", "DesignReport\MileHisto.rpt", report)
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "FGH1PriceGroupCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 36)) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "FGH1PriceGroupCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPriceGroup)) & "'")
         Else
             ok = GGlobal.Config.ReadString("MileHisto", "ReportSimple", "DesignReport\MileHistoSimple.rpt", report)
             ' In simple mode slot 21 is written empty instead of holding the price-group caption.
             GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "")
         End If
 
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 22), "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 52)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 23), "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 53)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 22), "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLegend1)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 23), "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLegend2)) & "'")
         GGlobal.GRCI.CR.set_FFormulas((Ind + 24), "FSymbolPlace='" & IIf(GDataGDGlobal_definst.GD.MainCurrency.SymbolFirst.Value, "Before", "After") & "'")
 
         ' The report path read from the configuration is joined to G7Path.
@@ -498,30 +498,30 @@ Public Class GReportMileHisto
     ''' </summary>
     Public Sub Header(ByVal Company As GData.GCompany, ByVal companys As String, ByVal Codes As GCollectionGCriteria, ByVal Names As GCollectionGCriteria, ByVal Surnames As GCollectionGCriteria, ByVal Types As GCollectionGCriteria, ByVal MilesCards As GCollectionGCriteria, ByVal Tickets As GCollectionGCriteria, ByVal PGs As GCollectionGCriteria, ByVal CCs As GCollectionGCriteria, ByVal TypOpe As GCollectionGCriteria, ByVal DateDeb As GBasic.GBDate, ByVal DateEnd As GBasic.GBDate, ByVal calendarcode As GBasic.GBString)
         With GGlobal.GRCI.CR
-            .set_FFormulas(0, "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, 38)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'")
+            .set_FFormulas(0, "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.ELEdit)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'")
             .set_FFormulas(1, "FRHEditComp='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'")
-            .set_FFormulas(2, "FRHCompany='" & GGlobal.MMessage.FindMessage(14, 39) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'")
+            .set_FFormulas(2, "FRHCompany='" & GGlobal.MMessage.FindMessage(14, Label.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'")
 
             If calendarcode Is Nothing Then
-                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 48), TABUC) & ": " & DateDeb.DateFormatString & "'")
-                .set_FFormulas(4, "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 49), TABUP) & ": " & DateEnd.DateFormatString & "'")
+                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELBeginDate), TABUC) & ": " & DateDeb.DateFormatString & "'")
+                .set_FFormulas(4, "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELEndDate), TABUP) & ": " & DateEnd.DateFormatString & "'")
             Else
-                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 50), TABUC) & ": " & calendarcode.Value & "'")
+                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELCalendar), TABUC) & ": " & calendarcode.Value & "'")
             End If
 
         End With
 
         '-- Filters
         GGlobal.ClearReportFilter()
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 40), TABUC) & ": ", Codes)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 41), TABUC) & ": ", Names)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 42), TABUC) & ": ", Surnames)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 43), TABUC) & ": ", Types)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 44), TABUC) & ": ", MilesCards)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 45), TABUC) & ": ", Tickets)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 46), TABUC) & ": ", PGs)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 47), TABUC) & ": ", CCs)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, 54), TABUC) & ": ", TypOpe)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHCode), TABUC) & ": ", Codes)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHName), TABUC) & ": ", Names)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHSurname), TABUC) & ": ", Surnames)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHType), TABUC) & ": ", Types)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHMilesCard), TABUC) & ": ", MilesCards)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHTicket), TABUC) & ": ", Tickets)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHPG), TABUC) & ": ", PGs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHCC), TABUC) & ": ", CCs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHTypeOPe), TABUC) & ": ", TypOpe)
     End Sub
 
     ''' <summary>

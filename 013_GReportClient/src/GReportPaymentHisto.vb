@@ -123,7 +123,7 @@ Public Class GReportPaymentHisto
         Dim i As Integer
 
 
-        StatusBar.State(1, GGlobal.MMessage.FindMessage(8, 35) + "...")
+        StatusBar.State(1, GGlobal.MMessage.FindMessage(8, Label.EStbConsultingDB) + "...")
 
         ' Earlier rows are deleted before the query runs. The result of the delete is overwritten
         ' by the next assignment to ok.
@@ -565,7 +565,7 @@ Public Class GReportPaymentHisto
                             ' every 50 of them.
                             i = i + 1
                             If i Mod 50 = 0 Then
-                                StatusBar.State(1, GGlobal.MMessage.FindMessage(8, 36) & " (" & CStr(i) & ")")
+                                StatusBar.State(1, GGlobal.MMessage.FindMessage(8, Label.EStbBuildingInfo) & " (" & CStr(i) & ")")
                             End If
                         End If
                     End If
@@ -592,24 +592,24 @@ Public Class GReportPaymentHisto
         GRCI.CR.Reset()
 
         With GRCI.CR
-            .FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(7, 0)) & " " & VB.Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+            .FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELEdit)) & " " & VB.Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
             .FFormulas(1) = "FRHEditComp='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'"
-            .FFormulas(2) = "FRHCompany='" & GGlobal.MMessage.FindMessage(7, 11) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
+            .FFormulas(2) = "FRHCompany='" & GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
             If calendarcode Is Nothing Then
-                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 7), TABUD) & ": " & DateDeb.DateFormatString() & "'"
-                .FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 8), TABUF) & ": " & DateEnd.DateFormatString() & "'"
+                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELBeginDate), TABUD) & ": " & DateDeb.DateFormatString() & "'"
+                .FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELEndDate), TABUF) & ": " & DateEnd.DateFormatString() & "'"
             Else
-                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 9), TABUD) & ": " & calendarcode.Value & "'"
+                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELCalendar), TABUD) & ": " & calendarcode.Value & "'"
             End If
         End With
 
         GGlobal.ClearReportFilter()
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 1), TABU) & ": ", Codes)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 2), TABU) & ": ", Names)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 3), TABU) & ": ", Surnames)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 4), TABU) & ": ", Types)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 5), TABU) & ": ", Payments)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, 6), TABU) & ": ", CCs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHClientCode), TABU) & ": ", Codes)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHName), TABU) & ": ", Names)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHSurname), TABU) & ": ", Surnames)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHType), TABU) & ": ", Types)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHPayment), TABU) & ": ", Payments)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHContractCustomer), TABU) & ": ", CCs)
 
     End Sub
 
@@ -632,89 +632,89 @@ Public Class GReportPaymentHisto
                 ' Level one uses messages 0 to 10. Levels two and three share messages 11 to 21.
                 Select Case grp1
                     Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 0)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleDate)
                     Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 1)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClient)
                     Case EPaymentHistoGrpCriteria.EPHGCClientName
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 2)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleName)
                     Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 3)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 4)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 5)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientType
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 6)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType)
                     Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 7)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer)
                     Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 8)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher)
                     Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 9)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType)
                     Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 10)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency)
                 End Select
 
                 If NbGrp >= 2 Then
                     Select Case grp2
                         Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 11)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDate2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 12)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClient2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 13)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleName2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 14)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 15)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 16)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 17)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType2)
                         Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 18)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer2)
                         Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 19)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher2)
                         Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 20)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType2)
                         Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 21)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency2)
                     End Select
                 End If
 
                 If NbGrp >= 3 Then
                     Select Case grp3
                         Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 11)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDate2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 12)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClient2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 13)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleName2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 14)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 15)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 16)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 17)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType2)
                         Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 18)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer2)
                         Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 19)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher2)
                         Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 20)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType2)
                         Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 21)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency2)
                     End Select
                 End If
 
                 If Detail Then
-                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, 22)
+                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDetail)
                 End If
             Else
                 ' Without DetailGroup the title is the fixed simple one, whatever the grouping.
-                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, 23)
+                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleSimple)
             End If
         Else
             GRCI.CR.ReportTitle = RTitle.Value

@@ -1113,33 +1113,33 @@ Public Class GReportSaleHisto
                       ByRef DateDeb As GBDate, _
                       ByRef DateEnd As GBDate, _
                       ByRef calendarcode As GBString)
-        GRCI.CR.FFormulas(0) = "FRHNow='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, 49)) + " " + Now() + " - " + GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) + "'"
+        GRCI.CR.FFormulas(0) = "FRHNow='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.ELEdit)) + " " + Now() + " - " + GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) + "'"
         GRCI.CR.FFormulas(1) = "FRHEditComp='" + Company.Name.VBtoCR + " (" + Company.Code.VBtoCR + ")'"
-        GRCI.CR.FFormulas(2) = "FRHCompany='" + MMessage.FindMessage(1, 50) + " " + GBasicGBGlobal_definst.GB.VBtoCR(companys) + "'"
+        GRCI.CR.FFormulas(2) = "FRHCompany='" + MMessage.FindMessage(1, Label.ELHCompany) + " " + GBasicGBGlobal_definst.GB.VBtoCR(companys) + "'"
         If (calendarcode Is Nothing) Then
-            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 60), TABUC) + ": " + DateDeb.DateFormatString + "'"
-            GRCI.CR.FFormulas(4) = "FRHEndDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 61), TABUP) + ": " + DateEnd.DateFormatString + "'"
+            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELBeginDate), TABUC) + ": " + DateDeb.DateFormatString + "'"
+            GRCI.CR.FFormulas(4) = "FRHEndDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELEndDate), TABUP) + ": " + DateEnd.DateFormatString + "'"
         Else
-            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 62), TABUC) + ": " + calendarcode.Value + "'"
+            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELCalendar), TABUC) + ": " + calendarcode.Value + "'"
         End If
 
         'titre du rapport
         ClearReportFilter()
         ' The filter lines are cleared first and then added in the order shown on the report.
         ' Badges (56) come before cards (55).
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 51), TABUC) & ": ", Codes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 52), TABUC) & ": ", Names)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 53), TABUC) & ": ", Surnames)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 54), TABUC) & ": ", Types)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 56), TABUC) & ": ", Badges)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 55), TABUC) & ": ", Cards)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 57), TABUC) & ": ", Tickets)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 73), TABUC) & ": ", Units)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 74), TABUC) & ": ", ProductTypes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 75), TABUC) & ": ", CustomerTypes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 76), TABUC) & ": ", Validities)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 58), TABUC) & ": ", PGs)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, 59), TABUC) & ": ", CCs)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCode), TABUC) & ": ", Codes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHName), TABUC) & ": ", Names)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHSurname), TABUC) & ": ", Surnames)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHType), TABUC) & ": ", Types)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHBadge), TABUC) & ": ", Badges)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCard), TABUC) & ": ", Cards)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHTicket), TABUC) & ": ", Tickets)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHUnit), TABUC) & ": ", Units)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHProductType), TABUC) & ": ", ProductTypes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCustomerType), TABUC) & ": ", CustomerTypes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHValidity), TABUC) & ": ", Validities)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHPG), TABUC) & ": ", PGs)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCC), TABUC) & ": ", CCs)
     End Sub
 
     ''' <summary>

@@ -86,7 +86,7 @@ Friend Class GMNumCounter
         If Success Then
             InitWithResult(Result, NumCounter)
         Else
-            GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, 0, 0, "GMNumCounter", "Find", Code.Value)
+            GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, EGMNumCounter.ENumCounterNotFound, 0, "GMNumCounter", "Find", Code.Value)
         End If
         Find = Success
     End Function
@@ -150,7 +150,7 @@ Friend Class GMNumCounter
 
         Exit Function
 ErrorHandler:
-        GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, 2, 0, "GMNumCounter", "Calculate", NumCounter.Code.Value)
+        GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, EGMNumCounter.ENumCounterOverFlow, 0, "GMNumCounter", "Calculate", NumCounter.Code.Value)
         SetNextValue = False
 
     End Function
@@ -165,7 +165,7 @@ ErrorHandler:
 
         Success = Not NumCounter.IsExceeded
         If Not (Success) Then
-            GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, 1, 0, "GMNumCounter", "GetCurrentValue", NumCounter.Code.Value & "=" & NumCounter.CurrentValue.Value)
+            GGlobal.GGEXPI.Error.Init(GGlobal.MMessage, 44, EGMNumCounter.ENumCounterExceeded, 0, "GMNumCounter", "GetCurrentValue", NumCounter.Code.Value & "=" & NumCounter.CurrentValue.Value)
             If Not (GGlobal.Automatic) Then
                 NumCounter.Show(True)
                 Success = Not NumCounter.IsExceeded

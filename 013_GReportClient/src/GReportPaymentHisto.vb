@@ -342,7 +342,7 @@ Public Class GReportPaymentHisto
                 sp = GBasicGBGlobal_definst.GB.FindColItem(Ps, GGlobal.TrimObj(Rs.rdoColumns("PaymentTypeCode").Value))
                 ok = Not sp Is Nothing
                 If Not ok Then
-                    GRCI.Error.Init(MMessage, 8, 34, GBasic.GDeclaration.EErrorLevel.ELError, "GReportPaymentHisto", "Make", GGlobal.TrimObj(Rs.rdoColumns("PaymentTypeCode").Value), "", 0, "")
+                    GRCI.Error.Init(MMessage, 8, Label.EErrPaymentNotFound, GBasic.GDeclaration.EErrorLevel.ELError, "GReportPaymentHisto", "Make", GGlobal.TrimObj(Rs.rdoColumns("PaymentTypeCode").Value), "", 0, "")
                 End If
 
                 If ok Then

@@ -46,13 +46,10 @@ Module GGlobal
         ' en effet, si l'objet n'existe pas, on retourne un pointeur null
         ' au lieu de lever une erreur.
 
-        Dim OCol As Object
-
         ' Any error raised while reading the key, not only a missing key, yields Nothing.
         On Error GoTo ERR_
 
-        OCol = Col.Item(SKey)
-        FindColItem = OCol
+        FindColItem = Col.Item(SKey)
 
         Exit Function
 

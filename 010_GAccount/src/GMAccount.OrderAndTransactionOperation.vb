@@ -434,7 +434,6 @@ Partial Public Class GMAccount
         Dim Result As Boolean
         Dim MyResult As GBasic.GMDBResultSet = Nothing
         Dim MyRowAffected As Integer
-        Dim maMethode As String = "FindTransactionOperation"
 
         Result = True
 
@@ -449,7 +448,7 @@ Partial Public Class GMAccount
         If Result Then
             ' Zero rows and duplicate rows are both reported as an error and return False.
             If MyRowAffected <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindTransactionOperation, EErrorLevel.elError, "GMAccount", maMethode, CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef.Value.ToString, "", 0, "")
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindTransactionOperation, EErrorLevel.elError, "GMAccount", "FindTransactionOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef.Value.ToString, "", 0, "")
                 Result = False
             Else
                 transactionOperation.CompanyCode.SQLToVB(MyResult.rdoColumns("CompanyCode").Value)

@@ -19,7 +19,7 @@ Friend Class frmFileExp
 	End Enum
 	
     Private Sub LoadMessage()
-        Me.Text = GGlobal.MMessage.FindMessage(27, CShort(FileType)) & IIf(AdditionalTitle = vbNullString, vbNullString, " - " & AdditionalTitle)
+        Me.Text = GGlobal.MMessage.FindMessage(27, FileType) & IIf(AdditionalTitle = vbNullString, vbNullString, " - " & AdditionalTitle)
 
         Me.cmdOK.Text = GGlobal.MMessage.FindMessage(29, EfrmFileExp.EcmdOK)
         Me.cmdPrint.Text = GGlobal.MMessage.FindMessage(29, EfrmFileExp.EcmdPrint)

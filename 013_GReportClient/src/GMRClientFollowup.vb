@@ -70,7 +70,7 @@ Class GMRClientFollowup
         End If
 
         If (GCommit) Then
-            GGlobal.MDB.EndTransaction(CBool(RC))
+            GGlobal.MDB.EndTransaction(RC)
         End If
 
         If (Not RC) Then

@@ -83,7 +83,7 @@ Public Class GMROrderHisto
         End If
 
         If (GCommit) Then
-            GGlobal.MDB.EndTransaction(CBool(RC))
+            GGlobal.MDB.EndTransaction(RC)
         End If
 
         If (Not RC) Then

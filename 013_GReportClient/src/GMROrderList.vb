@@ -33,11 +33,9 @@ Public Class GMROrderList
     End Function
 
     Public Function AddNewGROrderList(ROrderList As GROrderList, GCommit As Boolean) As Boolean
-        Dim GC As String
+        Dim GC As Boolean
         Dim SQLstring As String
-        ' GC holds the outcome as text ("True" or "False"), and every check reads it back with
-        ' CBool.
-        GC = CStr(True)
+        GC = True
         ' The column list and the values appended below must keep the same count and order.
         SQLstring = " INSERT INTO OrderList (CompanyCode,OrderCode,OrderDate,ClientCode,ClientName,StatusLabel," _
                       & "SourceLabel,SaleDate,CashdeskModelCode,CashdeskModelLabel,CashdeskCode,CashdeskLabel," _
@@ -73,24 +71,24 @@ Public Class GMROrderList
         SQLstring = SQLstring & "," & ROrderList.Amount.VBtoSQL
         SQLstring = SQLstring & ")"
         If (GCommit = True) Then
-            GC = CStr(MDB.BeginTransaction())
+            GC = MDB.BeginTransaction()
         End If
         ' If opening the transaction failed, the insert is skipped and the method returns False.
-        If (CBool(GC) = True) Then
-            GC = CStr(MDB.ExecuteQuery(SQLstring))
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
         End If
         ' The transaction is closed only when this call opened it; otherwise the caller ends it.
         If (GCommit = True) Then
-            MDB.EndTransaction(CBool(GC))
+            MDB.EndTransaction(GC)
         End If
-        If (CBool(GC) = False) Then
+        If (GC = False) Then
             GRCI.Error.Class = "GROrderList"
             GRCI.Error.Method = "AddNewGROrderList"
             ' Info joins the keys with dashes; for example, company "A", order "17" and client
             ' "C5" give "A-17-C5".
             GRCI.Error.Info = ROrderList.CompanyCode.Value & "-" & ROrderList.OrderCode.Value & "-" & ROrderList.ClientCode.Value
         End If
-        AddNewGROrderList = CBool(GC)
+        AddNewGROrderList = GC
     End Function
 
     Public Function AddNewGRSOOrderList(RSOOrderList As GRSOOrderList, GCommit As Boolean) As Boolean

@@ -26,9 +26,9 @@ Class GMRPaymentHisto
         DeleteAllGRPaymentHisto = GC
     End Function
     Public Function AddNewGRPaymentHisto(PaymentHisto As GRPaymentHisto, GCommit As Boolean) As Boolean
-        Dim GC As String
+        Dim GC As Boolean
         Dim SQLstring As String
-        GC = CStr(True)
+        GC = True
         ' The twenty columns listed here must match the twenty values appended below, in the same
         ' order.
         SQLstring = "INSERT INTO PaymentHisto (PaymentTypeCode,Label,OrderPaymentType," _
@@ -62,18 +62,18 @@ Class GMRPaymentHisto
         SQLstring = SQLstring & "," & PaymentHisto.PeriodLabel.VBtoSQL
         SQLstring = SQLstring & ")"
         If (GCommit = True) Then
-            GC = CStr(MDB.BeginTransaction())
+            GC = MDB.BeginTransaction()
         End If
-        ' A failed BeginTransaction leaves GC as "False", so the insert is skipped.
-        If (CBool(GC) = True) Then
-            GC = CStr(MDB.ExecuteQuery(SQLstring))
+        ' A failed BeginTransaction leaves GC False, so the insert is skipped.
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
         End If
         ' Closed only when this call opened the transaction, which keeps a caller's transaction
         ' open for its further writes.
         If (GCommit = True) Then
-            MDB.EndTransaction(CBool(GC))
+            MDB.EndTransaction(GC)
         End If
-        If (CBool(GC) = False) Then
+        If (GC = False) Then
             GBasicGBGlobal_definst.GB.Error.Class = "GRPaymentHisto"
             GBasicGBGlobal_definst.GB.Error.Method = "AddNewGRPaymentHisto"
             ' Info is the type code and label separated by a space; for example, code "CB" and
@@ -81,6 +81,6 @@ Class GMRPaymentHisto
             GBasicGBGlobal_definst.GB.Error.Info = PaymentHisto.PaymentTypeCode.Value & " " & _
                 PaymentHisto.Label.Value
         End If
-        AddNewGRPaymentHisto = CBool(GC)
+        AddNewGRPaymentHisto = GC
     End Function
 End Class

@@ -32,9 +32,9 @@ Public Class GMRPaymentOrderHisto
 
 
     Public Function AddNewGRPaymentOrderHisto(PaymentOrderHisto As GRPaymentOrderHisto, GCommit As Boolean) As Boolean
-        Dim GC As String
+        Dim GC As Boolean
         Dim SQLstring As String
-        GC = CStr(True)
+        GC = True
         ' There are twenty-five columns here, and the values appended below must follow exactly
         ' this order.
         SQLstring = "INSERT INTO PaymentOrderHisto(CompanyCode,PaymentOrderCode,Status,PaymentDate," _
@@ -72,18 +72,18 @@ Public Class GMRPaymentOrderHisto
         SQLstring = SQLstring & "," & PaymentOrderHisto.PeriodLabel.VBtoSQL
         SQLstring = SQLstring & ")"
         If (GCommit = True) Then
-            GC = CStr(MDB.BeginTransaction())
+            GC = MDB.BeginTransaction()
         End If
-        ' The insert runs only while GC still reads "True", that is, when no transaction was
+        ' The insert runs only while GC is still True, that is, when no transaction was
         ' requested or the transaction opened.
-        If (CBool(GC) = True) Then
-            GC = CStr(MDB.ExecuteQuery(SQLstring))
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
         End If
         ' With GCommit False the caller must end the transaction itself.
         If (GCommit = True) Then
-            MDB.EndTransaction(CBool(GC))
+            MDB.EndTransaction(GC)
         End If
-        If (CBool(GC) = False) Then
+        If (GC = False) Then
             GBasicGBGlobal_definst.GB.Error.Class = "GRPaymentOrderHisto"
             GBasicGBGlobal_definst.GB.Error.Method = "AddNewGRPaymentOrderHisto"
             ' Info lists the payment order code, type code and label separated by spaces, to
@@ -91,7 +91,7 @@ Public Class GMRPaymentOrderHisto
             GBasicGBGlobal_definst.GB.Error.Info = PaymentOrderHisto.PaymentOrderCode.Value & " " & _
                 PaymentOrderHisto.PaymentTypeCode.Value & " " & PaymentOrderHisto.Label.Value
         End If
-        AddNewGRPaymentOrderHisto = CBool(GC)
+        AddNewGRPaymentOrderHisto = GC
     End Function
 
 End Class

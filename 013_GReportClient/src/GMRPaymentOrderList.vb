@@ -26,9 +26,9 @@ Class GMRPaymentOrderList
         DeleteAllGRPaymentOrderList = GC
     End Function
     Public Function AddNewGRPaymentOrderList(RPaymentOrderList As GRPaymentOrderList, GCommit As Boolean) As Boolean
-        Dim GC As String
+        Dim GC As Boolean
         Dim SQLstring As String
-        GC = CStr(True)
+        GC = True
         ' The seventeen columns must stay aligned with the seventeen values appended below.
         SQLstring = " INSERT INTO PaymentOrderList (CompanyCode,PaymentCode,PaymentDate," _
                       & "ClientCode,ClientName,PaymentType,MainCurrency,Amount,CurrencyLabel," _
@@ -54,17 +54,17 @@ Class GMRPaymentOrderList
         SQLstring = SQLstring & "," & RPaymentOrderList.Comment.VBtoSQL
         SQLstring = SQLstring & ")"
         If (GCommit = True) Then
-            GC = CStr(MDB.BeginTransaction())
+            GC = MDB.BeginTransaction()
         End If
-        ' If BeginTransaction failed, GC is "False" and no insert is attempted.
-        If (CBool(GC) = True) Then
-            GC = CStr(MDB.ExecuteQuery(SQLstring))
+        ' If BeginTransaction failed, GC is False and no insert is attempted.
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
         End If
         ' The transaction is ended only when this call began it.
         If (GCommit = True) Then
-            MDB.EndTransaction(CBool(GC))
+            MDB.EndTransaction(GC)
         End If
-        If (CBool(GC) = False) Then
+        If (GC = False) Then
             GRCI.Error.Class = "GRPaymentOrderList"
             GRCI.Error.Method = "AddNewGRPaymentOrderList"
             ' Info is company, payment code and client joined by dashes; for example, "A", "P9"
@@ -72,6 +72,6 @@ Class GMRPaymentOrderList
             GRCI.Error.Info = RPaymentOrderList.CompanyCode.Value & "-" & RPaymentOrderList.PaymentCode.Value & "-" & _
                 RPaymentOrderList.ClientCode.Value
         End If
-        AddNewGRPaymentOrderList = CBool(GC)
+        AddNewGRPaymentOrderList = GC
     End Function
 End Class

@@ -25,9 +25,9 @@ Class GMRSaleHisto
         DeleteAllGRSaleHisto = GC
     End Function
     Public Function AddNewGRSaleHisto(RSaleHisto As GRSaleHisto, GCommit As Boolean) As Boolean
-        Dim GC As String
+        Dim GC As Boolean
         Dim SQLstring As String
-        GC = CStr(True)
+        GC = True
         ' The nineteen columns must match the nineteen values appended below, in the same order.
         SQLstring = " INSERT INTO SaleHisto (CompanyCode,Ticket,PriceGroupCode,Label,Quantity," _
                       & "Price,EuroPrice,Amount,EuroAmount,Valid,Col1,Col2,Col3,Col4,Col5,Col6," _
@@ -55,23 +55,23 @@ Class GMRSaleHisto
         SQLstring = SQLstring & "," & RSaleHisto.PeriodLabel.VBtoSQL
         SQLstring = SQLstring & ")"
         If (GCommit = True) Then
-            GC = CStr(MDB.BeginTransaction())
+            GC = MDB.BeginTransaction()
         End If
         ' The insert is skipped when opening the transaction failed.
-        If (CBool(GC) = True) Then
-            GC = CStr(MDB.ExecuteQuery(SQLstring))
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
         End If
         ' Closed only when this call opened the transaction.
         If (GCommit = True) Then
-            MDB.EndTransaction(CBool(GC))
+            MDB.EndTransaction(GC)
         End If
-        If (CBool(GC) = False) Then
+        If (GC = False) Then
             GRCI.Error.Class = "GRSaleHisto"
             GRCI.Error.Method = "AddNewGRSaleHisto"
             ' Info uses Client, which is not among the inserted columns, next to company and
             ' ticket, joined by dashes.
             GRCI.Error.Info = RSaleHisto.CompanyCode.Value & "-" & RSaleHisto.Ticket.Value & "-" & RSaleHisto.Client.Value
         End If
-        AddNewGRSaleHisto = CBool(GC)
+        AddNewGRSaleHisto = GC
     End Function
 End Class

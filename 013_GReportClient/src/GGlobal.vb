@@ -78,7 +78,7 @@ Module GGlobal
 
                     ' With two periods the result reads " AND ((col >= s1 AND col <= e1) OR (col
                     ' >= s2 AND col <= e2))".
-                    If (CInt(i) = 0) Then
+                    If (i = 0) Then
                         reqPeriods = " AND ("
                     Else
                         reqPeriods = reqPeriods & " OR "
@@ -558,32 +558,32 @@ Module GGlobal
         R = Nothing
         TValue = Nothing
         ret = True
-        Select Case CInt(grp)
-            Case CInt(EJounalGrpCriteria.EJGCTime)
+        Select Case grp
+            Case EJounalGrpCriteria.EJGCTime
                 sql = "SELECT CompanyCode,Code,Label FROM Unit"
                 sql = sql & " WHERE CompanyCode" & Company.VBtoSQLEgal
-            Case CInt(EJounalGrpCriteria.EJGCProduct)
+            Case EJounalGrpCriteria.EJGCProduct
                 sql = "SELECT CompanyCode,Code,Label FROM ProductType"
                 sql = sql & " WHERE CompanyCode" & Company.VBtoSQLEgal
-            Case CInt(EJounalGrpCriteria.EJGCCustomer)
+            Case EJounalGrpCriteria.EJGCCustomer
                 sql = "SELECT CompanyCode,Code,Label FROM CustomerType"
                 sql = sql & " WHERE CompanyCode" & Company.VBtoSQLEgal
-            Case CInt(EJounalGrpCriteria.EJGCProductCustomer)
+            Case EJounalGrpCriteria.EJGCProductCustomer
                 ' Product and customer types are joined on company only. The list therefore holds
                 ' every combination, keyed by company, product type code and customer type code.
                 sql = "SELECT PT.CompanyCode,PT.Code as PTC,CT.Code as CTC,PT.Label+ ' '+ CT.Label as Label"
                 sql = sql & " FROM ProductType PT,CustomerType CT"
                 sql = sql & " WHERE PT.CompanyCode" & Company.VBtoSQLEgal
                 sql = sql & " AND PT.CompanyCode=CT.CompanyCode "
-            Case CInt(EJounalGrpCriteria.EJGCPriceGroup)
+            Case EJounalGrpCriteria.EJGCPriceGroup
                 sql = "SELECT CompanyCode,Code,Label FROM PriceGroup"
                 sql = sql & " WHERE CompanyCode" & Company.VBtoSQLEgal
-            Case CInt(EJounalGrpCriteria.EJGCContractCustomer)
+            Case EJounalGrpCriteria.EJGCContractCustomer
                 sql = "SELECT CompanyCode,Code,Name AS Label FROM ContractCustomer "
                 sql = sql & " WHERE CompanyCode" & Company.VBtoSQLEgal
             ' As above, with every unit added. Each key is company, product type, customer type
             ' and unit code.
-            Case CInt(EJounalGrpCriteria.EJGCTicket)
+            Case EJounalGrpCriteria.EJGCTicket
                 sql = "SELECT PT.CompanyCode, PT.Code as PTC"
                 sql = sql & ", CT.Code as CTC, U.Code as UC"
                 sql = sql & ", PT.Label + ' ' + CT.Label + ' ' + U.Label as Label"
@@ -591,7 +591,7 @@ Module GGlobal
                 sql = sql & " WHERE PT.CompanyCode" & Company.VBtoSQLEgal
                 sql = sql & " AND PT.CompanyCode=CT.CompanyCode"
                 sql = sql & " AND PT.CompanyCode=U.CompanyCode"
-            Case CInt(EJounalGrpCriteria.EJGCVATRate)
+            Case EJounalGrpCriteria.EJGCVATRate
                 sql = "SELECT DISTINCT TaxPeriod.Rate as R, TaxPeriod.Tax_Code + ' ' + Tax.Label as Label"
                 sql = sql & " ,TaxPeriod.CompanyCode"
                 sql = sql & " FROM TaxPeriod,Tax"
@@ -610,12 +610,12 @@ Module GGlobal
                 TValue.SQLToVB(R.rdoColumns("Label").Value)
 
                 Select Case grp
-                    Case CInt(EJounalGrpCriteria.EJGCProductCustomer)
+                    Case EJounalGrpCriteria.EJGCProductCustomer
                         Col.Add(TValue,
                                 Trim(CStr(R.rdoColumns("CompanyCode").Value)) & Trim(CStr(R.rdoColumns("PTC").Value)) & Trim(CStr(R.rdoColumns("CTC").Value)), Nothing, Nothing)
-                    Case CInt(EJounalGrpCriteria.EJGCTicket)
+                    Case EJounalGrpCriteria.EJGCTicket
                         Col.Add(TValue, Trim(CStr(R.rdoColumns("CompanyCode").Value)) & Trim(CStr(R.rdoColumns("PTC").Value)) & Trim(CStr(R.rdoColumns("CTC").Value)) & Trim(CStr(R.rdoColumns("UC").Value)), Nothing, Nothing)
-                    Case CInt(EJounalGrpCriteria.EJGCVATRate)
+                    Case EJounalGrpCriteria.EJGCVATRate
                         ' Str puts a leading space before a positive number, so the rate is
                         ' trimmed before it forms the key.
                         Dim rKey As String = Trim(CStr(R.rdoColumns("CompanyCode").Value)) & Trim(Str(R.rdoColumns("R").Value))

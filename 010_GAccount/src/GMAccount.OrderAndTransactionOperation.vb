@@ -186,7 +186,7 @@ Partial Public Class GMAccount
             ' Anything but exactly one row is an error. A duplicate key is reported the same way
             ' as a missing row.
             If MyRowAffected <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindOrderOperation, EErrorLevel.elError, "GMOrderOperation", "FindOrderOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef, "", 0, "")
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindOrderOperation, EErrorLevel.elError, "GMOrderOperation", "FindOrderOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef, "", 0, "")
                 Result = False
             Else
                 OrderOperation.CompanyCode.SQLToVB(MyResult.rdoColumns("CompanyCode").Value)
@@ -448,7 +448,7 @@ Partial Public Class GMAccount
         If Result Then
             ' Zero rows and duplicate rows are both reported as an error and return False.
             If MyRowAffected <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindTransactionOperation, EErrorLevel.elError, "GMAccount", "FindTransactionOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef.Value.ToString, "", 0, "")
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindTransactionOperation, EErrorLevel.elError, "GMAccount", "FindTransactionOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef.Value.ToString, "", 0, "")
                 Result = False
             Else
                 transactionOperation.CompanyCode.SQLToVB(MyResult.rdoColumns("CompanyCode").Value)

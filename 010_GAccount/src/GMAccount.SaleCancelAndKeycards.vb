@@ -5,7 +5,7 @@ Imports GSale
 
 Partial Public Class GMAccount
 
-	Private Enum Error_Renamed
+	Private Enum ErrorLabel
 		EFindCashState
 		EFindStartCash
 		EFindPaymentOperation

@@ -178,7 +178,7 @@ Partial Public Class GMAccount
             ' Zero matches and duplicate matches both fail with an info-level error. In both cases
             ' CashState is not filled.
             If NbrResults <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindCashState, EErrorLevel.ErrInfo, "GMCashState", "FindCashState", CompanyCode.Value & " " & InternalRef.Value)
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindCashState, EErrorLevel.ErrInfo, "GMCashState", "FindCashState", CompanyCode.Value & " " & InternalRef.Value)
                 Success = False
             Else
                 InitCashState(MyResult, CashState)
@@ -215,7 +215,7 @@ Partial Public Class GMAccount
             If NbrResults <> 1 Then
                 ' The error context records the method as FindCashState and gives the user code,
                 ' not a reference.
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindCashState, EErrorLevel.ErrInfo, "GMCashState", "FindCashState", CompanyCode.Value & " " & UserCode.Value)
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindCashState, EErrorLevel.ErrInfo, "GMCashState", "FindCashState", CompanyCode.Value & " " & UserCode.Value)
                 Success = False
             Else
                 InitCashState(MyResult, CashState)
@@ -326,7 +326,7 @@ Partial Public Class GMAccount
             ' Zero rows and duplicate rows both count as not found. The caller's incident is then
             ' left as it was.
             If NbrResults <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindCashStateIncident, EErrorLevel.ErrInfo, "GMCashStateIncident", "FindCashStateIncident", CompanyCode.Value & " " & SCashState_InternalRef.Value)
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindCashStateIncident, EErrorLevel.ErrInfo, "GMCashStateIncident", "FindCashStateIncident", CompanyCode.Value & " " & SCashState_InternalRef.Value)
                 Success = False
             Else
                 ' Reads the row into a scratch object first, so the caller's incident is left
@@ -540,7 +540,7 @@ Partial Public Class GMAccount
             ' Fails unless exactly one operation matches all three key parts. PaymentOperation is
             ' left unfilled otherwise.
             If NbrResults <> 1 Then
-                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, Error_Renamed.EFindPaymentOperation, EErrorLevel.ErrInfo, "GMPaymentOperation", "FindPaymentOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef)
+                GAI.Error.Init(MMessage, EGDDomain.EGDDGMAccount, ErrorLabel.EFindPaymentOperation, EErrorLevel.ErrInfo, "GMPaymentOperation", "FindPaymentOperation", CompanyCode.Value & " " & CashStateRef.Value & " " & InternalRef)
                 Success = False
             Else
                 PaymentOperation.CompanyCode.SQLToVB(MyResult.rdoColumns("CompanyCode").Value)

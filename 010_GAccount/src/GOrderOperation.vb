@@ -3,7 +3,7 @@ Option Explicit On
 
 
 Public Class GOrderOperation
-    Private Enum Error_Renamed
+    Private Enum ErrorLabel
         EMandatoryCompanyCode = 0
         EMandatoryCashStateInternalRef = 1
         EMandatoryOperationDate = 2
@@ -562,7 +562,7 @@ Public Class GOrderOperation
         If mvarCompanyCode.Value = "" Then
             ' The error is recorded on the shared GAI error object instead of being thrown; the
             ' caller only gets False back.
-            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, Error_Renamed.EMandatoryCompanyCode, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
+            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, ErrorLabel.EMandatoryCompanyCode, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
             GChecked = False
         End If
         ' Each check runs only while GChecked is still True, so at most one error is raised per
@@ -570,12 +570,12 @@ Public Class GOrderOperation
         ' does not short-circuit, the right-hand test is still evaluated after a failure; only the
         ' error report is skipped.
         If GChecked And mvarCashState_InternalRef.Value = "" Then
-            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, Error_Renamed.EMandatoryCashStateInternalRef, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
+            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, ErrorLabel.EMandatoryCashStateInternalRef, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
             GChecked = False
         End If
         ' Only nullness is tested, so any non-null date passes, with no range check.
         If GChecked And mvarOperationDate.DateTimeIsNull() Then
-            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, Error_Renamed.EMandatoryOperationDate, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
+            GGlobal.GAI.Error.Init(GGlobal.MMessage, EGDDomain.EGDDGOrderOperation, ErrorLabel.EMandatoryOperationDate, GBasic.GDeclaration.EErrorLevel.NoCorrection, "GOrderOperation", "Mandatory", "", "", 0, "")
             GChecked = False
         End If
 

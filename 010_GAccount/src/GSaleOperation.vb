@@ -13,7 +13,7 @@ Public Class GSaleOperation
     ''' Each member's number comes from its place in this list, and that number is the code passed
     ''' to GAI.Error.Init. Reordering or inserting members changes the codes already reported.
     ''' </summary>
-    Private Enum Error_Renamed
+    Private Enum ErrorLabel
         EMandatoryCompanyCode
         EMandatoryCashStateInternalRef
         EMandatoryOperationDate
@@ -693,19 +693,19 @@ Public Class GSaleOperation
         ' A string that is Nothing also equals "" in VB, so it counts as missing. A single space
         ' is not equal to "" and passes.
         If mvarCompanyCode.Value = "" Then
-            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, Error_Renamed.EMandatoryCompanyCode, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
+            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, ErrorLabel.EMandatoryCompanyCode, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
             Result = False
         End If
         ' And does not short-circuit, so the Value is read even after an earlier failure. The If
         ' still fails because Result is False.
         If Result And mvarCashState_InternalRef.Value = "" Then
-            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, Error_Renamed.EMandatoryCashStateInternalRef, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
+            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, ErrorLabel.EMandatoryCashStateInternalRef, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
             Result = False
         End If
         ' The date must be a real value. The reset leaves it null, so an untouched record fails
         ' here.
         If Result And mvarOperationDate.DateTimeIsNull Then
-            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, Error_Renamed.EMandatoryOperationDate, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
+            GAI.Error.Init(MMessage, EGDDomain.EGDDGSaleOperation, ErrorLabel.EMandatoryOperationDate, GDeclaration.EErrorLevel.ECritical, "GSaleOperation", "Mandatory", "", "", 0, "")
             Result = False
         End If
         Mandatory = Result

@@ -102,7 +102,6 @@ Friend Class frmReload
 
         ' Debug infos
         For Each Permission As GPermission In CurrentKCView.Permissions
-            Dim k As Integer = Array.IndexOf(CurrentKCView.Permissions, Permission)
             Call Display(Permission.TicketLabel + " (" + Permission.TicketCode + CType(Permission.TicketUsage, String) + ") " + CType(Permission.EndValidity, String))
 
             If Permission.bExtensionOK Then
@@ -175,8 +174,8 @@ Friend Class frmReload
         ' only set by the read buttons.
         status = CurrentKCView.DTAValidateDataCarrier()
         Cursor = Cursors.Default
-        ' Any non-zero status counts as a failure; only 0 is success.
-        If CInt(status) <> 0 Then
+        ' Any status but OK counts as a failure.
+        If status <> GAutomat.GDeclaration.DTAValidateDataCarrierStatus.OK Then
             Call Display("DTAValidateDataCarrier failed: " + status.ToString + " - " + Aut.GetLastError)
         Else
             Call Display("DTAValidateDataCarrier: OK")

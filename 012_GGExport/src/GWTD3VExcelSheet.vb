@@ -107,13 +107,13 @@ Friend Class GWTD3VExcelSheet
                     End If
                     text.Append(ColExp.Val.Value)
                 Next
-                If Not GGlobal.BatchFile.WriteLine_Renamed(text.ToString()) Then
+                If Not GGlobal.BatchFile.WriteLine(text.ToString()) Then
                     Throw FatalException.FromError()
                 End If
             Next
         Finally
             ' The reader is disposed even when Open, formatting or a write fails.
-            CType(reader, IDisposable).Dispose()
+            reader.Dispose()
         End Try
 
 

@@ -1,4 +1,4 @@
-' Generated types of the v10 TorvozoContactService proxy that no file of the first commit declares (rebuilt from their uses).
+' Generated types of the v10 sales service (Reference.PosType.vb) proxy that its other pieces use.
 Option Strict Off
 Option Explicit On
 
@@ -8,28 +8,20 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace ContactService
+Namespace SalesService
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.17929"),  _
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/contactmsgs")>  _
-    Public Partial Class MergeContactsRequest
-    End Class
-
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.17929"),  _
-     System.SerializableAttribute(),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/contactmsgs")>  _
-    Public Partial Class MergeContactsResponse
+     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/salesmsgs")>  _
+    Public Partial Class CreateOrderOnlineResponse
     End Class
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Public Class MergeContactsCompletedEventArgs
+    Public Class CreateOrderOnlineCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
 
         Private results() As Object
@@ -39,10 +31,10 @@ Namespace ContactService
             Me.results = results
         End Sub
 
-        Public ReadOnly Property Result() As MergeContactsResponse
+        Public ReadOnly Property Result() As CreateOrderOnlineResponse
             Get
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),MergeContactsResponse)
+                Return CType(Me.results(0),CreateOrderOnlineResponse)
             End Get
         End Property
     End Class

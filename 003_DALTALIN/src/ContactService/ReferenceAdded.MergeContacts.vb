@@ -1,4 +1,4 @@
-' Generated types of the v10 sales service (Reference.14.vb) proxy that no file of the first commit declares (rebuilt from their uses).
+' Generated types of the v10 TorvozoContactService proxy that its other pieces use.
 Option Strict Off
 Option Explicit On
 
@@ -8,20 +8,28 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace SalesService
+Namespace ContactService
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.17929"),  _
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/salesmsgs")>  _
-    Public Partial Class CreateOrderOnlineResponse
+     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/contactmsgs")>  _
+    Public Partial Class MergeContactsRequest
+    End Class
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.17929"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=true, [Namespace]:="http://www.torvozo.com/dta/saleschannel/v10/contactmsgs")>  _
+    Public Partial Class MergeContactsResponse
     End Class
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.0.30319.17929"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Public Class CreateOrderOnlineCompletedEventArgs
+    Public Class MergeContactsCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
 
         Private results() As Object
@@ -31,10 +39,10 @@ Namespace SalesService
             Me.results = results
         End Sub
 
-        Public ReadOnly Property Result() As CreateOrderOnlineResponse
+        Public ReadOnly Property Result() As MergeContactsResponse
             Get
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),CreateOrderOnlineResponse)
+                Return CType(Me.results(0),MergeContactsResponse)
             End Get
         End Property
     End Class

@@ -8,7 +8,7 @@ Public Class GMMailingClient
     Private FileLog As New GBasic.GLogFile
 
     ''' <summary>
-    ''' Each member's value is the message number passed to MMessage.FindMessage(12, ...) to get a
+    ''' Each member's value is the message number passed to MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ...) to get a
     ''' column title. ECTNotExist (0) supplies the error text when the table cannot be created.
     ''' Values follow declaration order, so inserting or reordering members changes which title
     ''' every lookup returns. Column order itself is set by the SQL statements, not by this enum.
@@ -62,29 +62,29 @@ Public Class GMMailingClient
 
         RC = True
         Req = "INSERT INTO MailingClient("
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTName)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTSurname)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTBirthDate)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress1)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress2)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress3)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress4)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTPostCode)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTTown)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTCountryCode)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTCountryLabel)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTNationalityCode)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTNationalityLabel)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTTelephonNumber)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTMobilePhone)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTFaxNumber)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTMail)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityCode)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityLabel)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityNum)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTComment)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTHeadingCode)) & ","
-        Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTHeadingLabel)) & ")"
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTName)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTSurname)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTBirthDate)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress1)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress2)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress3)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress4)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTPostCode)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTown)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTCountryCode)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTCountryLabel)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNationalityCode)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNationalityLabel)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTelephonNumber)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMobilePhone)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTFaxNumber)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMail)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityCode)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityLabel)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityNum)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTComment)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTHeadingCode)) & ","
+        Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTHeadingLabel)) & ")"
 
 
         Req = Req & " VALUES ("
@@ -283,29 +283,29 @@ Public Class GMMailingClient
             Req = "CREATE TABLE MailingClient ("
             ' These column sizes and this order define the table. AddNewMailingClient lists the
             ' same columns in the same order, so a new column must be added in both places.
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTName)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTSurname)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTBirthDate)) & " DATETIME NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress1)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress2)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress3)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTAddress4)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTPostCode)) & " VARCHAR(16) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTTown)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTCountryCode)) & " VARCHAR(5) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTCountryLabel)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTNationalityCode)) & " VARCHAR(5) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTNationalityLabel)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTTelephonNumber)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTMobilePhone)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTFaxNumber)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTMail)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityCode)) & " VARCHAR(5) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityLabel)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTIdentityNum)) & " VARCHAR(15) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTComment)) & " VARCHAR(64) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTHeadingCode)) & " VARCHAR(5) NULL,"
-            Req = Req & MakeColumnName(MMessage.FindMessage(12, ECreateTable.ECTHeadingLabel)) & " VARCHAR(64) NULL"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTName)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTSurname)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTBirthDate)) & " DATETIME NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress1)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress2)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress3)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress4)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTPostCode)) & " VARCHAR(16) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTown)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTCountryCode)) & " VARCHAR(5) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTCountryLabel)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNationalityCode)) & " VARCHAR(5) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNationalityLabel)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTelephonNumber)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMobilePhone)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTFaxNumber)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMail)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityCode)) & " VARCHAR(5) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityLabel)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityNum)) & " VARCHAR(15) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTComment)) & " VARCHAR(64) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTHeadingCode)) & " VARCHAR(5) NULL,"
+            Req = Req & MakeColumnName(MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTHeadingLabel)) & " VARCHAR(64) NULL"
             Req = Req & ")"
 
 
@@ -321,7 +321,7 @@ Public Class GMMailingClient
             GRCI.Error.Class = "GMMailingClient"
             GRCI.Error.Method = "CreateMailingClientTable"
             ' The error info is the ECTNotExist message text.
-            GRCI.Error.Info = MMessage.FindMessage(12, ECreateTable.ECTNotExist)
+            GRCI.Error.Info = MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNotExist)
         End If
 
         ' The CSV is emptied and re-headed on every rebuild, so rows logged afterwards by
@@ -342,25 +342,25 @@ Public Class GMMailingClient
     Private Function MakeTitle() As String
         Dim Title As String
 
-        Title = MMessage.FindMessage(12, ECreateTable.ECTName) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTSurname) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTBirthDate) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTAddress1) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTAddress2) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTAddress3) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTAddress4) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTPostCode) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTTown) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTCountryLabel) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTNationalityLabel) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTTelephonNumber) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTMobilePhone) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTFaxNumber) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTMail) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTIdentityLabel) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTIdentityNum) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTComment) & ";"
-        Title = Title & MMessage.FindMessage(12, ECreateTable.ECTHeadingLabel)
+        Title = MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTName) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTSurname) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTBirthDate) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress1) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress2) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress3) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTAddress4) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTPostCode) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTown) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTCountryLabel) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTNationalityLabel) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTTelephonNumber) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMobilePhone) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTFaxNumber) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTMail) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityLabel) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTIdentityNum) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTComment) & ";"
+        Title = Title & MMessage.FindMessage(EGGCDomain.EGGCDMailingClient, ECreateTable.ECTHeadingLabel)
         MakeTitle = Title
     End Function
 

@@ -651,9 +651,9 @@ Public Class GReportClientFollowup
         Ok = GDataGDGlobal_definst.GD.FindCompany(GGCLientGGCGlobal_definst.GGC.CompanyCode, RC)
         ' Message texts and the season label pass through VBtoCR before being placed inside
         ' the single-quoted formula literal.
-        GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(2, 0)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+        GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderList, 0)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
         GGlobal.GRCI.CR.ReportFileName = GBasicGBGlobal_definst.GB.G7Path & "\" & Param
-        GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFTitle)
+        GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFTitle)
         GGlobal.GRCI.CR.ReportTitle = GGlobal.GRCI.CR.WindowTitle
         ' Without a client code the report is not run, but CR has already been reset and
         ' partly filled.
@@ -667,13 +667,13 @@ Public Class GReportClientFollowup
         ' Formula slots are the enum value minus one, so the headings fill slots 1 to 7
         ' (ECFFHDate 2 becomes slot 1, ECFFEditEncashSolde 8 becomes slot 7). Slot 0 is kept
         ' for the page heading, and slots 8 to 12 follow below.
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHDate - 1) = "FHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFHDate)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHLabel - 1) = "FHLabel='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFHLabel)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHDebit - 1) = "FHDebit='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFHDebit)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHCredit - 1) = "FHCredit='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFHCredit)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFTotal - 1) = "FTotal='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFTotal)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFGeneralSolde - 1) = "FGeneralSolde='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFGeneralSolde)) & "'"
-        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFEditEncashSolde - 1) = "FEditEncashSolde='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(6, EClientFollowup.ECFFEditEncashSolde)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHDate - 1) = "FHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFHDate)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHLabel - 1) = "FHLabel='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFHLabel)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHDebit - 1) = "FHDebit='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFHDebit)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFHCredit - 1) = "FHCredit='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFHCredit)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFTotal - 1) = "FTotal='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFTotal)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFGeneralSolde - 1) = "FGeneralSolde='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFGeneralSolde)) & "'"
+        GGlobal.GRCI.CR.FFormulas(EClientFollowup.ECFFEditEncashSolde - 1) = "FEditEncashSolde='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDClientFollowup, EClientFollowup.ECFFEditEncashSolde)) & "'"
 
         ' Slots 8 to 12 continue directly after the headings: 8 FSolde, 9 FSolde2, 10 FFormat,
         ' 11 FCodeAlpha, 12 FSymbolPlace. Changing an enum value shifts all of them.

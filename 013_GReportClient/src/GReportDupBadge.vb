@@ -39,18 +39,18 @@ Public Class GReportDupBadge
 		Dim ReportFile As String = ""
 		
 		Answer = True
-		GGlobal.GRCI.CR.ReportTitle = MMessage.FindMessage(13, Label.LTitle)
+		GGlobal.GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LTitle)
 		GGlobal.GRCI.CR.WindowTitle = GGlobal.GRCI.CR.ReportTitle
 		' Column headings take formula slots 5 to 11, and Header uses 0, 1, 3 and 4, so the two
 		' ranges must not overlap.
 		i = 5
-        GGlobal.GRCI.CR.FFormulas(i + 0) = "FGHCliCode='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LCliCode)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 1) = "FGHName='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LName)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 2) = "FGHDate='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LDate)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 3) = "FGHNbBadge='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LNbBadge)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 4) = "FGHNewNumBadge='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LNewNumBadge)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 5) = "FGHOldNumBadge='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LOldNumBadge)) & "'"
-        GGlobal.GRCI.CR.FFormulas(i + 6) = "FGHSurname='" & GB.VBtoCR(MMessage.FindMessage(13, Label.LSurname)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 0) = "FGHCliCode='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LCliCode)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 1) = "FGHName='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LName)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 2) = "FGHDate='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LDate)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 3) = "FGHNbBadge='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LNbBadge)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 4) = "FGHNewNumBadge='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LNewNumBadge)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 5) = "FGHOldNumBadge='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LOldNumBadge)) & "'"
+        GGlobal.GRCI.CR.FFormulas(i + 6) = "FGHSurname='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.LSurname)) & "'"
 		Answer = Config.ReadString("DupBadge", "Report", "", ReportFile, False)
 		' The layout file is taken from the Report key of the DupBadge section and looked up under
 		' G7Path.
@@ -69,10 +69,10 @@ Public Class GReportDupBadge
 	Public Sub Header(ByRef Company As GData.GCompany, ByRef DateDeb As GBDate, ByRef DateEnd As GBDate)
 		
 		GGlobal.GRCI.CR.Reset()
-        GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GB.VBtoCR(MMessage.FindMessage(13, Label.ELEdit)) & " " & Now & " - " & GB.VBtoCR(GB.ActiveSeasonLabel) & "'"
+        GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.ELEdit)) & " " & Now & " - " & GB.VBtoCR(GB.ActiveSeasonLabel) & "'"
         GGlobal.GRCI.CR.FFormulas(1) = "FRHCompany='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'"
-        GGlobal.GRCI.CR.FFormulas(3) = "FRHBeginDate=' " & GB.Tabul(MMessage.FindMessage(13, Label.ELBeginDate), TabUP) & ": " & DateDeb.DateFormatString & "'"
-        GGlobal.GRCI.CR.FFormulas(4) = "FRHEndDate=' " & GB.Tabul(MMessage.FindMessage(13, Label.ELEndDate), TabUP) & ": " & DateEnd.DateFormatString & "'"
+        GGlobal.GRCI.CR.FFormulas(3) = "FRHBeginDate=' " & GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.ELBeginDate), TabUP) & ": " & DateDeb.DateFormatString & "'"
+        GGlobal.GRCI.CR.FFormulas(4) = "FRHEndDate=' " & GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDDupBadge, Label.ELEndDate), TabUP) & ": " & DateEnd.DateFormatString & "'"
 		
 	End Sub
 End Class

@@ -396,16 +396,16 @@ Public Class GReportMileHisto
         ' Header writes slots 0 to 4, so Edit's formulas start at 6. Slot numbers here and in
         ' Header must not overlap.
         Ind = 6
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 0), "FGH1Company='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LCompany)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 1), "FGH1Ticket='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LTicket)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 2), "FGH1Label='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLabel)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 3), "FGH1Price='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPrice)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 4), "FGH1Quantity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LQuantity)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 5), "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LAmount)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 6), "FGH1Miles='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LMiles)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 7), "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LTotal)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 0), "FGH1Company='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LCompany)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 1), "FGH1Ticket='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTicket)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 2), "FGH1Label='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LLabel)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 3), "FGH1Price='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LPrice)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 4), "FGH1Quantity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LQuantity)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 5), "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LAmount)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 6), "FGH1Miles='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LMiles)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 7), "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTotal)) & "'")
 
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 8), "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LGeneral)) & "'") 'General
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 8), "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LGeneral)) & "'") 'General
 
         '-- Money format
         string1 = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR
@@ -458,8 +458,8 @@ Public Class GReportMileHisto
 
         If Not GDataGDGlobal_definst.GD.SecondCurrency Is Nothing Then
             ' Second-currency captions are set only when a second currency exists.
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 19), "FGH1EuroPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPriceEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 20), "FGH1AmountEuro='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LAmountEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 19), "FGH1EuroPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LPriceEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 20), "FGH1AmountEuro='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LAmountEuro) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'")
         End If
 
         '-- Select file and open it
@@ -468,15 +468,15 @@ Public Class GReportMileHisto
 
         If Detail Then
             ok = GGlobal.Config.ReadString("MileHisto", "Report", "DesignReport\MileHisto.rpt", report)
-            GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "FGH1PriceGroupCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LPriceGroup)) & "'")
+            GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "FGH1PriceGroupCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LPriceGroup)) & "'")
         Else
             ok = GGlobal.Config.ReadString("MileHisto", "ReportSimple", "DesignReport\MileHistoSimple.rpt", report)
             ' In simple mode slot 21 is written empty instead of holding the price-group caption.
             GGlobal.GRCI.CR.set_FFormulas((Ind + 21), "")
         End If
 
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 22), "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLegend1)) & "'")
-        GGlobal.GRCI.CR.set_FFormulas((Ind + 23), "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.LLegend2)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 22), "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LLegend1)) & "'")
+        GGlobal.GRCI.CR.set_FFormulas((Ind + 23), "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LLegend2)) & "'")
         GGlobal.GRCI.CR.set_FFormulas((Ind + 24), "FSymbolPlace='" & IIf(GDataGDGlobal_definst.GD.MainCurrency.SymbolFirst.Value, "Before", "After") & "'")
 
         ' The report path read from the configuration is joined to G7Path.
@@ -498,30 +498,30 @@ Public Class GReportMileHisto
     ''' </summary>
     Public Sub Header(ByVal Company As GData.GCompany, ByVal companys As String, ByVal Codes As GCollectionGCriteria, ByVal Names As GCollectionGCriteria, ByVal Surnames As GCollectionGCriteria, ByVal Types As GCollectionGCriteria, ByVal MilesCards As GCollectionGCriteria, ByVal Tickets As GCollectionGCriteria, ByVal PGs As GCollectionGCriteria, ByVal CCs As GCollectionGCriteria, ByVal TypOpe As GCollectionGCriteria, ByVal DateDeb As GBasic.GBDate, ByVal DateEnd As GBasic.GBDate, ByVal calendarcode As GBasic.GBString)
         With GGlobal.GRCI.CR
-            .set_FFormulas(0, "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(14, Label.ELEdit)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'")
+            .set_FFormulas(0, "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELEdit)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'")
             .set_FFormulas(1, "FRHEditComp='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'")
-            .set_FFormulas(2, "FRHCompany='" & GGlobal.MMessage.FindMessage(14, Label.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'")
+            .set_FFormulas(2, "FRHCompany='" & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'")
 
             If calendarcode Is Nothing Then
-                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELBeginDate), TABUC) & ": " & DateDeb.DateFormatString & "'")
-                .set_FFormulas(4, "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELEndDate), TABUP) & ": " & DateEnd.DateFormatString & "'")
+                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELBeginDate), TABUC) & ": " & DateDeb.DateFormatString & "'")
+                .set_FFormulas(4, "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELEndDate), TABUP) & ": " & DateEnd.DateFormatString & "'")
             Else
-                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELCalendar), TABUC) & ": " & calendarcode.Value & "'")
+                .set_FFormulas(3, "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELCalendar), TABUC) & ": " & calendarcode.Value & "'")
             End If
 
         End With
 
         '-- Filters
         GGlobal.ClearReportFilter()
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHCode), TABUC) & ": ", Codes)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHName), TABUC) & ": ", Names)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHSurname), TABUC) & ": ", Surnames)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHType), TABUC) & ": ", Types)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHMilesCard), TABUC) & ": ", MilesCards)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHTicket), TABUC) & ": ", Tickets)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHPG), TABUC) & ": ", PGs)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHCC), TABUC) & ": ", CCs)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(14, Label.ELHTypeOPe), TABUC) & ": ", TypOpe)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHCode), TABUC) & ": ", Codes)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHName), TABUC) & ": ", Names)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHSurname), TABUC) & ": ", Surnames)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHType), TABUC) & ": ", Types)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHMilesCard), TABUC) & ": ", MilesCards)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHTicket), TABUC) & ": ", Tickets)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHPG), TABUC) & ": ", PGs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHCC), TABUC) & ": ", CCs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.ELHTypeOPe), TABUC) & ": ", TypOpe)
     End Sub
 
     ''' <summary>
@@ -599,7 +599,7 @@ Public Class GReportMileHisto
         If Not String.IsNullOrEmpty(RTitle.Value) Then
             Title = RTitle.Value
         ElseIf Not DetailGroup Then
-            Title = GGlobal.MMessage.FindMessage(14, Label.LTitleSimple)
+            Title = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleSimple)
         Else
             Title = MakeTitleFromGroup(True, grp1)
             If NbGrp >= 2 Then
@@ -609,7 +609,7 @@ Public Class GReportMileHisto
                 Title = Title & " " & MakeTitleFromGroup(False, grp3)
             End If
             If Detail Then
-                Title = Title & " " & GGlobal.MMessage.FindMessage(14, Label.LTitleDetail)
+                Title = Title & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleDetail)
             End If
         End If
         Return Title
@@ -625,57 +625,57 @@ Public Class GReportMileHisto
         If isFirstGroup Then
             Select Case grp
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitle)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitle)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCTicket
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleTicket)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleTicket)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCDate
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleDate)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleDate)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCPriceGroup
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitlePriceGroup)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitlePriceGroup)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCContractCustomer
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleContractcustomer)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleContractcustomer)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientCode
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientCode)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientCode)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientName
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientName)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientName)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientSurname)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientSurname)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientType
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientType)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientType)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCNumMilesCard
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleNumMilesCard)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleNumMilesCard)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientNameSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientNameSurname)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientNameSurname)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientCodeNameSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientCodeNameSurname)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientCodeNameSurname)
             End Select
         Else
             ' Second or third group
             Select Case grp
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitle2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitle2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCTicket
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleTicket2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleTicket2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCDate
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleDate2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleDate2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCPriceGroup
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitlePriceGroup2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitlePriceGroup2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCContractCustomer
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleContractcustomer2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleContractcustomer2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientCode
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientCode2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientCode2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientName
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientName2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientName2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientSurname2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientSurname2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientType
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientType2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientType2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCNumMilesCard
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleNumMilesCard2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleNumMilesCard2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientNameSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientNameSurname2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientNameSurname2)
                 Case GDeclaration.EJounalMilesGrpCriteria.EJGCClientCodeNameSurname
-                    titleLabel = GGlobal.MMessage.FindMessage(14, Label.LTitleClientCodeNameSurname2)
+                    titleLabel = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDMileHisto, Label.LTitleClientCodeNameSurname2)
             End Select
         End If
         Return titleLabel

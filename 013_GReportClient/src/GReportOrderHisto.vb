@@ -1,6 +1,6 @@
 Public Class GReportOrderHisto
     ''' <summary>
-    ''' Members are numbered implicitly from 0 and passed to FindMessage(9, ...) as message ids, so
+    ''' Members are numbered implicitly from 0 and passed to FindMessage(EGGCDomain.EGGCDOrderHisto, ...) as message ids, so
     ''' inserting or reordering a member shifts the id of every member after it. The members ending
     ''' in 2 are the title fragments appended for the second and third grouping levels.
     ''' </summary>
@@ -741,10 +741,10 @@ Public Class GReportOrderHisto
                 Code.Value = TrimObj(myResult.rdoColumns("TicketCompanyCode").Value) & colCode.Value
             Case GDeclaration.EJounalGrpCriteria.EJGCOrder
                 colCode.SQLToVB(myResult.rdoColumns("OrderCode").Value)
-                Code.Value = GGlobal.MMessage.FindMessage(9, Label.LOrderCode)
+                Code.Value = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LOrderCode)
             Case GDeclaration.EJounalGrpCriteria.EJGCVATRate
                 colCode.SQLToVB(CDbl(TrimObj(myResult.rdoColumns("TaxRate").Value)))
-                colCode.Value = GGlobal.MMessage.FindMessage(9, Label.LVATRate) & " " & colCode.Value & " %"
+                colCode.Value = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LVATRate) & " " & colCode.Value & " %"
                 Code.Value = ""
             Case GDeclaration.EJounalGrpCriteria.EJGCClientCode
                 ' These columns exist only when Regroup added them for a client grouping level.
@@ -812,39 +812,39 @@ Public Class GReportOrderHisto
             If DetailGroup Then 'Detail
                 Select Case grp1
                     Case GDeclaration.EJounalGrpCriteria.EJGCTime
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitle)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitle)
 
                     Case GDeclaration.EJounalGrpCriteria.EJGCProduct
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleProd)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProd)
                     Case GDeclaration.EJounalGrpCriteria.EJGCCustomer
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleCust)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleCust)
                     Case GDeclaration.EJounalGrpCriteria.EJGCProductCustomer
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleProdCust)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProdCust)
                     Case GDeclaration.EJounalGrpCriteria.EJGCTicket
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleTicket)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleTicket)
                     Case GDeclaration.EJounalGrpCriteria.EJGCDate
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleDate)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleDate)
                     Case GDeclaration.EJounalGrpCriteria.EJGCPriceGroup
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitlePriceGroup)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitlePriceGroup)
                     Case GDeclaration.EJounalGrpCriteria.EJGCContractCustomer
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleContractcustomer)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleContractcustomer)
                     Case GDeclaration.EJounalGrpCriteria.EJGCOrder
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleOrderCode)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleOrderCode)
 
                     Case GDeclaration.EJounalGrpCriteria.EJGCVATRate
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleVATRate)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleVATRate)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientCode
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientCode)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCode)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientName
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientName)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientName)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientSurname)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientType
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientType)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientType)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientNameSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientNameSurname)
                     Case GDeclaration.EJounalGrpCriteria.EJGCClientCodeNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleClientCodeNameSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCodeNameSurname)
                     Case Else
                 End Select
                 ' Levels 2 and 3 append the "2" fragments after a space. Level 3 reuses the level
@@ -852,83 +852,83 @@ Public Class GReportOrderHisto
                 If NbGrp >= 2 Then
                     Select Case grp2
                         Case GDeclaration.EJounalGrpCriteria.EJGCTime
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitle2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitle2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCProduct
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleProd2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProd2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleCust2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleCust2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCProductCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleProdCust2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProdCust2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCTicket
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleTicket2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleTicket2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleDate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleDate2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCPriceGroup
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitlePriceGroup2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitlePriceGroup2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleContractcustomer2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleContractcustomer2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCOrder
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleOrderCode2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleOrderCode2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCVATRate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleVATRate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleVATRate2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientCode2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCode2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientName2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientName2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientSurname2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientType2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientNameSurname2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientCodeNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCodeNameSurname2)
                         Case Else
                     End Select
                 End If
                 If NbGrp >= 3 Then
                     Select Case grp3
                         Case GDeclaration.EJounalGrpCriteria.EJGCTime
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitle2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitle2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCProduct
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleProd2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProd2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleCust2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleCust2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCProductCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleProdCust2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleProdCust2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCTicket
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleTicket2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleTicket2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleDate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleDate2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCPriceGroup
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitlePriceGroup2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitlePriceGroup2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleContractcustomer2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleContractcustomer2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCOrder
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleOrderCode2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleOrderCode2)
 
                         Case GDeclaration.EJounalGrpCriteria.EJGCVATRate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleVATRate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleVATRate2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientCode2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCode2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientName2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientName2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientSurname2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientType2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientNameSurname2)
                         Case GDeclaration.EJounalGrpCriteria.EJGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleClientCodeNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleClientCodeNameSurname2)
                         Case Else
                     End Select
                 End If
                 If Detail Then
-                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(9, Label.LTitleDetail)
+                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleDetail)
                 End If
             Else 'simple
-                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(9, Label.LTitleSimple)
+                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTitleSimple)
 
             End If
         Else
@@ -939,14 +939,14 @@ Public Class GReportOrderHisto
         ' Formula slots from 0 to 4 are written by Header. This report's formulas start at slot 6.
         x = 6
         'Formules textes
-        GRCI.CR.set_FFormulas(CShort(x + 0), "FGH1Company='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LCompany)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 1), "FGH1Ticket='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LTicket)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 2), "FGH1Label='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LLabel)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 3), "FGH1Price='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LPrice)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 4), "FGH1Quantity='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LQuantity)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 5), "FGH1Amount='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LAmount)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 6), "FGF1Total='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LTotal)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 7), "FRFGeneral='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LGeneral)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 0), "FGH1Company='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LCompany)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 1), "FGH1Ticket='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTicket)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 2), "FGH1Label='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LLabel)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 3), "FGH1Price='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LPrice)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 4), "FGH1Quantity='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LQuantity)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 5), "FGH1Amount='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LAmount)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 6), "FGF1Total='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LTotal)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 7), "FRFGeneral='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LGeneral)) & "'")
 
         Symbol = GD.MainCurrency.CodeAlpha.VBtoCR
         ' The blank goes between the symbol and the amount: after the symbol when it comes first,
@@ -994,16 +994,16 @@ Public Class GReportOrderHisto
         End If
 
         If GD.SecondCurrency IsNot Nothing Then
-            GRCI.CR.set_FFormulas(CShort(x + 18), "FGH1EuroPrice='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LPriceEuro) & " " & GD.SecondCurrency.Label.Value) & "'")
-            GRCI.CR.set_FFormulas(CShort(x + 19), "FGH1AmountEuro='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LAmountEuro) & " " & GD.SecondCurrency.Label.Value) & "'")
+            GRCI.CR.set_FFormulas(CShort(x + 18), "FGH1EuroPrice='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LPriceEuro) & " " & GD.SecondCurrency.Label.Value) & "'")
+            GRCI.CR.set_FFormulas(CShort(x + 19), "FGH1AmountEuro='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LAmountEuro) & " " & GD.SecondCurrency.Label.Value) & "'")
         End If
-        GRCI.CR.set_FFormulas(CShort(x + 20), "FCurrent='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LCurrent)) & "'")
-        GRCI.CR.set_FFormulas(CShort(x + 21), "FEdit='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LEdit)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 20), "FCurrent='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LCurrent)) & "'")
+        GRCI.CR.set_FFormulas(CShort(x + 21), "FEdit='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LEdit)) & "'")
         If Detail Then
             ' The configuration entry names the report file, written into Result. Detail and
             ' simple runs use different files.
             Valid = GGlobal.Config.ReadString("OrderHisto", "Report", "", Result, False) 'vb6 result with byRef
-            GRCI.CR.set_FFormulas(CShort(x + 22), "FGH1PriceGroupCode='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.LPriceGroup)) & "'")
+            GRCI.CR.set_FFormulas(CShort(x + 22), "FGH1PriceGroupCode='" + GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.LPriceGroup)) & "'")
         Else
             Valid = GGlobal.Config.ReadString("OrderHisto", "ReportSimple", "", Result, False) 'vb6 result with byRef
             ' The slot is still written with an empty formula when the price group label is not
@@ -1063,32 +1063,32 @@ Public Class GReportOrderHisto
         ' formulas would be lost before output.
         GRCI.CR.Reset()
         ' Now() is formatted with the current culture.
-        GRCI.CR.set_FFormulas(0, "FRHNow='" & GB.VBtoCR(GGlobal.MMessage.FindMessage(9, Label.ELEdit)) & " " & Now() & " - " & GB.VBtoCR(GB.ActiveSeasonLabel) & "'")
+        GRCI.CR.set_FFormulas(0, "FRHNow='" & GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELEdit)) & " " & Now() & " - " & GB.VBtoCR(GB.ActiveSeasonLabel) & "'")
         GRCI.CR.set_FFormulas(1, "FRHEditComp='" + Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'")
-        GRCI.CR.set_FFormulas(2, "FRHCompany='" + GGlobal.MMessage.FindMessage(9, Label.ELHCompany) & " " & GB.VBtoCR(companys) & "'")
+        GRCI.CR.set_FFormulas(2, "FRHCompany='" + GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHCompany) & " " & GB.VBtoCR(companys) & "'")
 
         If calendarcode Is Nothing Then
-            GRCI.CR.set_FFormulas(3, "FRHBeginDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELBeginDate), TABUC) & ": " & DateDeb.DateFormatString() & "'")
-            GRCI.CR.set_FFormulas(4, "FRHEndDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELEndDate), TABUP) & ": " & DateEnd.DateFormatString() & "'")
+            GRCI.CR.set_FFormulas(3, "FRHBeginDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELBeginDate), TABUC) & ": " & DateDeb.DateFormatString() & "'")
+            GRCI.CR.set_FFormulas(4, "FRHEndDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELEndDate), TABUP) & ": " & DateEnd.DateFormatString() & "'")
         Else
-            GRCI.CR.set_FFormulas(3, "FRHBeginDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELCalendar), TABUC) & ": " & calendarcode.Value & "'")
+            GRCI.CR.set_FFormulas(3, "FRHBeginDate='" + GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELCalendar), TABUC) & ": " & calendarcode.Value & "'")
         End If
         'Filtres
         GGlobal.ClearReportFilter()
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHOrderCode), TABUC) & ": ", Orders)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHCode), TABUC) & ": ", Codes)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHName), TABUC) & ": ", Names)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHSurname), TABUC) & ": ", Surnames)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHType), TABUC) & ": ", Types)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHStatus), TABUC) & ": ", Status)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHTicket), TABUC) & ": ", Tickets)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHUnit), TABUC) & ": ", Units)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHProductType), TABUC) & ": ", ProductTypes)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHCustomerType), TABUC) & ": ", CustomerTypes)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHValidity), TABUC) & ": ", Validities)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHPG), TABUC) & ": ", PGs)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHCC), TABUC) & ": ", CCs)
-        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(9, Label.ELHPartialyProduced), TABUC) & ": ", PartiallyProduceds)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHOrderCode), TABUC) & ": ", Orders)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHCode), TABUC) & ": ", Codes)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHName), TABUC) & ": ", Names)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHSurname), TABUC) & ": ", Surnames)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHType), TABUC) & ": ", Types)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHStatus), TABUC) & ": ", Status)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHTicket), TABUC) & ": ", Tickets)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHUnit), TABUC) & ": ", Units)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHProductType), TABUC) & ": ", ProductTypes)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHCustomerType), TABUC) & ": ", CustomerTypes)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHValidity), TABUC) & ": ", Validities)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHPG), TABUC) & ": ", PGs)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHCC), TABUC) & ": ", CCs)
+        GGlobal.MakeReportFilter(GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDOrderHisto, Label.ELHPartialyProduced), TABUC) & ": ", PartiallyProduceds)
     End Sub
 
 

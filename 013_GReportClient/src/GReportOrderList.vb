@@ -481,7 +481,7 @@ Public Class GReportOrderList
 
         ' FRHNow is set for both reports. Text placed inside the single-quoted formula values
         ' goes through VBtoCR.
-        GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLEdit)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+        GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLEdit)) & " " & Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
 
         ' The report file is looked up under G7Path, so "Orders.rpt" becomes G7Path followed
         ' by "\Orders.rpt".
@@ -491,22 +491,22 @@ Public Class GReportOrderList
             Case EOrderList.ERLEdit
                 ' The window title adds "s" to the status label, giving the message followed
                 ' by the plural label.
-                GRCI.CR.WindowTitle = MMessage.FindMessage(2, EOrderList.ERLTitle) & " " &
+                GRCI.CR.WindowTitle = MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLTitle) & " " &
                            StatusLabel & "s"
 
                 GRCI.CR.ReportTitle = GRCI.CR.WindowTitle
                 ' The parameter has the form name;value;TRUE. For company name N and code C
                 ' the value is "N (C)".
                 GRCI.CR.ParameterFields(0) = "PCompany;" & MyCompany.Name.Value & " (" & MyCompany.Code.Value & ");TRUE"
-                GRCI.CR.FFormulas(1) = "FRHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHDate)) & "'"
-                GRCI.CR.FFormulas(2) = "FRHCode='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHCode)) & "'"
+                GRCI.CR.FFormulas(1) = "FRHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHDate)) & "'"
+                GRCI.CR.FFormulas(2) = "FRHCode='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHCode)) & "'"
                 ' The client header joins two messages. The first is passed through Tabul with
                 ' NBSPACE before the second is added.
-                GRCI.CR.FFormulas(3) = "FRHClient='" & GBasicGBGlobal_definst.GB.Tabul(GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHClient)), NBSPACE) & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHNameSurname)) & "'"
-                GRCI.CR.FFormulas(4) = "FRHSaleDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHSaleDate)) & "'"
-                GRCI.CR.FFormulas(5) = "FRHCDM='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHCDM)) & "'"
-                GRCI.CR.FFormulas(6) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHAmount)) & "'"
-                GRCI.CR.FFormulas(7) = "FRHExternalRef='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(2, EOrderList.ERLFRHExternalRef)) & "'"
+                GRCI.CR.FFormulas(3) = "FRHClient='" & GBasicGBGlobal_definst.GB.Tabul(GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHClient)), NBSPACE) & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHNameSurname)) & "'"
+                GRCI.CR.FFormulas(4) = "FRHSaleDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHSaleDate)) & "'"
+                GRCI.CR.FFormulas(5) = "FRHCDM='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHCDM)) & "'"
+                GRCI.CR.FFormulas(6) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHAmount)) & "'"
+                GRCI.CR.FFormulas(7) = "FRHExternalRef='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderList, EOrderList.ERLFRHExternalRef)) & "'"
                 GRCI.CR.FFormulas(8) = "FFormat='" & GDataGDGlobal_definst.GD.MainCurrency.CFormat.VBtoCR & "'"
 
                 ' A blank goes after the currency code when the symbol comes first and before
@@ -523,27 +523,27 @@ Public Class GReportOrderList
                 GRCI.CR.FFormulas(9) = "FCodeAlpha='" & SQL1 & "'"
 
             Case EOrderList.ERLTitle
-                GRCI.CR.WindowTitle = MMessage.FindMessage(3, EOrderDetail.ERDTitle)
+                GRCI.CR.WindowTitle = MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDTitle)
 
                 GRCI.CR.ReportTitle = GRCI.CR.WindowTitle
                 GRCI.CR.ParameterFields(0) = "PCompanyName;" & MyCompany.Name.Value & ";TRUE"
-                GRCI.CR.FFormulas(1) = "FRHOrderCode='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHOrderCode)) & "'"
-                GRCI.CR.FFormulas(2) = "FRHOrderDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHOrderDate)) & "'"
-                GRCI.CR.FFormulas(3) = "FRHClient='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHClient)) & "'"
-                GRCI.CR.FFormulas(4) = "FRHRecord='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHRecord)) & "'"
-                GRCI.CR.FFormulas(5) = "FRHEdit='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHEdit)) & "'"
-                GRCI.CR.FFormulas(6) = "FRHCancel='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHCancel)) & "'"
-                GRCI.CR.FFormulas(7) = "FRHReason='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHReason)) & "'"
-                GRCI.CR.FFormulas(8) = "FRHStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHStatus)) & "'"
-                GRCI.CR.FFormulas(9) = "FRHSource='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHSource)) & "'"
-                GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHRef)) & "'"
-                GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHComment)) & "'"
-                GRCI.CR.FFormulas(12) = "FRHSale='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHSale)) & "'"
-                GRCI.CR.FFormulas(13) = "FRHCDM='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHCDM)) & "'"
-                GRCI.CR.FFormulas(14) = "FRHSendToHome='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHSendToHome)) & "'"
-                GRCI.CR.FFormulas(15) = "FRHAddress='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHAddress)) & "'"
-                GRCI.CR.FFormulas(16) = "FYes='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFYes)) & "'"
-                GRCI.CR.FFormulas(17) = "FNo='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFNo)) & "'"
+                GRCI.CR.FFormulas(1) = "FRHOrderCode='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHOrderCode)) & "'"
+                GRCI.CR.FFormulas(2) = "FRHOrderDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHOrderDate)) & "'"
+                GRCI.CR.FFormulas(3) = "FRHClient='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHClient)) & "'"
+                GRCI.CR.FFormulas(4) = "FRHRecord='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHRecord)) & "'"
+                GRCI.CR.FFormulas(5) = "FRHEdit='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHEdit)) & "'"
+                GRCI.CR.FFormulas(6) = "FRHCancel='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHCancel)) & "'"
+                GRCI.CR.FFormulas(7) = "FRHReason='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHReason)) & "'"
+                GRCI.CR.FFormulas(8) = "FRHStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHStatus)) & "'"
+                GRCI.CR.FFormulas(9) = "FRHSource='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHSource)) & "'"
+                GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHRef)) & "'"
+                GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHComment)) & "'"
+                GRCI.CR.FFormulas(12) = "FRHSale='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHSale)) & "'"
+                GRCI.CR.FFormulas(13) = "FRHCDM='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHCDM)) & "'"
+                GRCI.CR.FFormulas(14) = "FRHSendToHome='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHSendToHome)) & "'"
+                GRCI.CR.FFormulas(15) = "FRHAddress='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHAddress)) & "'"
+                GRCI.CR.FFormulas(16) = "FYes='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFYes)) & "'"
+                GRCI.CR.FFormulas(17) = "FNo='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFNo)) & "'"
 
                 ' The internal status label is shown in the detail header.
                 GRCI.CR.FFormulas(18) = "FRHInternalStatus='" & StatusLabel & "'"
@@ -551,17 +551,17 @@ Public Class GReportOrderList
                 ' to the Tickets subreport, and its indices start again at 0. Keep these lines
                 ' between the two assignments.
                 GRCI.CR.SubreportToChange = "Tickets"
-                GRCI.CR.FFormulas(0) = "FRHStartDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHStartDate)) & "'"
-                GRCI.CR.FFormulas(1) = "FRHQuantity='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHQuantity)) & "'"
-                GRCI.CR.FFormulas(2) = "FRHTicket='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHTicket)) & "'"
-                GRCI.CR.FFormulas(3) = "FRHLabel='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHLabel)) & "'"
-                GRCI.CR.FFormulas(4) = "FRHPriceGroup='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHPriceGroup)) & "'"
-                GRCI.CR.FFormulas(5) = "FRHTicketPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHTicketPrice)) & "'"
-                GRCI.CR.FFormulas(6) = "FRHTaxRate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHTaxRate)) & "'"
-                GRCI.CR.FFormulas(7) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHAmount)) & "'"
-                GRCI.CR.FFormulas(8) = "FPFTHValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHTHValue)) & "'"
-                GRCI.CR.FFormulas(9) = "FPFVATValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHVATValue)) & "'"
-                GRCI.CR.FFormulas(10) = "FPFTTCValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(3, EOrderDetail.ERDFRHTTCValue)) & "'"
+                GRCI.CR.FFormulas(0) = "FRHStartDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHStartDate)) & "'"
+                GRCI.CR.FFormulas(1) = "FRHQuantity='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHQuantity)) & "'"
+                GRCI.CR.FFormulas(2) = "FRHTicket='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHTicket)) & "'"
+                GRCI.CR.FFormulas(3) = "FRHLabel='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHLabel)) & "'"
+                GRCI.CR.FFormulas(4) = "FRHPriceGroup='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHPriceGroup)) & "'"
+                GRCI.CR.FFormulas(5) = "FRHTicketPrice='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHTicketPrice)) & "'"
+                GRCI.CR.FFormulas(6) = "FRHTaxRate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHTaxRate)) & "'"
+                GRCI.CR.FFormulas(7) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHAmount)) & "'"
+                GRCI.CR.FFormulas(8) = "FPFTHValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHTHValue)) & "'"
+                GRCI.CR.FFormulas(9) = "FPFVATValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHVATValue)) & "'"
+                GRCI.CR.FFormulas(10) = "FPFTTCValue='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFRHTTCValue)) & "'"
                 GRCI.CR.FFormulas(11) = "FFormat='" & GDataGDGlobal_definst.GD.MainCurrency.CFormat.VBtoCR & "'"
                 SQL2 = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR()
                 If GDataGDGlobal_definst.GD.MainCurrency.WithBlank.Value = True Then

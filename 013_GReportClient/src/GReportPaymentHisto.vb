@@ -123,7 +123,7 @@ Public Class GReportPaymentHisto
         Dim i As Integer
 
 
-        StatusBar.State(1, GGlobal.MMessage.FindMessage(8, Label.EStbConsultingDB) + "...")
+        StatusBar.State(1, GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.EStbConsultingDB) + "...")
 
         ' Earlier rows are deleted before the query runs. The result of the delete is overwritten
         ' by the next assignment to ok.
@@ -565,7 +565,7 @@ Public Class GReportPaymentHisto
                             ' every 50 of them.
                             i = i + 1
                             If i Mod 50 = 0 Then
-                                StatusBar.State(1, GGlobal.MMessage.FindMessage(8, Label.EStbBuildingInfo) & " (" & CStr(i) & ")")
+                                StatusBar.State(1, GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.EStbBuildingInfo) & " (" & CStr(i) & ")")
                             End If
                         End If
                     End If
@@ -592,24 +592,24 @@ Public Class GReportPaymentHisto
         GRCI.CR.Reset()
 
         With GRCI.CR
-            .FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELEdit)) & " " & VB.Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+            .FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELEdit)) & " " & VB.Now & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
             .FFormulas(1) = "FRHEditComp='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'"
-            .FFormulas(2) = "FRHCompany='" & GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
+            .FFormulas(2) = "FRHCompany='" & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
             If calendarcode Is Nothing Then
-                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELBeginDate), TABUD) & ": " & DateDeb.DateFormatString() & "'"
-                .FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELEndDate), TABUF) & ": " & DateEnd.DateFormatString() & "'"
+                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELBeginDate), TABUD) & ": " & DateDeb.DateFormatString() & "'"
+                .FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELEndDate), TABUF) & ": " & DateEnd.DateFormatString() & "'"
             Else
-                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELCalendar), TABUD) & ": " & calendarcode.Value & "'"
+                .FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELCalendar), TABUD) & ": " & calendarcode.Value & "'"
             End If
         End With
 
         GGlobal.ClearReportFilter()
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHClientCode), TABU) & ": ", Codes)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHName), TABU) & ": ", Names)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHSurname), TABU) & ": ", Surnames)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHType), TABU) & ": ", Types)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHPayment), TABU) & ": ", Payments)
-        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(7, ELabelHeader.ELHContractCustomer), TABU) & ": ", CCs)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHClientCode), TABU) & ": ", Codes)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHName), TABU) & ": ", Names)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHSurname), TABU) & ": ", Surnames)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHType), TABU) & ": ", Types)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHPayment), TABU) & ": ", Payments)
+        GGlobal.MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentList, ELabelHeader.ELHContractCustomer), TABU) & ": ", CCs)
 
     End Sub
 
@@ -632,89 +632,89 @@ Public Class GReportPaymentHisto
                 ' Level one uses messages 0 to 10. Levels two and three share messages 11 to 21.
                 Select Case grp1
                     Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleDate)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleDate)
                     Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClient)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClient)
                     Case EPaymentHistoGrpCriteria.EPHGCClientName
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleName)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleName)
                     Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleNameSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientNameSurname)
                     Case EPaymentHistoGrpCriteria.EPHGCClientType
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientType)
                     Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleContractcustomer)
                     Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleVoucher)
                     Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitlePaymentType)
                     Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency)
+                        GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleCurrency)
                 End Select
 
                 If NbGrp >= 2 Then
                     Select Case grp2
                         Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleDate2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClient2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClient2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleName2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleName2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientType2)
                         Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleContractcustomer2)
                         Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleVoucher2)
                         Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitlePaymentType2)
                         Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleCurrency2)
                     End Select
                 End If
 
                 If NbGrp >= 3 Then
                     Select Case grp3
                         Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDate2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleDate2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCode
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClient2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClient2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientName
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleName2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleName2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientNameSurname2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientNameSurname2)
                         Case EPaymentHistoGrpCriteria.EPHGCClientType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleClientType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleClientType2)
                         Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleContractcustomer2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleContractcustomer2)
                         Case EPaymentHistoGrpCriteria.EPHGCVoucher
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleVoucher2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleVoucher2)
                         Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitlePaymentType2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitlePaymentType2)
                         Case EPaymentHistoGrpCriteria.EPHGCCurrency
-                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleCurrency2)
+                            GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleCurrency2)
                     End Select
                 End If
 
                 If Detail Then
-                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(8, Label.ELTitleDetail)
+                    GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleDetail)
                 End If
             Else
                 ' Without DetailGroup the title is the fixed simple one, whatever the grouping.
-                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(8, Label.ELTitleSimple)
+                GRCI.CR.ReportTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTitleSimple)
             End If
         Else
             GRCI.CR.ReportTitle = RTitle.Value
@@ -726,13 +726,13 @@ Public Class GReportPaymentHisto
         Nb = 6
         ' Label values are message numbers in group 8, so renumbering the enum changes which text
         ' appears.
-        GRCI.CR.FFormulas(Nb + 0) = "FGH1NbOperation='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELNbOperation)) & "'"
-        GRCI.CR.FFormulas(Nb + 1) = "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELAmount)) & "'"
-        GRCI.CR.FFormulas(Nb + 2) = "FGH1Payment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELPayment)) & "'"
-        GRCI.CR.FFormulas(Nb + 3) = "FGH1AmountCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELAmountCurrency)) & "'"
-        GRCI.CR.FFormulas(Nb + 4) = "FGH1Difference='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELDifference)) & "'"
-        GRCI.CR.FFormulas(Nb + 5) = "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELTotal)) & "'"
-        GRCI.CR.FFormulas(Nb + 6) = "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELGeneral)) & "'"
+        GRCI.CR.FFormulas(Nb + 0) = "FGH1NbOperation='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELNbOperation)) & "'"
+        GRCI.CR.FFormulas(Nb + 1) = "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELAmount)) & "'"
+        GRCI.CR.FFormulas(Nb + 2) = "FGH1Payment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELPayment)) & "'"
+        GRCI.CR.FFormulas(Nb + 3) = "FGH1AmountCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELAmountCurrency)) & "'"
+        GRCI.CR.FFormulas(Nb + 4) = "FGH1Difference='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELDifference)) & "'"
+        GRCI.CR.FFormulas(Nb + 5) = "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELTotal)) & "'"
+        GRCI.CR.FFormulas(Nb + 6) = "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELGeneral)) & "'"
 
         Parameters = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR
         ' WithBlank puts a space on the side of the code that faces the amount: after the code
@@ -751,7 +751,7 @@ Public Class GReportPaymentHisto
             ' leading space.
             GRCI.CR.FFormulas(Nb + 9) = "FCodeAlphaSecond=' " & GDataGDGlobal_definst.GD.SecondCurrency.CodeAlpha.VBtoCR & "'"
             GRCI.CR.FFormulas(Nb + 10) = "FFormatSecond='" & GDataGDGlobal_definst.GD.SecondCurrency.CFormat.VBtoCR & "'"
-            GRCI.CR.FFormulas(Nb + 11) = "FGH1AmountSecond='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELAmountSecond) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'"
+            GRCI.CR.FFormulas(Nb + 11) = "FGH1AmountSecond='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELAmountSecond) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'"
         End If
 
         ' Date flags are set for all three levels regardless of NbGrp, and so are the payment type
@@ -781,8 +781,8 @@ Public Class GReportPaymentHisto
         GRCI.CR.FFormulas(Nb + 21) = CStr(VB.IIf(grp2 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp1 = EPaymentHistoGrpCriteria.EPHGCCurrency, "FCurrency2='1'", "FCurrency2='0'"))
         GRCI.CR.FFormulas(Nb + 22) = CStr(VB.IIf(grp3 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp2 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp1 = EPaymentHistoGrpCriteria.EPHGCCurrency, "FCurrency3='1'", "FCurrency3='0'"))
 
-        GRCI.CR.FFormulas(Nb + 23) = "FGH1OperationDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.ELOperationDate)) & "'"
-        GRCI.CR.FFormulas(Nb + 24) = "FRFTotalTurnOver='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(8, Label.EFRFTotalTurnOver)) & "'"
+        GRCI.CR.FFormulas(Nb + 23) = "FGH1OperationDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.ELOperationDate)) & "'"
+        GRCI.CR.FFormulas(Nb + 24) = "FRFTotalTurnOver='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.EFRFTotalTurnOver)) & "'"
 
         If Detail Then
             GRCI.CR.ParameterFields(0) = "PDetail;1;TRUE"

@@ -142,7 +142,7 @@ Imports GDeclaration
 			haveCC = (CCs.Count > 0)
 		End If
 		
-		StatusBar.State(1, MMessage.FindMessage(11, Label.EStbConsultingDB) & "...")
+		StatusBar.State(1, MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.EStbConsultingDB) & "...")
 		' Empties the temporary table first, so the report shows only this run's rows.
 		Make = MRPaymentOrderHisto.DeleteAllGRPaymentOrderHisto(True)
 		If Not calendarcode Is Nothing Then
@@ -513,7 +513,7 @@ Imports GDeclaration
 							Res = Res + 1
 							' Refreshes the status bar every 50 rows, e.g. at 50, 100 and 150.
 							If Res Mod 50 = 0 Then
-								StatusBar.State(1, MMessage.FindMessage(11, Label.EStbBuildingInfo) & " (" & CStr(Res) & ")")
+								StatusBar.State(1, MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.EStbBuildingInfo) & " (" & CStr(Res) & ")")
 							End If
 						End If
 					End If
@@ -738,27 +738,27 @@ Quit:
 	Public Sub Header(ByRef Company As GData.GCompany, ByRef companys As String, ByRef Codes As GCollectionGCriteria, ByRef Names As GCollectionGCriteria, ByRef Surnames As GCollectionGCriteria, ByRef Types As GCollectionGCriteria, ByRef Status As GCollectionGCriteria, ByRef Payments As GCollectionGCriteria, ByRef CCs As GCollectionGCriteria, ByRef DateDeb As GBDate, ByRef DateEnd As GBDate, ByRef calendarcode As GBString)
 		
 		GRCI.CR.Reset()
-		GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(10, ELabelHeader.ELEdit)) & " " & CStr(Now) & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+		GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELEdit)) & " " & CStr(Now) & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
 		GRCI.CR.FFormulas(1) = "FRHEditComp='" & Company.Name.VBtoCR & " (" & Company.Code.VBtoCR & ")'"
-		GRCI.CR.FFormulas(2) = "FRHCompany='" & MMessage.FindMessage(10, ELabelHeader.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
+		GRCI.CR.FFormulas(2) = "FRHCompany='" & MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHCompany) & " " & GBasicGBGlobal_definst.GB.VBtoCR(companys) & "'"
 		If calendarcode Is Nothing Then
-			GRCI.CR.FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELBeginDate), TABUD) & ": " & DateDeb.DateFormatString & "'"
-			GRCI.CR.FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELEndDate), TABUF) & ": " & DateEnd.DateFormatString & "'"
+			GRCI.CR.FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELBeginDate), TABUD) & ": " & DateDeb.DateFormatString & "'"
+			GRCI.CR.FFormulas(4) = "FRHEndDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELEndDate), TABUF) & ": " & DateEnd.DateFormatString & "'"
 		Else
-			GRCI.CR.FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELCalendar), TABUD) & ": " & calendarcode.Value & "'"
+			GRCI.CR.FFormulas(3) = "FRHBeginDate='" & GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELCalendar), TABUD) & ": " & calendarcode.Value & "'"
 			' With a calendar, the calendar code replaces the date range and the end-date
 			' formula is cleared.
 			GRCI.CR.FFormulas(4) = ""
 		End If
 		
 		ClearReportFilter()
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHClientCode), TABU) & ": ", Codes)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHName), TABU) & ": ", Names)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHSurname), TABU) & ": ", Surnames)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHType), TABU) & ": ", Types)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHStatus), TABU) & ": ", Status)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHPayment), TABU) & ": ", Payments)
-		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(10, ELabelHeader.ELHContractCustomer), TABU) & ": ", CCs)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHClientCode), TABU) & ": ", Codes)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHName), TABU) & ": ", Names)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHSurname), TABU) & ": ", Surnames)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHType), TABU) & ": ", Types)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHStatus), TABU) & ": ", Status)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHPayment), TABU) & ": ", Payments)
+		MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDHeaderPaymentOrderHisto, ELabelHeader.ELHContractCustomer), TABU) & ": ", CCs)
 		
 	End Sub
 	
@@ -780,97 +780,97 @@ Quit:
 			If DetailGroup Then
 				Select Case grp1
 					Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitlePaymentDate)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentDate)
 					Case EPaymentHistoGrpCriteria.EPHGCClientCode
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleClient)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClient)
 					Case EPaymentHistoGrpCriteria.EPHGCClientName
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleName)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleName)
 					Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleSurname)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleSurname)
 					Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleNameSurname)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleNameSurname)
 					Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleClientNameSurname)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientNameSurname)
 					Case EPaymentHistoGrpCriteria.EPHGCClientType
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleClientType)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientType)
 					Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleContractcustomer)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleContractcustomer)
 					Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitlePaymentOrderCode)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentOrderCode)
 					Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitlePaymentType)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentType)
 					Case EPaymentHistoGrpCriteria.EPHGCCurrency
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleCurrency)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleCurrency)
 					Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleEndValidityDate)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEndValidityDate)
 					Case EPaymentHistoGrpCriteria.EPHGCEncashDate
-						GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleEncashDate)
+						GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEncashDate)
 				End Select
 				If NbGrp >= 2 Then
 					Select Case grp2
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentDate2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientCode
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClient2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClient2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientName
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleName2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleName2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleNameSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleNameSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClientNameSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientNameSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientType
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClientType2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientType2)
 						Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleContractcustomer2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleContractcustomer2)
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentOrderCode2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentOrderCode2)
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentType2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentType2)
 						Case EPaymentHistoGrpCriteria.EPHGCCurrency
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleCurrency2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleCurrency2)
 						Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleEndValidityDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEndValidityDate2)
 						Case EPaymentHistoGrpCriteria.EPHGCEncashDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleEncashDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEncashDate2)
 					End Select
 				End If
 				If NbGrp >= 3 Then
 					Select Case grp3
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentDate2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientCode
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClient2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClient2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientName
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleName2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleName2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleNameSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleNameSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClientNameSurname2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientNameSurname2)
 						Case EPaymentHistoGrpCriteria.EPHGCClientType
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleClientType2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleClientType2)
 						Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleContractcustomer2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleContractcustomer2)
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentOrderCode2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentOrderCode2)
 						Case EPaymentHistoGrpCriteria.EPHGCPaymentType
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitlePaymentType2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitlePaymentType2)
 						Case EPaymentHistoGrpCriteria.EPHGCCurrency
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleCurrency2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleCurrency2)
 						Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleEndValidityDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEndValidityDate2)
 						Case EPaymentHistoGrpCriteria.EPHGCEncashDate
-							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleEncashDate2)
+							GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleEncashDate2)
 					End Select
 				End If
 				If Detail Then
-					GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(11, Label.ELTitleDetail)
+					GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleDetail)
 				End If
 			Else
-				GRCI.CR.ReportTitle = MMessage.FindMessage(11, Label.ELTitleSimple)
+				GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTitleSimple)
 			End If
 		Else
 			GRCI.CR.ReportTitle = RTitle.Value
@@ -879,13 +879,13 @@ Quit:
 		
 		' Edit's formulas start after the five set by Header.
 		res = 5
-		GRCI.CR.FFormulas(res + 0) = "FGH1NbOperation='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELNbOperation)) & "'"
-		GRCI.CR.FFormulas(res + 1) = "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELAmount)) & "'"
-		GRCI.CR.FFormulas(res + 2) = "FGH1Payment='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELPayment)) & "'"
-		GRCI.CR.FFormulas(res + 3) = "FGH1AmountCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELAmountCurrency)) & "'"
-		GRCI.CR.FFormulas(res + 4) = "FGH1Difference='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELDifference)) & "'"
-		GRCI.CR.FFormulas(res + 5) = "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELTotal)) & "'"
-		GRCI.CR.FFormulas(res + 6) = "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELGeneral)) & "'"
+		GRCI.CR.FFormulas(res + 0) = "FGH1NbOperation='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELNbOperation)) & "'"
+		GRCI.CR.FFormulas(res + 1) = "FGH1Amount='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELAmount)) & "'"
+		GRCI.CR.FFormulas(res + 2) = "FGH1Payment='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELPayment)) & "'"
+		GRCI.CR.FFormulas(res + 3) = "FGH1AmountCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELAmountCurrency)) & "'"
+		GRCI.CR.FFormulas(res + 4) = "FGH1Difference='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELDifference)) & "'"
+		GRCI.CR.FFormulas(res + 5) = "FGF1Total='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELTotal)) & "'"
+		GRCI.CR.FFormulas(res + 6) = "FRFGeneral='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELGeneral)) & "'"
 		Tmp = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR
 		' WithBlank puts a space between the amount and the code, on the side given by
 		' SymbolFirst: "ABC " when the symbol comes first, " ABC" when it comes after.
@@ -902,7 +902,7 @@ Quit:
 		If Not GDataGDGlobal_definst.GD.SecondCurrency Is Nothing Then
 			GRCI.CR.FFormulas(res + 9) = "FCodeAlphaSecond=' " & GDataGDGlobal_definst.GD.SecondCurrency.CodeAlpha.VBtoCR & "'"
 			GRCI.CR.FFormulas(res + 10) = "FFormatSecond='" & GDataGDGlobal_definst.GD.SecondCurrency.CFormat.VBtoCR & "'"
-			GRCI.CR.FFormulas(res + 11) = "FGH1AmountSecond='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELAmountSecond) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'"
+			GRCI.CR.FFormulas(res + 11) = "FGH1AmountSecond='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELAmountSecond) & " " & GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) & "'"
 		End If
 		GRCI.CR.FFormulas(res + 12) = IIf((grp1 = EPaymentHistoGrpCriteria.EPHGCAccountingDate Or grp1 = EPaymentHistoGrpCriteria.EPHGCPaymentDate Or grp1 = EPaymentHistoGrpCriteria.EPHGCEndValidityDate Or grp1 = EPaymentHistoGrpCriteria.EPHGCEncashDate), "FIsDate1='1'", "FIsDate1='0'")
 		GRCI.CR.FFormulas(res + 13) = IIf((grp2 = EPaymentHistoGrpCriteria.EPHGCAccountingDate Or grp2 = EPaymentHistoGrpCriteria.EPHGCPaymentDate Or grp2 = EPaymentHistoGrpCriteria.EPHGCEndValidityDate Or grp2 = EPaymentHistoGrpCriteria.EPHGCEncashDate), "FIsDate2='1'", "FIsDate2='0'")
@@ -922,8 +922,8 @@ Quit:
 		' FCurrency3 is set whenever any level does.
 		GRCI.CR.FFormulas(res + 21) = IIf(grp2 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp1 = EPaymentHistoGrpCriteria.EPHGCCurrency, "FCurrency2='1'", "FCurrency2='0'")
 		GRCI.CR.FFormulas(res + 22) = IIf(grp3 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp2 = EPaymentHistoGrpCriteria.EPHGCCurrency Or grp1 = EPaymentHistoGrpCriteria.EPHGCCurrency, "FCurrency3='1'", "FCurrency3='0'")
-		GRCI.CR.FFormulas(res + 23) = "FGH1OperationDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.ELOperationDate)) & "'"
-		GRCI.CR.FFormulas(res + 24) = "FRFTotalTurnOver='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(11, Label.EFRFTotalTurnOver)) & "'"
+		GRCI.CR.FFormulas(res + 23) = "FGH1OperationDate='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.ELOperationDate)) & "'"
+		GRCI.CR.FFormulas(res + 24) = "FRFTotalTurnOver='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.EFRFTotalTurnOver)) & "'"
 		If Detail Then
 			GRCI.CR.ParameterFields(0) = "PDetail;1;TRUE"
 		Else

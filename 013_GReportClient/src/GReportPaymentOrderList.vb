@@ -267,21 +267,21 @@ Imports VB = Microsoft.VisualBasic
 		bOK = GDataGDGlobal_definst.GD.FindCompany(GGCLientGGCGlobal_definst.GGC.CompanyCode, Company)
 		' Slot 0 is the same for both reports: a message, the current time and the active season
 		' label.
-		GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLEdit)) & " " & CStr(VB.Now) & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
+		GGlobal.GRCI.CR.FFormulas(0) = "FRHNow='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLEdit)) & " " & CStr(VB.Now) & " - " & GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) & "'"
 		Select Case report
 			Case 0
 				' "s" is appended to pluralise the status. For example, "Cancelled" gives "...
 				' Cancelleds".
-				GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLTitle) & " " & StatusLabel & "s"
+				GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLTitle) & " " & StatusLabel & "s"
 				GGlobal.GRCI.CR.ReportTitle = GGlobal.GRCI.CR.WindowTitle
 				GGlobal.GRCI.CR.ParameterFields(0) = "PCompany;" & Company.Name.Value & " (" & Company.Code.Value & ");TRUE"
-				GGlobal.GRCI.CR.FFormulas(1) = "FRHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHDate)) & "'"
-				GGlobal.GRCI.CR.FFormulas(2) = "FRHCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHCode)) & "'"
-				GGlobal.GRCI.CR.FFormulas(3) = "FRHCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHCurrency)) & "'"
-				GGlobal.GRCI.CR.FFormulas(4) = "FRHClient='" & GBasicGBGlobal_definst.GB.Tabul(GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHClient)), NBSPACE) & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHNameSurname)) & "'"
-				GGlobal.GRCI.CR.FFormulas(5) = "FRHPaymentType='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHPaymentType)) & "'"
-				GGlobal.GRCI.CR.FFormulas(6) = "FRHReference='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHReference)) & "'"
-				GGlobal.GRCI.CR.FFormulas(7) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(4, EPaymentOrderList.ERLFRHAmount)) & "'"
+				GGlobal.GRCI.CR.FFormulas(1) = "FRHDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHDate)) & "'"
+				GGlobal.GRCI.CR.FFormulas(2) = "FRHCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHCode)) & "'"
+				GGlobal.GRCI.CR.FFormulas(3) = "FRHCurrency='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHCurrency)) & "'"
+				GGlobal.GRCI.CR.FFormulas(4) = "FRHClient='" & GBasicGBGlobal_definst.GB.Tabul(GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHClient)), NBSPACE) & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHNameSurname)) & "'"
+				GGlobal.GRCI.CR.FFormulas(5) = "FRHPaymentType='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHPaymentType)) & "'"
+				GGlobal.GRCI.CR.FFormulas(6) = "FRHReference='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHReference)) & "'"
+				GGlobal.GRCI.CR.FFormulas(7) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderList, EPaymentOrderList.ERLFRHAmount)) & "'"
 				' Slot numbers differ between the two layouts: slot 8 is FFormat here, but
 				' FRHReason in the detail report.
 				GGlobal.GRCI.CR.FFormulas(8) = "FFormat='" & GDataGDGlobal_definst.GD.MainCurrency.CFormat.VBtoCR & "'"
@@ -300,23 +300,23 @@ Imports VB = Microsoft.VisualBasic
 				GGlobal.GRCI.CR.FFormulas(9) = "FCodeAlpha='" & sCodeAlpha & "'"
 				GGlobal.GRCI.CR.FFormulas(10) = "FSymbolPlace='" & IIf(GDataGDGlobal_definst.GD.MainCurrency.SymbolFirst.Value, "Before", "After") & "'"
 			Case 1
-				GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDTitle)
+				GGlobal.GRCI.CR.WindowTitle = GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDTitle)
 				GGlobal.GRCI.CR.ReportTitle = GGlobal.GRCI.CR.WindowTitle
 				
 				GGlobal.GRCI.CR.ParameterFields(0) = "PCompanyName;" & Company.Name.Value & ";TRUE"
 				
-				GGlobal.GRCI.CR.FFormulas(1) = "FRHPaymentCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHPaymentCode)) & "'"
-				GGlobal.GRCI.CR.FFormulas(2) = "FRHRecord='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHRecord)) & "'"
-				GGlobal.GRCI.CR.FFormulas(3) = "FRHPaymentDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHPaymentDate)) & "'"
-				GGlobal.GRCI.CR.FFormulas(4) = "FRHEndValidity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHEndValidityDate)) & "'"
-				GGlobal.GRCI.CR.FFormulas(5) = "FRHClient='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHClient)) & "'"
-				GGlobal.GRCI.CR.FFormulas(6) = "FRHEncash='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHEncash)) & "'"
-				GGlobal.GRCI.CR.FFormulas(7) = "FRHCancel='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHCancel)) & "'"
-				GGlobal.GRCI.CR.FFormulas(8) = "FRHReason='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHReason)) & "'"
-				GGlobal.GRCI.CR.FFormulas(9) = "FRHPaymentType='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHPaymentType)) & "'"
-				GGlobal.GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHRef)) & "'"
-				GGlobal.GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHComment)) & "'"
-				GGlobal.GRCI.CR.FFormulas(12) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(5, EOrderDetail.ERDFRHAmount)) & "'"
+				GGlobal.GRCI.CR.FFormulas(1) = "FRHPaymentCode='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHPaymentCode)) & "'"
+				GGlobal.GRCI.CR.FFormulas(2) = "FRHRecord='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHRecord)) & "'"
+				GGlobal.GRCI.CR.FFormulas(3) = "FRHPaymentDate='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHPaymentDate)) & "'"
+				GGlobal.GRCI.CR.FFormulas(4) = "FRHEndValidity='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHEndValidityDate)) & "'"
+				GGlobal.GRCI.CR.FFormulas(5) = "FRHClient='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHClient)) & "'"
+				GGlobal.GRCI.CR.FFormulas(6) = "FRHEncash='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHEncash)) & "'"
+				GGlobal.GRCI.CR.FFormulas(7) = "FRHCancel='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHCancel)) & "'"
+				GGlobal.GRCI.CR.FFormulas(8) = "FRHReason='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHReason)) & "'"
+				GGlobal.GRCI.CR.FFormulas(9) = "FRHPaymentType='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHPaymentType)) & "'"
+				GGlobal.GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHRef)) & "'"
+				GGlobal.GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHComment)) & "'"
+				GGlobal.GRCI.CR.FFormulas(12) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHAmount)) & "'"
 				GGlobal.GRCI.CR.FFormulas(13) = "FRHInternalStatus='" & StatusLabel & "'"
 				' Format and code come from the order's currency as loaded by MakeDetail. If
 				' neither Make nor MakeDetail has run, PaymentCurrency is still a fresh object.

@@ -31,7 +31,7 @@ Public Class GReportSaleHisto
     Private Col6 As New GCollectionGBString
 
     ''' <summary>
-    ''' Each value is a message index passed to MMessage.FindMessage(1, ...). Header uses the raw
+    ''' Each value is a message index passed to MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, ...). Header uses the raw
     ''' numbers 49 to 62 and 73 to 76 for the same messages, so renumbering this enum would change
     ''' the Header captions too.
     ''' </summary>
@@ -184,14 +184,14 @@ Public Class GReportSaleHisto
                 ' On Access the report refuses family and badge-with-card requests. It returns
                 ' before the sale-history table is cleared, so the previous contents stay in
                 ' place.
-                GRCI.Error.InitWithString(MMessage.FindMessage(1, Label.ENoFamilyReportInAccess), _
+                GRCI.Error.InitWithString(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ENoFamilyReportInAccess), _
                                           EErrorLevel.ELError, _
                                           Me.GetType.Name(), _
                                           System.Reflection.MethodBase.GetCurrentMethod.Name, _
                                           "", "", 0, "")
                 Return False
             ElseIf (IsBadgeAndCard(grp1, grp2, grp3, Badges, Cards)) Then
-                GRCI.Error.InitWithString(MMessage.FindMessage(1, Label.ENoBadgesAndCardReportInAccess), _
+                GRCI.Error.InitWithString(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ENoBadgesAndCardReportInAccess), _
                                           EErrorLevel.ELError, _
                                           Me.GetType.Name(), _
                                           System.Reflection.MethodBase.GetCurrentMethod.Name, _
@@ -504,11 +504,11 @@ Public Class GReportSaleHisto
                 inValue.Value = TrimObj(myResult.rdoColumns("TicketCompanyCode").Value) + colCode.Value
             Case EJounalGrpCriteria.EJGCVoucher
                 colCode.SQLToVB(myResult.rdoColumns("Voucher").Value)
-                colCode.Value = MMessage.FindMessage(1, Label.LVoucher) + " " + colCode.Value
+                colCode.Value = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LVoucher) + " " + colCode.Value
                 inValue.Value = ""
             Case EJounalGrpCriteria.EJGCVATRate
                 colCode.SQLToVB(CDbl(TrimObj(myResult.rdoColumns("RateTax").Value)))
-                colCode.Value = MMessage.FindMessage(1, Label.LVATRate) + " " + colCode.Value + " %"
+                colCode.Value = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LVATRate) + " " + colCode.Value + " %"
                 inValue.Value = ""
 
             Case EJounalGrpCriteria.EJGCClientCode
@@ -806,181 +806,181 @@ Public Class GReportSaleHisto
             If (DetailGroup) Then
                 Select Case grp1
                     Case EJounalGrpCriteria.EJGCTime
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitle)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitle)
                     Case EJounalGrpCriteria.EJGCProduct
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleProd)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProd)
                     Case EJounalGrpCriteria.EJGCCustomer
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleCust)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleCust)
                     Case EJounalGrpCriteria.EJGCProductCustomer
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleProdCust)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProdCust)
                     Case EJounalGrpCriteria.EJGCTicket
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleTicket)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleTicket)
                     Case EJounalGrpCriteria.EJGCDate
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleDate)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleDate)
                     Case EJounalGrpCriteria.EJGCPriceGroup
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitlePriceGroup)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitlePriceGroup)
                     Case EJounalGrpCriteria.EJGCContractCustomer
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleContractcustomer)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleContractcustomer)
                     Case EJounalGrpCriteria.EJGCVoucher
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleVoucher)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVoucher)
                     Case EJounalGrpCriteria.EJGCVATRate
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleVATRate)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVATRate)
                     Case EJounalGrpCriteria.EJGCClientCode
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientCode)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCode)
                     Case EJounalGrpCriteria.EJGCClientName
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientName)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientName)
                     Case EJounalGrpCriteria.EJGCClientSurname
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientSurname)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientSurname)
                     Case EJounalGrpCriteria.EJGCClientType
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientType)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientType)
                     Case EJounalGrpCriteria.EJGCNumBadge
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleNumBadge)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumBadge)
                     Case EJounalGrpCriteria.EJGCClientNameSurname
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientNameSurname)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientNameSurname)
                     Case EJounalGrpCriteria.EJGCClientCodeNameSurname
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleClientCodeNameSurname)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCodeNameSurname)
                     Case EJounalGrpCriteria.EJGCNumCard
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleNumCard)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumCard)
                     Case EJounalGrpCriteria.EJGCFamilyCode
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleFamilyCode)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyCode)
                     Case EJounalGrpCriteria.EJGCFamilyName
-                        GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleFamilyName)
+                        GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyName)
                 End Select
 
                 If (NbGrp >= 2) Then
                     Select Case grp2
                         Case EJounalGrpCriteria.EJGCTime
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitle2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitle2)
                         Case EJounalGrpCriteria.EJGCProduct
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleProd2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProd2)
                         Case EJounalGrpCriteria.EJGCCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleCust2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleCust2)
                         Case EJounalGrpCriteria.EJGCProductCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleProdCust2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProdCust2)
                         Case EJounalGrpCriteria.EJGCTicket
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleTicket2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleTicket2)
                         Case EJounalGrpCriteria.EJGCDate
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleDate2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleDate2)
                         Case EJounalGrpCriteria.EJGCPriceGroup
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitlePriceGroup2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitlePriceGroup2)
                         Case EJounalGrpCriteria.EJGCContractCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleContractcustomer2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleContractcustomer2)
                         Case EJounalGrpCriteria.EJGCVoucher
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleVoucher2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVoucher2)
                         Case EJounalGrpCriteria.EJGCVATRate
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleVATRate2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVATRate2)
                         Case EJounalGrpCriteria.EJGCClientCode
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientCode2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCode2)
                         Case EJounalGrpCriteria.EJGCClientName
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientName2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientName2)
                         Case EJounalGrpCriteria.EJGCClientSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientSurname2)
                         Case EJounalGrpCriteria.EJGCClientType
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientType2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientType2)
                         Case EJounalGrpCriteria.EJGCNumBadge
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleNumBadge2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumBadge2)
                         Case EJounalGrpCriteria.EJGCClientNameSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientNameSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientNameSurname2)
                         Case EJounalGrpCriteria.EJGCClientCodeNameSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientCodeNameSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCodeNameSurname2)
                         Case EJounalGrpCriteria.EJGCNumCard
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleNumCard2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumCard2)
                         Case EJounalGrpCriteria.EJGCFamilyCode
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleFamilyCode2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyCode2)
                         Case EJounalGrpCriteria.EJGCFamilyName
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleFamilyName2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyName2)
                     End Select
                 End If
                 If (NbGrp >= 3) Then
                     Select Case grp3
                         Case EJounalGrpCriteria.EJGCTime
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitle2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitle2)
                         Case EJounalGrpCriteria.EJGCProduct
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleProd2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProd2)
                         Case EJounalGrpCriteria.EJGCCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleCust2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleCust2)
                         Case EJounalGrpCriteria.EJGCProductCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleProdCust2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleProdCust2)
                         Case EJounalGrpCriteria.EJGCTicket
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleTicket2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleTicket2)
                         Case EJounalGrpCriteria.EJGCDate
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleDate2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleDate2)
                         Case EJounalGrpCriteria.EJGCPriceGroup
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitlePriceGroup2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitlePriceGroup2)
                         Case EJounalGrpCriteria.EJGCContractCustomer
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleContractcustomer2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleContractcustomer2)
                         Case EJounalGrpCriteria.EJGCVoucher
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleVoucher2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVoucher2)
                         Case EJounalGrpCriteria.EJGCVATRate
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleVATRate2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleVATRate2)
                         Case EJounalGrpCriteria.EJGCClientCode
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientCode2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCode2)
                         Case EJounalGrpCriteria.EJGCClientName
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientName2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientName2)
                         Case EJounalGrpCriteria.EJGCClientSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientSurname2)
                         Case EJounalGrpCriteria.EJGCClientType
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientType2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientType2)
                         Case EJounalGrpCriteria.EJGCNumBadge
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleNumBadge2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumBadge2)
                         Case EJounalGrpCriteria.EJGCClientNameSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientNameSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientNameSurname2)
                         Case EJounalGrpCriteria.EJGCClientCodeNameSurname
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleClientCodeNameSurname2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleClientCodeNameSurname2)
                         Case EJounalGrpCriteria.EJGCNumCard
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleNumCard2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleNumCard2)
                         Case EJounalGrpCriteria.EJGCFamilyCode
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleFamilyCode2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyCode2)
                         Case EJounalGrpCriteria.EJGCFamilyName
                             GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                                  MMessage.FindMessage(1, Label.LTitleFamilyName2)
+                                                  MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleFamilyName2)
                     End Select
                 End If
                 If (Detail) Then
                     GRCI.CR.ReportTitle = GRCI.CR.ReportTitle & " " & _
-                                          MMessage.FindMessage(1, Label.LTitleDetail)
+                                          MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleDetail)
                 End If
             Else
-                GRCI.CR.ReportTitle = MMessage.FindMessage(1, Label.LTitleSimple)
+                GRCI.CR.ReportTitle = MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTitleSimple)
             End If
         Else
             GRCI.CR.ReportTitle = RTitle.Value
@@ -990,14 +990,14 @@ Public Class GReportSaleHisto
 
         'Formulas
         Gbb = 6
-        GRCI.CR.FFormulas(Gbb + 0) = "FGH1Company='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LCompany)) + "'"
-        GRCI.CR.FFormulas(Gbb + 1) = "FGH1Ticket='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LTicket)) + "'"
-        GRCI.CR.FFormulas(Gbb + 2) = "FGH1Label='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LLabel)) + "'"
-        GRCI.CR.FFormulas(Gbb + 3) = "FGH1Price='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LPrice)) + "'"
-        GRCI.CR.FFormulas(Gbb + 4) = "FGH1Quantity='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LQuantity)) + "'"
-        GRCI.CR.FFormulas(Gbb + 5) = "FGH1Amount='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LAmount)) + "'"
-        GRCI.CR.FFormulas(Gbb + 6) = "FGF1Total='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LTotal)) + "'"
-        GRCI.CR.FFormulas(Gbb + 7) = "FRFGeneral='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LGeneral)) + "'"
+        GRCI.CR.FFormulas(Gbb + 0) = "FGH1Company='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LCompany)) + "'"
+        GRCI.CR.FFormulas(Gbb + 1) = "FGH1Ticket='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTicket)) + "'"
+        GRCI.CR.FFormulas(Gbb + 2) = "FGH1Label='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LLabel)) + "'"
+        GRCI.CR.FFormulas(Gbb + 3) = "FGH1Price='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LPrice)) + "'"
+        GRCI.CR.FFormulas(Gbb + 4) = "FGH1Quantity='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LQuantity)) + "'"
+        GRCI.CR.FFormulas(Gbb + 5) = "FGH1Amount='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LAmount)) + "'"
+        GRCI.CR.FFormulas(Gbb + 6) = "FGF1Total='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LTotal)) + "'"
+        GRCI.CR.FFormulas(Gbb + 7) = "FRFGeneral='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LGeneral)) + "'"
 
         'Currency
         Dim symbol As String = GDataGDGlobal_definst.GD.MainCurrency.CodeAlpha.VBtoCR
@@ -1050,14 +1050,14 @@ Public Class GReportSaleHisto
             'Price euro
             GRCI.CR.FFormulas(Gbb + 18) = "FGH1EuroPrice='" + _
                                         GBasicGBGlobal_definst.GB.VBtoCR( _
-                                        MMessage.FindMessage(1, _
+                                        MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, _
                                         Label.LPriceEuro) + " " + _
                                         GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) + "'"
 
             'Amount euro
             GRCI.CR.FFormulas(Gbb + 19) = "FGH1AmountEuro='" + _
                                         GBasicGBGlobal_definst.GB.VBtoCR( _
-                                        MMessage.FindMessage(1, _
+                                        MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, _
                                         Label.LAmountEuro) + " " + _
                                         GDataGDGlobal_definst.GD.SecondCurrency.Label.Value) + "'"
         End If
@@ -1067,15 +1067,15 @@ Public Class GReportSaleHisto
         If (Detail) Then
             OK = Config.ReadString("SaleHisto", "Report", "", name, False)
             'PriceGroupCode
-            GRCI.CR.FFormulas(Gbb + 20) = "FGH1PriceGroupCode='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LPriceGroup)) + "'"
+            GRCI.CR.FFormulas(Gbb + 20) = "FGH1PriceGroupCode='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LPriceGroup)) + "'"
         Else
             OK = Config.ReadString("SaleHisto", "ReportSimple", "", name, False)
             GRCI.CR.FFormulas(Gbb + 20) = ""
         End If
 
         'Include blocked and not affected tickets
-        GRCI.CR.FFormulas(Gbb + 21) = "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LLegend1)) & "'"
-        GRCI.CR.FFormulas(Gbb + 22) = "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.LLegend2)) & "'"
+        GRCI.CR.FFormulas(Gbb + 21) = "FBlocked='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LLegend1)) & "'"
+        GRCI.CR.FFormulas(Gbb + 22) = "FNotAffected='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.LLegend2)) & "'"
 
         'check if symbole is first
         GRCI.CR.FFormulas(Gbb + 23) = "FSymbolPlace='" & IIf(GDataGDGlobal_definst.GD.MainCurrency.SymbolFirst.Value, "Before", "After") & "'"
@@ -1113,33 +1113,33 @@ Public Class GReportSaleHisto
                       ByRef DateDeb As GBDate, _
                       ByRef DateEnd As GBDate, _
                       ByRef calendarcode As GBString)
-        GRCI.CR.FFormulas(0) = "FRHNow='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(1, Label.ELEdit)) + " " + Now() + " - " + GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) + "'"
+        GRCI.CR.FFormulas(0) = "FRHNow='" + GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELEdit)) + " " + Now() + " - " + GBasicGBGlobal_definst.GB.VBtoCR(GBasicGBGlobal_definst.GB.ActiveSeasonLabel) + "'"
         GRCI.CR.FFormulas(1) = "FRHEditComp='" + Company.Name.VBtoCR + " (" + Company.Code.VBtoCR + ")'"
-        GRCI.CR.FFormulas(2) = "FRHCompany='" + MMessage.FindMessage(1, Label.ELHCompany) + " " + GBasicGBGlobal_definst.GB.VBtoCR(companys) + "'"
+        GRCI.CR.FFormulas(2) = "FRHCompany='" + MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHCompany) + " " + GBasicGBGlobal_definst.GB.VBtoCR(companys) + "'"
         If (calendarcode Is Nothing) Then
-            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELBeginDate), TABUC) + ": " + DateDeb.DateFormatString + "'"
-            GRCI.CR.FFormulas(4) = "FRHEndDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELEndDate), TABUP) + ": " + DateEnd.DateFormatString + "'"
+            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELBeginDate), TABUC) + ": " + DateDeb.DateFormatString + "'"
+            GRCI.CR.FFormulas(4) = "FRHEndDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELEndDate), TABUP) + ": " + DateEnd.DateFormatString + "'"
         Else
-            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELCalendar), TABUC) + ": " + calendarcode.Value + "'"
+            GRCI.CR.FFormulas(3) = "FRHBeginDate='" + GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELCalendar), TABUC) + ": " + calendarcode.Value + "'"
         End If
 
         'titre du rapport
         ClearReportFilter()
         ' The filter lines are cleared first and then added in the order shown on the report.
         ' Badges (56) come before cards (55).
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCode), TABUC) & ": ", Codes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHName), TABUC) & ": ", Names)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHSurname), TABUC) & ": ", Surnames)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHType), TABUC) & ": ", Types)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHBadge), TABUC) & ": ", Badges)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCard), TABUC) & ": ", Cards)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHTicket), TABUC) & ": ", Tickets)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHUnit), TABUC) & ": ", Units)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHProductType), TABUC) & ": ", ProductTypes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCustomerType), TABUC) & ": ", CustomerTypes)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHValidity), TABUC) & ": ", Validities)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHPG), TABUC) & ": ", PGs)
-        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(1, Label.ELHCC), TABUC) & ": ", CCs)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHCode), TABUC) & ": ", Codes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHName), TABUC) & ": ", Names)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHSurname), TABUC) & ": ", Surnames)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHType), TABUC) & ": ", Types)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHBadge), TABUC) & ": ", Badges)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHCard), TABUC) & ": ", Cards)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHTicket), TABUC) & ": ", Tickets)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHUnit), TABUC) & ": ", Units)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHProductType), TABUC) & ": ", ProductTypes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHCustomerType), TABUC) & ": ", CustomerTypes)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHValidity), TABUC) & ": ", Validities)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHPG), TABUC) & ": ", PGs)
+        MakeReportFilter(GBasicGBGlobal_definst.GB.Tabul(MMessage.FindMessage(EGGCDomain.EGGCDSaleHisto, Label.ELHCC), TABUC) & ": ", CCs)
     End Sub
 
     ''' <summary>

@@ -247,7 +247,7 @@ Namespace ConfigurationService
         
         <System.Web.Services.Protocols.SoapHeaderAttribute("AuthenticationHeaderValue"),  _
          System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v10/configurationmsg/SetAssignedDestination"& _ 
-            "CatalogsOfSalesChannel", RequestElementName:="SetAssignedDestinationsOfOrganizationRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+            "sOfOrganization", RequestElementName:="SetAssignedDestinationsOfOrganizationRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SetAssignedDestinationsOfOrganization(ByVal OrganizationId As String, <System.Xml.Serialization.XmlElementAttribute("DestinationId")> ByVal DestinationId() As String) As <System.Xml.Serialization.XmlElementAttribute("Result")> Boolean
             Dim results() As Object = Me.Invoke("SetAssignedDestinationsOfOrganization", New Object() {OrganizationId, DestinationId})
             ' Both an empty DestinationId array and Nothing are sent as no DestinationId elements.
@@ -302,8 +302,8 @@ Namespace ConfigurationService
         End Sub
         
         <System.Web.Services.Protocols.SoapHeaderAttribute("AuthenticationHeaderValue"),  _
-         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v10/configurationmsg/SetAssignedDestinations"& _ 
-            "OfOrganization", RequestElementName:="SetAssignedDestinationCatalogsOfSalesChannelRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v10/configurationmsg/SetAssignedDestination"& _ 
+            "CatalogsOfSalesChannel", RequestElementName:="SetAssignedDestinationCatalogsOfSalesChannelRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v10/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SetAssignedDestinationCatalogsOfSalesChannel(ByVal SalesChannelId As String, <System.Xml.Serialization.XmlElementAttribute("DestinationCatalogId")> ByVal DestinationCatalogId() As String) As <System.Xml.Serialization.XmlElementAttribute("Result")> Boolean
             Dim results() As Object = Me.Invoke("SetAssignedDestinationCatalogsOfSalesChannel", New Object() {SalesChannelId, DestinationCatalogId})
             ' Both an empty DestinationCatalogId array and Nothing are sent as no

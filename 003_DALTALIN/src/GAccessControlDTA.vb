@@ -788,7 +788,7 @@ Public Class GAccessControlDTA
                 .Structure = GetFlexSpaceStructure(cf, .StructureSpecified)
                 .ThermalType = GetFlexSpaceThermalType(cf, .ThermalTypeSpecified)
                 .CardFlags = GetFlexSpaceCardFlags(cf)
-                If Not .Manufacturer Is Nothing Then
+                If Not cf.Manufacturer Is Nothing Then
                     .Manufacturer = CInt(cf.Manufacturer.Code).ToString
                 End If
             End If
@@ -996,10 +996,10 @@ Public Class GAccessControlDTA
     End Function
 
     Public Function GetNotification(ByVal LastCallDate As Date) As SalesMessageService.Notification()
-        ' ToLocalTime treats an Unspecified value as UTC. For example, a stored 10:00 becomes
-        ' 11:00 on a machine at UTC+1.
+        ' An Unspecified value holds the stored local time, so it is marked as Local without
+        ' shifting. For example, a stored 10:00 stays 10:00 on a machine at UTC+1.
         If LastCallDate.Kind = DateTimeKind.Unspecified Then
-            LastCallDate = LastCallDate.ToLocalTime
+            LastCallDate = DateTime.SpecifyKind(LastCallDate, DateTimeKind.Local)
         End If
         Dim notificationsRequest As New SalesMessageService.GetNotificationsRequest
         notificationsRequest.TimeStamp = LastCallDate

@@ -82,6 +82,33 @@ Partial Public Class AccessControlDTATests
         End Using
     End Sub
 
+    ''' <summary>On a machine ahead of UTC, the last call read back from the data base (as at a restart) still asks
+    ''' for the notifications since that time.</summary>
+    <Fact>
+    Public Sub Notifications_AheadOfUtc_AreAskedFromTheStoredLastCall()
+        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "Etc/GMT-2")
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Using server As SoapHost.SoapServer = StartServer()
+                Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+                Try
+                    SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                    Encode(dta, Card(1))
+                    Assert.NotNull(dta.GetNotification())
+                    Assert.True(dta.BlockDataCarrier("C1", New GSDControl.DataCarrierIdView("1-1"), Date.Now, Date.Now, "").Value)
+                    DALTALIN.GDataProxy.Reset()
+                    Assert.Equal("Block", Assert.Single(dta.GetNotification()).Name)
+                Finally
+                    dta.DisconnectDB()
+                End Try
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zone)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
     ''' <summary>The web shop's reservation of SKI (product P1) for the contact (Nothing: none); its confirmation number.</summary>
     Private Shared Function Reserve(ByVal quantity As Integer, ByVal contact As String) As String
         Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = quantity,

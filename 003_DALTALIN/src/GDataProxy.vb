@@ -70,7 +70,7 @@ Public NotInheritable Class GDataProxy
     ''' </summary>
     Public Shared Function GetContractors(CompanyCode As String) As List(Of GContractorCatalogue)
         If _contractors Is Nothing Then _contractors = GContractorCatalogue.GetAllContractors(New GBasic.GBString(CompanyCode))
-        Return _contractors
+        Return If(_contractors, New List(Of GContractorCatalogue))
     End Function
 
     Public Shared Function GetContractorsId(CompanyCode As String) As List(Of String)
@@ -113,6 +113,7 @@ Public NotInheritable Class GDataProxy
                                                  contractorId As String, productId As String) As GContractorCatalogue
 
         If _contractors Is Nothing Then _contractors = GContractorCatalogue.GetAllContractors(New GBasic.GBString(CompanyCode))
+        If _contractors Is Nothing Then Return Nothing
         ' Among catalogues with this contractor id, the first whose catalogue holds a ticket
         ' for the product is returned.
         For Each contractor In _contractors
@@ -354,6 +355,7 @@ IS_PRICEGROUP_MATCHED:
 
     Public Shared Function GetConsumerCategory(CompanyCode As String, ConsumerId As String) As GData.GCustomerType
         ' Misses are cached as Nothing. An empty ConsumerId is cached as Nothing as well.
+        If ConsumerId Is Nothing Then Return Nothing
         If Not _consumer.ContainsKey(ConsumerId) Then
             _consumer(ConsumerId) = _GetConsumerCategory(CompanyCode, ConsumerId)
         End If
@@ -503,6 +505,7 @@ IS_PRICEGROUP_MATCHED:
         Dim client As GGCLient.GClient = New GGCLient.GClient()
         client.CompanyCode.Value = companycode
         Dim con As ContactService.Contact = GetContact(contactId)
+        If con Is Nothing Then Return Nothing
         TransfertClient(con, client)
         If (String.IsNullOrEmpty(photoPath)) Then SavePhoto(con, photoPath)
         ' An empty last name is replaced by "." so Name is never left empty.
@@ -579,9 +582,10 @@ IS_PRICEGROUP_MATCHED:
             ' The file is named after the contact id in the temp folder. FileMode.Create
             ' overwrites a previous photo of the same contact.
             photopath = System.IO.Path.GetTempPath & b2c.Id & ".jpg"
-            Dim Writer As System.IO.FileStream = New System.IO.FileStream(photopath, System.IO.FileMode.Create)
-            Writer.Write(photo.Data, 0, photo.Data.Length)
-            Writer.Close()
+            Using Writer As System.IO.FileStream = New System.IO.FileStream(photopath, System.IO.FileMode.Create)
+                Writer.Write(photo.Data, 0, photo.Data.Length)
+                Writer.Close()
+            End Using
         Catch ex As Exception
             ' On a write failure photopath is cleared, so callers never receive a path to a
             ' partial file.

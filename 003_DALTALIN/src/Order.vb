@@ -136,7 +136,7 @@ Public Class GOrderItem
                     End If
                     ' Recomputed from the final quantity, replacing the amount set by
                     ' InitOperation: unit gross 10 × 6 = 60.
-                    SubOrderItem.Operation.Amount.Value = CType(DtaSubItem.UnitPrice.AmountGross * SubOrderItem.Operation.Quantity, Double)
+                    If DtaSubItem.UnitPrice IsNot Nothing Then SubOrderItem.Operation.Amount.Value = CType(DtaSubItem.UnitPrice.AmountGross * SubOrderItem.Operation.Quantity, Double)
                     LinkedOperations.Add(SubOrderItem)
                 Next
             Else
@@ -171,7 +171,7 @@ Public Class GOrderItem
                                 End If
                             End If
                         End If
-                        SubOrderItem.Operation.Amount.Value = CType(DtaSubItem.UnitPrice.AmountGross * SubOrderItem.Operation.Quantity, Double)
+                        If DtaSubItem.UnitPrice IsNot Nothing Then SubOrderItem.Operation.Amount.Value = CType(DtaSubItem.UnitPrice.AmountGross * SubOrderItem.Operation.Quantity, Double)
                         If LCountToAdd Then
                             LinkedOperations.Add(SubOrderItem)
                         End If

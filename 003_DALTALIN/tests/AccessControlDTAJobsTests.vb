@@ -203,6 +203,30 @@ Partial Public Class AccessControlDTATests
         End Using
     End Sub
 
+    ''' <summary>A reservation is read when its contact is unknown to the contact service (no client) and when a linked
+    ''' item or a package's sub-item comes without a unit price.</summary>
+    <Fact>
+    Public Sub Reservation_WithAnUnknownContactOrUnpricedSubItems_IsRead()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Dim order As DALTALIN.GOrder = dta.GetReservation("C1", Reserve(1, "K99"), False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Null(order.Client)
+                Dim unpriced As New DALTALIN.SalesService.OrderItem With {.Id = "S", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1}
+                Dim ticket As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1, .OrderItems = {unpriced}}
+                Dim package As New DALTALIN.SalesService.PackageOrderItem With {.Id = "2", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1, .PackageOrderSubItems = {unpriced}}
+                Dim number As String = DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {
+                    .Order = New DALTALIN.SalesService.Order With {.OrderItems = {ticket, package}}}).ConfirmationNumber
+                order = dta.GetReservation("C1", number, False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Equal({"SKI", "SKI"}, order.OrderItems.Select(Function(i) Assert.Single(i.LinkedOperations).Ticket.Code.Value))
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Lookups_FindThePointOfSaleSaleChannelPaymentTypeAndProduct()
         Using server As SoapHost.SoapServer = StartServer()

@@ -174,7 +174,7 @@ Friend Class WebServiceTraceExtension
         Dim level As GBasicCS.TraceLevel = GBasicCS.TraceLevel.Info
         ' A SOAP fault, or a reply without an envelope such as an HTML error page, is logged as
         ' Error.
-        If response.Contains("<soap:Fault") OrElse Not response.Contains("<soap:Envelope") Then level = GBasicCS.TraceLevel.Error
+        If Text.RegularExpressions.Regex.IsMatch(response, "<([\w.-]+:)?Fault(?=[\s/>])") OrElse Not Text.RegularExpressions.Regex.IsMatch(response, "<([\w.-]+:)?Envelope(?=[\s/>])") Then level = GBasicCS.TraceLevel.Error
 
         ' The first line reads, for example, "GetVersion in 1.2 sec" for 1.234 seconds.
         GGlobal.logFile.Log( _

@@ -206,6 +206,7 @@ Public Class GGRideShiftMaker
             ' A contract without any valorisation group cannot price rides, so the run stops.
             If valPG Is Nothing OrElse valPG.Count = 0 Then
                 Log.Log(Me.GetMessage(ELabel.ErrNoValorizationPG) & B2B.Name.Value, True, True)
+                EndTrans(False)
                 Return False
             End If
             Dim result As Boolean = True
@@ -527,6 +528,9 @@ Public Class GGRideShiftMaker
         If result Then
             result = MyGData.GD.FindCashDeskWithLockKey(Company.Code, lockKey, CashDesk)
         End If
+        If Not result Then
+            Return False
+        End If
         Dim mess As String = String.Format(Me.GetMessage(ELabel.EShift) & " [{0}-{1}-{2}-{3}-{4}], " & Me.GetMessage(ELabel.EAccountingDate) & "=[{5}]", _
                                            Company.Code.Value, CashDesk.CompanyCode.Value, Me.User.Value, Me.CashDeskModel.Value, CashDesk.Code.Value, accountingDate.DateFormatString)
         Log.Log(mess, True, True)
@@ -775,7 +779,7 @@ Public Class GGRideShiftMaker
                 Return False
             End If
             sOp.TransactionCode = payTransaction.TransactionCode
-            sOp.InternalRef = payTransaction.InternalRef + 1
+            sOp.InternalRef = payTransaction.InternalRef
         Next
         Return True
     End Function

@@ -17,6 +17,15 @@ Public Class GGRideShiftMakerTests
         Return IO.File.ReadAllText(GGlobal.Log.GetFilePath())
     End Function
 
+    ''' <summary>A started maker whose run fails after the given SQL on the main data base.</summary>
+    Private Shared Function FailedRun(ByVal Sql As String) As GGRideShiftMaker
+        Dim Maker As GGRideShiftMaker = Started(1)
+        Tree.Exec("DB/GData.mdb", Sql)
+        Assert.True(Maker.CheckIfAllIsOK())
+        Assert.False(Maker.MakeShifts(New GBasic.GBDate(#3/1/2025#), NoDate))
+        Return Maker
+    End Function
+
     <Fact>
     Public Sub InitReadsTheShiftSettingsAndOpensTheLog()
         Dim Maker As GGRideShiftMaker = Started(1)
@@ -49,6 +58,7 @@ Public Class GGRideShiftMakerTests
         ' Per ride a transaction, a sale at the valorisation group's price and its term payment.
         Assert.Equal({"1|25||0", "2|25|VAL|1", "6|25||1", "1|25||0", "2|25|VAL|2", "6|25||2", "1|0||0"},
             Tree.Rows("DB/GSale.mdb", "SELECT OperationType, Amount, PriceGroupCode, NumControlTicket FROM SOperation ORDER BY InternalRef").ToArray())
+        Assert.Equal({"1", "2", "3", "4", "5", "6", "7"}, Tree.Rows("DB/GSale.mdb", "SELECT InternalRef FROM SOperation ORDER BY InternalRef").ToArray())
         Assert.Equal({"5|2025-03-01 00:00:00"}, Tree.Rows("DB/GSale.mdb", "SELECT Status, AccountingDate FROM SCashState").ToArray())
         ' Closed into accounting: the shift's two sales and two payments.
         Dim Shift As String = Tree.Rows("DB/GSale.mdb", "SELECT InternalRef FROM SCashState")(0)
@@ -61,22 +71,22 @@ Public Class GGRideShiftMakerTests
 
     <Fact>
     Public Sub ACustomerWithoutValorisationGroupStopsTheRunAndTheRerunKeepsItsShift()
-        Dim Maker As GGRideShiftMaker = Started(1)
-        Tree.Exec("DB/GData.mdb", "DELETE FROM RideContractPriceGroup")
-        Assert.True(Maker.CheckIfAllIsOK())
-        Assert.False(Maker.MakeShifts(New GBasic.GBDate(#3/1/2025#), NoDate))
+        Dim Maker As GGRideShiftMaker = FailedRun("DELETE FROM RideContractPriceGroup")
         Assert.Contains(Maker.GetMessage(GGRideShiftMaker.ELabel.ErrNoValorizationPG) & "Acme", LogText())
         Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(Tree.Root, "Db/C1"), "C1-BATCH-RIDE-D1.mdb"))
 
-        ' The failed run left both transactions open; they end with its process.
-        GGlobal.MyGSale.GSL.EndTransaction(False)
-        GGlobal.MyGInvoicing.GI.EndTransaction(False)
         Tree.Exec("DB/GData.mdb", "INSERT INTO RideContractPriceGroup VALUES ('C1','RC1','C1','PUB','C1','VAL')")
         Maker = New GGRideShiftMaker
         Assert.True(Maker.Init() AndAlso Maker.CheckIfAllIsOK())
         Assert.True(Maker.MakeShifts(New GBasic.GBDate(#3/1/2025#), NoDate))
         Assert.Contains(Maker.GetMessage(GGRideShiftMaker.ELabel.EShiftAlreadyExists), LogText())
         Assert.Single(Tree.Rows("DB/GSale.mdb", "SELECT * FROM SCashState"))
+    End Sub
+
+    <Fact>
+    Public Sub AComputerWithoutCashDeskOpensNoShift()
+        FailedRun("DELETE FROM CashDesk")
+        Assert.Empty(Tree.Rows("DB/GSale.mdb", "SELECT * FROM SCashState"))
     End Sub
 
     <Fact>

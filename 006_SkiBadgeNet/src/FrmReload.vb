@@ -18,11 +18,12 @@ Friend Class frmReload
     End Enum
     Private action As ReloadAction = ReloadAction.Cancel
     Public Shared Function ShowReload() As ReloadAction
-        Dim frmRel As New frmReload
-        frmRel.ShowDialog()
-        ' The field starts as Cancel, so closing the window by its title bar returns Cancel to the
-        ' caller.
-        Return frmRel.action
+        Using frmRel As New frmReload
+            frmRel.ShowDialog()
+            ' The field starts as Cancel, so closing the window by its title bar returns Cancel to the
+            ' caller.
+            Return frmRel.action
+        End Using
     End Function
 
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
@@ -101,6 +102,7 @@ Friend Class frmReload
         End If
 
         ' Debug infos
+        If Not CurrentKCView.Permissions Is Nothing Then
         For Each Permission As GPermission In CurrentKCView.Permissions
             Call Display(Permission.TicketLabel + " (" + Permission.TicketCode + CType(Permission.TicketUsage, String) + ") " + CType(Permission.EndValidity, String))
 
@@ -121,6 +123,7 @@ Friend Class frmReload
                 Call Display(String.Format("{0,20}: {1}", p.Name, p.Value))
             Next
         Next Permission
+        End If
 
         ' Juste le premier dans la liste des prolongations
         If cboExtLevel.Items.Count > 0 Then

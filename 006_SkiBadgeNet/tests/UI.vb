@@ -23,7 +23,7 @@ Module UI
             Job()
         Finally
             t.Stop() : t.Dispose()
-            ' The program's dialogs are not disposed; done here, on this thread, not by the finalizer.
+            ' Windows the job left undisposed are disposed here, on this thread, not by the finalizer.
             For Each f As Form In Seen
                 f.Dispose()
             Next

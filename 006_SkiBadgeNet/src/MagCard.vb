@@ -21,8 +21,11 @@ Friend Module MagCard
         hdlFile = FreeFile()
         FileOpen(hdlFile, strFilename, OpenMode.Input)
         ' Only the first line of the file is taken as card data, and it is trimmed.
-        strDataMagCard = LineInput(hdlFile)
-        FileClose(hdlFile)
+        Try
+            strDataMagCard = LineInput(hdlFile)
+        Finally
+            FileClose(hdlFile)
+        End Try
 
         strDataMagCard = Trim(strDataMagCard)
         Return ShowMagCard(False)
@@ -81,10 +84,10 @@ Friend Module MagCard
         newfile = CurrentMagCardFilename
         ' The updated data goes to a new numbered file: "card_3.txt" gives "card_4.txt", and
         ' "card.txt" gives "card_1.txt". The source file is left as it was.
-        pos = InStr(CurrentMagCardFilename, ".")
-        If pos <> 0 Then newfile = Left(CurrentMagCardFilename, pos - 1)
-        pos = InStr(newfile, "_")
-        If pos <> 0 Then
+        pos = InStrRev(CurrentMagCardFilename, ".")
+        If pos > Math.Max(InStrRev(CurrentMagCardFilename, "\"), InStrRev(CurrentMagCardFilename, "/")) Then newfile = Left(CurrentMagCardFilename, pos - 1)
+        pos = InStrRev(newfile, "_")
+        If pos > Math.Max(InStrRev(newfile, "\"), InStrRev(newfile, "/")) AndAlso IsNumeric(Mid(newfile, pos + 1)) Then
             lNumber = Val(Mid(newfile, pos + 1))
             newfile = Left(newfile, pos - 1)
         End If

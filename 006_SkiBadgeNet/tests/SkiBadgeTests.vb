@@ -169,6 +169,24 @@ Public Class SkiBadgeTests
     End Sub
 
     <Fact>
+    Public Sub MagneticCardIsRewrittenBesideItsFileWhateverItsDotsAndUnderscores()
+        Dim folder As String = Config.MagneticCardSamplePath
+        Config.MagneticCardSamplePath = Path.Combine(Root, "Mag.Cards_2")
+        Directory.CreateDirectory(Config.MagneticCardSamplePath)
+        File.Copy(Path.Combine(folder, "card.txt"), Path.Combine(Config.MagneticCardSamplePath, "ski_card_3.txt"))
+        Try
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdMagCard"), Pick("frmMagCard", "lstMagCard", "ski_card_3.txt"),
+                Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D2)"),
+                Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+                Click("frmMainMenu", "cmdQuit"))
+            Assert.Equal("4970100000000001;20.00;2030-12-31", File.ReadAllText(Path.Combine(Config.MagneticCardSamplePath, "ski_card_4.txt")).Trim)
+        Finally
+            Config.MagneticCardSamplePath = folder
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub KeyCardPayLaterIsWrittenOnTheCard()
         Run(AddressOf Cycle.DoCycle,
             Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), Click("frmReload", "cmdPayLater"),

@@ -8,15 +8,16 @@ Public Class frmConfirmTicket
     ''' </summary>
     Public Shared Function ShowConfirmTicket() As Integer
 
-        Dim f As New frmConfirmTicket
-        Dim ret As DialogResult = f.ShowDialog
-        If ret = System.Windows.Forms.DialogResult.Yes Then
-            Return f.numQuantity.Value
-        ElseIf ret = System.Windows.Forms.DialogResult.No Then
-            Return 0
-        Else
-            Return -1
-        End If
+        Using f As New frmConfirmTicket
+            Dim ret As DialogResult = f.ShowDialog
+            If ret = System.Windows.Forms.DialogResult.Yes Then
+                Return f.numQuantity.Value
+            ElseIf ret = System.Windows.Forms.DialogResult.No Then
+                Return 0
+            Else
+                Return -1
+            End If
+        End Using
     End Function
 
     Private Sub frmConfirmTicket_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

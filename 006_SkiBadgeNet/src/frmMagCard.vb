@@ -20,9 +20,10 @@ Friend Class frmMagCard
     ''' ShowDialog blocks until Close, and the result is read from the closed form afterwards.
     ''' </summary>
     Public Shared Function ShowMonetic() As MoneticAction
-		Dim frm As New frmMagCard
-        frm.ShowDialog()
-        Return frm.action
+		Using frm As New frmMagCard
+            frm.ShowDialog()
+            Return frm.action
+        End Using
     End Function
 	
 	

@@ -30,10 +30,10 @@ Friend Class frmMainMenu
     ''' carry choices to the next call.
     ''' </summary>
     Public Shared Function ShowMainMenu() As MainMenuAction
-        With New frmMainMenu
-            .ShowDialog()
-            Return .Action
-        End With
+        Using f As New frmMainMenu
+            f.ShowDialog()
+            Return f.Action
+        End Using
     End Function
 
     Private Sub cmdCB_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCB.Click

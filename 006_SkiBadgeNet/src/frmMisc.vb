@@ -29,9 +29,10 @@ Public Class frmMisc
 #End Region
 
   Public Shared Function ShowMisc() As MiscAction
-    Dim form As New frmMisc
-    form.ShowDialog()
-    Return form.action
+    Using form As New frmMisc
+      form.ShowDialog()
+      Return form.action
+    End Using
   End Function
 
   Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -52,7 +53,7 @@ Public Class frmMisc
 
   Private Sub cmdGetNotifications_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetNotifications.Click
     Cursor = Cursors.WaitCursor
-    Dim res As GetNotificationsAnswer = Aut.GetNotifications(dtTime.Value.ToLocalTime(), GGlobal.CurrentLanguage)
+    Dim res As GetNotificationsAnswer = Aut.GetNotifications(dtTime.Value, GGlobal.CurrentLanguage)
     Cursor = Cursors.Default
 
     Dim msg As String = "GetNotifications:" & res.Result.ToString()

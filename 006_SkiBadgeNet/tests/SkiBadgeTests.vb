@@ -253,6 +253,24 @@ Public Class SkiBadgeTests
     End Sub
 
     <Fact>
+    Public Sub MiscNotificationsAreThoseOfThePickedLocalTime()
+        Dim tz As String = Environment.GetEnvironmentVariable("TZ"), text As String = ""
+        Environment.SetEnvironmentVariable("TZ", "Europe/Zurich") : TimeZoneInfo.ClearCachedData()
+        Try
+            Run(Sub() frmMisc.ShowMisc(), [Step]("frmMisc", Sub(f)
+                                                              CType(Ctl(f, "dtTime"), DateTimePicker).Value = #1/1/2000 11:30:00 PM#
+                                                              CType(Ctl(f, "cmdGetNotifications"), Button).PerformClick()
+                                                              text = Ctl(f, "txtDisplay").Text
+                                                              f.Close()
+                                                          End Sub))
+            ' "Old" is valid up to 2 January 2000, 00:00.
+            Assert.Contains("Name:<Old>", text)
+        Finally
+            Environment.SetEnvironmentVariable("TZ", tz) : TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TicketNotSellableOnTheValidityDateIsLeftOut()
         CurrentPriceCategory = Aut.GetPriceCategoriesFromContext(GAutomat.GDeclaration.EContext.Sale).First(Function(c) c.Code = "PUB")
         CurrentValidityDate = #1/1/2031#

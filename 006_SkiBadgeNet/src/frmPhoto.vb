@@ -9,9 +9,10 @@ Partial Friend Class frmPhoto
   Private _selectedPhoto As String
 
   Public Shared Function ChoosePhoto() As String
-    Dim form As New frmPhoto
-    form.ShowDialog()
-    Return form._selectedPhoto
+    Using form As New frmPhoto
+      form.ShowDialog()
+      Return form._selectedPhoto
+    End Using
   End Function
 
   Private Sub picPhoto1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picPhoto1.Click

@@ -66,6 +66,7 @@ Friend Class frmProductList
         fr.ShowDialog()
 
         SelectTicket = fr.SelTicket
+        fr.Dispose()
     End Function
 
     Private Sub frmProductList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -7,6 +7,7 @@ Public Class frmReceipt
         Dim frm1 As New frmReceipt
         frm1.txtDisplay.AppendText(receipt)
         frm1.ShowDialog()
+        frm1.Dispose()
     End Sub
 
     Private Sub cmdCopyClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopyClipboard.Click

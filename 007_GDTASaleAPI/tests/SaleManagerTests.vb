@@ -115,6 +115,18 @@ Public Class SaleManagerTests
     End Sub
 
     <Fact>
+    Public Sub CancelCheckAndReadReportAServerThatIsDown()
+        Sale.BookOrderItem(Comm, Order(Now))
+        Srv.Stop()
+        Dim v As ValidationView = Sale.ValidateCancelOrderItem(Comm, Order(Now))
+        Assert.False(v.Value)
+        Assert.StartsWith("Handshake server error: ", v.ErrorMessage)
+        v = Sale.GetPermission(Comm, Carrier, Upid, Nothing)
+        Assert.False(v.Value)
+        Assert.Equal(-1, v.ErrorCode)
+    End Sub
+
+    <Fact>
     Public Sub BlockAndUnblockPermission()
         Sale.BookOrderItem(Comm, Order(Now))
         Assert.True(Sale.BlockPermission(Comm, Carrier, Upid, Now.AddMinutes(-1), Now, "lost").Value)

@@ -316,9 +316,9 @@ Public Class SaleManager
         ' The inquiry asks about the UPId rebuilt from the order item, the same way BookOrderItem
         ' builds it.
         myReq.AddInquiryPermissionUsage(MakeCoding(myOrderItem.MyOI.DatacarrierId), UTID, myOrderItem.MakeUPID(), GGlobal.EACHS2InquiryOption.None)
-        ' Value stays True unless the server returns a permission-usage entry for this UPId marked
-        ' as used. A non-OK reply, a missing inquiry or an unknown UPId all leave it True. A
-        ' non-OK reply also keeps ErrorCode 0 from ValidateDataCarrier.
+        ' Value stays True unless the reply is not OK or the server returns a permission-usage
+        ' entry for this UPId marked as used. A missing inquiry or an unknown UPId leave it True.
+        ' A non-OK reply sets Value False with the server error and both traces.
         myRes.Value = True
         Dim myJSONResp As GResponseView = myReq.Send(myConfig)
         If myJSONResp.Status = GResponseView.StatusEnum.OK Then
@@ -334,6 +334,8 @@ Public Class SaleManager
                     End If
                 End If
             End If
+        Else
+            InitValidationViewError(myJSONResp, myRes)
         End If
         Return myRes
     End Function
@@ -468,12 +470,14 @@ Public Class SaleManager
                     HS2Ticket = HS2Inquiries.GetFirstTicket()
                     If HS2Ticket IsNot Nothing Then
                         HS2Perm = HS2Ticket.GetFirstPermission()
-                        If HS2Perm IsNot Nothing Then
+                        If HS2Perm IsNot Nothing AndAlso PermissionWithRides IsNot Nothing Then
                             InitPermissionView(HS2Perm, PermissionWithRides)
                         End If
                     End If
                 End If
             End If
+        Else
+            InitValidationViewError(myJSONResp, myRes)
         End If
         Return myRes
     End Function

@@ -175,9 +175,9 @@ Public Class GGAccount
             'Initialise la base de données
             If ok Then ok = InitDB(CompanyCode)
 
-            ' InitOK is set whether or not the steps above succeeded, so any later call to
-            ' Init skips all setup and returns True, even for another company code.
-            InitOK = True
+            ' InitOK is set only when the steps above succeeded, so a later call to Init
+            ' skips all setup and returns True, even for another company code.
+            InitOK = ok
         End If
 
         Init = ok
@@ -316,7 +316,7 @@ Public Class GGAccount
             ' Update, DeleteValidationJournalRows and AddNewValidationJournalRows all get
             ' False here. They run inside the transaction begun above, and EndTransaction
             ' commits or rolls them back together.
-            ok = cs.Update(False)
+            If ok Then ok = cs.Update(False)
         Next
 
         If ok Then
@@ -496,7 +496,7 @@ Public Class GGAccount
     ''' permission.
     ''' </summary>
     Public Function UpdateSaleCancel(ByVal Company As GData.GCompany, ByVal AutomaticMoreInfoCancel As Boolean, ByVal dtBegin As GBasic.GBDate, ByVal dtEnd As GBasic.GBDate) As Boolean
-        Return MAccount.UpdateSaleCancel(Company.Code, Company.Allow("SCRMClientManagement"), AutomaticMoreInfoCancel, Nothing, Nothing)
+        Return MAccount.UpdateSaleCancel(Company.Code, Company.Allow("SCRMClientManagement"), AutomaticMoreInfoCancel, dtBegin, dtEnd)
     End Function
 
     ''' <summary>

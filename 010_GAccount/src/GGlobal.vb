@@ -10,7 +10,7 @@ Imports GBasic
 ''' </summary>
 Module GGlobal
     ''' <summary>
-    ''' Set by the first Init call, successful or not; it prevents any later setup.
+    ''' Set by the first Init call that succeeds; it prevents any later setup.
     ''' </summary>
     Public InitOK As Boolean
     Public MMessage As GBasic.GMMessage

@@ -158,6 +158,20 @@ Public Class GAccountTests
     End Sub
 
     <Fact>
+    Public Sub UpdateSaleCancelMatchesOnlyTheSalesOfThePeriodGiven()
+        Dim NbSale, NbCertified As Integer
+        Dim SaleRef As String = LoadShift(#5/20/2025#, NbSale, NbCertified, 5020)
+        Dim CancelRef As String = LoadShift(#5/21/2025#, NbSale, NbCertified, 5020, Cancel:=True)
+        Dim C As New GData.GCompany
+        Assert.True((New GData.GDGlobal).GD.FindCompany(Company, C))
+        Dim Matched As String = "SELECT COUNT(*) AS N FROM SaleCancel WHERE CCashState_InternalRef='" & CancelRef & "' AND SCashState_InternalRef='" & SaleRef & "'"
+        Assert.True(GA.UpdateSaleCancel(C, False, New GBasic.GBDate(#5/22/2025#), New GBasic.GBDate(#5/23/2025#)))
+        Assert.Equal(0, Count(Matched)) ' the sale's session is outside the period
+        Assert.True(GA.UpdateSaleCancel(C, False, New GBasic.GBDate(#5/20/2025#), New GBasic.GBDate(#5/21/2025#)))
+        Assert.Equal(1, Count(Matched))
+    End Sub
+
+    <Fact>
     Public Sub InvoicingOrdersPaymentsDiscountsAndCommissionsThenUndoing()
         Dim NbSale, NbCertified As Integer
         Dim Ref As String = LoadShift(#6/7/2025#, NbSale, NbCertified)

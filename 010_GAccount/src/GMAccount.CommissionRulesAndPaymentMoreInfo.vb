@@ -82,7 +82,11 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.BDiscount=" & IsDiscount.VBtoSQL(MDB.BaseType)
         If IVouchers <> "" Then SQL = SQL & " AND S.Voucher IN (" & IVouchers & ")"
 
-        Result = MDB.ExecuteQueryWithResultNoNbr(SQL, RSSO)
+        If Result Then Result = MDB.ExecuteQueryWithResultNoNbr(SQL, RSSO)
+        If Not Result Then
+            If TypeOf RSSO Is GMDBResultSet Then RSSO.Close()
+            Return False
+        End If
 
         If GCommit Then Result = MDB.BeginTransaction()
 
@@ -396,13 +400,13 @@ Partial Public Class GMAccount
         SQL = SQL & " AND MoreInfoCode" & MoreInfo.Code.VBtoSQLEgal
         SQL = SQL & " AND Info" & OldMoreInfo.VBtoSQLEgal
 
-        If GCommit Then
+        If GCommit And Result Then
             Result = MDB.BeginTransaction()
+            If Result Then Result = MDB.ExecuteQuery(SQL)
+            MDB.EndTransaction(Result)
+        ElseIf Result Then
+            Result = MDB.ExecuteQuery(SQL)
         End If
-
-        If Result Then Result = MDB.ExecuteQuery(SQL)
-
-        If GCommit Then MDB.EndTransaction(Result)
 
         If Not Result Then
             GAI.Error.Class = "GMAccount"

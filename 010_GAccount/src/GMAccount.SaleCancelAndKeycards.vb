@@ -354,6 +354,7 @@ Partial Public Class GMAccount
                     '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++
                     '                   recherche du client
                     '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                    CT = New GClient
                     ClNum.Value = GetNumBadge(SMoreInfo.Info)
                     bExist = GGCLientGGCGlobal_definst.GGC.FindClientFromOperationDate(SOperation.CompanyCode, ClNum, SOperation.OperationDate, ClCode)
                     If bExist Then
@@ -447,7 +448,7 @@ Partial Public Class GMAccount
         Dim CommandSQL As String
         CommandSQL = "UPDATE RecycledKeycard "
         CommandSQL = CommandSQL & "Set SerialNumber" & RKeycard.SerialNumber.VBtoSQLEgal
-        CommandSQL = CommandSQL & ", RecycledDate=" & RKeycard.RecycledDate.DateVBtoSQL(MDB.BaseType)
+        CommandSQL = CommandSQL & ", RecycledDate=" & RKeycard.RecycledDate.DateTimeVBtoSQL(MDB.BaseType)
         CommandSQL = CommandSQL & " WHERE CompanyCode " & RKeycard.CompanyCode.VBtoSQLEgal
         CommandSQL = CommandSQL & " AND SCashstate_internalRef " & RKeycard.SCashState_InternalRef.VBtoSQLEgal
         CommandSQL = CommandSQL & " AND InternalRef " & RKeycard.InternalRef.VBtoSQLEgal

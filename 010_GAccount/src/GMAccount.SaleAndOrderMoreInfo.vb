@@ -464,7 +464,7 @@ Partial Public Class GMAccount
         Dim Nbr As Integer
         GResult = True
 
-        SQLstring = " SELECT OrderOperation_CompanyCode,OrderOperation_CashStateRef,OrderOperation_InternalRef,TransactionCode,OperationDate,OperationType,NumFirstTicket"
+        SQLstring = " SELECT OrderOperation_CompanyCode,OrderOperation_CashStateRef,OrderOperation_InternalRef"
         SQLstring = SQLstring & ",MoreInfoCompanyCode,MoreInfoCode,Info,Quantity,NumOrder"
         SQLstring = SQLstring & " FROM OrderMoreInfo"
         SQLstring = SQLstring & " WHERE OrderOperation_CompanyCode" & OrderOperation.CompanyCode.VBtoSQLEgal

@@ -85,8 +85,8 @@ Partial Public Class GMAccount
                 ' order after the copy, all with the same outcome, so the three databases keep or
                 ' drop this session together.
                 ReturnValue = GGlobal.MDB.BeginTransaction
-                ReturnValue = GSaleGSLGlobal_definst.GSL.BeginTransaction
-                ReturnValue = GGCLientGGCGlobal_definst.GGC.BeginTransaction
+                ReturnValue = GSaleGSLGlobal_definst.GSL.BeginTransaction And ReturnValue
+                ReturnValue = GGCLientGGCGlobal_definst.GGC.BeginTransaction And ReturnValue
                 If ReturnValue = True Then
                     GCashState.CompanyCode.Value = GSaleGSLGlobal_definst.GSL.SCashState.CompanyCode.Value
                     GCashState.InternalRef.Value = GSaleGSLGlobal_definst.GSL.SCashState.InternalRef.Value

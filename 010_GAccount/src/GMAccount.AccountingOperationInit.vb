@@ -152,7 +152,7 @@ Partial Public Class GMAccount
         Op.CurrencyCode.Value = SOperation.CurrencyCode.Value
         Op.CurrencyTicketPrice.Value = SOperation.CurrencyTicketPrice.Value
         Op.NumControlTicket = SOperation.NumControlTicket
-        Op.PriceGroupCompanyCode.Value = SOperation.CompanyCode.Value
+        Op.PriceGroupCompanyCode.Value = SOperation.TicketCompanyCode.Value
         Op.PriceGroupCode.Value = SOperation.PriceGroupCode.Value
 
         If SOperation.ContractCustomerCode.Value <> "" Then

@@ -167,7 +167,7 @@ Partial Public Class GMAccount
     Public Function InvoicingPaymentOperation(CompanyCode As GBasic.GBString, ICode As GBasic.GBString, StartDate As GBasic.GBDate, EndDate As GBasic.GBDate, ContractCustomerCode As GBasic.GBString, GCommit As Boolean) As Boolean
         Dim SQL As String
         Dim NRecords As Integer
-        Dim i As Short
+        Dim i As Integer
         Dim MyResult As GMDBResultSet = Nothing
         Dim OK As Boolean = True
 
@@ -184,7 +184,7 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.PaymentTypeCode" & GDataGDGlobal_definst.GD.GDConfig.TermPayment_Code.VBtoSQLDiff
         OK = MDB.ExecuteQueryWithResult(SQL, MyResult, NRecords)
 
-        If GCommit Then OK = MDB.BeginTransaction()
+        If GCommit Then OK = MDB.BeginTransaction() And OK
         For i = 0 To NRecords - 1
             SQL = "INSERT INTO PaymentOperationInvoice (PaymentOperation_CompanyCode,PaymentOperation_CashStateRef,"
             SQL = SQL & "PaymentOperationInternalRef,Invoice_CompanyCode,Invoice_Code)"
@@ -262,8 +262,8 @@ Partial Public Class GMAccount
         End If
         OK = MDB.ExecuteQueryWithResultNoNbr(SO, MyResult1)
 
-        If GCommit Then OK = MDB.BeginTransaction()
-        Do While Not MyResult1.EOF
+        If GCommit Then OK = MDB.BeginTransaction() And OK
+        Do While OK AndAlso Not MyResult1.EOF
             If GroupCode.Value <> "" Then
                 NumTicket = Trim(MyResult1.rdoColumns("TicketCode").Value) & Trim(Str(MyResult1.rdoColumns("TicketMinUnit").Value))
                 oTicket = FindColItem(oTickets, NumTicket)
@@ -368,8 +368,8 @@ Partial Public Class GMAccount
         End If
         OK = MDB.ExecuteQueryWithResultNoNbr(SO, MyResult1)
 
-        If GCommit Then OK = MDB.BeginTransaction()
-        Do While Not MyResult1.EOF
+        If GCommit Then OK = MDB.BeginTransaction() And OK
+        Do While OK AndAlso Not MyResult1.EOF
             If GroupCode.Value <> "" Then
                 NumTicket = Trim(MyResult1.rdoColumns("TicketCode").Value) & Trim(Str(MyResult1.rdoColumns("TicketMinUnit").Value))
                 oTicket = FindColItem(oTickets, NumTicket)

@@ -65,6 +65,11 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.BDiscount=" & BFalse.VBtoSQL(MDB.BaseType)
         If IVouchers <> "" Then SQL = SQL & " AND S.Voucher IN (" & IVouchers & ")"
         Result = MDB.ExecuteQueryWithResultNoNbr(SQL, Rs)
+        If Result = False Then
+            If Not Rs Is Nothing Then Rs.Close()
+            InvoicingDiscountSaleOperation = False
+            Exit Function
+        End If
         'If GCommit then
         If GCommit Then Result = MDB.BeginTransaction()
         'for every sale operation
@@ -182,6 +187,11 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.BDiscount=" & BFalse.VBtoSQL(MDB.BaseType)
         If IVouchers <> "" Then SQL = SQL & " AND S.Voucher IN (" & IVouchers & ")"
         Result = MDB.ExecuteQueryWithResultNoNbr(SQL, Rs)
+        If Result = False Then
+            If Not Rs Is Nothing Then Rs.Close()
+            InvoicingDiscountOrderOperation = False
+            Exit Function
+        End If
         'If GCommit then
         If GCommit Then Result = MDB.BeginTransaction()
         'for every order operation
@@ -299,7 +309,12 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.ContractCustomerCode" & ContractCustomerCode.VBtoSQLEgal
         SQL = SQL & " AND S.BDiscount=" & BFalse.VBtoSQL(MDB.BaseType)
         If IVouchers <> "" Then SQL = SQL & " AND S.Voucher IN (" & IVouchers & ")"
-        Result = MDB.ExecuteQueryWithResultNoNbr(SQL, Rs)
+        If Result = True Then Result = MDB.ExecuteQueryWithResultNoNbr(SQL, Rs)
+        If Result = False Then
+            If Not Rs Is Nothing Then Rs.Close()
+            InvoicingCommissionSaleOperation = False
+            Exit Function
+        End If
         'If GCommit then
         If GCommit Then Result = MDB.BeginTransaction()
         While Not Rs.EOF

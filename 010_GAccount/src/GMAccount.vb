@@ -221,8 +221,10 @@ Partial Public Class GMAccount
                 InitCashState(MyResult, CashState)
             End If
         End If
-        ' Close is called whether or not the query succeeded.
-        MyResult.Close()
+        ' Close is called whether or not the query succeeded, whenever a result set exists.
+        If MyResult IsNot Nothing Then
+            MyResult.Close()
+        End If
         FindCashStateWithOutKey = Success
     End Function
 
@@ -567,8 +569,10 @@ Partial Public Class GMAccount
                 PaymentOperation.ExternalRef.SQLToVB(MyResult.rdoColumns("ExternalRef").Value)
             End If
         End If
-        ' Close is called on both the success path and the failure path.
-        MyResult.Close()
+        ' Close is called on both the success path and the failure path, whenever a result set exists.
+        If MyResult IsNot Nothing Then
+            MyResult.Close()
+        End If
         FindPaymentOperation = Success
     End Function
 #End Region

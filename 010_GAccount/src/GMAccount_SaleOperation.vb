@@ -324,7 +324,7 @@ Partial Public Class GMAccount
              "ContractCustomerCompanyCode" + "," + "MSaleOperation_CompanyCode" + "," + "ContractCustomerCode" + "," + "Voucher" + "," + _
              "MSaleOperation_InternalRef" + "," + "PaymentOperation_CompanyCode" + "," + _
              "PaymentOperation_CashStateRef" + "," + _
-             "PaymentOperation_InternalRef" + "," + "BInvoice" + "," + _
+             "PaymentOperation_InternalRef" + "," + "BInvoice" + "," + "BDiscount" + "," + _
              "TaxAmount" + "," + "RealNumberOfPrinted" + "," + "RealNumberOfDuplicate" + "," + _
              "ClientCompanyCode" + "," + "ClientCode" + "," + _
              "OrderCompanyCode" + "," + "OrderCode" + "," + "NumberOfUnit" + "," + _
@@ -382,6 +382,7 @@ Partial Public Class GMAccount
         SaleOperation.Voucher.SQLToVB(rs("Voucher").Value)
         ' Boolean columns are read back with the same database type used to write them.
         SaleOperation.BInvoice.SQLToVB(rs("BInvoice"), GGlobal.MDB.BaseType)
+        SaleOperation.BDiscount.SQLToVB(rs("BDiscount"), GGlobal.MDB.BaseType)
         SaleOperation.MSaleOperation_CompanyCode.SQLToVB(rs("MSaleOperation_CompanyCode").Value)
         SaleOperation.MSaleOperation_CashStateRef.SQLToVB(rs("MSaleOperation_CashStateRef").Value)
 

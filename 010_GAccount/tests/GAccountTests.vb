@@ -193,6 +193,16 @@ Public Class GAccountTests
     End Sub
 
     <Fact>
+    Public Sub ASaleFoundAndUpdatedKeepsItsDiscountFlag()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#1/20/2025#, NbSale, NbCertified)
+        Assert.True(GA.InvoicingDiscountSaleOperation(Company, New GBasic.GBString("D120"), New GBasic.GBDate(#1/21/2025#), New GBasic.GBString(""), New GBasic.GBString("K1"), "", True))
+        Dim Sale As New GAccount.GSaleOperation
+        Assert.True(GA.FindSaleOperation(Company, New GBasic.GBString(Ref), 1, Sale) AndAlso Sale.Update(True))
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM SaleOperation WHERE BDiscount<>0 AND InternalRef=1 AND CashState_InternalRef='" & Ref & "'"))
+    End Sub
+
+    <Fact>
     Public Sub InvoicingFiltersMoreInfoAndErasingPersonalData()
         Dim NbSale, NbCertified As Integer
         Dim Ref As String = LoadShift(#7/8/2025#, NbSale, NbCertified)

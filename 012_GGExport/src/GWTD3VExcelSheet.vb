@@ -95,7 +95,8 @@ Friend Class GWTD3VExcelSheet
                     If ColExp.Visible.Value = False Then Continue For
                     ' The value is stored in the column, then formatted and translated in
                     ' place. This order must hold because Append reads the final Val.
-                    ColExp.Val.Value = GetValue(ColExp.RefInfo_Code, ColExp.Val.Value, customer, currentPeriod, reader)
+                    Dim configuredValue As String = ColExp.Val.Value
+                    ColExp.Val.Value = GetValue(ColExp.RefInfo_Code, configuredValue, customer, currentPeriod, reader)
                     If Not GGlobal.MColExp.FormatVal(ColExp) Then
                         ' A fatal error stops the whole run, not just this customer, because
                         ' nothing between here and Run catches it. Lines already written stay
@@ -106,6 +107,7 @@ Friend Class GWTD3VExcelSheet
                         Throw FatalException.FromError()
                     End If
                     text.Append(ColExp.Val.Value)
+                    ColExp.Val.Value = configuredValue
                 Next
                 If Not GGlobal.BatchFile.WriteLine(text.ToString()) Then
                     Throw FatalException.FromError()

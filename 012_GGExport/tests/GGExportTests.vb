@@ -115,6 +115,16 @@ Public Class GGExportTests
         ' The file starts with its first field (no byte order mark).
         Assert.Equal(CByte(AscW("C"c)), File.ReadAllBytes(Out)(0))
         Assert.Contains("D3VL: Suivi Excel non trouvé (Valley Bank) (C002)", GGlobal.Traces)
+
+        ' A fixed column keeps its configured value on every line, also when it is translated.
+        Assert.True(GGlobal.MDB.ExecuteQuery("INSERT INTO Line (CompanyCode, Code, Label) VALUES ('D3V', 'T5L', 'Fixed');" &
+            "INSERT INTO ColExp (CompanyCode, Line_Code, NumOrder, Visible, Val, RefInfo_Code, Length) VALUES ('D3V', 'T5L', 1, 1, NULL, 100, 0), ('D3V', 'T5L', 2, 1, 'E', 1, 1);" &
+            "INSERT INTO ColExpTranslation (CompanyCode, Line_Code, NumOrder, Source, Target) VALUES ('D3V', 'T5L', 2, 'E', 'EUR')"))
+        Table.Line_Code.Value = "T5L"
+        Assert.True(GGlobal.BatchFile.Open(Out, False))
+        Assert.True(New GWTD3VExcelSheet().Run(Table))
+        GGlobal.BatchFile.Close()
+        Assert.Equal({"C001EUR", "C001EUR"}, File.ReadAllLines(Out))
     End Sub
 
     Private Function Shown(ByVal Bytes() As Byte) As String

@@ -92,6 +92,7 @@ Friend Class frmFileExp
 			End If
 			
 		Catch ex As Exception
+			If txtFileExp.Text = vbNullString Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
 			
 		End Try
 		

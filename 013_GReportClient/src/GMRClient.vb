@@ -26,8 +26,9 @@ Friend Class GMRClient
         ' With GCommit False the caller owns the transaction, and the delete joins it.
         If GCommit Then OK = GGlobal.MDB.BeginTransaction
         Req = "DELETE FROM Client"
-        ' OK here is the delete's own result, and it is what EndTransaction receives.
-        OK = GGlobal.MDB.ExecuteQuery(Req)
+        ' OK here is the delete's own result (or False when BeginTransaction failed), and it
+        ' is what EndTransaction receives.
+        If OK Then OK = GGlobal.MDB.ExecuteQuery(Req)
 
         If GCommit Then
             GGlobal.MDB.EndTransaction(OK)
@@ -219,11 +220,15 @@ Public Class GReport_Client
                 ' Make returns False, and the rows already inserted stay in the table.
                 OK = GRClient.AddNew(False)
                 If Not (OK) Then
+                    RSClient.Close()
                     Make = False
                     Exit Function
                 End If
                 RSClient.MoveNext()
             End While
+        End If
+        If Not RSClient Is Nothing Then
+            RSClient.Close()
         End If
 
         ' If the source query fails, OK stays False. An empty result returns True with the
@@ -274,11 +279,15 @@ Public Class GReportFamily
                 ' A failed insert stops the copy; the families already added stay.
                 OK = GRFamily.AddNew(False)
                 If Not (OK) Then
+                    RSFamily.Close()
                     Make = False
                     Exit Function
                 End If
                 RSFamily.MoveNext()
             End While
+        End If
+        If Not RSFamily Is Nothing Then
+            RSFamily.Close()
         End If
 
         Make = OK
@@ -500,6 +509,7 @@ Public Class GReportClientFollowup
         Dim OK As Boolean
         Dim HaveOrder As Boolean
         Dim HaveSale As Boolean
+        Dim InsertFailed As Boolean
         Dim I As Short
         Dim Debit As Double
         Dim Credit As Double
@@ -519,6 +529,7 @@ Public Class GReportClientFollowup
         OK = True
         HaveOrder = False
         HaveSale = False
+        InsertFailed = False
 
         ' The follow-up table is emptied in its own transaction before any reading, so Make
         ' always rebuilds it from scratch. If the delete fails, nothing is read.
@@ -535,6 +546,10 @@ Public Class GReportClientFollowup
             If I = 2 Then WorkTable = GGCLient.GDeclaration.EOrderWorkTable.EOWTHistorical
             Req = Req & " FROM " & GGCLientGGCGlobal_definst.GGC.GetOrderTableName(WorkTable)
             Req = Req & " WHERE Client_Code" & ClientCode.VBtoSQLEgal
+            If Not (RSO Is Nothing) Then
+                RSO.Close()
+                RSO = Nothing
+            End If
             OK = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(Req, RSO)
             If OK Then
                 If Not (RSO.EOF) Then
@@ -565,7 +580,7 @@ Public Class GReportClientFollowup
                         ' MoveNext is skipped in that case, and the While condition stops on
                         ' OK.
                         OK = GRClientFollowup.AddNew(True)
-                        If OK Then RSO.MoveNext()
+                        If OK Then RSO.MoveNext() Else InsertFailed = True
                     End While
                 End If
             End If
@@ -579,6 +594,10 @@ Public Class GReportClientFollowup
             If I = 2 Then PWorktable = GGCLient.GDeclaration.EPaymentOrderWorkTable.EPOWTHistorical
             Req = Req & " FROM " & GGCLientGGCGlobal_definst.GGC.GetPaymentTableName(PWorktable)
             Req = Req & " WHERE Client_Code" & ClientCode.VBtoSQLEgal
+            If Not (RSSs Is Nothing) Then
+                RSSs.Close()
+                RSSs = Nothing
+            End If
             OK = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(Req, RSSs)
             If OK Then
                 If Not (RSSs.EOF) Then
@@ -602,15 +621,15 @@ Public Class GReportClientFollowup
                             Credit = Credit + GRClientFollowup.Amount.Value
                         End If
                         OK = GRClientFollowup.AddNew(True)
-                        If OK Then RSSs.MoveNext()
+                        If OK Then RSSs.MoveNext() Else InsertFailed = True
                     End While
                 End If
             End If
         Next I
-        ' The result is True when at least one order or payment row was found, whatever the
-        ' outcome of the inserts above. A client with no rows gives False, but the follow-up
+        ' The result is True when at least one order or payment row was found and every
+        ' insert above succeeded. A client with no rows gives False, but the follow-up
         ' table has already been emptied.
-        OK = HaveOrder Or HaveSale
+        OK = (HaveOrder Or HaveSale) And Not InsertFailed
 
         ' Worked example: orders 150 current and 50 historical give Total 200 and Debit 50.
         ' Payments 120, all historical, give TotalPayment 120 and Credit 120. So Solde is 120
@@ -619,7 +638,7 @@ Public Class GReportClientFollowup
         SoldeEncash = Credit - Debit
         TotalSolde = GDataGDGlobal_definst.GD.MainCurrency.FormatCurrency(Solde, True)
         TotalSolde2 = GDataGDGlobal_definst.GD.MainCurrency.FormatCurrency(SoldeEncash, True)
-        ' Only the last result set held by each variable is closed here.
+        ' The last result set held by each variable is closed here.
         If Not RSSs Is Nothing Then
             RSSs.Close()
         End If

@@ -31,8 +31,8 @@ Public Class GGReportClient
 
 
 	''' <summary>
-	''' Runs its steps only while GGlobal.InitOK is False; a later call skips them all and
-	''' returns True.
+	''' Runs its steps only while GGlobal.InitOK is False, that is until an Init succeeds; a
+	''' later call skips them all and returns True.
 	''' </summary>
 	Function Init() As Boolean
 		Dim FirstInitOK As Boolean
@@ -108,7 +108,7 @@ Public Class GGReportClient
 			End If
 
 			GGlobal.DATEFORM = GBasic.GBDate.StringFormatOfDate
-			GGlobal.InitOK = True
+			GGlobal.InitOK = FirstInitOK
 		End If
 
 
@@ -135,10 +135,12 @@ Public Class GGReportClient
 
 	End Sub
 	''' <summary>
-	''' Each new instance replaces every shared handler in GGlobal, so all callers use those of
-	''' the newest instance.
+	''' Each new instance made before a successful Init replaces every shared handler in GGlobal,
+	''' so all callers use those of the newest instance.
 	''' </summary>
 	Private Sub Class_Initialize_Renamed()
+
+		If GGlobal.InitOK = True Then Exit Sub
 
 		GGlobal.Config = New GBasic.GConfig
 		GGlobal.MMessage = New GBasic.GMMessage

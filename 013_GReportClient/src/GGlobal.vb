@@ -512,13 +512,13 @@ Module GGlobal
                                     ' A wildcard pattern is cut down to the code part, which is 3
                                     ' characters here or 5 with long codes. "AB*" stays "AB*", and
                                     ' "AB*12" becomes "AB*".
-                                    If (ll < 5) And (p < 4) Then
+                                    If (p > 0) And (ll < 5) And (p < 4) Then
                                         TValue.Value = Left(TValue.Value, p)
                                     End If
                                     TValue.Value = Mid(TValue.Value, 1, 3)
                                 Else
                                     ll = Len(TValue.Value)
-                                    If (ll < 7) And (p < 6) Then
+                                    If (p > 0) And (ll < 7) And (p < 6) Then
                                         TValue.Value = Left(TValue.Value, p)
                                     End If
                                     TValue.Value = Mid(TValue.Value, 1, 5)

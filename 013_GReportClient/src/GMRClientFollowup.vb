@@ -19,7 +19,9 @@ Class GMRClientFollowup
 
         Req = "DELETE FROM ClientFollowup"
 
-        RC = GGlobal.MDB.ExecuteQuery(Req)
+        If (RC) Then
+            RC = GGlobal.MDB.ExecuteQuery(Req)
+        End If
 
         If (GCommit) Then
             GGlobal.MDB.EndTransaction(RC)

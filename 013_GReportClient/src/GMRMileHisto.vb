@@ -19,7 +19,9 @@ Class GMRMileHisto
 
         Req = "DELETE FROM MileHisto"
 
-        RC = GGlobal.MDB.ExecuteQuery(Req)
+        If (RC) Then
+            RC = GGlobal.MDB.ExecuteQuery(Req)
+        End If
 
         If (GCommit) Then
             GGlobal.MDB.EndTransaction(RC)

@@ -20,7 +20,9 @@ Public Class GMROrderHisto
 
         Req = "DELETE FROM OrderHisto"
 
-        RC = GGlobal.MDB.ExecuteQuery(Req)
+        If (RC) Then
+            RC = GGlobal.MDB.ExecuteQuery(Req)
+        End If
 
         If (GCommit) Then
             GGlobal.MDB.EndTransaction(RC)

@@ -18,9 +18,13 @@ Public Class GMROrderList
         ' Order lines in SOOrderList are removed before the orders in OrderList, so no line is
         ' left behind for an order that is already gone.
         SQLstring = "DELETE FROM SOOrderList"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         SQLstring = "DELETE FROM OrderList"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         If (GCommit = True) Then
             MDB.EndTransaction(GC)
         End If

@@ -15,7 +15,9 @@ Class GMRPaymentHisto
         End If
         ' Every row is deleted, with no filter by company or period.
         SQLstring = "DELETE FROM PaymentHisto"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         If (GCommit = True) Then
             MDB.EndTransaction(GC)
         End If

@@ -19,7 +19,9 @@ Public Class GMRPaymentOrderHisto
             GC = MDB.BeginTransaction
         End If
         SQLstring = "DELETE FROM PaymentOrderHisto"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         If (GCommit = True) Then
             MDB.EndTransaction(GC)
         End If

@@ -15,7 +15,9 @@ Class GMRPaymentOrderList
         ' Deletes all payment orders at once. The result of this statement decides the value
         ' returned.
         SQLstring = "DELETE FROM PaymentOrderList"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         If (GCommit = True) Then
             MDB.EndTransaction(GC)
         End If

@@ -14,7 +14,9 @@ Class GMRSaleHisto
         End If
         ' Removes all rows. Failure is reported in GRCI.Error with this class and method name.
         SQLstring = "DELETE FROM SaleHisto"
-        GC = MDB.ExecuteQuery(SQLstring)
+        If (GC = True) Then
+            GC = MDB.ExecuteQuery(SQLstring)
+        End If
         If (GCommit = True) Then
             MDB.EndTransaction(GC)
         End If

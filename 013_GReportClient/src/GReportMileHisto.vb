@@ -68,6 +68,7 @@ Public Class GReportMileHisto
             OK = GGlobal.MakeColLabel(Col6, Company, grp3)
         End If
 
+        Try
         If OK Then
             ' Resets the card-column marker. FillData sets it to 1, 3 or 5 when a card number
             ' appears in that group's code column.
@@ -185,9 +186,11 @@ Public Class GReportMileHisto
             Loop
         End If
 
+        Finally
         If Not myResult Is Nothing Then
             myResult.Close()
         End If
+        End Try
 
         GBasicGBGlobal_definst.GB.FSystem.Sleep(500)
 
@@ -207,7 +210,11 @@ Public Class GReportMileHisto
 
         Select Case grp
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                colCode.Value = Ticket.Unit_Code.Value & Format(TicketUsage, "00")
+                If Not Ticket Is Nothing Then
+                    colCode.Value = Ticket.Unit_Code.Value & Format(TicketUsage, "00")
+                Else
+                    colCode.Value = MilesLabel.Value
+                End If
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTicket
                 TicketCode.Value = ""
                 If Not Ticket Is Nothing Then
@@ -284,7 +291,11 @@ Public Class GReportMileHisto
             ' Listed so the date label set above is not overwritten by the Case Else lookup.
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCDate
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                colLabel.Value = GGlobal.FindBestValidityLabel(Ticket.Unit_CompanyCode.Value, Ticket.Unit_Code.Value, TicketUsage)
+                If Not Ticket Is Nothing Then
+                    colLabel.Value = GGlobal.FindBestValidityLabel(Ticket.Unit_CompanyCode.Value, Ticket.Unit_Code.Value, TicketUsage)
+                Else
+                    colLabel.Value = ""
+                End If
             Case Else
                 colLabel.Value = GGlobal.FindStringValue(LabelList, TicketCode.Value)
         End Select
@@ -871,7 +882,7 @@ Public Class GReportMileHisto
 
         '--- Fin de requete intiale
 
-        TextOut = TextOut & " GROUP BY M.TransactionCode,M.CompanyCode,M.Label,M.Quantity"
+        TextOut = TextOut & " GROUP BY M.TransactionCode,M.CompanyCode,M.Label"
         If Not calendarcode Is Nothing Or grp1 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Or grp2 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Or grp3 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Then
             TextOut = TextOut & ",M.InsertDate"
         End If

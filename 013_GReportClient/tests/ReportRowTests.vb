@@ -1,0 +1,25 @@
+Imports GBasic
+Imports GReportClient.GDeclaration
+
+''' <summary>Rows the examples lack (manual miles, lines without tax, unknown clients), added for one case and removed after it.</summary>
+Partial Public Class ReportTests
+    Private Function MainDb() As String
+        Return IO.Path.Combine(S.GPath, "main.db")
+    End Function
+
+    <Fact>
+    Public Sub ManualMilesAreAddedUpAndGroupByValidityTime()
+        ReportSetup.Run(MainDb, "INSERT INTO MileHisto VALUES('C1', 'K1', 0, NULL, NULL, '2024-01-20 00:00:00', 'Bonus', 50), ('C1', 'K1', 0, NULL, NULL, '2024-01-21 00:00:00', 'Bonus', 30)")
+        Try
+            Dim mile As GReportClient.GReportMileHisto = Nothing
+            For Each m As EJounalMilesGrpCriteria In {EJounalMilesGrpCriteria.EJGCTime, EJounalMilesGrpCriteria.EJGCClientCode}
+                mile = New GReportClient.GReportMileHisto
+                Assert.True(mile.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, m, m, m, 1, False, True, New GUI.GStatusBar))
+            Next
+            mile.Edit(Dest, 0, 0, 0, 1, False, True, NoTitle, Nothing)
+            Assert.Contains("C1 |  |  | Bonus | 1 | 0 | 0 | 0 | 0 | 1 | K1 |  |  |  |  |  |  |  |  | 80", S.Output("MileHistoSimple"))
+        Finally
+            ReportSetup.Run(MainDb, "DELETE FROM MileHisto WHERE TransactionCode=0")
+        End Try
+    End Sub
+End Class

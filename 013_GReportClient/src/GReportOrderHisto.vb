@@ -173,7 +173,7 @@ Public Class GReportOrderHisto
         Make = GGlobal.MROrderHisto.DeleteAllGROrderHisto(True)
 
         'Création des périodes si date limite
-        If calendarcode IsNot Nothing Then
+        If Make AndAlso calendarcode IsNot Nothing Then
             ' With a calendar, MakeTMPPeriods fills Conditions with the date condition on
             ' CO.OrderDate. That condition replaces the DateDeb/DateEnd range, which is then
             ' ignored.
@@ -277,19 +277,21 @@ Public Class GReportOrderHisto
         queryFinal = queryFinal & querySort
 
         ' The result set is closed below whether or not the query succeeded.
-        Make = GGC.ExecuteQueryWithResultNoNbr(queryFinal, myResultSet)
+        If Make Then
+            Make = GGC.ExecuteQueryWithResultNoNbr(queryFinal, myResultSet)
+        End If
         If Make Then
             Make = MakeTs(Company, Tickets, myLabels)
             ' Level labels are only built for the levels in use (NbGrp). FillData reads Col4 and
             ' Col6 only for those levels too.
-            Make = MakeColLabel(Col2, Company, grp1)
+            Make = Make AndAlso MakeColLabel(Col2, Company, grp1)
             If NbGrp >= 2 Then
-                Make = MakeColLabel(Col4, Company, grp2)
+                Make = Make AndAlso MakeColLabel(Col4, Company, grp2)
             End If
             If NbGrp >= 3 Then
-                Make = MakeColLabel(Col6, Company, grp3)
+                Make = Make AndAlso MakeColLabel(Col6, Company, grp3)
             End If
-            Make = FillTable(myLabels, grp1, grp2, grp3, NbGrp, _
+            Make = Make AndAlso FillTable(myLabels, grp1, grp2, grp3, NbGrp, _
                   myResultSet, calendarcode, Detail, DetailGroup, Units, ProductTypes, CustomerTypes, Validities)
         End If
         If myResultSet IsNot Nothing Then
@@ -323,14 +325,14 @@ Public Class GReportOrderHisto
                     End If
                     If PartialProd(q).Egality.Value = True Then
                         '=
-                        Egality = True
-                        ' Only the first criterion opens the bracket. A later equality criterion
-                        ' joins with OR.
-                        If q = 1 Then
+                        ' An equality criterion opens the bracket when none is open. A later
+                        ' equality criterion joins with OR.
+                        If Egality = False Then
                             which = which & " AND ( "
                         Else
                             which = which & " OR "
                         End If
+                        Egality = True
                         which += temp
                     Else
                         '<>
@@ -650,9 +652,10 @@ Public Class GReportOrderHisto
                         If [Continue] = True Then
                             MyRecord.EuroPrice.Value = EuroPrice
                         End If
-                        [Continue] = GD.MainCurrency.Convert(MyRecord.Amount.Value, GD.SecondCurrency, EuroAmount)
-                        If [Continue] = True Then
+                        If GD.MainCurrency.Convert(MyRecord.Amount.Value, GD.SecondCurrency, EuroAmount) Then
                             MyRecord.EuroAmount.Value = EuroAmount
+                        Else
+                            [Continue] = False
                         End If
                     End If
                     MyRecord.Valid.Value = True    'cas de l'impression de la grande table
@@ -676,9 +679,10 @@ Public Class GReportOrderHisto
                         End If
                     End If
                     ' Itt counts the rows actually added.
-                    [Continue] = MyRecord.AddNew(False)
-                    If [Continue] Then
+                    If MyRecord.AddNew(False) Then
                         Itt = Itt + 1
+                    Else
+                        [Continue] = False
                     End If
                 End If
                 ' On failure the cursor is left on the current row, which also ends the loop.
@@ -962,7 +966,7 @@ Public Class GReportOrderHisto
         GRCI.CR.set_FFormulas(CShort(x + 9), "FFormat='" & GD.MainCurrency.CFormat.VBtoCR & "'")
         ' Without a second currency, slots x+10, x+11, x+18 and x+19 are not written.
         If GD.SecondCurrency IsNot Nothing Then
-            GRCI.CR.set_FFormulas(CShort(x + 10), "FCodeAlphaEuro=' " & Symbol & "'")
+            GRCI.CR.set_FFormulas(CShort(x + 10), "FCodeAlphaEuro=' " & GD.SecondCurrency.CodeAlpha.VBtoCR & "'")
             GRCI.CR.set_FFormulas(CShort(x + 11), "FFormatEuro='" & GD.SecondCurrency.CFormat.VBtoCR & "'")
         End If
 

@@ -22,4 +22,14 @@ Partial Public Class ReportTests
             ReportSetup.Run(MainDb, "DELETE FROM MileHisto WHERE TransactionCode=0")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OrderHistoryTakesMixedPartialProductionCriteriaAndNamesTheSecondCurrency()
+        Dim g As EJounalGrpCriteria = EJounalGrpCriteria.EJGCClientCode
+        Dim order As New GReportClient.GReportOrderHisto
+        Assert.True(order.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, L("!True", "True"), Jan1, Jan31, Nothing, g, g, g, 1, False, True, New GUI.GStatusBar))
+        order.Edit(CShort(Dest), g, g, g, 1, False, True, NoTitle, Nothing)
+        Assert.Contains("C1 | O1 | 0 | DAY01 | PG1 | Day pass | 3 |", S.Output("OrderHistoSimple"))
+        Assert.Contains("formula FCodeAlphaEuro = ' CHF'", S.Output("OrderHistoSimple"))
+    End Sub
 End Class

@@ -130,6 +130,8 @@ Public Class GReportOrderList
                 Status = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, MyOrderList.ClientCode, MyClient)
                 If Status = True Then
                     MyOrderList.ClientName.SQLToVB(MyClient.Name.Value & " " & MyClient.SurName.Value)
+                Else
+                    MyOrderList.ClientName.Value = ""
                 End If
                 If IsDBNull(ReadOrderList.rdoColumns("ExpectedSaleDate").Value) = True Then
                     MyOrderList.SaleDate.SetDateTimeNull()
@@ -148,6 +150,7 @@ Public Class GReportOrderList
                     MyOrderList.EditionDate.Value = ReadOrderList.rdoColumns("EditionDate").Value
                 End If
 
+                MyOrderList.CashdeskLabel.Value = ""
                 ' A cash desk is resolved only when the order has an edition date and an
                 ' internal reference. Otherwise the code stays blank.
                 If MyOrderList.EditionDate.DateIsNull OrElse IsDBNull(ReadOrderList.rdoColumns("InternalRef").Value) Then
@@ -387,6 +390,7 @@ Public Class GReportOrderList
                     If Status = True Then _
                         MyOrderList.TicketCode.SQLToVB(BoxCbField.Value & usage)
                 End If
+                MyOrderList.TicketLabel.Value = ""
                 If IsDBNull(MyResult.rdoColumns("TicketLabel").Value) = False Then _
                     MyOrderList.TicketLabel.SQLToVB(MyResult.rdoColumns("TicketLabel").Value)
                 If IsDBNull(MyResult.rdoColumns("Quantity").Value) Then
@@ -429,8 +433,8 @@ Public Class GReportOrderList
                 ' takes the tax out of it. For example, lines of 12.00 and 6.00 with taxes of
                 ' 2.00 and 1.00 give a gross total of 18.00, tax of 3.00 and net of 15.00.
                 If Status Then
-                    TaxRate.Value = MyResult.rdoColumns("TaxRate").Value
-                    Amount.Value = MyResult.rdoColumns("Amount").Value
+                    TaxRate.Value = If(IsDBNull(MyResult.rdoColumns("TaxRate").Value), 0.0, MyResult.rdoColumns("TaxRate").Value)
+                    Amount.Value = If(IsDBNull(MyResult.rdoColumns("Amount").Value), 0.0, MyResult.rdoColumns("Amount").Value)
                     Tax.Value = GDataGDGlobal_definst.GD.ExtractTax(Amount, TaxRate).Value
                     sumTax += Tax.Value
                     sumAmount += Amount.Value
@@ -546,7 +550,7 @@ Public Class GReportOrderList
                 GRCI.CR.FFormulas(17) = "FNo='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFNo)) & "'"
 
                 ' The internal status label is shown in the detail header.
-                GRCI.CR.FFormulas(18) = "FRHInternalStatus='" & StatusLabel & "'"
+                GRCI.CR.FFormulas(18) = "FRHInternalStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(StatusLabel) & "'"
                 ' Every formula written from here until SubreportToChange is reset below goes
                 ' to the Tickets subreport, and its indices start again at 0. Keep these lines
                 ' between the two assignments.

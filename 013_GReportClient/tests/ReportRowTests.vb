@@ -32,4 +32,19 @@ Partial Public Class ReportTests
         Assert.Contains("C1 | O1 | 0 | DAY01 | PG1 | Day pass | 3 |", S.Output("OrderHistoSimple"))
         Assert.Contains("formula FCodeAlphaEuro = ' CHF'", S.Output("OrderHistoSimple"))
     End Sub
+
+    <Fact>
+    Public Sub ListRowsTakeNothingFromThePreviousRow()
+        ReportSetup.Run(MainDb, "INSERT INTO CurrentOrder(CompanyCode, Code, Client_Code, OrderDate, InternalStatus, InsertDate, SendToHome) VALUES('C1', 'O2', 'K2', '2024-01-06 00:00:00', 0, '2024-01-06 00:00:00', 0);" &
+            "INSERT INTO SOCurrentOrder(CompanyCode, Order_Code, Client_Code, InternalRef, TicketCode, TicketUsage, TicketLabel, Quantity, TicketPrice, Amount, TaxRate) VALUES('C1', 'O2', 'K2', 1, 'DAY', 1, 'Day pass', 1, 40, 40, 7.7), ('C1', 'O2', 'K2', 2, NULL, NULL, NULL, 1, NULL, NULL, NULL)")
+        Try
+            Dim o As New GReportClient.GReportOrderList
+            Assert.True(o.MakeDetail("CurrentOrder", New GBString("O2")))
+            o.Edit("1", "", "Client's", New GBString("O2"), Dest)
+            Assert.Contains("C1 | 2 | O2 |  |  | 1 |  |  |  |", S.Output("OrderDetail"))
+            Assert.Contains("formula FRHInternalStatus = 'Client''s'", S.Output("OrderDetail"))
+        Finally
+            ReportSetup.Run(MainDb, "DELETE FROM SOCurrentOrder WHERE Order_Code='O2'; DELETE FROM CurrentOrder WHERE Code='O2'")
+        End Try
+    End Sub
 End Class

@@ -125,9 +125,11 @@ Public Class GReportPaymentHisto
 
         StatusBar.State(1, GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentHisto, Label.EStbConsultingDB) + "...")
 
-        ' Earlier rows are deleted before the query runs. The result of the delete is overwritten
-        ' by the next assignment to ok.
+        ' Earlier rows are deleted before the query runs. Make stops at once if the delete fails.
         ok = GGlobal.MRPaymentHisto.DeleteAllGRPaymentHisto(True)
+        If Not ok Then
+            Return ok
+        End If
 
         ' modein, appended to the WHERE clause in place of the date range, comes from this call.
         If calendarcode IsNot Nothing Then
@@ -320,16 +322,16 @@ Public Class GReportPaymentHisto
             Return ok
         End If
 
-        ' The payment type and currency lookups must be loaded before the loop reads them. ok is
-        ' reassigned by each call, so the check below sees only the last MakeColLabel result.
+        ' The payment type and currency lookups must be loaded before the loop reads them. ok
+        ' keeps any failure, so the check below fails if any of these loads fails.
         ok = MakePaymentType()
-        ok = MakeCurrencies()
-        ok = GGlobal.MakeColLabel(Col2, Company, grp1)
+        ok = MakeCurrencies() And ok
+        ok = GGlobal.MakeColLabel(Col2, Company, grp1) And ok
         If NbGrp >= 2 Then
-            ok = GGlobal.MakeColLabel(Col4, Company, grp2)
+            ok = GGlobal.MakeColLabel(Col4, Company, grp2) And ok
         End If
         If NbGrp >= 3 Then
-            ok = GGlobal.MakeColLabel(Col6, Company, grp3)
+            ok = GGlobal.MakeColLabel(Col6, Company, grp3) And ok
         End If
 
         If ok Then

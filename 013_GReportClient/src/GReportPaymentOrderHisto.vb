@@ -145,10 +145,13 @@ Imports GDeclaration
 		StatusBar.State(1, MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.EStbConsultingDB) & "...")
 		' Empties the temporary table first, so the report shows only this run's rows.
 		Make = MRPaymentOrderHisto.DeleteAllGRPaymentOrderHisto(True)
-		If Not calendarcode Is Nothing Then
+		If Make AndAlso Not calendarcode Is Nothing Then
 			' With a calendar code, whereTmpPeriod3 receives the period condition on
 			' P.PaymentDate, which replaces the DateDeb to DateEnd range.
 			Make = MakeTMPPeriods(Company, calendarcode, "P.PaymentDate", whereTmpPeriod3)
+		End If
+		If Not Make Then
+			GoTo Quit
 		End If
 		
 		Tmp1.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
@@ -247,14 +250,14 @@ Imports GDeclaration
 		End If
 		
 		Make = MakePaymentType
-		Make = MakeCurrencies
+		Make = MakeCurrencies And Make
 		
-		Make = MakeColLabel(Col2, Company, grp1)
+		Make = MakeColLabel(Col2, Company, grp1) And Make
 		If NbGrp >= 2 Then
-			Make = MakeColLabel(Col4, Company, grp2)
+			Make = MakeColLabel(Col4, Company, grp2) And Make
 		End If
 		If NbGrp >= 3 Then
-			Make = MakeColLabel(Col6, Company, grp3)
+			Make = MakeColLabel(Col6, Company, grp3) And Make
 		End If
 		If Make Then
 			' Reading stops at the first failure; rows already added stay in the temporary

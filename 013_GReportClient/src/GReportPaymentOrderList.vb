@@ -50,6 +50,10 @@ Imports VB = Microsoft.VisualBasic
 		rs = Nothing
 		' Empties the report table first, so each run shows only this query's rows.
 		bOK = GGlobal.MRPaymentOrderList.DeleteAllGRPaymentOrderList(True)
+		If Not bOK Then
+			Make = bOK
+			Exit Function
+		End If
 		
 		bOK = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(req, rs)
 		If Not bOK Then
@@ -69,6 +73,8 @@ Imports VB = Microsoft.VisualBasic
 					bOK = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, PaymentOrderList.ClientCode, C)
 					If bOK Then
 						PaymentOrderList.ClientName.SQLToVB(C.Name.Value & " " & C.SurName.Value)
+					Else
+						PaymentOrderList.ClientName.Value = ""
 					End If
 					If IsDbNull(rs.rdoColumns("PTCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
@@ -78,6 +84,8 @@ Imports VB = Microsoft.VisualBasic
 						If bOK Then
 							' Labels read as "Label (Code)", for example "Cash (CA)".
 							PaymentOrderList.PaymentType.SQLToVB(PayTyp.Label.Value & " (" & PayTyp.Code.Value & ")")
+						Else
+							PaymentOrderList.PaymentType.Value = ""
 						End If
 					End If
 					If IsDbNull(rs.rdoColumns("CUCode").Value) Then
@@ -89,6 +97,8 @@ Imports VB = Microsoft.VisualBasic
 						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, PaymentCurrency)
 						If bOK Then
 							PaymentOrderList.CurrencyLabel.SQLToVB(PaymentCurrency.Label.Value & " (" & PaymentCurrency.Code.Value & ")")
+						Else
+							PaymentOrderList.CurrencyLabel.Value = ""
 						End If
 					End If
 					If IsDbNull(rs.rdoColumns("Amount").Value) Then
@@ -98,6 +108,8 @@ Imports VB = Microsoft.VisualBasic
 					End If
 					If Not IsDbNull(rs.rdoColumns("ExternalRef").Value) Then
 						PaymentOrderList.ExternalRef.SQLToVB(rs.rdoColumns("ExternalRef").Value)
+					Else
+						PaymentOrderList.ExternalRef.Value = ""
 					End If
 					' The loop advances only when AddNew succeeds, so a failed insert ends the
 					' loop and that result is returned.
@@ -133,6 +145,10 @@ Imports VB = Microsoft.VisualBasic
 		bOK = True
 		rs = Nothing
 		bOK = GGlobal.MRPaymentOrderList.DeleteAllGRPaymentOrderList(True)
+		If Not bOK Then
+			MakeDetail = bOK
+			Exit Function
+		End If
 		
 		sSQL = "SELECT * FROM " & WorkTable
 		' VBtoSQLEgal is appended directly after the column name, so its text must begin with the
@@ -155,6 +171,8 @@ Imports VB = Microsoft.VisualBasic
 					bOK = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, PaymentOrderList.ClientCode, C)
 					If bOK Then
 						PaymentOrderList.ClientName.SQLToVB(C.Name.Value & " " & C.SurName.Value)
+					Else
+						PaymentOrderList.ClientName.Value = ""
 					End If
 					If IsDbNull(rs.rdoColumns("PaymentTypeCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
@@ -225,9 +243,13 @@ Imports VB = Microsoft.VisualBasic
 					End If
 					If Not IsDbNull(rs.rdoColumns("ExternalRef").Value) Then
 						PaymentOrderList.ExternalRef.SQLToVB(rs.rdoColumns("ExternalRef").Value)
+					Else
+						PaymentOrderList.ExternalRef.Value = ""
 					End If
 					If Not IsDbNull(rs.rdoColumns("Comment").Value) Then
 						PaymentOrderList.Comment.SQLToVB(rs.rdoColumns("Comment").Value)
+					Else
+						PaymentOrderList.Comment.Value = ""
 					End If
 					bOK = PaymentOrderList.AddNew(True)
 					If bOK Then

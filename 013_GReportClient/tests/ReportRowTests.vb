@@ -36,15 +36,20 @@ Partial Public Class ReportTests
     <Fact>
     Public Sub ListRowsTakeNothingFromThePreviousRow()
         ReportSetup.Run(MainDb, "INSERT INTO CurrentOrder(CompanyCode, Code, Client_Code, OrderDate, InternalStatus, InsertDate, SendToHome) VALUES('C1', 'O2', 'K2', '2024-01-06 00:00:00', 0, '2024-01-06 00:00:00', 0);" &
-            "INSERT INTO SOCurrentOrder(CompanyCode, Order_Code, Client_Code, InternalRef, TicketCode, TicketUsage, TicketLabel, Quantity, TicketPrice, Amount, TaxRate) VALUES('C1', 'O2', 'K2', 1, 'DAY', 1, 'Day pass', 1, 40, 40, 7.7), ('C1', 'O2', 'K2', 2, NULL, NULL, NULL, 1, NULL, NULL, NULL)")
+            "INSERT INTO SOCurrentOrder(CompanyCode, Order_Code, Client_Code, InternalRef, TicketCode, TicketUsage, TicketLabel, Quantity, TicketPrice, Amount, TaxRate) VALUES('C1', 'O2', 'K2', 1, 'DAY', 1, 'Day pass', 1, 40, 40, 7.7), ('C1', 'O2', 'K2', 2, NULL, NULL, NULL, 1, NULL, NULL, NULL);" &
+            "INSERT INTO CurrentPaymentOrder(CompanyCode, Code, Client_Code, PaymentDate, PaymentTypeCode, CurrencyCode, Amount) VALUES('C1', 'P3', 'K9', '2024-01-09 00:00:00', 'XX', 'USD', 10)")
         Try
             Dim o As New GReportClient.GReportOrderList
             Assert.True(o.MakeDetail("CurrentOrder", New GBString("O2")))
             o.Edit("1", "", "Client's", New GBString("O2"), Dest)
             Assert.Contains("C1 | 2 | O2 |  |  | 1 |  |  |  |", S.Output("OrderDetail"))
             Assert.Contains("formula FRHInternalStatus = 'Client''s'", S.Output("OrderDetail"))
+            Dim p As New GReportClient.GReportPaymentOrderList
+            Assert.True(p.Make("SELECT Code AS PCode, Client_Code AS CCode, PaymentTypeCode AS PTCode, CurrencyCode AS CUCode, PaymentDate, Amount, ExternalRef FROM CurrentPaymentOrder"))
+            p.Edit("0", "", "Client's", Nothing, Dest)
+            Assert.Contains("C1 | P3 | 2024-01-09 00:00:00 | K9 |  |  |", S.Output("PaymentOrderList"))
         Finally
-            ReportSetup.Run(MainDb, "DELETE FROM SOCurrentOrder WHERE Order_Code='O2'; DELETE FROM CurrentOrder WHERE Code='O2'")
+            ReportSetup.Run(MainDb, "DELETE FROM SOCurrentOrder WHERE Order_Code='O2'; DELETE FROM CurrentOrder WHERE Code='O2'; DELETE FROM CurrentPaymentOrder WHERE Code='P3'")
         End Try
     End Sub
 End Class

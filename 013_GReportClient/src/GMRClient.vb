@@ -56,7 +56,7 @@ Friend Class GMRClient
         OK = True
         If GCommit Then OK = GGlobal.MDB.BeginTransaction
         Req = "DELETE FROM Family"
-        OK = GGlobal.MDB.ExecuteQuery(Req)
+        If OK Then OK = GGlobal.MDB.ExecuteQuery(Req)
 
         If GCommit Then
             GGlobal.MDB.EndTransaction(OK)

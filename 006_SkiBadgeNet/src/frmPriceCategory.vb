@@ -27,10 +27,11 @@ Public Class frmPriceCategory
         Return pricecats(0)
 
       Case Else
-        Dim form As New frmPriceCategory
-        form.lstDisplay.Items.AddRange(pricecats)
-        ' Only a double-click sets OK. Cancel or closing the form returns Nothing.
-        Return If(form.ShowDialog() = DialogResult.OK, DirectCast(form.lstDisplay.SelectedItem, GPriceCategory), Nothing)
+        Using form As New frmPriceCategory
+          form.lstDisplay.Items.AddRange(pricecats)
+          ' Only a double-click sets OK. Cancel or closing the form returns Nothing.
+          Return If(form.ShowDialog() = DialogResult.OK, DirectCast(form.lstDisplay.SelectedItem, GPriceCategory), Nothing)
+        End Using
     End Select
 
     Return Nothing

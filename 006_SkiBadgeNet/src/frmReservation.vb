@@ -11,9 +11,10 @@ Public Class frmReservation
     Private action As ReservationAction = ReservationAction.Cancel
 
     Public Shared Function ShowReservation() As ReservationAction
-        Dim form As New frmReservation
-        form.ShowDialog()
-        Return form.action
+        Using form As New frmReservation
+            form.ShowDialog()
+            Return form.action
+        End Using
     End Function
 
     Private Sub frmReservation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,5 +1,5 @@
 Friend Module Receipt
-    Private Const MCODE As Short = 4
+    Private Const LineIndent As Short = 4
 
     Public Function PrepareReceipt() As String
         Dim txt As System.Text.StringBuilder
@@ -94,8 +94,8 @@ Friend Module Receipt
     Private Sub AppendTicketNumbers(ByVal st As System.Text.StringBuilder, ByVal sope As GAutomat.GSaleOpe)
         If sope.TicketNumbers Is Nothing OrElse sope.TicketNumbers.Length <= 0 Then Exit Sub
 
-        ' MCODE indents the line, giving "    NUM=12,13".
-        st.Append(New String(" "c, MCODE) & "NUM=")
+        ' The line is indented by LineIndent spaces, giving "    NUM=12,13".
+        st.Append(New String(" "c, LineIndent) & "NUM=")
 
         For i As Integer = 0 To sope.TicketNumbers.Length - 1
             If i <> 0 Then st.Append(","c)
@@ -112,7 +112,7 @@ Friend Module Receipt
             ' A line is written only for indexes that have both a UTID and a UPID. Extra entries
             ' in either array are ignored.
             If t < sope.UTIDs.Length AndAlso t < sope.UPIDs.Length Then
-                st.Append(New String(" "c, MCODE) & sope.UTIDs(t) & " - " & sope.UPIDs(t) & vbCrLf)
+                st.Append(New String(" "c, LineIndent) & sope.UTIDs(t) & " - " & sope.UPIDs(t) & vbCrLf)
 
             End If
         Next

@@ -46,10 +46,10 @@ Friend Class frmMagCard
 	''' Only shows the reader status; it never closes the dialog or sets the result.
 	''' </summary>
 	Private Sub cmdTestKC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTestKC.Click
-		Dim cucchk As GAutomat.CheckKCView
-		cucchk = GGlobal.Aut.CheckKC
+		Dim check As GAutomat.CheckKCView
+		check = GGlobal.Aut.CheckKC
 		
-        MsgBox("CheckKC: " & cucchk.Status.ToString & " " & cucchk.DataCarrierId & " external=" & CStr(cucchk.IsExternalAntenna) & "  " & cucchk.ErrorMessage & " Privilege:" & CStr(cucchk.IsPrivilegeCard), MsgBoxStyle.OkOnly)
+        MsgBox("CheckKC: " & check.Status.ToString & " " & check.DataCarrierId & " external=" & CStr(check.IsExternalAntenna) & "  " & check.ErrorMessage & " Privilege:" & CStr(check.IsPrivilegeCard), MsgBoxStyle.OkOnly)
 		
 	End Sub
 	

@@ -173,7 +173,7 @@ Partial Public Class GMAccount
         MySelect = MySelect & " PriceGroupCode,MainCurrencyCode,ContractCustomerCompanyCode,ContractCustomerCode,"
         MySelect = MySelect & " Voucher,ClientCompanyCode,ClientCode,MOrderOperation_CompanyCode,MOrderOperation_CashStateRef,"
         MySelect = MySelect & " MOrderOperation_InternalRef,PaymentOperation_CompanyCode,PaymentOperation_CashStateRef,"
-        MySelect = MySelect & " PaymentOperation_InternalRef,BInvoice,TaxAmount,NumberOfUnit,ExternalRef"
+        MySelect = MySelect & " PaymentOperation_InternalRef,BInvoice,BDiscount,TaxAmount,NumberOfUnit,ExternalRef"
         MySelect = MySelect & " FROM OrderOperation"
 
         'Clé primaire
@@ -225,11 +225,10 @@ Partial Public Class GMAccount
                 OrderOperation.ClientCode.SQLToVB(MyResult.rdoColumns("ClientCode").Value)
                 OrderOperation.MOrderOperation_CompanyCode.SQLToVB(MyResult.rdoColumns("MOrderOperation_CompanyCode").Value)
                 OrderOperation.MOrderOperation_CashStateRef.SQLToVB(MyResult.rdoColumns("MOrderOperation_CashStateRef").Value)
-                ' BInvoice is read from the column object together with the base type, while the
-                ' other fields pass .Value. BDiscount is written by UpdateOrderOperation but is
-                ' neither selected nor read here. It keeps the value the passed object already
-                ' had.
+                ' BInvoice and BDiscount are read from the column object together with the base
+                ' type, while the other fields pass .Value.
                 OrderOperation.BInvoice.SQLToVB(MyResult.rdoColumns("BInvoice"), GGlobal.MDB.BaseType)
+                OrderOperation.BDiscount.SQLToVB(MyResult.rdoColumns("BDiscount"), GGlobal.MDB.BaseType)
                 OrderOperation.NumberOfUnit = MyResult.rdoColumns("NumberOfUnit").Value
                 OrderOperation.ExternalRef.SQLToVB(MyResult.rdoColumns("ExternalRef").Value)
                 ' A NULL parent reference becomes ZeroDouble, the marker UpdateOrderOperation

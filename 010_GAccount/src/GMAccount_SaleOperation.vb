@@ -425,7 +425,7 @@ Partial Public Class GMAccount
 
     End If
 
-    rs.Close()
+    If Not rs Is Nothing Then rs.Close()
 
     Return Result
 

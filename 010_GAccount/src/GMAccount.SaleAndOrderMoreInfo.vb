@@ -362,7 +362,7 @@ Partial Public Class GMAccount
         ' A row count of zero ends the walk at once: the cursor is closed and False is returned,
         ' even when the query itself ran.
         If Nbr = 0 Then
-            LinkSaleMoreInfoResult.Close()
+            If Not LinkSaleMoreInfoResult Is Nothing Then LinkSaleMoreInfoResult.Close()
             GResult = False
         Else
 
@@ -479,7 +479,7 @@ Partial Public Class GMAccount
 
         ' As for sales, a count of zero closes the cursor and returns False.
         If Nbr = 0 Then
-            LinkOrderMoreInfoResult.Close()
+            If Not LinkOrderMoreInfoResult Is Nothing Then LinkOrderMoreInfoResult.Close()
             GResult = False
         Else
 

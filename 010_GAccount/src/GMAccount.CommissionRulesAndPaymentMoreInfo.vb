@@ -532,7 +532,7 @@ Partial Public Class GMAccount
         Result = MDB.ExecuteQueryWithResult(SQL, LinkPaymentMoreInfoResult, NbRow)
 
         If NbRow = 0 Then
-            LinkPaymentMoreInfoResult.Close()
+            If Not LinkPaymentMoreInfoResult Is Nothing Then LinkPaymentMoreInfoResult.Close()
             Result = False
         Else
             Me.InitPaymentMoreInfo(MoreInfoCompanyCode, MoreInfoCode, Info)

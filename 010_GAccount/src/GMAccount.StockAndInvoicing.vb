@@ -440,7 +440,7 @@ Partial Public Class GMAccount
         SOI = SOI & " AND SaleOperation.InternalRef=SaleOperationInvoice.SaleOperation_InternalRef"
         SOI = SOI & " AND SaleOperationInvoice.Invoice_CompanyCode " & CompanyCode.VBtoSQLEgal
         SOI = SOI & " AND SaleOperationInvoice.Invoice_Code " & ICode.VBtoSQLEgal
-        Ok = MDB.ExecuteQuery(SOI)
+        If Ok Then Ok = MDB.ExecuteQuery(SOI)
 
         If Ok Then
             SOI = "DELETE FROM SaleOperationInvoice"
@@ -476,7 +476,7 @@ Partial Public Class GMAccount
         SOI = SOI & " AND OrderOperation.InternalRef=OrderOperationInvoice.OrderOperation_InternalRef "
         SOI = SOI & " AND OrderOperationInvoice.Invoice_CompanyCode" & CompanyCode.VBtoSQLEgal
         SOI = SOI & " AND OrderOperationInvoice.Invoice_Code" & ICode.VBtoSQLEgal
-        Ok = MDB.ExecuteQuery(SOI)
+        If Ok Then Ok = MDB.ExecuteQuery(SOI)
 
         If Ok Then
             SOI = "DELETE FROM OrderOperationInvoice"

@@ -169,7 +169,7 @@ Partial Public Class GMAccount
         SQL = SQL & " AND SaleOperationDiscountInvoice.Invoice_CompanyCode " & CompanyCode.VBtoSQLEgal
         SQL = SQL & " AND SaleOperationDiscountInvoice.Invoice_Code" & ICode.VBtoSQLEgal
 
-        Result = MDB.ExecuteQuery(SQL)
+        If Result Then Result = MDB.ExecuteQuery(SQL)
 
         If Result Then
 
@@ -211,7 +211,7 @@ Partial Public Class GMAccount
         SQL = SQL & " AND OrderOperationDiscountInvoice.Invoice_CompanyCode" & CompanyCode.VBtoSQLEgal
         SQL = SQL & " AND OrderOperationDiscountInvoice.Invoice_Code" & ICode.VBtoSQLEgal
 
-        Result = MDB.ExecuteQuery(SQL)
+        If Result Then Result = MDB.ExecuteQuery(SQL)
 
         If Result Then
 

@@ -21,7 +21,7 @@ Partial Public Class GMAccount
         Dim aCashState As GCashState
         Dim aBad As New GBasic.GBBoolean
         Dim Company As New GData.GCompany
-        Dim ClientCompanyNoClient As Boolean
+        Dim SCRMClientManagementAllowed As Boolean
         Dim CurDate As New GBasic.GBDate
 
 
@@ -29,7 +29,7 @@ Partial Public Class GMAccount
         ' Every step that goes through GGC, the client database, runs only when the company allows
         ' "SCRMClientManagement". Without it, client sale, client payment and badge rows are left
         ' untouched.
-        ClientCompanyNoClient = Company.Allow("SCRMClientManagement")
+        SCRMClientManagementAllowed = Company.Allow("SCRMClientManagement")
         NbCashState = 0
         Retour = True
         Retour = GGlobal.GAI.LockDatabase()
@@ -171,7 +171,7 @@ Partial Public Class GMAccount
                         aSQL = aSQL & " WHERE SCashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal
                         Retour = GGlobal.MDB.ExecuteQuery(aSQL)
                     End If
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aSQL = " DELETE FROM ClientSaleOperation"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND CashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal
@@ -181,13 +181,13 @@ Partial Public Class GMAccount
                     End If
                     ' ClientSaleMoreInfo is deleted between the two ClientSaleOperation passes, in
                     ' the same order used for the main sale tables.
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aSQL = " DELETE FROM ClientSaleMoreInfo "
                         aSQL = aSQL & " WHERE ClientSaleOperation_CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND ClientSaleOperation_CashStateRef" & aCashState.InternalRef.VBtoSQLEgal
                         Retour = GGCLientGGCGlobal_definst.GGC.ExecuteQuery(aSQL)
                     End If
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aSQL = " DELETE FROM ClientSaleOperation"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND CashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal
@@ -199,7 +199,7 @@ Partial Public Class GMAccount
                     ' This has to run before the UPDATE below: that UPDATE has no Valid filter and
                     ' clears CashState_InternalRef, so running it first would keep the valid rows,
                     ' detached, instead of deleting them.
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aBad.Value = True
                         aSQL = " DELETE FROM BadgeHisto"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
@@ -212,7 +212,7 @@ Partial Public Class GMAccount
                     ' The badge rows left for this session are the ones it had invalidated. They
                     ' get a null CauseDate, become valid again and lose their link to the session,
                     ' so they outlive the CashState row deleted below.
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         CurDate.SetDateNull()
                         aBad.Value = True
                         aSQL = " UPDATE BadgeHisto SET CauseDate=" & CurDate.DateVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
@@ -236,13 +236,13 @@ Partial Public Class GMAccount
                         aSQL = aSQL & " AND InternalRef" & aCashState.InternalRef.VBtoSQLEgal
                         Retour = GGlobal.MDB.ExecuteQuery(aSQL)
                     End If
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aSQL = "DELETE FROM ClientPaymentMoreInfo"
                         aSQL = aSQL & " WHERE ClientPaymentOperation_CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND ClientPaymentOperation_CashStateRef" & aCashState.InternalRef.VBtoSQLEgal
                         Retour = GGCLientGGCGlobal_definst.GGC.ExecuteQuery(aSQL)
                     End If
-                    If Retour = True And ClientCompanyNoClient = True Then
+                    If Retour = True And SCRMClientManagementAllowed = True Then
                         aSQL = " DELETE FROM ClientPaymentOperation"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND CashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal

@@ -19,7 +19,7 @@ Partial Public Class GMAccount
         Dim Retour As Boolean
         Dim aSQL As String
         Dim aCashState As GCashState
-        Dim aBad As New GBasic.GBBoolean
+        Dim aValid As New GBasic.GBBoolean
         Dim Company As New GData.GCompany
         Dim SCRMClientManagementAllowed As Boolean
         Dim CurDate As New GBasic.GBDate
@@ -200,13 +200,13 @@ Partial Public Class GMAccount
                     ' clears CashState_InternalRef, so running it first would keep the valid rows,
                     ' detached, instead of deleting them.
                     If Retour = True And SCRMClientManagementAllowed = True Then
-                        aBad.Value = True
+                        aValid.Value = True
                         aSQL = " DELETE FROM BadgeHisto"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND CashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal
                         ' Boolean and date literals for client-database statements are built with
                         ' GGC.BaseType, not MDB.BaseType.
-                        aSQL = aSQL & " AND Valid=" & aBad.VBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+                        aSQL = aSQL & " AND Valid=" & aValid.VBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
                         Retour = GGCLientGGCGlobal_definst.GGC.ExecuteQuery(aSQL)
                     End If
                     ' The badge rows left for this session are the ones it had invalidated. They
@@ -214,9 +214,9 @@ Partial Public Class GMAccount
                     ' so they outlive the CashState row deleted below.
                     If Retour = True And SCRMClientManagementAllowed = True Then
                         CurDate.SetDateNull()
-                        aBad.Value = True
+                        aValid.Value = True
                         aSQL = " UPDATE BadgeHisto SET CauseDate=" & CurDate.DateVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
-                        aSQL = aSQL & ", Valid=" & aBad.VBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+                        aSQL = aSQL & ", Valid=" & aValid.VBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
                         aSQL = aSQL & ", CashState_InternalRef=NULL"
                         aSQL = aSQL & " WHERE CompanyCode" & aCashState.CompanyCode.VBtoSQLEgal
                         aSQL = aSQL & " AND CashState_InternalRef" & aCashState.InternalRef.VBtoSQLEgal

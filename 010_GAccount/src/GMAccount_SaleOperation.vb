@@ -307,7 +307,7 @@ Partial Public Class GMAccount
     Dim SqlStr As String
     Dim rs As GBasic.GMDBResultSet = Nothing
     Dim Result As Boolean = True
-    Dim NumTableInstalled As Integer
+    Dim NbRows As Integer
 
     ' init sql string
     SqlStr = " SELECT" + _
@@ -335,14 +335,14 @@ Partial Public Class GMAccount
     SqlStr += " AND CashState_InternalRef" + CashStateRef.VBtoSQLEgal
     SqlStr += " AND InternalRef=" + CStr(InternalRef)
 
-    ' rs and NumTableInstalled are both filled by this call, and the row count is checked before
+    ' rs and NbRows are both filled by this call, and the row count is checked before
     ' any field is read.
-    Result = GGlobal.MDB.ExecuteQueryWithResult(SqlStr, rs, NumTableInstalled)
+    Result = GGlobal.MDB.ExecuteQueryWithResult(SqlStr, rs, NbRows)
 
     If Result Then
       ' Exactly one row must match the three key values. Both zero rows and more than one row are
       ' reported as C_ROW_NOT_FOUND, and the sale object is then left unfilled.
-      If NumTableInstalled <> 1 Then
+      If NbRows <> 1 Then
         GGlobal.GAI.Error.Init(GGlobal.MMessage, GlobalMsgError.C_ROW_NOT_FOUND, ENumOptionEventLog.STDError, EErrorLevel.ERROR_CRITICAL, "GMAccount", "FindSaleOperation", CompanyCode.Value + " " + CashStateRef.Value + " " + CStr(InternalRef), "", 0, "")
         Result = False
       Else

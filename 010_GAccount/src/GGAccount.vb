@@ -483,8 +483,8 @@ Public Class GGAccount
         UpdateMoreInfo = MAccount.UpdateMoreInfo(MoreInfo, OldMoreInfo, NewMoreInfo, GCommit)
     End Function
 
-    Public Function FindFirstInvoicingFilter(ByRef ContractCustomerCode As GBasic.GBString, ByRef PrideGroupGCode As GBasic.GBString, ByRef InvoicingFilter As GInvoicingFilter) As Boolean
-        FindFirstInvoicingFilter = MAccount.FindFirstInvoicingFilter(ContractCustomerCode, PrideGroupGCode, InvoicingFilter)
+    Public Function FindFirstInvoicingFilter(ByRef ContractCustomerCode As GBasic.GBString, ByRef PriceGroupCode As GBasic.GBString, ByRef InvoicingFilter As GInvoicingFilter) As Boolean
+        FindFirstInvoicingFilter = MAccount.FindFirstInvoicingFilter(ContractCustomerCode, PriceGroupCode, InvoicingFilter)
     End Function
 
     Public Function FindNextInvoicingFilter(ByRef InvoicingFilter As GInvoicingFilter) As Boolean

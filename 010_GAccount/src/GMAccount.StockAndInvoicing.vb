@@ -226,7 +226,7 @@ Partial Public Class GMAccount
         TmpBInvoice.Value = False
         TmpBInvoiceTrue.Value = True
 
-        OK = (1 = 1)
+        OK = True
         If GroupCode.Value <> "" Then
             '---- Estraggo la lista dei tickets nel gruppo 
             SO = " SELECT Group_Code,Ticket_Code,Ticket_MinUnit "
@@ -332,7 +332,7 @@ Partial Public Class GMAccount
         TmpBInvoice.Value = False
         TmpBInvoiceTrue.Value = True
 
-        OK = (1 = 1)
+        OK = True
         If GroupCode.Value <> "" Then
             '---- Estraggo la lista dei tickets nel gruppo 
             SO = " SELECT Group_Code,Ticket_Code,Ticket_MinUnit "

@@ -2135,7 +2135,7 @@ Public Class GMPermission
                 .Structure = GetFlexSpaceStructure(cardflags, .StructureSpecified)
                 .ThermalType = GetFlexSpaceThermalType(cardflags, .ThermalTypeSpecified)
                 .CardFlags = GetFlexSpaceCardFlags(cardflags)
-                If Not .Manufacturer Is Nothing Then .Manufacturer = CInt(cardflags.Manufacturer.Code).ToString
+                If Not cardflags.Manufacturer Is Nothing Then .Manufacturer = CInt(cardflags.Manufacturer.Code).ToString
             End If
         End With
         Return dataCarrier

@@ -130,14 +130,13 @@ Public Class GAccessControlDTA
     ''' </summary>
     Public Shared Function CreateExternalRefForMoreInfo(ByVal ContractorId As String, ByVal AttributeTypeId As String, ByVal Key As String) As GBString
         Dim temp As New GBString(AttributeTypeId & "[" & Key & "]")
-        Dim est As New GBString(GGBasic.FormatId(New GBString(ContractorId), temp))
-        Return est
+        Return New GBString(GGBasic.FormatId(New GBString(ContractorId), temp))
     End Function
     Public Shared Sub DecodeMoreInfoExternalRef(ByVal ExternalRef As GBString, ByRef ContractorId As String, ByRef AttributeTypeId As String, ByRef Key As String)
-        Dim est As String = GGBasic.GetCodeFromId(ExternalRef.Value).Value
+        Dim code As String = GGBasic.GetCodeFromId(ExternalRef.Value).Value
         ' Everything before the first "[" is the attribute type. If the code has no "[", all
         ' three outputs are empty strings.
-        Dim tablou() As String = est.Split(New [Char]() {"["c})
+        Dim tablou() As String = code.Split(New [Char]() {"["c})
         If tablou.Length = 1 Then
             ContractorId = ""
             AttributeTypeId = ""

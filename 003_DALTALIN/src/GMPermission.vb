@@ -934,13 +934,13 @@ Public Class GMPermission
             datacarrier.Identification = gi
         Else
             Dim dciv As New DataCarrierIdView(DatacarrierId)
-            Dim PermdataCarrierIdesc As New PermissionService.DataCarrierDescriptor()
-            With PermdataCarrierIdesc
+            Dim descriptor As New PermissionService.DataCarrierDescriptor()
+            With descriptor
                 .ChipId = CInt(dciv.ChipType).ToString()
                 .SerialNumber = dciv.SerialNumber
                 .LuhnNumber = dciv.LuhnNumber
             End With
-            datacarrier.Identification = PermdataCarrierIdesc
+            datacarrier.Identification = descriptor
         End If
 
         For Each contractorId In GDataProxy.GetContractorsId(Companycode)

@@ -134,6 +134,9 @@ Public Class GReportPaymentHisto
         ' modein, appended to the WHERE clause in place of the date range, comes from this call.
         If calendarcode IsNot Nothing Then
             ok = GGlobal.MakeTMPPeriods(Company, calendarcode, "P.AccountingDate", modein)
+            If Not ok Then
+                Return ok
+            End If
         End If
 
         Str2.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value

@@ -339,7 +339,7 @@ Imports VB = Microsoft.VisualBasic
 				GGlobal.GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHRef)) & "'"
 				GGlobal.GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHComment)) & "'"
 				GGlobal.GRCI.CR.FFormulas(12) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHAmount)) & "'"
-				GGlobal.GRCI.CR.FFormulas(13) = "FRHInternalStatus='" & StatusLabel & "'"
+				GGlobal.GRCI.CR.FFormulas(13) = "FRHInternalStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(StatusLabel) & "'"
 				' Format and code come from the order's currency as loaded by MakeDetail. If
 				' neither Make nor MakeDetail has run, PaymentCurrency is still a fresh object.
 				GGlobal.GRCI.CR.FFormulas(14) = "FFormat='" & PaymentCurrency.CFormat.VBtoCR & "'"

@@ -40,9 +40,12 @@ Public Class GReportMileHisto
         myResult = Nothing
         GRMilesHisto = New GRMileHisto
 
-        ' Previously stored rows are cleared before the new report rows are added. The result is
-        ' overwritten by the next calls.
+        ' Previously stored rows are cleared before the new report rows are added. Make stops at
+        ' once if that fails.
         OK = GGlobal.MRMileHisto.DeleteAllGRMileHisto(True)
+        If Not OK Then
+            Return OK
+        End If
 
         '-- Requete initiale pour le nombre de commande
         Request = MakeRequest(Company, Codes, Names, Surnames, Types, MilesCards, Tickets, PGs, CCs, TypOpe, DateDeb, DateEnd, calendarcode, grp1, grp2, grp3, NbGrp)
@@ -58,14 +61,14 @@ Public Class GReportMileHisto
         Dim ts As GCollectionGBString = New GCollectionGBString
         OK = GGlobal.MakeTs(Company, Tickets, ts)
 
-        ' Only the label lists for groups in use are filled. The OK from the last call decides
-        ' whether any rows are read.
-        OK = GGlobal.MakeColLabel(Col2, Company, grp1) ' Les colonnes. A remplir par le SQL
+        ' Only the label lists for groups in use are filled. No row is read if any of these
+        ' loads fails.
+        OK = GGlobal.MakeColLabel(Col2, Company, grp1) And OK ' Les colonnes. A remplir par le SQL
         If NbGrp >= 2 Then
-            OK = GGlobal.MakeColLabel(Col4, Company, grp2)
+            OK = GGlobal.MakeColLabel(Col4, Company, grp2) And OK
         End If
         If NbGrp >= 3 Then
-            OK = GGlobal.MakeColLabel(Col6, Company, grp3)
+            OK = GGlobal.MakeColLabel(Col6, Company, grp3) And OK
         End If
 
         Try

@@ -85,6 +85,10 @@ Public Class GReportOrderList
 
         'delete  workfile
         Status = MROrderList.DeleteAllGROrderList(True)
+        If Status = False Then
+            Make = False
+            Exit Function
+        End If
 
         Status = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(req, ReadOrderList)
         If Status = False Then
@@ -205,6 +209,10 @@ Public Class GReportOrderList
         Status1 = True
         'delete  workfile
         Status = MROrderList.DeleteAllGROrderList(True)
+        If Status = False Then
+            MakeDetail = False
+            Exit Function
+        End If
 
         Dim SQLQuery As String
         SQLQuery = "SELECT * FROM " & WorkTable

@@ -203,9 +203,11 @@ Public Class GReportSaleHisto
         req = ""
         ReqLimits = ""
 
-        ' The sale-history table is emptied before each run. OK is reassigned further down, so a
-        ' failed delete does not by itself stop the report.
+        ' The sale-history table is emptied before each run. Make stops at once if that fails.
         OK = GGlobal.MRSaleHisto.DeleteAllGRSaleHisto(True)
+        If (Not OK) Then
+            Return OK
+        End If
 
         'Table des périodes
         If (Not calendarcode Is Nothing) Then
@@ -213,6 +215,9 @@ Public Class GReportSaleHisto
             ' DateDeb/DateEnd range is not used in any sub-select. Without a calendar, ReqPeriods
             ' stays "".
             OK = GGlobal.MakeTMPPeriods(Company, calendarcode, "S.AccountingDate", ReqPeriods)
+            If (Not OK) Then
+                Return OK
+            End If
         End If
 
         'Autres critères
@@ -266,12 +271,12 @@ Public Class GReportSaleHisto
         'Calcul des tables de la companie
         OK = MakeTs(Company, Tickets, TicketUsageValue)
 
-        OK = MakeColLabel(Col2, Company, grp1)
+        OK = MakeColLabel(Col2, Company, grp1) And OK
         If (NbGrp >= 2) Then
-            OK = MakeColLabel(Col4, Company, grp2)
+            OK = MakeColLabel(Col4, Company, grp2) And OK
         End If
         If (NbGrp >= 3) Then
-            OK = MakeColLabel(Col6, Company, grp3)
+            OK = MakeColLabel(Col6, Company, grp3) And OK
         End If
 
         'Critere de produit

@@ -138,12 +138,8 @@ Public Class GReportOrderHisto
                          ByRef DetailGroup As Boolean, _
                          ByVal StatusBar As GUI.GStatusBar) As Boolean
         Dim myResultSet As GBasic.GMDBResultSet = Nothing
-        Dim mPeriod As GData.GPeriod
-        Dim Valid As Boolean
-        Dim query As String
         Dim queryTicket As String
         Dim queryCommercial As String = ""
-        Dim queryCancel As String
         Dim queryProduced As String
         Dim queryOrder As String
         Dim queryOrderBy As String
@@ -154,11 +150,8 @@ Public Class GReportOrderHisto
         Dim queryWhereClientComm As String = ""
         Dim queryGrpByClientComm As String = ""
         Dim myLabels As New GBasic.GCollectionGBString
-        Dim mDate As New GBasic.GBDate
         Dim Conditions As String = ""
         Dim needCC As Boolean
-        mPeriod = New GData.GPeriod
-        Valid = True
         Make = True
         needCC = False
 
@@ -554,7 +547,6 @@ Public Class GReportOrderHisto
 
         Dim EuroAmount As Double
         Dim EuroPrice As Double
-        Dim Valid As Boolean
         Dim Itt As Integer
         ' One record object is reused for every row. A field not assigned in an iteration keeps
         ' the previous row's value. Col1 to Col6 are only assigned when DetailGroup is set.
@@ -563,7 +555,6 @@ Public Class GReportOrderHisto
         ' a new GPeriod.
         Dim mPeriod As New GData.GPeriod
         Dim mDate As New GBasic.GBDate
-        Dim mLabel As New GBasic.GBString
         Dim [Continue] As Boolean = True
         Dim ValidPeriod As Boolean = True
         Dim mTicket As GData.GTicket = Nothing

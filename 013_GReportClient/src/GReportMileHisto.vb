@@ -804,9 +804,8 @@ Public Class GReportMileHisto
             TextOut = TextOut & " AND S.AccountingDate<=" & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
         Else
             Dim temptable As String = ""
-            Dim sDateCol As String = "S.AccountingDate"
             ' If MakeTMPPeriods returns False, no date condition is added to the query.
-            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, sDateCol, temptable) Then
+            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, "S.AccountingDate", temptable) Then
                 TextOut = TextOut & temptable
             End If
         End If
@@ -871,8 +870,7 @@ Public Class GReportMileHisto
             TextOut = TextOut & " AND M.InsertDate<=" & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
         Else
             Dim temptable As String = ""
-            Dim sDateCol As String = "M.InsertDate"
-            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, sDateCol, temptable) Then
+            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, "M.InsertDate", temptable) Then
                 TextOut = TextOut & temptable
             End If
         End If

@@ -15,9 +15,9 @@ Imports GDeclaration
 	''' and TABUF for the begin and end labels.
 	''' </summary>
 	Const TABU As Short = 22
-	Const TABUF As Short = 7 + 1
-	Const TABUD As Short = 09 + 1
-	Const TABUC As Short = 16 + 1
+	Const TABUF As Short = 8
+	Const TABUD As Short = 10
+	Const TABUC As Short = 17
 	
 	''' <summary>
 	''' Values are passed as message numbers to FindMessage group 11, so reordering or inserting

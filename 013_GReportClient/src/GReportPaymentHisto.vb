@@ -117,7 +117,7 @@ Public Class GReportPaymentHisto
         Dim modein As String = ""
         Dim Period As New GPeriod
         Dim DateT As New GBDate
-        Dim Str As New GBString, Str2 As New GBString
+        Dim LabelKey As New GBString, DecimalFormat As New GBString
         Dim PeriodFound As Boolean = True
         Dim value As Double
         Dim i As Integer
@@ -139,13 +139,13 @@ Public Class GReportPaymentHisto
             End If
         End If
 
-        Str2.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
-        ' Strips everything up to and including each '#', so Str2 keeps only the part after the
-        ' last one: "#,##0.00" becomes "0.00". A format with no '#' is kept whole. The loop ends
-        ' only when InStr returns 0, so i is 0 afterwards.
+        DecimalFormat.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
+        ' Strips everything up to and including each '#', so DecimalFormat keeps only the part
+        ' after the last one: "#,##0.00" becomes "0.00". A format with no '#' is kept whole. The
+        ' loop ends only when InStr returns 0, so i is 0 afterwards.
         Do
-            i = VB.InStr(Str2.Value, "#")
-            Str2.Value = VB.Mid(Str2.Value, i + 1)
+            i = VB.InStr(DecimalFormat.Value, "#")
+            DecimalFormat.Value = VB.Mid(DecimalFormat.Value, i + 1)
         Loop While i
 
         'first read: just one row per payment
@@ -154,7 +154,7 @@ Public Class GReportPaymentHisto
         ' Each P.Amount goes through GFormatDouble with the decimal part of the main currency
         ' format, then GCDbl, before it is summed. Difference always uses the fixed "0.00". Both
         ' are written for the database type in GGC.BaseType.
-        request = request & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", Str2.Value)) & ") AS Amount"
+        request = request & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", DecimalFormat.Value)) & ") AS Amount"
         request = request & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "0.00")) & ") AS Difference"
         request = request & ",COUNT(*) AS NbOperation"
         If Detail Then
@@ -397,7 +397,7 @@ Public Class GReportPaymentHisto
                         ' Without DetailGroup the group columns stay empty and rows carry only
                         ' payment type, amounts and counts. For each level the first switch fills
                         ' the odd column and the second fills the even one. The first must run
-                        ' first, because the second reads DateT and Str set by it.
+                        ' first, because the second reads DateT and LabelKey set by it.
                         If DetailGroup Then
                             Select Case grp1
                                 Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
@@ -406,33 +406,33 @@ Public Class GReportPaymentHisto
                                     ' and Col2 the display form of the same DateT.
                                     DateT.Value = Rs.rdoColumns("AccountingDate").Value
                                     GRPHisto.Col1.Value = DateT.DateFormatStringRevDB()
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientCode
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("Code").Value)
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientName
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("Name").Value)
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientSurname
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("Surname").Value)
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
                                     GRPHisto.Col1.SQLToVB((GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value)))
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientType
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("ClientType").Value)
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
                                     GRPHisto.Col1.SQLToVB(GGlobal.TrimObj(Rs.rdoColumns("Code").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value))
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("ContractCustomerCode").Value)
                                     ' The lookup key is the company code followed directly by the
                                     ' contract customer code, with no separator.
-                                    Str.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col1.Value
+                                    LabelKey.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col1.Value
                                 Case EPaymentHistoGrpCriteria.EPHGCVoucher
                                     GRPHisto.Col1.SQLToVB(Rs.rdoColumns("Voucher").Value)
-                                    Str.Value = ""
+                                    LabelKey.Value = ""
                                 Case EPaymentHistoGrpCriteria.EPHGCPaymentType
                                     ' The display order is padded to two characters: 7 gives "07",
                                     ' 12 gives "12", and 123 keeps only "23".
@@ -441,8 +441,8 @@ Public Class GReportPaymentHisto
                                     GRPHisto.Col1.Value = GGlobal.TrimObj(Rs.rdoColumns("CurrencyCode").Value)
                             End Select
                             ' Date, payment type and currency texts are built directly. Every
-                            ' other criterion is looked up in Col2 by Str, which is non-empty only
-                            ' for contract customers.
+                            ' other criterion is looked up in Col2 by LabelKey, which is non-empty
+                            ' only for contract customers.
                             Select Case grp1
                                 Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
                                     GRPHisto.Col2.Value = DateT.DateFormatString()
@@ -454,7 +454,7 @@ Public Class GReportPaymentHisto
                                         GRPHisto.Col2.Value = currency.Label.Value
                                     End If
                                 Case Else
-                                    GRPHisto.Col2.Value = GGlobal.FindStringValue(Col2, Str.Value)
+                                    GRPHisto.Col2.Value = GGlobal.FindStringValue(Col2, LabelKey.Value)
 
                             End Select
 
@@ -463,31 +463,31 @@ Public Class GReportPaymentHisto
                                     Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
                                         DateT.Value = Rs.rdoColumns("AccountingDate").Value
                                         GRPHisto.Col3.Value = DateT.DateFormatStringRevDB()
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientCode
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("Code").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientName
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("Name").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientSurname
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("Surname").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
                                         GRPHisto.Col3.SQLToVB((GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value)))
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientType
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("ClientType").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
                                         GRPHisto.Col3.SQLToVB(GGlobal.TrimObj(Rs.rdoColumns("Code").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value))
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("ContractCustomerCode").Value)
-                                        Str.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col3.Value
+                                        LabelKey.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col3.Value
                                     Case EPaymentHistoGrpCriteria.EPHGCVoucher
                                         GRPHisto.Col3.SQLToVB(Rs.rdoColumns("Voucher").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCPaymentType
                                         GRPHisto.Col3.Value = VB.Right("0" & GRPHisto.OrderPaymentType, 2)
                                     Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -504,7 +504,7 @@ Public Class GReportPaymentHisto
                                             GRPHisto.Col4.Value = currency.Label.Value
                                         End If
                                     Case Else
-                                        GRPHisto.Col4.Value = GGlobal.FindStringValue(Col4, Str.Value)
+                                        GRPHisto.Col4.Value = GGlobal.FindStringValue(Col4, LabelKey.Value)
                                 End Select
                             End If
 
@@ -514,31 +514,31 @@ Public Class GReportPaymentHisto
                                     Case EPaymentHistoGrpCriteria.EPHGCAccountingDate
                                         DateT.Value = Rs.rdoColumns("AccountingDate").Value
                                         GRPHisto.Col5.Value = DateT.DateFormatStringRevDB()
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientCode
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("Code").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientName
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("Name").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientSurname
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("Surname").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
                                         GRPHisto.Col5.SQLToVB((GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value)))
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientType
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("ClientType").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
                                         GRPHisto.Col5.SQLToVB(GGlobal.TrimObj(Rs.rdoColumns("Code").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Name").Value) & " " & GGlobal.TrimObj(Rs.rdoColumns("Surname").Value))
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("ContractCustomerCode").Value)
-                                        Str.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col5.Value
+                                        LabelKey.Value = GGlobal.TrimObj(Rs.rdoColumns("CompanyCode").Value) & GRPHisto.Col5.Value
                                     Case EPaymentHistoGrpCriteria.EPHGCVoucher
                                         GRPHisto.Col5.SQLToVB(Rs.rdoColumns("Voucher").Value)
-                                        Str.Value = ""
+                                        LabelKey.Value = ""
                                     Case EPaymentHistoGrpCriteria.EPHGCPaymentType
                                         GRPHisto.Col5.Value = VB.Right("0" & GRPHisto.OrderPaymentType, 2)
                                     Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -556,7 +556,7 @@ Public Class GReportPaymentHisto
                                             GRPHisto.Col6.Value = currency.Label.Value
                                         End If
                                     Case Else
-                                        GRPHisto.Col6.Value = GGlobal.FindStringValue(Col6, Str.Value)
+                                        GRPHisto.Col6.Value = GGlobal.FindStringValue(Col6, LabelKey.Value)
                                 End Select
                             End If
                         End If

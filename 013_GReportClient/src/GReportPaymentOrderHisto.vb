@@ -88,7 +88,7 @@ Imports GDeclaration
 	
 	''' <summary>
 	''' Labels for the first, second and third grouping levels. MakeColLabel fills them, and
-	''' FindStringValue reads them with the key held in Dev.
+	''' FindStringValue reads them with the key held in LabelKey.
 	''' </summary>
 	Dim Col2 As New GCollectionGBString
 	Dim Col4 As New GCollectionGBString
@@ -116,7 +116,7 @@ Imports GDeclaration
 		Dim Pe As New GPeriod
 		Dim DFrom As New GBDate
 		Dim cur As New GCurrency
-		Dim calendarize As Boolean
+		Dim PeriodFound As Boolean
 		
 		Dim rdoQuery As String
 		Dim rdoQuery1 As String
@@ -132,10 +132,10 @@ Imports GDeclaration
 		
 		Dim whereTmpPeriod3 As String = ""
 		Dim RPaymentOrderHisto As GRPaymentOrderHisto
-		Dim Dev As New GBString
-		Dim Tmp1 As New GBString
+		Dim LabelKey As New GBString
+		Dim DecimalFormat As New GBString
 		Dim haveCC As Boolean = False
-		calendarize = True
+		PeriodFound = True
 		' Starts from whether a contract-customer filter was given; Regroup may still turn it
 		' on.
 		If Not CCs Is Nothing Then
@@ -154,13 +154,13 @@ Imports GDeclaration
 			GoTo Quit
 		End If
 		
-		Tmp1.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
+		DecimalFormat.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
 		' Keeps only the text after the last '#' of the main currency format. Once no '#' is
 		' left, Mid with Pos+1 = 1 returns the whole string, and that ends the loop. Example:
 		' "# ##0.00" becomes " ##0.00", then "#0.00", then "0.00".
 		Do 
-			Pos = InStr(Tmp1.Value, "#")
-			Tmp1.Value = Mid(Tmp1.Value, Pos + 1)
+			Pos = InStr(DecimalFormat.Value, "#")
+			DecimalFormat.Value = Mid(DecimalFormat.Value, Pos + 1)
 		Loop While Pos <> 0
 		
 		rdoQuery2 = "SELECT P.CompanyCode,P.Code,P.PaymentTypeCode,P.CurrencyCode,"
@@ -168,7 +168,7 @@ Imports GDeclaration
 		' Each amount is formatted to that pattern and turned back into a number before
 		' summing, so the total adds amounts already rounded to the main currency's decimals.
 		' Difference uses a fixed two decimals.
-		rdoQuery2 = rdoQuery2 & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", Tmp1.VBtoSQL)) & ") AS Amount"
+		rdoQuery2 = rdoQuery2 & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", DecimalFormat.VBtoSQL)) & ") AS Amount"
 		rdoQuery2 = rdoQuery2 & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "'0.00'")) & ") AS Difference"
 		rdoQuery2 = rdoQuery2 & ",COUNT(*) AS NbOperation, P.InternalStatus"
 		' This test must stay identical to the GROUP BY test below; a PaymentDate that is
@@ -274,16 +274,16 @@ Imports GDeclaration
 					GRCI.Error.Init(MMessage, 11, Label.EErrPaymentNotFound, GBasic.GDeclaration.EErrorLevel.EError, "GReportPaymentOrderHisto", "Make", TrimObj(RC.rdoColumns("PaymentTypeCode").Value), "", 0, "")
 				End If
 				If Make Then
-					' Without a calendar, calendarize stays True and every row is written with
+					' Without a calendar, PeriodFound stays True and every row is written with
 					' the period fields of an unfilled GPeriod. With a calendar, a row whose
 					' date falls in no sale period is skipped, but Make stays True and reading
 					' goes on.
 					If Not calendarcode Is Nothing Then 
 						DFrom.Value = RC.rdoColumns("PaymentDate").Value
-						calendarize = FindSalePeriod(DFrom, Pe)
+						PeriodFound = FindSalePeriod(DFrom, Pe)
 					End If
 					
-					If calendarize Then
+					If PeriodFound Then
 						
 						RPaymentOrderHisto.PeriodStartDate.Value = Pe.StartDate.Value
 						RPaymentOrderHisto.PeriodEndDate.Value = Pe.EndDate.Value
@@ -329,34 +329,34 @@ Imports GDeclaration
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 									DFrom.Value = RC.rdoColumns("PaymentDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCode
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Code").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientName
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Name").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Surname").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientType
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ClientType").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
 									' Only grouping by contract customer builds a lookup key,
 									' the company code followed by the customer code, to fetch
 									' the label from Col2.
-									Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col1.Value
+									LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col1.Value
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Code").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 									' Pads the display order to two digits so that text
 									' sorting follows it: 7 gives "07" and 12 stays "12". From
@@ -368,11 +368,11 @@ Imports GDeclaration
 								Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 									DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 									DFrom.Value = RC.rdoColumns("EncashDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 							End Select
 							Select Case grp1
 								' DFrom was set just above by the date case, so the display
@@ -388,38 +388,38 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col2.Value = cur.Label.Value
 									End If
 								Case Else
-									RPaymentOrderHisto.Col2.Value = FindStringValue(Col2, Dev.Value)
+									RPaymentOrderHisto.Col2.Value = FindStringValue(Col2, LabelKey.Value)
 							End Select
 							If NbGrp >= 2 Then
 								Select Case grp2
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 										DFrom.Value = RC.rdoColumns("PaymentDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Name").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Surname").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientType
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ClientType").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
-										Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col3.Value
+										LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col3.Value
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 										RPaymentOrderHisto.Col3.Value = Right("0" & CStr(RPaymentOrderHisto.OrderPaymentType), 2)
 									Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -427,11 +427,11 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 										DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 										DFrom.Value = RC.rdoColumns("EncashDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 								End Select
 								Select Case grp2
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate, EPaymentHistoGrpCriteria.EPHGCEndValidityDate, EPaymentHistoGrpCriteria.EPHGCEncashDate
@@ -444,7 +444,7 @@ Imports GDeclaration
 											RPaymentOrderHisto.Col4.Value = cur.Label.Value
 										End If
 									Case Else
-										RPaymentOrderHisto.Col4.Value = FindStringValue(Col4, Dev.Value)
+										RPaymentOrderHisto.Col4.Value = FindStringValue(Col4, LabelKey.Value)
 								End Select
 							End If
 							If NbGrp >= 3 Then
@@ -452,31 +452,31 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 										DFrom.Value = RC.rdoColumns("PaymentDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Name").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Surname").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientType
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ClientType").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
-										Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col5.Value
+										LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col5.Value
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 										RPaymentOrderHisto.Col5.Value = Right("0" & CStr(RPaymentOrderHisto.OrderPaymentType), 2)
 									Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -484,11 +484,11 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 										DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 										DFrom.Value = RC.rdoColumns("EncashDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 								End Select
 								
 								Select Case grp3
@@ -502,7 +502,7 @@ Imports GDeclaration
 											RPaymentOrderHisto.Col6.Value = cur.Label.Value
 										End If
 									Case Else
-										RPaymentOrderHisto.Col6.Value = FindStringValue(Col6, Dev.Value)
+										RPaymentOrderHisto.Col6.Value = FindStringValue(Col6, LabelKey.Value)
 								End Select
 							End If
 						End If

@@ -119,16 +119,16 @@ Imports GDeclaration
 		Dim PeriodFound As Boolean
 		
 		Dim rdoQuery As String
-		Dim rdoQuery1 As String
-		Dim rdoQuery2 As String
-		Dim rdoQuery3 As String
-		Dim rdoQuery4 As String
-		Dim rdoQuery5 As String = ""
-		Dim rdoQuery6 As String
-		Dim rdoQuery7 As String = ""
-		Dim rdoQuery8 As String
-		Dim rdoQuery9 As String = ""
-		Dim rdoQuery10 As String
+		Dim queryWhere As String
+		Dim queryHead As String
+		Dim queryCurrent As String
+		Dim queryEncashed As String
+		Dim queryWhereCC As String = ""
+		Dim querySelect As String
+		Dim querySelectCC As String = ""
+		Dim queryGroupBy As String
+		Dim queryGroupByCC As String = ""
+		Dim querySort As String
 		
 		Dim whereTmpPeriod3 As String = ""
 		Dim RPaymentOrderHisto As GRPaymentOrderHisto
@@ -163,85 +163,85 @@ Imports GDeclaration
 			DecimalFormat.Value = Mid(DecimalFormat.Value, Pos + 1)
 		Loop While Pos <> 0
 		
-		rdoQuery2 = "SELECT P.CompanyCode,P.Code,P.PaymentTypeCode,P.CurrencyCode,"
-		rdoQuery2 = rdoQuery2 & "SUM(P.CurrencyAmount) AS CurrencyAmount,"
+		queryHead = "SELECT P.CompanyCode,P.Code,P.PaymentTypeCode,P.CurrencyCode,"
+		queryHead = queryHead & "SUM(P.CurrencyAmount) AS CurrencyAmount,"
 		' Each amount is formatted to that pattern and turned back into a number before
 		' summing, so the total adds amounts already rounded to the main currency's decimals.
 		' Difference uses a fixed two decimals.
-		rdoQuery2 = rdoQuery2 & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", DecimalFormat.VBtoSQL)) & ") AS Amount"
-		rdoQuery2 = rdoQuery2 & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "'0.00'")) & ") AS Difference"
-		rdoQuery2 = rdoQuery2 & ",COUNT(*) AS NbOperation, P.InternalStatus"
+		queryHead = queryHead & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", DecimalFormat.VBtoSQL)) & ") AS Amount"
+		queryHead = queryHead & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "'0.00'")) & ") AS Difference"
+		queryHead = queryHead & ",COUNT(*) AS NbOperation, P.InternalStatus"
 		' This test must stay identical to the GROUP BY test below; a PaymentDate that is
 		' selected but not grouped, or grouped but not selected, makes the query invalid. The
 		' row loop also reads PaymentDate whenever a calendar is given.
 		If (Not calendarcode Is Nothing) Or (grp1 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp2 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp3 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Then
-			rdoQuery2 = rdoQuery2 & ",P.PaymentDate AS PaymentDate"
+			queryHead = queryHead & ",P.PaymentDate AS PaymentDate"
 		End If
 		
 		' Regroup gets haveCC by reference and sets it True when any level groups by contract
 		' customer. The extra union branches below are then built even when no
 		' contract-customer filter was passed.
-		rdoQuery6 = rdoQuery2 & Regroup(NbGrp, grp1, grp2, grp3, haveCC, False)
+		querySelect = queryHead & Regroup(NbGrp, grp1, grp2, grp3, haveCC, False)
 		If haveCC Then
-			rdoQuery7 = rdoQuery2 & Regroup(NbGrp, grp1, grp2, grp3, haveCC, True)
+			querySelectCC = queryHead & Regroup(NbGrp, grp1, grp2, grp3, haveCC, True)
 		End If
 		
-		rdoQuery3 = " FROM CurrentPaymentOrder AS P, Client AS C"
-		rdoQuery4 = " FROM EncashPaymentOrder AS P, Client AS C"
-		rdoQuery1 = " WHERE C.CompanyCode=P.CompanyCode"
-		rdoQuery1 = rdoQuery1 & " AND C.Code=P.Client_Code"
+		queryCurrent = " FROM CurrentPaymentOrder AS P, Client AS C"
+		queryEncashed = " FROM EncashPaymentOrder AS P, Client AS C"
+		queryWhere = " WHERE C.CompanyCode=P.CompanyCode"
+		queryWhere = queryWhere & " AND C.Code=P.Client_Code"
 		If calendarcode Is Nothing Then
-			rdoQuery1 = rdoQuery1 & " AND P.PaymentDate >= " & DateDeb.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
-			rdoQuery1 = rdoQuery1 & " AND P.PaymentDate <= " & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+			queryWhere = queryWhere & " AND P.PaymentDate >= " & DateDeb.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+			queryWhere = queryWhere & " AND P.PaymentDate <= " & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
 		Else
-			rdoQuery1 = rdoQuery1 & whereTmpPeriod3
+			queryWhere = queryWhere & whereTmpPeriod3
 		End If
-		rdoQuery1 = rdoQuery1 & " AND P.CompanyCode" & Company.VBtoSQLEgal
-		rdoQuery1 = rdoQuery1 & MakeLimit(Codes, "C.Code")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Names, "C.Name")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Surnames, "C.Surname")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Types, "C.ClientType")
-		rdoQuery1 = rdoQuery1 & MakeStatusLimit(Status, "P.InternalStatus")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Payments, "P.PaymentTypeCode")
+		queryWhere = queryWhere & " AND P.CompanyCode" & Company.VBtoSQLEgal
+		queryWhere = queryWhere & MakeLimit(Codes, "C.Code")
+		queryWhere = queryWhere & MakeLimit(Names, "C.Name")
+		queryWhere = queryWhere & MakeLimit(Surnames, "C.Surname")
+		queryWhere = queryWhere & MakeLimit(Types, "C.ClientType")
+		queryWhere = queryWhere & MakeStatusLimit(Status, "P.InternalStatus")
+		queryWhere = queryWhere & MakeLimit(Payments, "P.PaymentTypeCode")
 		' Orders that carry their own contract customer are filtered and grouped on
 		' P.ContractCustomer_Code, and the rest on the client's code. The NOT IS NULL / IS
 		' NULL pair keeps the two sets apart, so no order is counted in both.
 		If haveCC Then
-			' rdoQuery5 is copied before the IS NULL test and the client-level limit are added
-			' to rdoQuery1, so the order-level branches never get those two conditions.
-			rdoQuery5 = rdoQuery1 & MakeCCLimit(CCs, "P.ContractCustomer_Code")
-			rdoQuery5 = rdoQuery5 & " AND NOT P.ContractCustomer_Code IS NULL"
-			rdoQuery1 = rdoQuery1 & " AND P.ContractCustomer_Code IS NULL"
+			' queryWhereCC is copied before the IS NULL test and the client-level limit are added
+			' to queryWhere, so the order-level branches never get those two conditions.
+			queryWhereCC = queryWhere & MakeCCLimit(CCs, "P.ContractCustomer_Code")
+			queryWhereCC = queryWhereCC & " AND NOT P.ContractCustomer_Code IS NULL"
+			queryWhere = queryWhere & " AND P.ContractCustomer_Code IS NULL"
 		End If
-		rdoQuery1 = rdoQuery1 & MakeCCLimit(CCs, "C.ContractCustomer_Code")
-		rdoQuery2 = " GROUP BY  P.CompanyCode, P.Code, P.PaymentTypeCode, "
-		rdoQuery2 = rdoQuery2 & "P.CurrencyCode, P.InternalStatus"
+		queryWhere = queryWhere & MakeCCLimit(CCs, "C.ContractCustomer_Code")
+		queryHead = " GROUP BY  P.CompanyCode, P.Code, P.PaymentTypeCode, "
+		queryHead = queryHead & "P.CurrencyCode, P.InternalStatus"
 		' Same condition as for the SELECT list above; keep both in step.
 		If (Not calendarcode Is Nothing) Or (grp1 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp2 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp3 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Then
-			rdoQuery2 = rdoQuery2 & ", P.PaymentDate"
+			queryHead = queryHead & ", P.PaymentDate"
 		End If
 		
-		rdoQuery8 = rdoQuery2 & RegroupBy(NbGrp, grp1, grp2, grp3, False)
+		queryGroupBy = queryHead & RegroupBy(NbGrp, grp1, grp2, grp3, False)
 		If haveCC Then
-			rdoQuery9 = rdoQuery2 & RegroupBy(NbGrp, grp1, grp2, grp3, True)
+			queryGroupByCC = queryHead & RegroupBy(NbGrp, grp1, grp2, grp3, True)
 		End If
-		rdoQuery10 = " ORDER BY P.Code DESC"
+		querySort = " ORDER BY P.Code DESC"
 		
 		' Current and encashed orders come from separate tables, so the same select, where and
 		' group-by text is reused for each table. Every branch must list the same columns in
 		' the same order for the UNION to work.
-		rdoQuery = "(" & rdoQuery6 & rdoQuery3 & rdoQuery1 & rdoQuery8 & ")"
+		rdoQuery = "(" & querySelect & queryCurrent & queryWhere & queryGroupBy & ")"
 		' UNION, not UNION ALL, merges result rows that are identical in every column.
 		rdoQuery = rdoQuery & " UNION "
-		rdoQuery = rdoQuery & "(" & rdoQuery6 & rdoQuery4 & rdoQuery1 & rdoQuery8 & ")"
+		rdoQuery = rdoQuery & "(" & querySelect & queryEncashed & queryWhere & queryGroupBy & ")"
 		If haveCC Then
 			rdoQuery = rdoQuery & " UNION "
-			rdoQuery = rdoQuery & "(" & rdoQuery7 & rdoQuery3 & rdoQuery5 & rdoQuery9 & ")"
+			rdoQuery = rdoQuery & "(" & querySelectCC & queryCurrent & queryWhereCC & queryGroupByCC & ")"
 			rdoQuery = rdoQuery & " UNION "
-			rdoQuery = rdoQuery & "(" & rdoQuery7 & rdoQuery4 & rdoQuery5 & rdoQuery9 & ")"
+			rdoQuery = rdoQuery & "(" & querySelectCC & queryEncashed & queryWhereCC & queryGroupByCC & ")"
 		End If
 		' Appended after the last branch, so it orders the combined rows.
-		rdoQuery = rdoQuery & rdoQuery10
+		rdoQuery = rdoQuery & querySort
 		
 		' On failure, jumps to Quit and returns False, skipping the close below.
 		Make = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(rdoQuery, RC)

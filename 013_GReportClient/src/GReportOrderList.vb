@@ -261,7 +261,7 @@ Public Class GReportOrderList
         Dim InfoListItem As New GData.GInfoListItem
         Dim CDM As New GData.GCashDeskModel
         Dim MyClient As New GGCLient.GClient
-        Dim CbBox As New GBasic.GBString
+        Dim LookupCode As New GBasic.GBString
         Dim Status As Boolean
 
         Status = True
@@ -277,8 +277,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("Status_ListCode").Value) = True Then
                     MyOrderList.StatusLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("Status_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderStatusList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("Status_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderStatusList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.StatusLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -286,8 +286,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("OrderSource_ListCode").Value) = True Then
                     MyOrderList.SourceLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("OrderSource_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderSourceList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("OrderSource_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderSourceList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.SourceLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -301,11 +301,11 @@ Public Class GReportOrderList
                     MyOrderList.CashdeskModelCode.Value = ""
                     MyOrderList.CashdeskModelLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("SaleCashDeskModel").Value)
-                    Status = GDataGDGlobal_definst.GD.FindCashDeskModel(MyOrderList.CompanyCode, CbBox, CDM)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("SaleCashDeskModel").Value)
+                    Status = GDataGDGlobal_definst.GD.FindCashDeskModel(MyOrderList.CompanyCode, LookupCode, CDM)
                     ' The model code is stored even when the model lookup fails. In that case
                     ' only the label is left unset.
-                    MyOrderList.CashdeskModelCode.SQLToVB(CbBox)
+                    MyOrderList.CashdeskModelCode.SQLToVB(LookupCode)
                     If Status = True Then
                         MyOrderList.CashdeskModelLabel.Value = CDM.Label.Value
                     End If
@@ -326,8 +326,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("Country_ListCode").Value) = True Then
                     MyOrderList.CountryLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("Country_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.InfoListCountry, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("Country_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.InfoListCountry, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.CountryLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -344,8 +344,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("CancelReason_ListCode").Value) Then
                     MyOrderList.CancelReasonLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("CancelReason_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("CancelReason_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.CancelReasonLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -373,7 +373,7 @@ Public Class GReportOrderList
     Private Function AddNewSOOrderList(ByRef MyResult As GBasic.GMDBResultSet) As Boolean
 
         Dim MyOrderList As New GRSOOrderList
-        Dim BoxCbField As New GBasic.GBString
+        Dim TicketCode As New GBasic.GBString
         Dim TaxRate As GBasic.GBDouble = New GBasic.GBDouble
         Dim Amount As New GBasic.GBDouble
         Dim Tax As New GBasic.GBDouble
@@ -391,12 +391,12 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("TicketCode").Value) Then
                     MyOrderList.TicketCode.Value = ""
                 Else
-                    BoxCbField.SQLToVB(MyResult.rdoColumns("TicketCode").Value)
+                    TicketCode.SQLToVB(MyResult.rdoColumns("TicketCode").Value)
                     ' The usage number is added to the ticket code as decimal text, so code
                     ' "T" with usage 2 becomes "T2".
                     Dim usage As Short = MyResult.rdoColumns("TicketUsage").Value
                     If Status = True Then _
-                        MyOrderList.TicketCode.SQLToVB(BoxCbField.Value & usage)
+                        MyOrderList.TicketCode.SQLToVB(TicketCode.Value & usage)
                 End If
                 MyOrderList.TicketLabel.Value = ""
                 If IsDBNull(MyResult.rdoColumns("TicketLabel").Value) = False Then _

@@ -44,7 +44,7 @@ Imports VB = Microsoft.VisualBasic
 		Dim rs As GBasic.GMDBResultSet
 		Dim PayTyp As New GData.GPaymentType
 		Dim C As New GGCLient.GClient
-		Dim PType As New GBasic.GBString
+		Dim LookupCode As New GBasic.GBString
 		Dim bOK As Boolean
 		bOK = True
 		rs = Nothing
@@ -79,8 +79,8 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("PTCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("PTCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindPaymentType(PType, PayTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("PTCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindPaymentType(LookupCode, PayTyp)
 						If bOK Then
 							' Labels read as "Label (Code)", for example "Cash (CA)".
 							PaymentOrderList.PaymentType.SQLToVB(PayTyp.Label.Value & " (" & PayTyp.Code.Value & ")")
@@ -91,10 +91,10 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("CUCode").Value) Then
 						PaymentOrderList.CurrencyLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CUCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CUCode").Value)
 						' This writes the class-level PaymentCurrency, so after the loop it holds
 						' the currency of the last row that had one.
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, PaymentCurrency)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, PaymentCurrency)
 						If bOK Then
 							PaymentOrderList.CurrencyLabel.SQLToVB(PaymentCurrency.Label.Value & " (" & PaymentCurrency.Code.Value & ")")
 						Else
@@ -139,7 +139,7 @@ Imports VB = Microsoft.VisualBasic
 		Dim PayTyp As New GData.GPaymentType
 		Dim CurrencyTyp As New GData.GCurrency
 		Dim C As New GGCLient.GClient
-		Dim PType As New GBasic.GBString
+		Dim LookupCode As New GBasic.GBString
 		Dim bOK As Boolean
 		Dim sSQL As String
 		bOK = True
@@ -177,8 +177,8 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("PaymentTypeCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("PaymentTypeCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindPaymentType(PType, PayTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("PaymentTypeCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindPaymentType(LookupCode, PayTyp)
 						If bOK Then
 							PaymentOrderList.PaymentType.SQLToVB(PayTyp.Label.Value & " (" & PayTyp.Code.Value & ")")
 						End If
@@ -186,8 +186,8 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("MainCurrencyCode").Value) Then
 						PaymentOrderList.MainCurrency.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("MainCurrencyCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, CurrencyTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("MainCurrencyCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, CurrencyTyp)
 						If bOK Then
 							PaymentOrderList.MainCurrency.SQLToVB(CurrencyTyp.Label.Value & " (" & CurrencyTyp.Code.Value & ")")
 						End If
@@ -200,11 +200,11 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("CurrencyCode").Value) Then
 						PaymentOrderList.CurrencyLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CurrencyCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CurrencyCode").Value)
 						' This sets the shared PaymentCurrency that Edit uses for the detail
 						' report's amount format and symbol. It is not the local CurrencyTyp used
 						' for the main currency.
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, PaymentCurrency)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, PaymentCurrency)
 						If bOK Then
 							PaymentOrderList.CurrencyLabel.SQLToVB(PaymentCurrency.Label.Value & " (" & PaymentCurrency.Code.Value & ")")
 						End If
@@ -233,10 +233,10 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("CancelReason_ListCode").Value) Then
 						PaymentOrderList.CancelReasonLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CancelReason_ListCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CancelReason_ListCode").Value)
 						' The cancel reason label comes from the info list named in the company
 						' configuration, looked up under the row's company code.
-						bOK = GDataGDGlobal_definst.GD.FindInfoListItem(PaymentOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, PType, CancelReasonItm)
+						bOK = GDataGDGlobal_definst.GD.FindInfoListItem(PaymentOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, LookupCode, CancelReasonItm)
 						If bOK Then
 							PaymentOrderList.CancelReasonLabel.SQLToVB(CancelReasonItm.Label)
 						End If

@@ -113,18 +113,18 @@ Friend Class GMNumCounter
         Dim DeleteList As New GUI.GDeleteList
         Dim ColExp As New GColExp
         Dim success As Boolean
-        Dim stillHere As Boolean
-        Dim MessageNotDone As String
+        Dim found As Boolean
+        Dim MessageColumn As String
         Dim MessageLineCode As String
 
         success = True
-        stillHere = GGlobal.MColExp.FindFirstColExpUsingNumCounter(NumCounter, ColExp)
-        Do While stillHere
-            MessageNotDone = GGlobal.MMessage.FindMessage(32, 3)
+        found = GGlobal.MColExp.FindFirstColExpUsingNumCounter(NumCounter, ColExp)
+        Do While found
+            MessageColumn = GGlobal.MMessage.FindMessage(32, 3)
             MessageLineCode = GGlobal.MMessage.FindMessage(32, 4)
             ' NumOrder is padded to two digits, e.g. 7 shows as "07".
-            DeleteMsg.Add(MessageLineCode & " " & ColExp.Line_Code.Value & " - " & MessageNotDone & " " & ColExp.NumOrder.ToString("00"), Nothing)
-            stillHere = GGlobal.MColExp.FindNextColExpUsingNumCounter(ColExp)
+            DeleteMsg.Add(MessageLineCode & " " & ColExp.Line_Code.Value & " - " & MessageColumn & " " & ColExp.NumOrder.ToString("00"), Nothing)
+            found = GGlobal.MColExp.FindNextColExpUsingNumCounter(ColExp)
         Loop
         If DeleteMsg.Count > 0 Then
             DeleteList.EnableDelete = True

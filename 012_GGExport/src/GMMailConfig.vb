@@ -143,8 +143,8 @@ Friend Class GMMailConfig
     ''' </summary>
     Public Function GetEMailParamForResultFile(ByVal Batch As GBatch, ByVal filePath As String) As GUI.MSMailParam
         Dim allConf = Me.FindAll(Batch)
-        Dim cashierByUser = allConf.Where(Function(conf) conf.ResultFileAlertContext = GData.GCashier.EMailAdvertType.AllTime).ToList
-        Dim cashiers = UserCodeToCashiers(cashierByUser)
+        Dim resultConfigs = allConf.Where(Function(conf) conf.ResultFileAlertContext = GData.GCashier.EMailAdvertType.AllTime).ToList
+        Dim cashiers = UserCodeToCashiers(resultConfigs)
 
         ' Subject is message 58/ESubjectForResult followed by the current date and time in
         ' short format.
@@ -226,14 +226,14 @@ Friend Class GMMailConfig
     Private Function GetSummaryEMailReceivers(ByVal Batch As GBatch, ByVal AllIsOk As Boolean) As System.Collections.Generic.List(Of GData.GCashier)
         ' IIf returns Object, hence the CType back to the enum.
         Dim context = CType(IIf(AllIsOk, GData.GCashier.EMailAdvertType.IfAllOK, GData.GCashier.EMailAdvertType.IfHasWarning), GData.GCashier.EMailAdvertType)
-        Dim getCashierFromUserCode = Function(conf As GMailConfig) conf.SummaryFileAlertContext = GData.GCashier.EMailAdvertType.AllTime OrElse conf.SummaryFileAlertContext = context
+        Dim isReceiver = Function(conf As GMailConfig) conf.SummaryFileAlertContext = GData.GCashier.EMailAdvertType.AllTime OrElse conf.SummaryFileAlertContext = context
 
         Dim allConf = Me.FindAll(Batch)
         ' Keyed on every configured user, matching or not, so the ContainsKey test below also
         ' excludes users whose batch setting says no. ToDictionary throws if two rows share a
         ' UserCode.
-        Dim cashierByUser = allConf.ToDictionary(Function(conf) conf.UserCode.Value) 'include all users for this batch code
-        Dim cashiers = UserCodeToCashiers(cashierByUser.Values.Where(getCashierFromUserCode))
+        Dim configByUser = allConf.ToDictionary(Function(conf) conf.UserCode.Value) 'include all users for this batch code
+        Dim cashiers = UserCodeToCashiers(configByUser.Values.Where(isReceiver))
 
         Dim cashiersMail = GDataGDGlobal_definst.GD.GetCashiersWithExportMailAlert(GGlobal.GGEXPI.Company.Code, context) 'include all cashier having Export in Email Alert (even if not in MailConfig associated to current batch)
 
@@ -241,7 +241,7 @@ Friend Class GMMailConfig
             For Each cashier In cashiersMail
                 ' A cashier code is matched against MailConfig user codes, so both must use
                 ' the same codes.
-                If Not cashierByUser.ContainsKey(cashier.Code.Value) Then
+                If Not configByUser.ContainsKey(cashier.Code.Value) Then
                     cashiers.Add(cashier)
                 End If
             Next

@@ -224,8 +224,7 @@ Friend Class GMMailConfig
     ''' alert.
     ''' </summary>
     Private Function GetSummaryEMailReceivers(ByVal Batch As GBatch, ByVal AllIsOk As Boolean) As System.Collections.Generic.List(Of GData.GCashier)
-        ' IIf returns Object, hence the CType back to the enum.
-        Dim context = CType(IIf(AllIsOk, GData.GCashier.EMailAdvertType.IfAllOK, GData.GCashier.EMailAdvertType.IfHasWarning), GData.GCashier.EMailAdvertType)
+        Dim context = If(AllIsOk, GData.GCashier.EMailAdvertType.IfAllOK, GData.GCashier.EMailAdvertType.IfHasWarning)
         Dim isReceiver = Function(conf As GMailConfig) conf.SummaryFileAlertContext = GData.GCashier.EMailAdvertType.AllTime OrElse conf.SummaryFileAlertContext = context
 
         Dim allConf = Me.FindAll(Batch)

@@ -58,7 +58,7 @@ Friend Class GMRefCriteria
         ' CStr on an enum yields its numeric value, e.g. "12", which matches the key built in
         ' AddNewRefCriteria.
         If RefCriterias.ExistItem(CStr(Code)) Then
-            Dim FoundRefCriteria As GRefCriteria = RefCriterias.Item((CStr(Code)))
+            Dim FoundRefCriteria As GRefCriteria = RefCriterias.Item(CStr(Code))
             With RefCriteria
                 .Code = FoundRefCriteria.Code
                 .DataType = FoundRefCriteria.DataType

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
 Friend Class frmFileExp
     Inherits System.Windows.Forms.Form
 

@@ -99,9 +99,9 @@ Friend Class frmFileExp
 	
 	Private Shared Function GetEncoding(ByVal filename As String) As System.Text.Encoding
 		' Read the BOM
-        Dim bom As Object = New Byte(3) {}
+        Dim bom As Byte() = New Byte(3) {}
 
-        Using fs As Object = New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
+        Using fs As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read)
             ' A file shorter than four bytes leaves the unread BOM bytes at zero.
             fs.Read(bom, 0, 4)
         End Using

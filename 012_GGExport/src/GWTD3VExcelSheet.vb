@@ -1,7 +1,3 @@
-Imports System.Text
-Imports GData
-Imports GICSector
-
 Friend Class GWTD3VExcelSheet
     Implements GWTInterface
 

@@ -1,5 +1,3 @@
-Imports GData.GCashier
-
 Public Class GGExportTests
     Public Sub New()
         Setup.Init()

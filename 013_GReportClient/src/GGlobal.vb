@@ -691,12 +691,12 @@ Module GGlobal
                         st = 4
                     End If
                     If (Status.Item(i).Egality.Value) Then
-                        Inpar = True
-                        If (i = 1) Then
+                        If (Not Inpar) Then
                             ret = ret & " AND ( "
                         Else
                             ret = ret & " OR "
                         End If
+                        Inpar = True
 
                         ret = ret & Criteria & "= " & st
                     Else

@@ -4,7 +4,6 @@ namespace GarsaRen
     using GBasic;
     using GBasicCS;
     using Microsoft.VisualBasic;
-    using Microsoft.VisualBasic.CompilerServices;
     using System;
     using System.Collections.Generic;
     using System.Reflection;
@@ -163,10 +162,8 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -199,10 +196,8 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -264,15 +259,13 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                // Exceptions are reported through the shared error facility and the project error
-                // is cleared again, so the caller only sees the false result.
-                ProjectData.SetProjectError(exception);
+                // Exceptions are reported through the shared error facility, so the caller only sees
+                // the false result.
                 GGlobal.Trace.Print(TraceLevel.Level_1, "Error ConnectInventory:" + exception.ToString());
                 // The full exception text, including the stack, goes to the error message here,
                 // whereas the other connect methods pass only the exception message.
                 str = exception.ToString();
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -293,11 +286,9 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(TraceLevel.Level_1, exception.ToString());
-                ProjectData.ClearProjectError();
                 return null;
             }
             // Null is returned when the service call throws, and the service's own Contractor

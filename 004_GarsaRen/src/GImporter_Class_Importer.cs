@@ -549,10 +549,8 @@ namespace GarsaRen
                     return response.PriceList;
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
             }
 
             return null;
@@ -602,13 +600,11 @@ namespace GarsaRen
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
                 string message = ex.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref message, GBasic.GDeclaration.EErrorLevel.errNormal, GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(GBasicCS.TraceLevel.TraceError, ex.ToString());
                 if (MessageEventEvent != null)
                     MessageEventEvent(ex.ToString());
-                ProjectData.ClearProjectError();
                 return null;
             }
 
@@ -653,11 +649,9 @@ namespace GarsaRen
                 UnitPrice = response.CalculatedPrice.BestPrice.AmountGross;
                 result = true;
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(ex);
                 result = false;
-                ProjectData.ClearProjectError();
             }
 
             return result;

@@ -35,8 +35,8 @@ namespace GarsaRen
             Company = new GData.GCompany();
             Company.Code.Value = GGlobal.MyGdata.GD.CompanyCode.Value == "" ? "C1" : GGlobal.MyGdata.GD.CompanyCode.Value;
             Company.Name.Value = "DTA";
-            bool h = false;
-            return Company.AddNew(ref h);
+            bool isNew = false;
+            return Company.AddNew(ref isNew);
         }
 
         /// <summary>Connects the sales configuration service through a new connector.</summary>

@@ -64,15 +64,15 @@ namespace GarsaRen
 					saleProfile.Geographic.Value = false;
 					saleProfile.LockContractCustomer.Value = false;
 					saleProfile.Valid.Value = true;
-					bool h = false;
-					bool r = saleProfile.AddNew(ref h);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
+					bool isNew = false;
+					bool added = saleProfile.AddNew(ref isNew);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + added.ToString());
 					//Link with the company
 					GBasic.GBBoolean isSubordinned = new GBBoolean(true);
-					h = false;
+					isNew = false;
 					// The profile must already be stored by AddNew before it can be linked to the
 					// company.
-					saleProfile.LinkCompany(ref GGlobal.GDTAI.Company, ref isSubordinned, ref h);
+					saleProfile.LinkCompany(ref GGlobal.GDTAI.Company, ref isSubordinned, ref isNew);
 				}
 				else
 				{
@@ -104,8 +104,8 @@ namespace GarsaRen
 							//remove only the cat link
 							if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
 							{
-								bool h = false;
-								rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
+								bool inTransaction = false;
+								rp = saleProfile.UnLinkPriceGroup(ref pg, ref inTransaction);
 								GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
 							}
 						}
@@ -126,8 +126,8 @@ namespace GarsaRen
 			if (string.IsNullOrEmpty(CompanyLabel)) return false;
 
 			GGlobal.GDTAI.Company.Name.Value = CompanyLabel;
-			bool h = false;
-			return GGlobal.GDTAI.Company.Update(ref h);
+			bool inTransaction = false;
+			return GGlobal.GDTAI.Company.Update(ref inTransaction);
 		}
 
 		private bool UpdateCashDesk(string POS_Name)
@@ -139,8 +139,8 @@ namespace GarsaRen
 			if (computerCashDesk != null)
 			{
 				computerCashDesk.Label.Value = POS_Name;
-				bool h = false;
-				return computerCashDesk.Update(ref h);
+				bool inTransaction = false;
+				return computerCashDesk.Update(ref inTransaction);
 			}
 			else
 				return false;
@@ -235,8 +235,8 @@ namespace GarsaRen
 							group.Label.Value += GetBracedText(ContCat.Name);
 						}
 
-						bool h = group.AddNew(false);
-						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+						bool added = group.AddNew(false);
+						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 					}
 					else
 					{
@@ -261,8 +261,8 @@ namespace GarsaRen
 						group.Label.Value += GetBracedText(ContCat.Name);
 					}
 
-					bool h = group.Update(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool updated = group.Update(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + updated.ToString());
 				}
 			}
 
@@ -292,8 +292,8 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblMerchandize);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
@@ -331,8 +331,8 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPaperTicket);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
@@ -370,8 +370,8 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblControlledTicket);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
@@ -409,8 +409,8 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPackage);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{

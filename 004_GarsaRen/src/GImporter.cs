@@ -35,11 +35,7 @@ namespace GarsaRen
 			if (saleProfiles == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -77,11 +73,7 @@ namespace GarsaRen
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -208,11 +200,7 @@ namespace GarsaRen
 				if (groups == null)
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.MyGdata.GD.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 					return false;
 				}
 
@@ -241,11 +229,7 @@ namespace GarsaRen
 					else
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 				}
@@ -273,11 +257,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -298,11 +278,7 @@ namespace GarsaRen
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -312,11 +288,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -337,11 +309,7 @@ namespace GarsaRen
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -351,11 +319,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -376,11 +340,7 @@ namespace GarsaRen
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -390,11 +350,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -415,11 +371,7 @@ namespace GarsaRen
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -453,11 +405,7 @@ namespace GarsaRen
 					if (!gotCode)
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -477,11 +425,7 @@ namespace GarsaRen
 					if (!calendar.AddNew(ref IsNew))
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -496,11 +440,7 @@ namespace GarsaRen
 					if (!PerType.AddNew(ref IsNew))
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -517,11 +457,7 @@ namespace GarsaRen
 						if (!tmpPer.AddNew(ref IsNew))
 						{
 							GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-							ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-							if (eventErrorEvent != null)
-							{
-								eventErrorEvent(GGlobal.GDTAI.Error);
-							}
+							ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 							return false;
 						}
 					}

@@ -28,7 +28,7 @@ namespace GarsaRen
 		{
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(GGlobal.GDTAI.Company.Code, new GBString(DEFSALPROF)));
 			GData.GCashDeskModel saleProfile = new GData.GCashDeskModel();
-			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles = new GBasic.GGenericCollection<GData.GCashDeskModel>();
+			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles;
 			// A null result means the lookup itself failed, which is different from finding
 			// nothing; the error is on the GD error object.
 			saleProfiles = GData.GCashDeskModel.FindByExternalRef(extRef);
@@ -189,7 +189,7 @@ namespace GarsaRen
 		private bool CreateGroup(ContractorCatalogue ContCat, Catalog Cat)
 		{
 			GData.GGroup group = new GData.GGroup();
-			GGenericCollection<GGroup> groups = new GGenericCollection<GGroup>();
+			GGenericCollection<GGroup> groups;
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(new GBasic.GBString(ContCat.CatalogId), new GBString(MAINPROD)));
 
 			// The main product group is handled when the price category list is null or has

@@ -675,7 +675,7 @@ namespace GarsaRen
 
         private GData.GMoreInfo GetMoreInfoFromAttributeKey(ContractorCatalogue ContCat, InventoryService.Catalog Cat, string AttributeKey)
         {
-            var More = new GBasic.GGenericCollection<GData.GMoreInfo>();
+            GBasic.GGenericCollection<GData.GMoreInfo> More;
             if (Cat.Products is not null && Cat.Products.Length > 0)
             {
                 foreach (var prod in Cat.Products)

@@ -104,7 +104,7 @@ Public Class DriverTests
     <Fact>
     Public Sub Cancel_MarksEveryCopyPrintedWithoutPrinting()
         Dim driver = NewDriver("PDF")
-        Dim before As Integer = PdfCount()
+        Dim before As Integer
         Dim r = NewRequest("C1", 4)
         before = SettledPdfCount()
         Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Cancel(r))

@@ -118,7 +118,7 @@ Public Class DriverTests
         Dim driver = NewDriver("PDF")
         Dim skipped = NewRequest("B1", 1, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "AB-12", .Format = 5, .YDim = 10})
         Assert.Equal(GDeclaration.ERequestStatus.EPrintFinished, driver.Edit(skipped, ""))
-        Dim refused = NewRequest("B2", 2, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "AB-12", .Format = 0, .YDim = 10})
+        Dim refused = NewRequest("B2", 2, New GRField With {.FieldType = GDeclaration.EFieldType.ETFieldBarCode, .Info = "AB-12", .Format = GDeclaration.EBarCodeFormat.BCF_I25, .YDim = 10})
         Assert.Equal(GDeclaration.ERequestStatus.EPrintError, driver.Edit(refused, ""))
         Assert.Equal(0, refused.NumberOfPrinted)
     End Sub

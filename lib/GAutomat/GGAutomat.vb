@@ -97,7 +97,7 @@ Public Class GGAutomat
         Dim l As New List(Of GPriceCategory)
         Dim rs As GBasic.GMDBResultSet = Query("SELECT Code, Label FROM PriceGroup g WHERE CompanyCode=@p0 AND EXISTS (SELECT 1 FROM Price p WHERE p.CompanyCode=g.CompanyCode AND p.PriceGroup_Code=g.Code) ORDER BY Code", Cfg.CompanyCode)
         While rs IsNot Nothing AndAlso Not rs.EOF
-            If Context = GDeclaration.EContext.PayLater OrElse GTicketInfo.S(rs("Code").Value) <> Cfg.PayLaterPriceGroup Then l.Add(New GPriceCategory(Me, GTicketInfo.S(rs("Code").Value), GTicketInfo.S(rs("Label").Value)))
+            If Context = GDeclaration.EContext.PayLater OrElse GTicketInfo.ColumnText(rs("Code").Value) <> Cfg.PayLaterPriceGroup Then l.Add(New GPriceCategory(Me, GTicketInfo.ColumnText(rs("Code").Value), GTicketInfo.ColumnText(rs("Label").Value)))
             rs.MoveNext()
         End While
         Return l.ToArray()
@@ -297,7 +297,7 @@ Public Class GGAutomat
         If rs Is Nothing Then Return a
         Dim l As New List(Of GNotification)
         While Not rs.EOF
-            Dim n As New GNotification With {.Id = CInt(rs("Id").Value), .Severity = GTicketInfo.S(rs("Severity").Value), .Name = GTicketInfo.S(rs("Name").Value), .Description = GTicketInfo.S(rs("Description").Value)}
+            Dim n As New GNotification With {.Id = CInt(rs("Id").Value), .Severity = GTicketInfo.ColumnText(rs("Severity").Value), .Name = GTicketInfo.ColumnText(rs("Name").Value), .Description = GTicketInfo.ColumnText(rs("Description").Value)}
             If Not IsDBNull(rs("ValidFrom").Value) Then n.ValidFrom = CDate(rs("ValidFrom").Value)
             n.ValidTo = If(IsDBNull(rs("ValidTo").Value), Date.MaxValue, CDate(rs("ValidTo").Value))
             If n.ValidFrom <= At AndAlso At <= n.ValidTo Then l.Add(n)
@@ -395,7 +395,7 @@ Public Class GGAutomat
         Dim l As New List(Of String)
         Dim rs As GBasic.GMDBResultSet = Query("SELECT DISTINCT Code FROM Reservation WHERE PickedUp=0 ORDER BY Code")
         While rs IsNot Nothing AndAlso Not rs.EOF
-            l.Add(GTicketInfo.S(rs("Code").Value))
+            l.Add(GTicketInfo.ColumnText(rs("Code").Value))
             rs.MoveNext()
         End While
         Return l.ToArray()
@@ -406,11 +406,11 @@ Public Class GGAutomat
         ResetSaleOperations()
         Dim rs As GBasic.GMDBResultSet = Query("SELECT * FROM Reservation WHERE Code=@p0 AND PickedUp=0", Code)
         While rs IsNot Nothing AndAlso Not rs.EOF
-            Dim ti As GTicketInfo = FindTickets(GTicketInfo.S(rs("PriceGroup_Code").Value), GTicketInfo.S(rs("Ticket_Code").Value), CShort(rs("Usage").Value)).FirstOrDefault()
-            If ti Is Nothing Then Return SetError("Reservation " & Code & ": ticket " & GTicketInfo.S(rs("Ticket_Code").Value) & " not found")
+            Dim ti As GTicketInfo = FindTickets(GTicketInfo.ColumnText(rs("PriceGroup_Code").Value), GTicketInfo.ColumnText(rs("Ticket_Code").Value), CShort(rs("Usage").Value)).FirstOrDefault()
+            If ti Is Nothing Then Return SetError("Reservation " & Code & ": ticket " & GTicketInfo.ColumnText(rs("Ticket_Code").Value) & " not found")
             Dim si As GSaleInfo = PrepareSale(ti, GDeclaration.EContext.Reservation, CDate(rs("ValidityDate").Value))
             If si Is Nothing Then Return False
-            si.GetStatusMainProduct.Client = New GClientInfo With {.SurName = GTicketInfo.S(rs("SurName").Value), .Name = GTicketInfo.S(rs("Name").Value)}
+            si.GetStatusMainProduct.Client = New GClientInfo With {.SurName = GTicketInfo.ColumnText(rs("SurName").Value), .Name = GTicketInfo.ColumnText(rs("Name").Value)}
             If Not IsDBNull(rs("BirthDate").Value) Then si.GetStatusMainProduct.Client.BirthDate = CDate(rs("BirthDate").Value)
             si.Validate(CInt(rs("Quantity").Value))
             rs.MoveNext()

@@ -21,17 +21,18 @@ Public Class GTicketInfo
 
     Friend Sub New(ByVal Aut As GGAutomat, ByVal rs As GBasic.GMDBResultSet)
         Me.Aut = Aut
-        TicketCode = S(rs("Code").Value) : Usage = CShort(rs("Usage").Value) : Label = S(rs("Label").Value)
-        ProductCategoryCode = S(rs("ProductType_Code").Value) : ConsumerCategoryCode = S(rs("CustomerType_Code").Value)
-        ValidityCategoryCode = S(rs("Unit_Code").Value) : PriceGroupCode = S(rs("PriceGroup_Code").Value)
-        ProductLabel = S(rs("ProductLabel").Value) : ConsumerLabel = S(rs("CustomerLabel").Value) : UnitLabel = S(rs("UnitLabel").Value)
+        TicketCode = ColumnText(rs("Code").Value) : Usage = CShort(rs("Usage").Value) : Label = ColumnText(rs("Label").Value)
+        ProductCategoryCode = ColumnText(rs("ProductType_Code").Value) : ConsumerCategoryCode = ColumnText(rs("CustomerType_Code").Value)
+        ValidityCategoryCode = ColumnText(rs("Unit_Code").Value) : PriceGroupCode = ColumnText(rs("PriceGroup_Code").Value)
+        ProductLabel = ColumnText(rs("ProductLabel").Value) : ConsumerLabel = ColumnText(rs("CustomerLabel").Value) : UnitLabel = ColumnText(rs("UnitLabel").Value)
         TaxRate = If(IsDBNull(rs("TaxRate").Value), 0, CDbl(rs("TaxRate").Value))
         IsWithPhoto = Not IsDBNull(rs("WithPhoto").Value) AndAlso CBool(rs("WithPhoto").Value)
         Printable = IsDBNull(rs("Printable").Value) OrElse CBool(rs("Printable").Value)
-        StartSale = rs("StartSale").Value : EndSale = rs("EndSale").Value : CautionCode = S(rs("Caution_Code").Value)
+        StartSale = rs("StartSale").Value : EndSale = rs("EndSale").Value : CautionCode = ColumnText(rs("Caution_Code").Value)
     End Sub
 
-    Friend Shared Function S(ByVal v As Object) As String
+    ''' <summary>A column's value as text; Null gives "".</summary>
+    Friend Shared Function ColumnText(ByVal v As Object) As String
         Return If(IsDBNull(v) OrElse v Is Nothing, "", CStr(v))
     End Function
 
@@ -107,7 +108,7 @@ Public Class GTicketInfo
         Dim l As New List(Of GLinkTicketInfo)
         Dim rs As GBasic.GMDBResultSet = Aut.Query("SELECT Link_Code, Link_Usage, LinkQuantity, LinkOptional FROM LinkTicket WHERE CompanyCode=@p0 AND Ticket_Code=@p1 AND Usage=@p2", Aut.Cfg.CompanyCode, TicketCode, Usage)
         While rs IsNot Nothing AndAlso Not rs.EOF
-            Dim ti As GTicketInfo = Aut.FindTickets(PriceGroupCode, S(rs("Link_Code").Value), CShort(rs("Link_Usage").Value)).FirstOrDefault()
+            Dim ti As GTicketInfo = Aut.FindTickets(PriceGroupCode, ColumnText(rs("Link_Code").Value), CShort(rs("Link_Usage").Value)).FirstOrDefault()
             If ti IsNot Nothing Then l.Add(New GLinkTicketInfo With {.TicketInfo = ti, .LinkQuantity = CInt(rs("LinkQuantity").Value), .LinkOptional = CBool(rs("LinkOptional").Value)})
             rs.MoveNext()
         End While

@@ -1,5 +1,6 @@
 -- Demo export settings (GGExport): line D3VL of code;period;total company discount;total 3V discount,
 -- a counter N1 numbering its first column, CLARA on the batch's summary mails whatever happens.
+INSERT INTO NumCounter (CompanyCode, Code, Label, CurrentValue, EndValue, StepValue) VALUES ('D3V', 'N1', 'Customer numbers', 1, 999999, 1);
 INSERT INTO Line (CompanyCode, Code, Label) VALUES ('D3V', 'D3VL', 'D3V discounts');
 INSERT INTO ColExp (CompanyCode, Line_Code, NumOrder, Visible, Val, RefInfo_Code, NumCounter_Code, Length, Alignment, FillChar) VALUES
  ('D3V', 'D3VL', 1, 1, NULL, 100, 'N1', 6, 'L', ' '),

@@ -589,8 +589,6 @@ Public Class GGRideShiftMaker
     ''' </summary>
     Private Function AddSales(ByVal b2b As GData.GContractCustomer, ByVal rideViews As GSDControl.GCollectionGRideView, ByVal valPG As GData.GCollectionGPriceGroup, ByRef saleAmount As Decimal) As Boolean
         Dim sOp As New GSale.GSOperation
-        Dim transactionLabel As String = String.Empty
-        Dim columns As New GBasic.GBString
         Dim ticket As New GData.GTicket
         Dim price As New GData.GPriceGroup
         Dim payTransaction As New GSale.GSOperation
@@ -684,8 +682,7 @@ Public Class GGRideShiftMaker
             sOp.NumFirstTicket = sOp.NumControlTicket
             sOp.Voucher.Value = rideView.Voucher
             sOp.ContractCustomerCode.Value = b2b.Code.Value
-            transactionLabel = MyGData.GD.MainCurrency.FormatCurr(sOp.Amount.Value)
-            sOp.Amountlabel.Value = transactionLabel
+            sOp.Amountlabel.Value = MyGData.GD.MainCurrency.FormatCurr(sOp.Amount.Value)
 
             If Not GGlobal.MyGSale.GSL.AddNewUpdateSOperation(sOp, 1, False) Then
                 Log.Log(Me.GetMessage(ELabel.ERRSaleInsert), True, True)

@@ -157,7 +157,7 @@ Public Class GGRideShiftMaker
     Public Function MakeShifts(ByVal accountingDate As GBasic.GBDate, ByVal startDate As GBasic.GBDate) As Boolean
         Dim B2Bs As List(Of GData.GContractCustomer) = CollectB2Bs()
         Dim insertedAmount As Decimal
-        Dim totalInsertedAmint As Decimal = 0
+        Dim totalInsertedAmount As Decimal = 0
         Dim smfu As GInvoicing.GShiftMakerFollowUp
         Dim rideStartDate As GBasic.GBDate
         Dim contractFU As GICRide.GContractFollowup
@@ -231,13 +231,13 @@ Public Class GGRideShiftMaker
             End If
             Log.Log(Me.GetMessage(ELabel.EB2B) & B2B.Code.Value & " " & B2B.Name.Value & " " & GetMessage(ELabel.EInsertedAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(insertedAmount), True, True)
             ' Amounts are added only after the customer's transaction has ended successfully.
-            totalInsertedAmint = totalInsertedAmint + insertedAmount
+            totalInsertedAmount = totalInsertedAmount + insertedAmount
         Next
         ' The shift is closed into accounting only when every customer succeeded.
         If Not CloseShift(accountingDate) Then
             Return False
         End If
-        Log.Log(GetMessage(ELabel.ETotalAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(totalInsertedAmint), True, True)
+        Log.Log(GetMessage(ELabel.ETotalAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(totalInsertedAmount), True, True)
         Return True
     End Function
     Private Function EndTrans(ByVal result As Boolean) As Boolean

@@ -345,8 +345,7 @@ Public Class GGRideShiftMaker
             End If
         End If
         For Each rideView As GSDControl.GRideView In rideViews
-            Dim ri As New GInvoicing.GInvoiceRide
-            ri = Me.makeInvoiceRide(rideView, mode)
+            Dim ri As GInvoicing.GInvoiceRide = Me.makeInvoiceRide(rideView, mode)
             If Not ri.AddNew(False) Then
                 Log.Log(Me.GetMessage(ELabel.ERRInvoiceRideInsert), True, True)
                 Return False

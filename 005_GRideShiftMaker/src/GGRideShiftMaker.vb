@@ -424,16 +424,16 @@ Public Class GGRideShiftMaker
         Dim valPG As New GData.GCollectionGPriceGroup
         Dim CPG As GBasic.GCodeAndCompany
         Dim SPGs As New GBasic.GCollectionGCodeAndCompany
-        Dim salePG As GData.GPriceGroup = Nothing
+        Dim valorisationPG As GData.GPriceGroup = Nothing
         contract.GetSalePriceGroupeList(SPGs)
         For Each SPG As GBasic.GCodeAndCompany In SPGs
             ' Each sale price group of the contract is mapped to its valorisation group. Groups
             ' with no mapping, or whose group is not found, are left out.
             CPG = contract.ValorisationPriceGroup(New GBasic.GBString(SPG.CompanyCode), New GBasic.GBString(SPG.Code))
             If Not IsNothing(CPG) Then
-                salePG = New GData.GPriceGroup
-                If MyGData.GD.FindPriceGroup(New GBasic.GBString(CPG.CompanyCode), New GBasic.GBString(CPG.Code), salePG) Then
-                    valPG.Add(salePG, SPG.CompanyCode & "|" & SPG.Code, Nothing, Nothing)
+                valorisationPG = New GData.GPriceGroup
+                If MyGData.GD.FindPriceGroup(New GBasic.GBString(CPG.CompanyCode), New GBasic.GBString(CPG.Code), valorisationPG) Then
+                    valPG.Add(valorisationPG, SPG.CompanyCode & "|" & SPG.Code, Nothing, Nothing)
                 End If
             End If
         Next

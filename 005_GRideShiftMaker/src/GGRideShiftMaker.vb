@@ -588,8 +588,8 @@ Public Class GGRideShiftMaker
     ''' </summary>
     Private Function AddSales(ByVal b2b As GData.GContractCustomer, ByVal rideViews As GSDControl.GCollectionGRideView, ByVal valPG As GData.GCollectionGPriceGroup, ByRef saleAmount As Decimal) As Boolean
         Dim sOp As New GSale.GSOperation
-        Dim ticket As New GData.GTicket
-        Dim price As New GData.GPriceGroup
+        Dim ticket As GData.GTicket
+        Dim price As GData.GPriceGroup
         Dim payTransaction As New GSale.GSOperation
         Dim ssmi As GSale.GSSaleMoreInfo
 

@@ -7,6 +7,8 @@ Public Class SaleManagerTests
     Private ReadOnly Sale As IDTASale = New ACHandShake.SaleManager
     Private ReadOnly Carrier As New DataCarrierIdView With {.ChipID = 1, .SerialNumber = "2345", .LuhnNumber = "5"}
     Private Const Upid As String = "W24-01-3-57-1"
+    ' Sold four hours ago: its validity day, which starts at DayChange (04:00), holds the present hour even at night.
+    Private ReadOnly Sold As Date = Now.AddHours(-4)
 
     Public Sub New()
         Srv.Start()
@@ -80,7 +82,7 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub BookOrderItem_RefusesACarrierFailingTheLuhnCheck()
-        Dim oi As OrderItemView = Order(Now)
+        Dim oi As OrderItemView = Order(Sold)
         oi.DatacarrierId = New DataCarrierIdView With {.ChipID = 1, .SerialNumber = "2345", .LuhnNumber = "4"}
         Dim v As ValidationView = Sale.BookOrderItem(Comm, oi)
         Assert.False(v.Value)
@@ -99,8 +101,8 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub CancelOrderItem_BlocksTheSoldPermission()
-        Sale.BookOrderItem(Comm, Order(Now))
-        Dim v As ValidationView = Sale.CancelOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
+        Dim v As ValidationView = Sale.CancelOrderItem(Comm, Order(Sold))
         Assert.True(v.Value, v.ErrorMessage)
         Assert.Contains("""reason"":""canceled""", v.TraceSend)
         Assert.True(Read().IsBlocked)
@@ -108,17 +110,17 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub ValidateCancelOrderItem_RefusesOnceThePermissionWasUsed()
-        Sale.BookOrderItem(Comm, Order(Now))
-        Assert.True(Sale.ValidateCancelOrderItem(Comm, Order(Now)).Value)
+        Sale.BookOrderItem(Comm, Order(Sold))
+        Assert.True(Sale.ValidateCancelOrderItem(Comm, Order(Sold)).Value)
         Srv.Ride("1-2345", Upid, "Gate 1", "Summit", 1)
-        Assert.False(Sale.ValidateCancelOrderItem(Comm, Order(Now)).Value)
+        Assert.False(Sale.ValidateCancelOrderItem(Comm, Order(Sold)).Value)
     End Sub
 
     <Fact>
     Public Sub CancelCheckAndReadReportAServerThatIsDown()
-        Sale.BookOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
         Srv.Stop()
-        Dim v As ValidationView = Sale.ValidateCancelOrderItem(Comm, Order(Now))
+        Dim v As ValidationView = Sale.ValidateCancelOrderItem(Comm, Order(Sold))
         Assert.False(v.Value)
         Assert.StartsWith("Handshake server error: ", v.ErrorMessage)
         v = Sale.GetPermission(Comm, Carrier, Upid, Nothing)
@@ -128,7 +130,7 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub BlockAndUnblockPermission()
-        Sale.BookOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
         Assert.True(Sale.BlockPermission(Comm, Carrier, Upid, Now.AddMinutes(-1), Now, "lost").Value)
         Assert.True(Read().IsBlocked)
         Assert.True(Sale.UnblockPermission(Comm, Carrier, Upid).Value)
@@ -137,7 +139,7 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub BlockAndUnblockDataCarrier()
-        Sale.BookOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
         Assert.True(Sale.BlockDataCarrier(Comm, Carrier, Now.AddMinutes(-1), Now, "stolen").Value)
         Assert.True(Read().IsBlocked)
         Assert.True(Sale.UnblockDataCarrier(Comm, Carrier).Value)
@@ -146,7 +148,7 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub BlockPermission_ServerErrorIsReturned()
-        Sale.BookOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
         Dim v As ValidationView = Sale.BlockPermission(Comm, Carrier, "W24-01-3-99-1", Now, Now, "lost")
         Assert.False(v.Value)
         Assert.Equal(404, v.ErrorCode)
@@ -164,11 +166,11 @@ Public Class SaleManagerTests
 
     <Fact>
     Public Sub GetPermissions_ReadsRidesAndOnlyValidOnesDropsEndedAndBlocked()
-        Sale.BookOrderItem(Comm, Order(Now))
+        Sale.BookOrderItem(Comm, Order(Sold))
         Dim ended As OrderItemView = Order(Now.AddDays(-10))
         ended.G7PermissionId.SerialNumber = 58
         Sale.BookOrderItem(Comm, ended)
-        Dim blocked As OrderItemView = Order(Now)
+        Dim blocked As OrderItemView = Order(Sold)
         blocked.G7PermissionId.SerialNumber = 59
         Sale.BookOrderItem(Comm, blocked)
         Sale.BlockPermission(Comm, Carrier, "W24-01-3-59-1", Now.AddMinutes(-1), Now, "lost")

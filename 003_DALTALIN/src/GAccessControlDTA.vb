@@ -130,14 +130,13 @@ Public Class GAccessControlDTA
     ''' </summary>
     Public Shared Function CreateExternalRefForMoreInfo(ByVal ContractorId As String, ByVal AttributeTypeId As String, ByVal Key As String) As GBString
         Dim temp As New GBString(AttributeTypeId & "[" & Key & "]")
-        Dim est As New GBString(GGBasic.FormatId(New GBString(ContractorId), temp))
-        Return est
+        Return New GBString(GGBasic.FormatId(New GBString(ContractorId), temp))
     End Function
     Public Shared Sub DecodeMoreInfoExternalRef(ByVal ExternalRef As GBString, ByRef ContractorId As String, ByRef AttributeTypeId As String, ByRef Key As String)
-        Dim est As String = GGBasic.GetCodeFromId(ExternalRef.Value).Value
+        Dim code As String = GGBasic.GetCodeFromId(ExternalRef.Value).Value
         ' Everything before the first "[" is the attribute type. If the code has no "[", all
         ' three outputs are empty strings.
-        Dim tablou() As String = est.Split(New [Char]() {"["c})
+        Dim tablou() As String = code.Split(New [Char]() {"["c})
         If tablou.Length = 1 Then
             ContractorId = ""
             AttributeTypeId = ""
@@ -788,7 +787,7 @@ Public Class GAccessControlDTA
                 .Structure = GetFlexSpaceStructure(cf, .StructureSpecified)
                 .ThermalType = GetFlexSpaceThermalType(cf, .ThermalTypeSpecified)
                 .CardFlags = GetFlexSpaceCardFlags(cf)
-                If Not .Manufacturer Is Nothing Then
+                If Not cf.Manufacturer Is Nothing Then
                     .Manufacturer = CInt(cf.Manufacturer.Code).ToString
                 End If
             End If
@@ -996,10 +995,10 @@ Public Class GAccessControlDTA
     End Function
 
     Public Function GetNotification(ByVal LastCallDate As Date) As SalesMessageService.Notification()
-        ' ToLocalTime treats an Unspecified value as UTC. For example, a stored 10:00 becomes
-        ' 11:00 on a machine at UTC+1.
+        ' An Unspecified value holds the stored local time, so it is marked as Local without
+        ' shifting. For example, a stored 10:00 stays 10:00 on a machine at UTC+1.
         If LastCallDate.Kind = DateTimeKind.Unspecified Then
-            LastCallDate = LastCallDate.ToLocalTime
+            LastCallDate = DateTime.SpecifyKind(LastCallDate, DateTimeKind.Local)
         End If
         Dim notificationsRequest As New SalesMessageService.GetNotificationsRequest
         notificationsRequest.TimeStamp = LastCallDate

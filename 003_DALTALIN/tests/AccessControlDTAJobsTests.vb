@@ -82,6 +82,33 @@ Partial Public Class AccessControlDTATests
         End Using
     End Sub
 
+    ''' <summary>On a machine ahead of UTC, the last call read back from the data base (as at a restart) still asks
+    ''' for the notifications since that time.</summary>
+    <Fact>
+    Public Sub Notifications_AheadOfUtc_AreAskedFromTheStoredLastCall()
+        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "Etc/GMT-2")
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Using server As SoapHost.SoapServer = StartServer()
+                Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+                Try
+                    SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                    Encode(dta, Card(1))
+                    Assert.NotNull(dta.GetNotification())
+                    Assert.True(dta.BlockDataCarrier("C1", New GSDControl.DataCarrierIdView("1-1"), Date.Now, Date.Now, "").Value)
+                    DALTALIN.GDataProxy.Reset()
+                    Assert.Equal("Block", Assert.Single(dta.GetNotification()).Name)
+                Finally
+                    dta.DisconnectDB()
+                End Try
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zone)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
     ''' <summary>The web shop's reservation of SKI (product P1) for the contact (Nothing: none); its confirmation number.</summary>
     Private Shared Function Reserve(ByVal quantity As Integer, ByVal contact As String) As String
         Dim item As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = quantity,
@@ -170,6 +197,30 @@ Partial Public Class AccessControlDTATests
                 Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
                 Assert.Equal({"Anna", "Muster", "F", "anna@example.test"}, {order.Client.SurName.Value, order.Client.Name.Value, order.Client.Sex.Value, order.Client.Mail.Value})
                 Assert.Equal(photo, IO.File.ReadAllBytes(order.OrderItems(0).PhotoPath))
+            Finally
+                dta.DisconnectDB()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A reservation is read when its contact is unknown to the contact service (no client) and when a linked
+    ''' item or a package's sub-item comes without a unit price.</summary>
+    <Fact>
+    Public Sub Reservation_WithAnUnknownContactOrUnpricedSubItems_IsRead()
+        Using server As SoapHost.SoapServer = StartServer()
+            Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+            Try
+                Dim order As DALTALIN.GOrder = dta.GetReservation("C1", Reserve(1, "K99"), False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Null(order.Client)
+                Dim unpriced As New DALTALIN.SalesService.OrderItem With {.Id = "S", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1}
+                Dim ticket As New DALTALIN.SalesService.TicketOrderItem With {.Id = "1", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1, .OrderItems = {unpriced}}
+                Dim package As New DALTALIN.SalesService.PackageOrderItem With {.Id = "2", .ProductId = "P1", .ConsumerCategoryId = "AD", .PriceCategoryId = "PC1", .Quantity = 1, .PackageOrderSubItems = {unpriced}}
+                Dim number As String = DALTALIN.GAccessControlDTA.GetSalesService().CreateReservedOrder(New DALTALIN.SalesService.CreateReservedOrderRequest With {
+                    .Order = New DALTALIN.SalesService.Order With {.OrderItems = {ticket, package}}}).ConfirmationNumber
+                order = dta.GetReservation("C1", number, False)
+                Assert.Equal(DALTALIN.GetOrderError.Success, order.ErrorCode)
+                Assert.Equal({"SKI", "SKI"}, order.OrderItems.Select(Function(i) Assert.Single(i.LinkedOperations).Ticket.Code.Value))
             Finally
                 dta.DisconnectDB()
             End Try

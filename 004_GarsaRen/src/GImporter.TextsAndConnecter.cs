@@ -4,7 +4,6 @@ namespace GarsaRen
     using GBasic;
     using GBasicCS;
     using Microsoft.VisualBasic;
-    using Microsoft.VisualBasic.CompilerServices;
     using System;
     using System.Collections.Generic;
     using System.Reflection;
@@ -20,63 +19,63 @@ namespace GarsaRen
             ErrBooleanAttribute = 3,
             ErrEmptyCatalog = 9,
             ErrNoCurrency = 12,
-            ErrNoPrintMask = 0x33,
+            ErrNoPrintMask = 51,
             ErrNoTimePeriod = 8,
             ErrNotFountConsumer = 5,
             ErrNotFountPriceGroup = 7,
             ErrNotFountProductType = 4,
             ErrNotFountValidity = 6,
-            ErrNotSupportedAttributeType = 0x38,
-            ErrTicketWitoutValidity = 0x37,
+            ErrNotSupportedAttributeType = 56,
+            ErrTicketWitoutValidity = 55,
             ErrTooMuchConsumer = 11,
             ErrTooMuchCurrency = 13,
             ErrTooMuchProductType = 10,
-            ErrUnmanagedDataType = 0x39,
+            ErrUnmanagedDataType = 57,
             LblCashDeskModel = 1,
-            LblCheckContractor = 0x2f,
-            LblControlledTicket = 0x34,
-            LblCreateAttributes = 0x1c,
-            LblCreateCalendar = 0x27,
-            LblCreateConsumerCat = 0x23,
-            LblCreateMedium = 0x1f,
-            LblCreatePriceCat = 0x2a,
-            LblCreatePricePeriod = 0x29,
-            LblCreatePrintMask = 0x20,
-            LblCreateProdCat = 0x26,
-            LblCreateProduct = 0x1a,
-            LblCreateProductGroup = 0x18,
-            LblCreateRefList = 0x1d,
-            LblCreateSaleProfile = 0x16,
-            LblCreateTax = 0x24,
-            LblCreateValCat = 0x21,
-            LblCreateValidity = 0x22,
-            LblCurrency = 0x13,
-            LblCustomer = 0x10,
-            LblErrorSummary = 0x3b,
+            LblCheckContractor = 47,
+            LblControlledTicket = 52,
+            LblCreateAttributes = 28,
+            LblCreateCalendar = 39,
+            LblCreateConsumerCat = 35,
+            LblCreateMedium = 31,
+            LblCreatePriceCat = 42,
+            LblCreatePricePeriod = 41,
+            LblCreatePrintMask = 32,
+            LblCreateProdCat = 38,
+            LblCreateProduct = 26,
+            LblCreateProductGroup = 24,
+            LblCreateRefList = 29,
+            LblCreateSaleProfile = 22,
+            LblCreateTax = 36,
+            LblCreateValCat = 33,
+            LblCreateValidity = 34,
+            LblCurrency = 19,
+            LblCustomer = 16,
+            LblErrorSummary = 59,
             LblGroupOfSellableProduct = 2,
             LblImportContractor = 20,
             LblMediumForCancel = 50,
-            LblMerchandize = 0x36,
-            LblNone = 0x30,
-            LblPackage = 0x3d,
-            LblPaperTicket = 0x35,
-            LblPriceCategory = 0x12,
+            LblMerchandize = 54,
+            LblNone = 48,
+            LblPackage = 61,
+            LblPaperTicket = 53,
+            LblPriceCategory = 18,
             LblPrintMask = 14,
-            LblProductType = 0x11,
-            LblSummary = 0x3a,
+            LblProductType = 17,
+            LblSummary = 58,
             LblUnit = 15,
-            LblUnvalidProduct = 0x15,
-            LblUpdateCalendar = 0x28,
-            LblUpdateConsumerCat = 0x2d,
-            LblUpdatePriceCat = 0x2b,
-            LblUpdateProdCat = 0x2e,
-            LblUpdateProduct = 0x1b,
-            LblUpdateProductGroup = 0x19,
-            LblUpdateRefList = 0x1e,
-            LblUpdateSaleProfile = 0x17,
-            LblUpdateTax = 0x25,
-            LblUpdateValidity = 0x2c,
-            LblVersionOK = 0x31,
+            LblUnvalidProduct = 21,
+            LblUpdateCalendar = 40,
+            LblUpdateConsumerCat = 45,
+            LblUpdatePriceCat = 43,
+            LblUpdateProdCat = 46,
+            LblUpdateProduct = 27,
+            LblUpdateProductGroup = 25,
+            LblUpdateRefList = 30,
+            LblUpdateSaleProfile = 23,
+            LblUpdateTax = 37,
+            LblUpdateValidity = 44,
+            LblVersionOK = 49,
             LblWarnSummary = 60
         }
         /// <summary>
@@ -163,10 +162,8 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -199,10 +196,8 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -264,15 +259,13 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                // Exceptions are reported through the shared error facility and the project error
-                // is cleared again, so the caller only sees the false result.
-                ProjectData.SetProjectError(exception);
+                // Exceptions are reported through the shared error facility, so the caller only sees
+                // the false result.
                 GGlobal.Trace.Print(TraceLevel.Level_1, "Error ConnectInventory:" + exception.ToString());
                 // The full exception text, including the stack, goes to the error message here,
                 // whereas the other connect methods pass only the exception message.
                 str = exception.ToString();
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, errorContext, "", 0, "");
-                ProjectData.ClearProjectError();
                 return false;
             }
             return true;
@@ -293,11 +286,9 @@ namespace GarsaRen
             }
             catch (System.Exception exception)
             {
-                ProjectData.SetProjectError(exception);
                 string str = exception.Message;
                 GGlobal.GDTAI.Error.InitWithString(ref str, GBasic.GDeclaration.EErrorLevel.ERROR_SHOW, this.GetType().Name, MethodBase.GetCurrentMethod().Name, "", "", 0, "");
                 GGlobal.Trace.Print(TraceLevel.Level_1, exception.ToString());
-                ProjectData.ClearProjectError();
                 return null;
             }
             // Null is returned when the service call throws, and the service's own Contractor

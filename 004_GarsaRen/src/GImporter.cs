@@ -28,18 +28,14 @@ namespace GarsaRen
 		{
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(GGlobal.GDTAI.Company.Code, new GBString(DEFSALPROF)));
 			GData.GCashDeskModel saleProfile = new GData.GCashDeskModel();
-			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles = new GBasic.GGenericCollection<GData.GCashDeskModel>();
+			GBasic.GGenericCollection<GData.GCashDeskModel> saleProfiles;
 			// A null result means the lookup itself failed, which is different from finding
 			// nothing; the error is on the GD error object.
 			saleProfiles = GData.GCashDeskModel.FindByExternalRef(extRef);
 			if (saleProfiles == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -64,24 +60,20 @@ namespace GarsaRen
 					saleProfile.Geographic.Value = false;
 					saleProfile.LockContractCustomer.Value = false;
 					saleProfile.Valid.Value = true;
-					bool h = false;
-					bool r = saleProfile.AddNew(ref h);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + r.ToString());
+					bool isNew = false;
+					bool added = saleProfile.AddNew(ref isNew);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateSaleProfile) + " " + saleProfile.Label.Value + " ==> " + added.ToString());
 					//Link with the company
 					GBasic.GBBoolean isSubordinned = new GBBoolean(true);
-					h = false;
+					isNew = false;
 					// The profile must already be stored by AddNew before it can be linked to the
 					// company.
-					saleProfile.LinkCompany(ref GGlobal.GDTAI.Company, ref isSubordinned, ref h);
+					saleProfile.LinkCompany(ref GGlobal.GDTAI.Company, ref isSubordinned, ref isNew);
 				}
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -104,8 +96,8 @@ namespace GarsaRen
 							//remove only the cat link
 							if (pg.ExternalRef.Value.Contains(ContCat.CatalogId))
 							{
-								bool h = false;
-								rp = saleProfile.UnLinkPriceGroup(ref pg, ref h);
+								bool inTransaction = false;
+								rp = saleProfile.UnLinkPriceGroup(ref pg, ref inTransaction);
 								GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateSaleProfile) + " " + saleProfile.Label.Value + " Unlink " + pg.Label.Value + " ==> " + rp.ToString());
 							}
 						}
@@ -126,8 +118,8 @@ namespace GarsaRen
 			if (string.IsNullOrEmpty(CompanyLabel)) return false;
 
 			GGlobal.GDTAI.Company.Name.Value = CompanyLabel;
-			bool h = false;
-			return GGlobal.GDTAI.Company.Update(ref h);
+			bool inTransaction = false;
+			return GGlobal.GDTAI.Company.Update(ref inTransaction);
 		}
 
 		private bool UpdateCashDesk(string POS_Name)
@@ -139,8 +131,8 @@ namespace GarsaRen
 			if (computerCashDesk != null)
 			{
 				computerCashDesk.Label.Value = POS_Name;
-				bool h = false;
-				return computerCashDesk.Update(ref h);
+				bool inTransaction = false;
+				return computerCashDesk.Update(ref inTransaction);
 			}
 			else
 				return false;
@@ -197,7 +189,7 @@ namespace GarsaRen
 		private bool CreateGroup(ContractorCatalogue ContCat, Catalog Cat)
 		{
 			GData.GGroup group = new GData.GGroup();
-			GGenericCollection<GGroup> groups = new GGenericCollection<GGroup>();
+			GGenericCollection<GGroup> groups;
 			GBasic.GBString extRef = new GBasic.GBString(GGBasic.FormatId(new GBasic.GBString(ContCat.CatalogId), new GBString(MAINPROD)));
 
 			// The main product group is handled when the price category list is null or has
@@ -208,11 +200,7 @@ namespace GarsaRen
 				if (groups == null)
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.MyGdata.GD.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 					return false;
 				}
 
@@ -235,17 +223,13 @@ namespace GarsaRen
 							group.Label.Value += GetBracedText(ContCat.Name);
 						}
 
-						bool h = group.AddNew(false);
-						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+						bool added = group.AddNew(false);
+						GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 					}
 					else
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 				}
@@ -261,8 +245,8 @@ namespace GarsaRen
 						group.Label.Value += GetBracedText(ContCat.Name);
 					}
 
-					bool h = group.Update(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool updated = group.Update(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblUpdateProductGroup) + " " + group.Label.Value + " ==> " + updated.ToString());
 				}
 			}
 
@@ -273,11 +257,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -292,17 +272,13 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblMerchandize);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -312,11 +288,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -331,17 +303,13 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPaperTicket);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -351,11 +319,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -370,17 +334,13 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblControlledTicket);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -390,11 +350,7 @@ namespace GarsaRen
 			if (groups == null)
 			{
 				GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.MyGdata.GD.Error.message.Message);
-				ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-				if (eventErrorEvent != null)
-				{
-					eventErrorEvent(GGlobal.MyGdata.GD.Error);
-				}
+				ErrorEventEvent?.Invoke(GGlobal.MyGdata.GD.Error);
 				return false;
 			}
 
@@ -409,17 +365,13 @@ namespace GarsaRen
 					group.ExternalRef.Value = extRef.Value;
 					group.GroupType_Code = GGlobal.MyGdata.GD.GetGroupTypeCode(GData.GDeclaration.EGroupTypeCode.cOTHER);
 					group.Label.Value = GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblPackage);
-					bool h = group.AddNew(false);
-					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + h.ToString());
+					bool added = group.AddNew(false);
+					GGlobal.Trace.Print(TraceLevel.cVERBOSE, GGlobal.MMessage.FindMessage((int)GDeclaration.EGarsaRenDomain.EGimporter, (int)GImporter_Text.LblCreateProductGroup) + " " + group.Label.Value + " ==> " + added.ToString());
 				}
 				else
 				{
 					GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-					ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-					if (eventErrorEvent != null)
-					{
-						eventErrorEvent(GGlobal.GDTAI.Error);
-					}
+					ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 					return false;
 				}
 			}
@@ -453,11 +405,7 @@ namespace GarsaRen
 					if (!gotCode)
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -477,11 +425,7 @@ namespace GarsaRen
 					if (!calendar.AddNew(ref IsNew))
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -496,11 +440,7 @@ namespace GarsaRen
 					if (!PerType.AddNew(ref IsNew))
 					{
 						GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-						ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-						if (eventErrorEvent != null)
-						{
-							eventErrorEvent(GGlobal.GDTAI.Error);
-						}
+						ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 						return false;
 					}
 
@@ -517,11 +457,7 @@ namespace GarsaRen
 						if (!tmpPer.AddNew(ref IsNew))
 						{
 							GGlobal.Trace.Print(TraceLevel.cERROR, GGlobal.GDTAI.Error.message.Message);
-							ErrorEventEventHandler eventErrorEvent = ErrorEventEvent;
-							if (eventErrorEvent != null)
-							{
-								eventErrorEvent(GGlobal.GDTAI.Error);
-							}
+							ErrorEventEvent?.Invoke(GGlobal.GDTAI.Error);
 							return false;
 						}
 					}

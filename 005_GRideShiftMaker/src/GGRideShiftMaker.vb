@@ -157,7 +157,7 @@ Public Class GGRideShiftMaker
     Public Function MakeShifts(ByVal accountingDate As GBasic.GBDate, ByVal startDate As GBasic.GBDate) As Boolean
         Dim B2Bs As List(Of GData.GContractCustomer) = CollectB2Bs()
         Dim insertedAmount As Decimal
-        Dim totalInsertedAmint As Decimal = 0
+        Dim totalInsertedAmount As Decimal = 0
         Dim smfu As GInvoicing.GShiftMakerFollowUp
         Dim rideStartDate As GBasic.GBDate
         Dim contractFU As GICRide.GContractFollowup
@@ -206,6 +206,7 @@ Public Class GGRideShiftMaker
             ' A contract without any valorisation group cannot price rides, so the run stops.
             If valPG Is Nothing OrElse valPG.Count = 0 Then
                 Log.Log(Me.GetMessage(ELabel.ErrNoValorizationPG) & B2B.Name.Value, True, True)
+                EndTrans(False)
                 Return False
             End If
             Dim result As Boolean = True
@@ -230,13 +231,13 @@ Public Class GGRideShiftMaker
             End If
             Log.Log(Me.GetMessage(ELabel.EB2B) & B2B.Code.Value & " " & B2B.Name.Value & " " & GetMessage(ELabel.EInsertedAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(insertedAmount), True, True)
             ' Amounts are added only after the customer's transaction has ended successfully.
-            totalInsertedAmint = totalInsertedAmint + insertedAmount
+            totalInsertedAmount = totalInsertedAmount + insertedAmount
         Next
         ' The shift is closed into accounting only when every customer succeeded.
         If Not CloseShift(accountingDate) Then
             Return False
         End If
-        Log.Log(GetMessage(ELabel.ETotalAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(totalInsertedAmint), True, True)
+        Log.Log(GetMessage(ELabel.ETotalAmount) & GGlobal.MyGData.GD.MainCurrency.FormatCurr(totalInsertedAmount), True, True)
         Return True
     End Function
     Private Function EndTrans(ByVal result As Boolean) As Boolean
@@ -344,8 +345,7 @@ Public Class GGRideShiftMaker
             End If
         End If
         For Each rideView As GSDControl.GRideView In rideViews
-            Dim ri As New GInvoicing.GInvoiceRide
-            ri = Me.makeInvoiceRide(rideView, mode)
+            Dim ri As GInvoicing.GInvoiceRide = Me.makeInvoiceRide(rideView, mode)
             If Not ri.AddNew(False) Then
                 Log.Log(Me.GetMessage(ELabel.ERRInvoiceRideInsert), True, True)
                 Return False
@@ -424,16 +424,16 @@ Public Class GGRideShiftMaker
         Dim valPG As New GData.GCollectionGPriceGroup
         Dim CPG As GBasic.GCodeAndCompany
         Dim SPGs As New GBasic.GCollectionGCodeAndCompany
-        Dim salePG As GData.GPriceGroup = Nothing
+        Dim valorisationPG As GData.GPriceGroup = Nothing
         contract.GetSalePriceGroupeList(SPGs)
         For Each SPG As GBasic.GCodeAndCompany In SPGs
             ' Each sale price group of the contract is mapped to its valorisation group. Groups
             ' with no mapping, or whose group is not found, are left out.
             CPG = contract.ValorisationPriceGroup(New GBasic.GBString(SPG.CompanyCode), New GBasic.GBString(SPG.Code))
             If Not IsNothing(CPG) Then
-                salePG = New GData.GPriceGroup
-                If MyGData.GD.FindPriceGroup(New GBasic.GBString(CPG.CompanyCode), New GBasic.GBString(CPG.Code), salePG) Then
-                    valPG.Add(salePG, SPG.CompanyCode & "|" & SPG.Code, Nothing, Nothing)
+                valorisationPG = New GData.GPriceGroup
+                If MyGData.GD.FindPriceGroup(New GBasic.GBString(CPG.CompanyCode), New GBasic.GBString(CPG.Code), valorisationPG) Then
+                    valPG.Add(valorisationPG, SPG.CompanyCode & "|" & SPG.Code, Nothing, Nothing)
                 End If
             End If
         Next
@@ -527,6 +527,9 @@ Public Class GGRideShiftMaker
         If result Then
             result = MyGData.GD.FindCashDeskWithLockKey(Company.Code, lockKey, CashDesk)
         End If
+        If Not result Then
+            Return False
+        End If
         Dim mess As String = String.Format(Me.GetMessage(ELabel.EShift) & " [{0}-{1}-{2}-{3}-{4}], " & Me.GetMessage(ELabel.EAccountingDate) & "=[{5}]", _
                                            Company.Code.Value, CashDesk.CompanyCode.Value, Me.User.Value, Me.CashDeskModel.Value, CashDesk.Code.Value, accountingDate.DateFormatString)
         Log.Log(mess, True, True)
@@ -585,10 +588,8 @@ Public Class GGRideShiftMaker
     ''' </summary>
     Private Function AddSales(ByVal b2b As GData.GContractCustomer, ByVal rideViews As GSDControl.GCollectionGRideView, ByVal valPG As GData.GCollectionGPriceGroup, ByRef saleAmount As Decimal) As Boolean
         Dim sOp As New GSale.GSOperation
-        Dim transactionLabel As String = String.Empty
-        Dim columns As New GBasic.GBString
-        Dim ticket As New GData.GTicket
-        Dim price As New GData.GPriceGroup
+        Dim ticket As GData.GTicket
+        Dim price As GData.GPriceGroup
         Dim payTransaction As New GSale.GSOperation
         Dim ssmi As GSale.GSSaleMoreInfo
 
@@ -680,8 +681,7 @@ Public Class GGRideShiftMaker
             sOp.NumFirstTicket = sOp.NumControlTicket
             sOp.Voucher.Value = rideView.Voucher
             sOp.ContractCustomerCode.Value = b2b.Code.Value
-            transactionLabel = MyGData.GD.MainCurrency.FormatCurr(sOp.Amount.Value)
-            sOp.Amountlabel.Value = transactionLabel
+            sOp.Amountlabel.Value = MyGData.GD.MainCurrency.FormatCurr(sOp.Amount.Value)
 
             If Not GGlobal.MyGSale.GSL.AddNewUpdateSOperation(sOp, 1, False) Then
                 Log.Log(Me.GetMessage(ELabel.ERRSaleInsert), True, True)
@@ -775,7 +775,7 @@ Public Class GGRideShiftMaker
                 Return False
             End If
             sOp.TransactionCode = payTransaction.TransactionCode
-            sOp.InternalRef = payTransaction.InternalRef + 1
+            sOp.InternalRef = payTransaction.InternalRef
         Next
         Return True
     End Function

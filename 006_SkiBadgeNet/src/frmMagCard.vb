@@ -20,9 +20,10 @@ Friend Class frmMagCard
     ''' ShowDialog blocks until Close, and the result is read from the closed form afterwards.
     ''' </summary>
     Public Shared Function ShowMonetic() As MoneticAction
-		Dim frm As New frmMagCard
-        frm.ShowDialog()
-        Return frm.action
+		Using frm As New frmMagCard
+            frm.ShowDialog()
+            Return frm.action
+        End Using
     End Function
 	
 	
@@ -45,10 +46,10 @@ Friend Class frmMagCard
 	''' Only shows the reader status; it never closes the dialog or sets the result.
 	''' </summary>
 	Private Sub cmdTestKC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdTestKC.Click
-		Dim cucchk As GAutomat.CheckKCView
-		cucchk = GGlobal.Aut.CheckKC
+		Dim check As GAutomat.CheckKCView
+		check = GGlobal.Aut.CheckKC
 		
-        MsgBox("CheckKC: " & cucchk.Status.ToString & " " & cucchk.DataCarrierId & " external=" & CStr(cucchk.IsExternalAntenna) & "  " & cucchk.ErrorMessage & " Privilege:" & CStr(cucchk.IsPrivilegeCard), MsgBoxStyle.OkOnly)
+        MsgBox("CheckKC: " & check.Status.ToString & " " & check.DataCarrierId & " external=" & CStr(check.IsExternalAntenna) & "  " & check.ErrorMessage & " Privilege:" & CStr(check.IsPrivilegeCard), MsgBoxStyle.OkOnly)
 		
 	End Sub
 	

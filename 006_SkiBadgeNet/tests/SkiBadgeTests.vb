@@ -169,6 +169,24 @@ Public Class SkiBadgeTests
     End Sub
 
     <Fact>
+    Public Sub MagneticCardIsRewrittenBesideItsFileWhateverItsDotsAndUnderscores()
+        Dim folder As String = Config.MagneticCardSamplePath
+        Config.MagneticCardSamplePath = Path.Combine(Root, "Mag.Cards_2")
+        Directory.CreateDirectory(Config.MagneticCardSamplePath)
+        File.Copy(Path.Combine(folder, "card.txt"), Path.Combine(Config.MagneticCardSamplePath, "ski_card_3.txt"))
+        Try
+            Run(AddressOf Cycle.DoCycle,
+                Click("frmMainMenu", "cmdMagCard"), Pick("frmMagCard", "lstMagCard", "ski_card_3.txt"),
+                Pick("frmProductList", "lstDisplay", "Ski pass"), Pick("frmProductList", "lstDisplay", "Adult"), Pick("frmProductList", "lstDisplay", "(D2)"),
+                Confirm(1), Answer(DialogResult.OK), ReadReceipt(),
+                Click("frmMainMenu", "cmdQuit"))
+            Assert.Equal("4970100000000001;20.00;2030-12-31", File.ReadAllText(Path.Combine(Config.MagneticCardSamplePath, "ski_card_4.txt")).Trim)
+        Finally
+            Config.MagneticCardSamplePath = folder
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub KeyCardPayLaterIsWrittenOnTheCard()
         Run(AddressOf Cycle.DoCycle,
             Click("frmMainMenu", "cmdReload"), Click("frmReload", "cmdReadKC"), Click("frmReload", "cmdPayLater"),
@@ -232,6 +250,24 @@ Public Class SkiBadgeTests
         Assert.Contains("GetNotifications:Ok", text)
         Assert.Contains("Name:<Snow>", text)
         Assert.DoesNotContain("Name:<Old>", text)
+    End Sub
+
+    <Fact>
+    Public Sub MiscNotificationsAreThoseOfThePickedLocalTime()
+        Dim tz As String = Environment.GetEnvironmentVariable("TZ"), text As String = ""
+        Environment.SetEnvironmentVariable("TZ", "Europe/Zurich") : TimeZoneInfo.ClearCachedData()
+        Try
+            Run(Sub() frmMisc.ShowMisc(), [Step]("frmMisc", Sub(f)
+                                                              CType(Ctl(f, "dtTime"), DateTimePicker).Value = #1/1/2000 11:30:00 PM#
+                                                              CType(Ctl(f, "cmdGetNotifications"), Button).PerformClick()
+                                                              text = Ctl(f, "txtDisplay").Text
+                                                              f.Close()
+                                                          End Sub))
+            ' "Old" is valid up to 2 January 2000, 00:00.
+            Assert.Contains("Name:<Old>", text)
+        Finally
+            Environment.SetEnvironmentVariable("TZ", tz) : TimeZoneInfo.ClearCachedData()
+        End Try
     End Sub
 
     <Fact>

@@ -82,7 +82,11 @@ Partial Public Class GMAccount
         SQL = SQL & " AND S.BDiscount=" & IsDiscount.VBtoSQL(MDB.BaseType)
         If IVouchers <> "" Then SQL = SQL & " AND S.Voucher IN (" & IVouchers & ")"
 
-        Result = MDB.ExecuteQueryWithResultNoNbr(SQL, RSSO)
+        If Result Then Result = MDB.ExecuteQueryWithResultNoNbr(SQL, RSSO)
+        If Not Result Then
+            If TypeOf RSSO Is GMDBResultSet Then RSSO.Close()
+            Return False
+        End If
 
         If GCommit Then Result = MDB.BeginTransaction()
 
@@ -165,7 +169,7 @@ Partial Public Class GMAccount
         SQL = SQL & " AND SaleOperationDiscountInvoice.Invoice_CompanyCode " & CompanyCode.VBtoSQLEgal
         SQL = SQL & " AND SaleOperationDiscountInvoice.Invoice_Code" & ICode.VBtoSQLEgal
 
-        Result = MDB.ExecuteQuery(SQL)
+        If Result Then Result = MDB.ExecuteQuery(SQL)
 
         If Result Then
 
@@ -207,7 +211,7 @@ Partial Public Class GMAccount
         SQL = SQL & " AND OrderOperationDiscountInvoice.Invoice_CompanyCode" & CompanyCode.VBtoSQLEgal
         SQL = SQL & " AND OrderOperationDiscountInvoice.Invoice_Code" & ICode.VBtoSQLEgal
 
-        Result = MDB.ExecuteQuery(SQL)
+        If Result Then Result = MDB.ExecuteQuery(SQL)
 
         If Result Then
 
@@ -396,13 +400,13 @@ Partial Public Class GMAccount
         SQL = SQL & " AND MoreInfoCode" & MoreInfo.Code.VBtoSQLEgal
         SQL = SQL & " AND Info" & OldMoreInfo.VBtoSQLEgal
 
-        If GCommit Then
+        If GCommit And Result Then
             Result = MDB.BeginTransaction()
+            If Result Then Result = MDB.ExecuteQuery(SQL)
+            MDB.EndTransaction(Result)
+        ElseIf Result Then
+            Result = MDB.ExecuteQuery(SQL)
         End If
-
-        If Result Then Result = MDB.ExecuteQuery(SQL)
-
-        If GCommit Then MDB.EndTransaction(Result)
 
         If Not Result Then
             GAI.Error.Class = "GMAccount"
@@ -528,7 +532,7 @@ Partial Public Class GMAccount
         Result = MDB.ExecuteQueryWithResult(SQL, LinkPaymentMoreInfoResult, NbRow)
 
         If NbRow = 0 Then
-            LinkPaymentMoreInfoResult.Close()
+            If Not LinkPaymentMoreInfoResult Is Nothing Then LinkPaymentMoreInfoResult.Close()
             Result = False
         Else
             Me.InitPaymentMoreInfo(MoreInfoCompanyCode, MoreInfoCode, Info)

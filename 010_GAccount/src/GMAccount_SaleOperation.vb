@@ -307,7 +307,7 @@ Partial Public Class GMAccount
     Dim SqlStr As String
     Dim rs As GBasic.GMDBResultSet = Nothing
     Dim Result As Boolean = True
-    Dim NumTableInstalled As Integer
+    Dim NbRows As Integer
 
     ' init sql string
     SqlStr = " SELECT" + _
@@ -324,7 +324,7 @@ Partial Public Class GMAccount
              "ContractCustomerCompanyCode" + "," + "MSaleOperation_CompanyCode" + "," + "ContractCustomerCode" + "," + "Voucher" + "," + _
              "MSaleOperation_InternalRef" + "," + "PaymentOperation_CompanyCode" + "," + _
              "PaymentOperation_CashStateRef" + "," + _
-             "PaymentOperation_InternalRef" + "," + "BInvoice" + "," + _
+             "PaymentOperation_InternalRef" + "," + "BInvoice" + "," + "BDiscount" + "," + _
              "TaxAmount" + "," + "RealNumberOfPrinted" + "," + "RealNumberOfDuplicate" + "," + _
              "ClientCompanyCode" + "," + "ClientCode" + "," + _
              "OrderCompanyCode" + "," + "OrderCode" + "," + "NumberOfUnit" + "," + _
@@ -335,14 +335,14 @@ Partial Public Class GMAccount
     SqlStr += " AND CashState_InternalRef" + CashStateRef.VBtoSQLEgal
     SqlStr += " AND InternalRef=" + CStr(InternalRef)
 
-    ' rs and NumTableInstalled are both filled by this call, and the row count is checked before
+    ' rs and NbRows are both filled by this call, and the row count is checked before
     ' any field is read.
-    Result = GGlobal.MDB.ExecuteQueryWithResult(SqlStr, rs, NumTableInstalled)
+    Result = GGlobal.MDB.ExecuteQueryWithResult(SqlStr, rs, NbRows)
 
     If Result Then
       ' Exactly one row must match the three key values. Both zero rows and more than one row are
       ' reported as C_ROW_NOT_FOUND, and the sale object is then left unfilled.
-      If NumTableInstalled <> 1 Then
+      If NbRows <> 1 Then
         GGlobal.GAI.Error.Init(GGlobal.MMessage, GlobalMsgError.C_ROW_NOT_FOUND, ENumOptionEventLog.STDError, EErrorLevel.ERROR_CRITICAL, "GMAccount", "FindSaleOperation", CompanyCode.Value + " " + CashStateRef.Value + " " + CStr(InternalRef), "", 0, "")
         Result = False
       Else
@@ -382,6 +382,7 @@ Partial Public Class GMAccount
         SaleOperation.Voucher.SQLToVB(rs("Voucher").Value)
         ' Boolean columns are read back with the same database type used to write them.
         SaleOperation.BInvoice.SQLToVB(rs("BInvoice"), GGlobal.MDB.BaseType)
+        SaleOperation.BDiscount.SQLToVB(rs("BDiscount"), GGlobal.MDB.BaseType)
         SaleOperation.MSaleOperation_CompanyCode.SQLToVB(rs("MSaleOperation_CompanyCode").Value)
         SaleOperation.MSaleOperation_CashStateRef.SQLToVB(rs("MSaleOperation_CashStateRef").Value)
 
@@ -424,7 +425,7 @@ Partial Public Class GMAccount
 
     End If
 
-    rs.Close()
+    If Not rs Is Nothing Then rs.Close()
 
     Return Result
 

@@ -40,9 +40,12 @@ Public Class GReportMileHisto
         myResult = Nothing
         GRMilesHisto = New GRMileHisto
 
-        ' Previously stored rows are cleared before the new report rows are added. The result is
-        ' overwritten by the next calls.
+        ' Previously stored rows are cleared before the new report rows are added. Make stops at
+        ' once if that fails.
         OK = GGlobal.MRMileHisto.DeleteAllGRMileHisto(True)
+        If Not OK Then
+            Return OK
+        End If
 
         '-- Requete initiale pour le nombre de commande
         Request = MakeRequest(Company, Codes, Names, Surnames, Types, MilesCards, Tickets, PGs, CCs, TypOpe, DateDeb, DateEnd, calendarcode, grp1, grp2, grp3, NbGrp)
@@ -58,16 +61,17 @@ Public Class GReportMileHisto
         Dim ts As GCollectionGBString = New GCollectionGBString
         OK = GGlobal.MakeTs(Company, Tickets, ts)
 
-        ' Only the label lists for groups in use are filled. The OK from the last call decides
-        ' whether any rows are read.
-        OK = GGlobal.MakeColLabel(Col2, Company, grp1) ' Les colonnes. A remplir par le SQL
+        ' Only the label lists for groups in use are filled. No row is read if any of these
+        ' loads fails.
+        OK = GGlobal.MakeColLabel(Col2, Company, grp1) And OK ' Les colonnes. A remplir par le SQL
         If NbGrp >= 2 Then
-            OK = GGlobal.MakeColLabel(Col4, Company, grp2)
+            OK = GGlobal.MakeColLabel(Col4, Company, grp2) And OK
         End If
         If NbGrp >= 3 Then
-            OK = GGlobal.MakeColLabel(Col6, Company, grp3)
+            OK = GGlobal.MakeColLabel(Col6, Company, grp3) And OK
         End If
 
+        Try
         If OK Then
             ' Resets the card-column marker. FillData sets it to 1, 3 or 5 when a card number
             ' appears in that group's code column.
@@ -185,9 +189,11 @@ Public Class GReportMileHisto
             Loop
         End If
 
+        Finally
         If Not myResult Is Nothing Then
             myResult.Close()
         End If
+        End Try
 
         GBasicGBGlobal_definst.GB.FSystem.Sleep(500)
 
@@ -207,7 +213,11 @@ Public Class GReportMileHisto
 
         Select Case grp
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                colCode.Value = Ticket.Unit_Code.Value & Format(TicketUsage, "00")
+                If Not Ticket Is Nothing Then
+                    colCode.Value = Ticket.Unit_Code.Value & Format(TicketUsage, "00")
+                Else
+                    colCode.Value = MilesLabel.Value
+                End If
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTicket
                 TicketCode.Value = ""
                 If Not Ticket Is Nothing Then
@@ -284,7 +294,11 @@ Public Class GReportMileHisto
             ' Listed so the date label set above is not overwritten by the Case Else lookup.
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCDate
             Case GDeclaration.EJounalMilesGrpCriteria.EJGCTime
-                colLabel.Value = GGlobal.FindBestValidityLabel(Ticket.Unit_CompanyCode.Value, Ticket.Unit_Code.Value, TicketUsage)
+                If Not Ticket Is Nothing Then
+                    colLabel.Value = GGlobal.FindBestValidityLabel(Ticket.Unit_CompanyCode.Value, Ticket.Unit_Code.Value, TicketUsage)
+                Else
+                    colLabel.Value = ""
+                End If
             Case Else
                 colLabel.Value = GGlobal.FindStringValue(LabelList, TicketCode.Value)
         End Select
@@ -790,9 +804,8 @@ Public Class GReportMileHisto
             TextOut = TextOut & " AND S.AccountingDate<=" & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
         Else
             Dim temptable As String = ""
-            Dim sDateCol As String = "S.AccountingDate"
             ' If MakeTMPPeriods returns False, no date condition is added to the query.
-            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, sDateCol, temptable) Then
+            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, "S.AccountingDate", temptable) Then
                 TextOut = TextOut & temptable
             End If
         End If
@@ -857,8 +870,7 @@ Public Class GReportMileHisto
             TextOut = TextOut & " AND M.InsertDate<=" & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
         Else
             Dim temptable As String = ""
-            Dim sDateCol As String = "M.InsertDate"
-            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, sDateCol, temptable) Then
+            If GGlobal.MakeTMPPeriods(CompanyCode, calendarcode, "M.InsertDate", temptable) Then
                 TextOut = TextOut & temptable
             End If
         End If
@@ -871,7 +883,7 @@ Public Class GReportMileHisto
 
         '--- Fin de requete intiale
 
-        TextOut = TextOut & " GROUP BY M.TransactionCode,M.CompanyCode,M.Label,M.Quantity"
+        TextOut = TextOut & " GROUP BY M.TransactionCode,M.CompanyCode,M.Label"
         If Not calendarcode Is Nothing Or grp1 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Or grp2 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Or grp3 = GDeclaration.EJounalMilesGrpCriteria.EJGCDate Then
             TextOut = TextOut & ",M.InsertDate"
         End If

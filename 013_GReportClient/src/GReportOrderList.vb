@@ -85,6 +85,10 @@ Public Class GReportOrderList
 
         'delete  workfile
         Status = MROrderList.DeleteAllGROrderList(True)
+        If Status = False Then
+            Make = False
+            Exit Function
+        End If
 
         Status = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(req, ReadOrderList)
         If Status = False Then
@@ -130,6 +134,8 @@ Public Class GReportOrderList
                 Status = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, MyOrderList.ClientCode, MyClient)
                 If Status = True Then
                     MyOrderList.ClientName.SQLToVB(MyClient.Name.Value & " " & MyClient.SurName.Value)
+                Else
+                    MyOrderList.ClientName.Value = ""
                 End If
                 If IsDBNull(ReadOrderList.rdoColumns("ExpectedSaleDate").Value) = True Then
                     MyOrderList.SaleDate.SetDateTimeNull()
@@ -148,6 +154,7 @@ Public Class GReportOrderList
                     MyOrderList.EditionDate.Value = ReadOrderList.rdoColumns("EditionDate").Value
                 End If
 
+                MyOrderList.CashdeskLabel.Value = ""
                 ' A cash desk is resolved only when the order has an edition date and an
                 ' internal reference. Otherwise the code stays blank.
                 If MyOrderList.EditionDate.DateIsNull OrElse IsDBNull(ReadOrderList.rdoColumns("InternalRef").Value) Then
@@ -202,6 +209,10 @@ Public Class GReportOrderList
         Status1 = True
         'delete  workfile
         Status = MROrderList.DeleteAllGROrderList(True)
+        If Status = False Then
+            MakeDetail = False
+            Exit Function
+        End If
 
         Dim SQLQuery As String
         SQLQuery = "SELECT * FROM " & WorkTable
@@ -250,7 +261,7 @@ Public Class GReportOrderList
         Dim InfoListItem As New GData.GInfoListItem
         Dim CDM As New GData.GCashDeskModel
         Dim MyClient As New GGCLient.GClient
-        Dim CbBox As New GBasic.GBString
+        Dim LookupCode As New GBasic.GBString
         Dim Status As Boolean
 
         Status = True
@@ -266,8 +277,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("Status_ListCode").Value) = True Then
                     MyOrderList.StatusLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("Status_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderStatusList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("Status_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderStatusList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.StatusLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -275,8 +286,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("OrderSource_ListCode").Value) = True Then
                     MyOrderList.SourceLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("OrderSource_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderSourceList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("OrderSource_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderSourceList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.SourceLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -290,11 +301,11 @@ Public Class GReportOrderList
                     MyOrderList.CashdeskModelCode.Value = ""
                     MyOrderList.CashdeskModelLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("SaleCashDeskModel").Value)
-                    Status = GDataGDGlobal_definst.GD.FindCashDeskModel(MyOrderList.CompanyCode, CbBox, CDM)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("SaleCashDeskModel").Value)
+                    Status = GDataGDGlobal_definst.GD.FindCashDeskModel(MyOrderList.CompanyCode, LookupCode, CDM)
                     ' The model code is stored even when the model lookup fails. In that case
                     ' only the label is left unset.
-                    MyOrderList.CashdeskModelCode.SQLToVB(CbBox)
+                    MyOrderList.CashdeskModelCode.SQLToVB(LookupCode)
                     If Status = True Then
                         MyOrderList.CashdeskModelLabel.Value = CDM.Label.Value
                     End If
@@ -315,8 +326,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("Country_ListCode").Value) = True Then
                     MyOrderList.CountryLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("Country_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.InfoListCountry, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("Country_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.InfoListCountry, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.CountryLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -333,8 +344,8 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("CancelReason_ListCode").Value) Then
                     MyOrderList.CancelReasonLabel.Value = ""
                 Else
-                    CbBox.SQLToVB(MyResult.rdoColumns("CancelReason_ListCode").Value)
-                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, CbBox, InfoListItem)
+                    LookupCode.SQLToVB(MyResult.rdoColumns("CancelReason_ListCode").Value)
+                    Status = GDataGDGlobal_definst.GD.FindInfoListItem(MyOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, LookupCode, InfoListItem)
                     If Status = True Then
                         MyOrderList.CancelReasonLabel.SQLToVB(InfoListItem.Label)
                     End If
@@ -362,7 +373,7 @@ Public Class GReportOrderList
     Private Function AddNewSOOrderList(ByRef MyResult As GBasic.GMDBResultSet) As Boolean
 
         Dim MyOrderList As New GRSOOrderList
-        Dim BoxCbField As New GBasic.GBString
+        Dim TicketCode As New GBasic.GBString
         Dim TaxRate As GBasic.GBDouble = New GBasic.GBDouble
         Dim Amount As New GBasic.GBDouble
         Dim Tax As New GBasic.GBDouble
@@ -380,13 +391,14 @@ Public Class GReportOrderList
                 If IsDBNull(MyResult.rdoColumns("TicketCode").Value) Then
                     MyOrderList.TicketCode.Value = ""
                 Else
-                    BoxCbField.SQLToVB(MyResult.rdoColumns("TicketCode").Value)
+                    TicketCode.SQLToVB(MyResult.rdoColumns("TicketCode").Value)
                     ' The usage number is added to the ticket code as decimal text, so code
                     ' "T" with usage 2 becomes "T2".
                     Dim usage As Short = MyResult.rdoColumns("TicketUsage").Value
                     If Status = True Then _
-                        MyOrderList.TicketCode.SQLToVB(BoxCbField.Value & usage)
+                        MyOrderList.TicketCode.SQLToVB(TicketCode.Value & usage)
                 End If
+                MyOrderList.TicketLabel.Value = ""
                 If IsDBNull(MyResult.rdoColumns("TicketLabel").Value) = False Then _
                     MyOrderList.TicketLabel.SQLToVB(MyResult.rdoColumns("TicketLabel").Value)
                 If IsDBNull(MyResult.rdoColumns("Quantity").Value) Then
@@ -429,8 +441,8 @@ Public Class GReportOrderList
                 ' takes the tax out of it. For example, lines of 12.00 and 6.00 with taxes of
                 ' 2.00 and 1.00 give a gross total of 18.00, tax of 3.00 and net of 15.00.
                 If Status Then
-                    TaxRate.Value = MyResult.rdoColumns("TaxRate").Value
-                    Amount.Value = MyResult.rdoColumns("Amount").Value
+                    TaxRate.Value = If(IsDBNull(MyResult.rdoColumns("TaxRate").Value), 0.0, MyResult.rdoColumns("TaxRate").Value)
+                    Amount.Value = If(IsDBNull(MyResult.rdoColumns("Amount").Value), 0.0, MyResult.rdoColumns("Amount").Value)
                     Tax.Value = GDataGDGlobal_definst.GD.ExtractTax(Amount, TaxRate).Value
                     sumTax += Tax.Value
                     sumAmount += Amount.Value
@@ -546,7 +558,7 @@ Public Class GReportOrderList
                 GRCI.CR.FFormulas(17) = "FNo='" & GBasicGBGlobal_definst.GB.VBtoCR(MMessage.FindMessage(EGGCDomain.EGGCDOrderDetail, EOrderDetail.ERDFNo)) & "'"
 
                 ' The internal status label is shown in the detail header.
-                GRCI.CR.FFormulas(18) = "FRHInternalStatus='" & StatusLabel & "'"
+                GRCI.CR.FFormulas(18) = "FRHInternalStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(StatusLabel) & "'"
                 ' Every formula written from here until SubreportToChange is reset below goes
                 ' to the Tickets subreport, and its indices start again at 0. Keep these lines
                 ' between the two assignments.

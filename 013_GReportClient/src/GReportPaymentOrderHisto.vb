@@ -15,9 +15,9 @@ Imports GDeclaration
 	''' and TABUF for the begin and end labels.
 	''' </summary>
 	Const TABU As Short = 22
-	Const TABUF As Short = 7 + 1
-	Const TABUD As Short = 09 + 1
-	Const TABUC As Short = 16 + 1
+	Const TABUF As Short = 8
+	Const TABUD As Short = 10
+	Const TABUC As Short = 17
 	
 	''' <summary>
 	''' Values are passed as message numbers to FindMessage group 11, so reordering or inserting
@@ -88,7 +88,7 @@ Imports GDeclaration
 	
 	''' <summary>
 	''' Labels for the first, second and third grouping levels. MakeColLabel fills them, and
-	''' FindStringValue reads them with the key held in Dev.
+	''' FindStringValue reads them with the key held in LabelKey.
 	''' </summary>
 	Dim Col2 As New GCollectionGBString
 	Dim Col4 As New GCollectionGBString
@@ -116,26 +116,26 @@ Imports GDeclaration
 		Dim Pe As New GPeriod
 		Dim DFrom As New GBDate
 		Dim cur As New GCurrency
-		Dim calendarize As Boolean
+		Dim PeriodFound As Boolean
 		
 		Dim rdoQuery As String
-		Dim rdoQuery1 As String
-		Dim rdoQuery2 As String
-		Dim rdoQuery3 As String
-		Dim rdoQuery4 As String
-		Dim rdoQuery5 As String = ""
-		Dim rdoQuery6 As String
-		Dim rdoQuery7 As String = ""
-		Dim rdoQuery8 As String
-		Dim rdoQuery9 As String = ""
-		Dim rdoQuery10 As String
+		Dim queryWhere As String
+		Dim queryHead As String
+		Dim queryCurrent As String
+		Dim queryEncashed As String
+		Dim queryWhereCC As String = ""
+		Dim querySelect As String
+		Dim querySelectCC As String = ""
+		Dim queryGroupBy As String
+		Dim queryGroupByCC As String = ""
+		Dim querySort As String
 		
 		Dim whereTmpPeriod3 As String = ""
 		Dim RPaymentOrderHisto As GRPaymentOrderHisto
-		Dim Dev As New GBString
-		Dim Tmp1 As New GBString
+		Dim LabelKey As New GBString
+		Dim DecimalFormat As New GBString
 		Dim haveCC As Boolean = False
-		calendarize = True
+		PeriodFound = True
 		' Starts from whether a contract-customer filter was given; Regroup may still turn it
 		' on.
 		If Not CCs Is Nothing Then
@@ -145,100 +145,103 @@ Imports GDeclaration
 		StatusBar.State(1, MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderHisto, Label.EStbConsultingDB) & "...")
 		' Empties the temporary table first, so the report shows only this run's rows.
 		Make = MRPaymentOrderHisto.DeleteAllGRPaymentOrderHisto(True)
-		If Not calendarcode Is Nothing Then
+		If Make AndAlso Not calendarcode Is Nothing Then
 			' With a calendar code, whereTmpPeriod3 receives the period condition on
 			' P.PaymentDate, which replaces the DateDeb to DateEnd range.
 			Make = MakeTMPPeriods(Company, calendarcode, "P.PaymentDate", whereTmpPeriod3)
 		End If
+		If Not Make Then
+			GoTo Quit
+		End If
 		
-		Tmp1.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
+		DecimalFormat.Value = GDataGDGlobal_definst.GD.MainCurrency.CFormat.Value
 		' Keeps only the text after the last '#' of the main currency format. Once no '#' is
 		' left, Mid with Pos+1 = 1 returns the whole string, and that ends the loop. Example:
 		' "# ##0.00" becomes " ##0.00", then "#0.00", then "0.00".
 		Do 
-			Pos = InStr(Tmp1.Value, "#")
-			Tmp1.Value = Mid(Tmp1.Value, Pos + 1)
+			Pos = InStr(DecimalFormat.Value, "#")
+			DecimalFormat.Value = Mid(DecimalFormat.Value, Pos + 1)
 		Loop While Pos <> 0
 		
-		rdoQuery2 = "SELECT P.CompanyCode,P.Code,P.PaymentTypeCode,P.CurrencyCode,"
-		rdoQuery2 = rdoQuery2 & "SUM(P.CurrencyAmount) AS CurrencyAmount,"
+		queryHead = "SELECT P.CompanyCode,P.Code,P.PaymentTypeCode,P.CurrencyCode,"
+		queryHead = queryHead & "SUM(P.CurrencyAmount) AS CurrencyAmount,"
 		' Each amount is formatted to that pattern and turned back into a number before
 		' summing, so the total adds amounts already rounded to the main currency's decimals.
 		' Difference uses a fixed two decimals.
-		rdoQuery2 = rdoQuery2 & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", Tmp1.VBtoSQL)) & ") AS Amount"
-		rdoQuery2 = rdoQuery2 & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "'0.00'")) & ") AS Difference"
-		rdoQuery2 = rdoQuery2 & ",COUNT(*) AS NbOperation, P.InternalStatus"
+		queryHead = queryHead & "SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Amount", DecimalFormat.VBtoSQL)) & ") AS Amount"
+		queryHead = queryHead & ",SUM(" & GBasicGBGlobal_definst.GB.SQLConverter.GCDbl(GGCLientGGCGlobal_definst.GGC.BaseType, GBasicGBGlobal_definst.GB.SQLConverter.GFormatDouble(GGCLientGGCGlobal_definst.GGC.BaseType, "P.Difference", "'0.00'")) & ") AS Difference"
+		queryHead = queryHead & ",COUNT(*) AS NbOperation, P.InternalStatus"
 		' This test must stay identical to the GROUP BY test below; a PaymentDate that is
 		' selected but not grouped, or grouped but not selected, makes the query invalid. The
 		' row loop also reads PaymentDate whenever a calendar is given.
 		If (Not calendarcode Is Nothing) Or (grp1 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp2 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp3 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Then
-			rdoQuery2 = rdoQuery2 & ",P.PaymentDate AS PaymentDate"
+			queryHead = queryHead & ",P.PaymentDate AS PaymentDate"
 		End If
 		
 		' Regroup gets haveCC by reference and sets it True when any level groups by contract
 		' customer. The extra union branches below are then built even when no
 		' contract-customer filter was passed.
-		rdoQuery6 = rdoQuery2 & Regroup(NbGrp, grp1, grp2, grp3, haveCC, False)
+		querySelect = queryHead & Regroup(NbGrp, grp1, grp2, grp3, haveCC, False)
 		If haveCC Then
-			rdoQuery7 = rdoQuery2 & Regroup(NbGrp, grp1, grp2, grp3, haveCC, True)
+			querySelectCC = queryHead & Regroup(NbGrp, grp1, grp2, grp3, haveCC, True)
 		End If
 		
-		rdoQuery3 = " FROM CurrentPaymentOrder AS P, Client AS C"
-		rdoQuery4 = " FROM EncashPaymentOrder AS P, Client AS C"
-		rdoQuery1 = " WHERE C.CompanyCode=P.CompanyCode"
-		rdoQuery1 = rdoQuery1 & " AND C.Code=P.Client_Code"
+		queryCurrent = " FROM CurrentPaymentOrder AS P, Client AS C"
+		queryEncashed = " FROM EncashPaymentOrder AS P, Client AS C"
+		queryWhere = " WHERE C.CompanyCode=P.CompanyCode"
+		queryWhere = queryWhere & " AND C.Code=P.Client_Code"
 		If calendarcode Is Nothing Then
-			rdoQuery1 = rdoQuery1 & " AND P.PaymentDate >= " & DateDeb.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
-			rdoQuery1 = rdoQuery1 & " AND P.PaymentDate <= " & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+			queryWhere = queryWhere & " AND P.PaymentDate >= " & DateDeb.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
+			queryWhere = queryWhere & " AND P.PaymentDate <= " & DateEnd.DateTimeVBtoSQL(GGCLientGGCGlobal_definst.GGC.BaseType)
 		Else
-			rdoQuery1 = rdoQuery1 & whereTmpPeriod3
+			queryWhere = queryWhere & whereTmpPeriod3
 		End If
-		rdoQuery1 = rdoQuery1 & " AND P.CompanyCode" & Company.VBtoSQLEgal
-		rdoQuery1 = rdoQuery1 & MakeLimit(Codes, "C.Code")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Names, "C.Name")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Surnames, "C.Surname")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Types, "C.ClientType")
-		rdoQuery1 = rdoQuery1 & MakeStatusLimit(Status, "P.InternalStatus")
-		rdoQuery1 = rdoQuery1 & MakeLimit(Payments, "P.PaymentTypeCode")
+		queryWhere = queryWhere & " AND P.CompanyCode" & Company.VBtoSQLEgal
+		queryWhere = queryWhere & MakeLimit(Codes, "C.Code")
+		queryWhere = queryWhere & MakeLimit(Names, "C.Name")
+		queryWhere = queryWhere & MakeLimit(Surnames, "C.Surname")
+		queryWhere = queryWhere & MakeLimit(Types, "C.ClientType")
+		queryWhere = queryWhere & MakeStatusLimit(Status, "P.InternalStatus")
+		queryWhere = queryWhere & MakeLimit(Payments, "P.PaymentTypeCode")
 		' Orders that carry their own contract customer are filtered and grouped on
 		' P.ContractCustomer_Code, and the rest on the client's code. The NOT IS NULL / IS
 		' NULL pair keeps the two sets apart, so no order is counted in both.
 		If haveCC Then
-			' rdoQuery5 is copied before the IS NULL test and the client-level limit are added
-			' to rdoQuery1, so the order-level branches never get those two conditions.
-			rdoQuery5 = rdoQuery1 & MakeCCLimit(CCs, "P.ContractCustomer_Code")
-			rdoQuery5 = rdoQuery5 & " AND NOT P.ContractCustomer_Code IS NULL"
-			rdoQuery1 = rdoQuery1 & " AND P.ContractCustomer_Code IS NULL"
+			' queryWhereCC is copied before the IS NULL test and the client-level limit are added
+			' to queryWhere, so the order-level branches never get those two conditions.
+			queryWhereCC = queryWhere & MakeCCLimit(CCs, "P.ContractCustomer_Code")
+			queryWhereCC = queryWhereCC & " AND NOT P.ContractCustomer_Code IS NULL"
+			queryWhere = queryWhere & " AND P.ContractCustomer_Code IS NULL"
 		End If
-		rdoQuery1 = rdoQuery1 & MakeCCLimit(CCs, "C.ContractCustomer_Code")
-		rdoQuery2 = " GROUP BY  P.CompanyCode, P.Code, P.PaymentTypeCode, "
-		rdoQuery2 = rdoQuery2 & "P.CurrencyCode, P.InternalStatus"
+		queryWhere = queryWhere & MakeCCLimit(CCs, "C.ContractCustomer_Code")
+		queryHead = " GROUP BY  P.CompanyCode, P.Code, P.PaymentTypeCode, "
+		queryHead = queryHead & "P.CurrencyCode, P.InternalStatus"
 		' Same condition as for the SELECT list above; keep both in step.
 		If (Not calendarcode Is Nothing) Or (grp1 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp2 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Or (grp3 = EPaymentHistoGrpCriteria.EPHGCPaymentDate) Then
-			rdoQuery2 = rdoQuery2 & ", P.PaymentDate"
+			queryHead = queryHead & ", P.PaymentDate"
 		End If
 		
-		rdoQuery8 = rdoQuery2 & RegroupBy(NbGrp, grp1, grp2, grp3, False)
+		queryGroupBy = queryHead & RegroupBy(NbGrp, grp1, grp2, grp3, False)
 		If haveCC Then
-			rdoQuery9 = rdoQuery2 & RegroupBy(NbGrp, grp1, grp2, grp3, True)
+			queryGroupByCC = queryHead & RegroupBy(NbGrp, grp1, grp2, grp3, True)
 		End If
-		rdoQuery10 = " ORDER BY P.Code DESC"
+		querySort = " ORDER BY P.Code DESC"
 		
 		' Current and encashed orders come from separate tables, so the same select, where and
 		' group-by text is reused for each table. Every branch must list the same columns in
 		' the same order for the UNION to work.
-		rdoQuery = "(" & rdoQuery6 & rdoQuery3 & rdoQuery1 & rdoQuery8 & ")"
+		rdoQuery = "(" & querySelect & queryCurrent & queryWhere & queryGroupBy & ")"
 		' UNION, not UNION ALL, merges result rows that are identical in every column.
 		rdoQuery = rdoQuery & " UNION "
-		rdoQuery = rdoQuery & "(" & rdoQuery6 & rdoQuery4 & rdoQuery1 & rdoQuery8 & ")"
+		rdoQuery = rdoQuery & "(" & querySelect & queryEncashed & queryWhere & queryGroupBy & ")"
 		If haveCC Then
 			rdoQuery = rdoQuery & " UNION "
-			rdoQuery = rdoQuery & "(" & rdoQuery7 & rdoQuery3 & rdoQuery5 & rdoQuery9 & ")"
+			rdoQuery = rdoQuery & "(" & querySelectCC & queryCurrent & queryWhereCC & queryGroupByCC & ")"
 			rdoQuery = rdoQuery & " UNION "
-			rdoQuery = rdoQuery & "(" & rdoQuery7 & rdoQuery4 & rdoQuery5 & rdoQuery9 & ")"
+			rdoQuery = rdoQuery & "(" & querySelectCC & queryEncashed & queryWhereCC & queryGroupByCC & ")"
 		End If
 		' Appended after the last branch, so it orders the combined rows.
-		rdoQuery = rdoQuery & rdoQuery10
+		rdoQuery = rdoQuery & querySort
 		
 		' On failure, jumps to Quit and returns False, skipping the close below.
 		Make = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(rdoQuery, RC)
@@ -247,14 +250,14 @@ Imports GDeclaration
 		End If
 		
 		Make = MakePaymentType
-		Make = MakeCurrencies
+		Make = MakeCurrencies And Make
 		
-		Make = MakeColLabel(Col2, Company, grp1)
+		Make = MakeColLabel(Col2, Company, grp1) And Make
 		If NbGrp >= 2 Then
-			Make = MakeColLabel(Col4, Company, grp2)
+			Make = MakeColLabel(Col4, Company, grp2) And Make
 		End If
 		If NbGrp >= 3 Then
-			Make = MakeColLabel(Col6, Company, grp3)
+			Make = MakeColLabel(Col6, Company, grp3) And Make
 		End If
 		If Make Then
 			' Reading stops at the first failure; rows already added stay in the temporary
@@ -271,16 +274,16 @@ Imports GDeclaration
 					GRCI.Error.Init(MMessage, 11, Label.EErrPaymentNotFound, GBasic.GDeclaration.EErrorLevel.EError, "GReportPaymentOrderHisto", "Make", TrimObj(RC.rdoColumns("PaymentTypeCode").Value), "", 0, "")
 				End If
 				If Make Then
-					' Without a calendar, calendarize stays True and every row is written with
+					' Without a calendar, PeriodFound stays True and every row is written with
 					' the period fields of an unfilled GPeriod. With a calendar, a row whose
 					' date falls in no sale period is skipped, but Make stays True and reading
 					' goes on.
 					If Not calendarcode Is Nothing Then 
 						DFrom.Value = RC.rdoColumns("PaymentDate").Value
-						calendarize = FindSalePeriod(DFrom, Pe)
+						PeriodFound = FindSalePeriod(DFrom, Pe)
 					End If
 					
-					If calendarize Then
+					If PeriodFound Then
 						
 						RPaymentOrderHisto.PeriodStartDate.Value = Pe.StartDate.Value
 						RPaymentOrderHisto.PeriodEndDate.Value = Pe.EndDate.Value
@@ -326,34 +329,34 @@ Imports GDeclaration
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 									DFrom.Value = RC.rdoColumns("PaymentDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCode
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Code").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientName
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Name").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Surname").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientType
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ClientType").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
 									' Only grouping by contract customer builds a lookup key,
 									' the company code followed by the customer code, to fetch
 									' the label from Col2.
-									Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col1.Value
+									LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col1.Value
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Code").Value)
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 									' Pads the display order to two digits so that text
 									' sorting follows it: 7 gives "07" and 12 stays "12". From
@@ -365,11 +368,11 @@ Imports GDeclaration
 								Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 									DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 									DFrom.Value = RC.rdoColumns("EncashDate").Value
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
-									Dev.Value = ""
+									LabelKey.Value = ""
 							End Select
 							Select Case grp1
 								' DFrom was set just above by the date case, so the display
@@ -385,38 +388,38 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col2.Value = cur.Label.Value
 									End If
 								Case Else
-									RPaymentOrderHisto.Col2.Value = FindStringValue(Col2, Dev.Value)
+									RPaymentOrderHisto.Col2.Value = FindStringValue(Col2, LabelKey.Value)
 							End Select
 							If NbGrp >= 2 Then
 								Select Case grp2
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 										DFrom.Value = RC.rdoColumns("PaymentDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Name").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Surname").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientType
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ClientType").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
-										Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col3.Value
+										LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col3.Value
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 										RPaymentOrderHisto.Col3.Value = Right("0" & CStr(RPaymentOrderHisto.OrderPaymentType), 2)
 									Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -424,11 +427,11 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 										DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 										DFrom.Value = RC.rdoColumns("EncashDate").Value
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 								End Select
 								Select Case grp2
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate, EPaymentHistoGrpCriteria.EPHGCEndValidityDate, EPaymentHistoGrpCriteria.EPHGCEncashDate
@@ -441,7 +444,7 @@ Imports GDeclaration
 											RPaymentOrderHisto.Col4.Value = cur.Label.Value
 										End If
 									Case Else
-										RPaymentOrderHisto.Col4.Value = FindStringValue(Col4, Dev.Value)
+										RPaymentOrderHisto.Col4.Value = FindStringValue(Col4, LabelKey.Value)
 								End Select
 							End If
 							If NbGrp >= 3 Then
@@ -449,31 +452,31 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentDate
 										DFrom.Value = RC.rdoColumns("PaymentDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Name").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientSurname
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Surname").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientType
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ClientType").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
 										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
-										Dev.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col5.Value
+										LabelKey.Value = TrimObj(RC.rdoColumns("CompanyCode").Value) & RPaymentOrderHisto.Col5.Value
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentOrderCode
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Code").Value)
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCPaymentType
 										RPaymentOrderHisto.Col5.Value = Right("0" & CStr(RPaymentOrderHisto.OrderPaymentType), 2)
 									Case EPaymentHistoGrpCriteria.EPHGCCurrency
@@ -481,11 +484,11 @@ Imports GDeclaration
 									Case EPaymentHistoGrpCriteria.EPHGCEndValidityDate
 										DFrom.Value = RC.rdoColumns("EndValidityDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCEncashDate
 										DFrom.Value = RC.rdoColumns("EncashDate").Value
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
-										Dev.Value = ""
+										LabelKey.Value = ""
 								End Select
 								
 								Select Case grp3
@@ -499,7 +502,7 @@ Imports GDeclaration
 											RPaymentOrderHisto.Col6.Value = cur.Label.Value
 										End If
 									Case Else
-										RPaymentOrderHisto.Col6.Value = FindStringValue(Col6, Dev.Value)
+										RPaymentOrderHisto.Col6.Value = FindStringValue(Col6, LabelKey.Value)
 								End Select
 							End If
 						End If

@@ -44,12 +44,16 @@ Imports VB = Microsoft.VisualBasic
 		Dim rs As GBasic.GMDBResultSet
 		Dim PayTyp As New GData.GPaymentType
 		Dim C As New GGCLient.GClient
-		Dim PType As New GBasic.GBString
+		Dim LookupCode As New GBasic.GBString
 		Dim bOK As Boolean
 		bOK = True
 		rs = Nothing
 		' Empties the report table first, so each run shows only this query's rows.
 		bOK = GGlobal.MRPaymentOrderList.DeleteAllGRPaymentOrderList(True)
+		If Not bOK Then
+			Make = bOK
+			Exit Function
+		End If
 		
 		bOK = GGCLientGGCGlobal_definst.GGC.ExecuteQueryWithResultNoNbr(req, rs)
 		If Not bOK Then
@@ -69,26 +73,32 @@ Imports VB = Microsoft.VisualBasic
 					bOK = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, PaymentOrderList.ClientCode, C)
 					If bOK Then
 						PaymentOrderList.ClientName.SQLToVB(C.Name.Value & " " & C.SurName.Value)
+					Else
+						PaymentOrderList.ClientName.Value = ""
 					End If
 					If IsDbNull(rs.rdoColumns("PTCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("PTCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindPaymentType(PType, PayTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("PTCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindPaymentType(LookupCode, PayTyp)
 						If bOK Then
 							' Labels read as "Label (Code)", for example "Cash (CA)".
 							PaymentOrderList.PaymentType.SQLToVB(PayTyp.Label.Value & " (" & PayTyp.Code.Value & ")")
+						Else
+							PaymentOrderList.PaymentType.Value = ""
 						End If
 					End If
 					If IsDbNull(rs.rdoColumns("CUCode").Value) Then
 						PaymentOrderList.CurrencyLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CUCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CUCode").Value)
 						' This writes the class-level PaymentCurrency, so after the loop it holds
 						' the currency of the last row that had one.
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, PaymentCurrency)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, PaymentCurrency)
 						If bOK Then
 							PaymentOrderList.CurrencyLabel.SQLToVB(PaymentCurrency.Label.Value & " (" & PaymentCurrency.Code.Value & ")")
+						Else
+							PaymentOrderList.CurrencyLabel.Value = ""
 						End If
 					End If
 					If IsDbNull(rs.rdoColumns("Amount").Value) Then
@@ -98,6 +108,8 @@ Imports VB = Microsoft.VisualBasic
 					End If
 					If Not IsDbNull(rs.rdoColumns("ExternalRef").Value) Then
 						PaymentOrderList.ExternalRef.SQLToVB(rs.rdoColumns("ExternalRef").Value)
+					Else
+						PaymentOrderList.ExternalRef.Value = ""
 					End If
 					' The loop advances only when AddNew succeeds, so a failed insert ends the
 					' loop and that result is returned.
@@ -127,12 +139,16 @@ Imports VB = Microsoft.VisualBasic
 		Dim PayTyp As New GData.GPaymentType
 		Dim CurrencyTyp As New GData.GCurrency
 		Dim C As New GGCLient.GClient
-		Dim PType As New GBasic.GBString
+		Dim LookupCode As New GBasic.GBString
 		Dim bOK As Boolean
 		Dim sSQL As String
 		bOK = True
 		rs = Nothing
 		bOK = GGlobal.MRPaymentOrderList.DeleteAllGRPaymentOrderList(True)
+		If Not bOK Then
+			MakeDetail = bOK
+			Exit Function
+		End If
 		
 		sSQL = "SELECT * FROM " & WorkTable
 		' VBtoSQLEgal is appended directly after the column name, so its text must begin with the
@@ -155,12 +171,14 @@ Imports VB = Microsoft.VisualBasic
 					bOK = GGCLientGGCGlobal_definst.GGC.FindClient(GGCLientGGCGlobal_definst.GGC.CompanyCode, PaymentOrderList.ClientCode, C)
 					If bOK Then
 						PaymentOrderList.ClientName.SQLToVB(C.Name.Value & " " & C.SurName.Value)
+					Else
+						PaymentOrderList.ClientName.Value = ""
 					End If
 					If IsDbNull(rs.rdoColumns("PaymentTypeCode").Value) Then
 						PaymentOrderList.PaymentType.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("PaymentTypeCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindPaymentType(PType, PayTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("PaymentTypeCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindPaymentType(LookupCode, PayTyp)
 						If bOK Then
 							PaymentOrderList.PaymentType.SQLToVB(PayTyp.Label.Value & " (" & PayTyp.Code.Value & ")")
 						End If
@@ -168,8 +186,8 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("MainCurrencyCode").Value) Then
 						PaymentOrderList.MainCurrency.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("MainCurrencyCode").Value)
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, CurrencyTyp)
+						Call LookupCode.SQLToVB(rs.rdoColumns("MainCurrencyCode").Value)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, CurrencyTyp)
 						If bOK Then
 							PaymentOrderList.MainCurrency.SQLToVB(CurrencyTyp.Label.Value & " (" & CurrencyTyp.Code.Value & ")")
 						End If
@@ -182,11 +200,11 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("CurrencyCode").Value) Then
 						PaymentOrderList.CurrencyLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CurrencyCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CurrencyCode").Value)
 						' This sets the shared PaymentCurrency that Edit uses for the detail
 						' report's amount format and symbol. It is not the local CurrencyTyp used
 						' for the main currency.
-						bOK = GDataGDGlobal_definst.GD.FindCurrency(PType, PaymentCurrency)
+						bOK = GDataGDGlobal_definst.GD.FindCurrency(LookupCode, PaymentCurrency)
 						If bOK Then
 							PaymentOrderList.CurrencyLabel.SQLToVB(PaymentCurrency.Label.Value & " (" & PaymentCurrency.Code.Value & ")")
 						End If
@@ -215,19 +233,23 @@ Imports VB = Microsoft.VisualBasic
 					If IsDbNull(rs.rdoColumns("CancelReason_ListCode").Value) Then
 						PaymentOrderList.CancelReasonLabel.Value = ""
 					Else
-						Call PType.SQLToVB(rs.rdoColumns("CancelReason_ListCode").Value)
+						Call LookupCode.SQLToVB(rs.rdoColumns("CancelReason_ListCode").Value)
 						' The cancel reason label comes from the info list named in the company
 						' configuration, looked up under the row's company code.
-						bOK = GDataGDGlobal_definst.GD.FindInfoListItem(PaymentOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, PType, CancelReasonItm)
+						bOK = GDataGDGlobal_definst.GD.FindInfoListItem(PaymentOrderList.CompanyCode, GGCLientGGCGlobal_definst.GGC.CConfig.OrderCancelReasonList, LookupCode, CancelReasonItm)
 						If bOK Then
 							PaymentOrderList.CancelReasonLabel.SQLToVB(CancelReasonItm.Label)
 						End If
 					End If
 					If Not IsDbNull(rs.rdoColumns("ExternalRef").Value) Then
 						PaymentOrderList.ExternalRef.SQLToVB(rs.rdoColumns("ExternalRef").Value)
+					Else
+						PaymentOrderList.ExternalRef.Value = ""
 					End If
 					If Not IsDbNull(rs.rdoColumns("Comment").Value) Then
 						PaymentOrderList.Comment.SQLToVB(rs.rdoColumns("Comment").Value)
+					Else
+						PaymentOrderList.Comment.Value = ""
 					End If
 					bOK = PaymentOrderList.AddNew(True)
 					If bOK Then
@@ -317,7 +339,7 @@ Imports VB = Microsoft.VisualBasic
 				GGlobal.GRCI.CR.FFormulas(10) = "FRHRef='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHRef)) & "'"
 				GGlobal.GRCI.CR.FFormulas(11) = "FRHComment='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHComment)) & "'"
 				GGlobal.GRCI.CR.FFormulas(12) = "FRHAmount='" & GBasicGBGlobal_definst.GB.VBtoCR(GGlobal.MMessage.FindMessage(EGGCDomain.EGGCDPaymentOrderDetail, EOrderDetail.ERDFRHAmount)) & "'"
-				GGlobal.GRCI.CR.FFormulas(13) = "FRHInternalStatus='" & StatusLabel & "'"
+				GGlobal.GRCI.CR.FFormulas(13) = "FRHInternalStatus='" & GBasicGBGlobal_definst.GB.VBtoCR(StatusLabel) & "'"
 				' Format and code come from the order's currency as loaded by MakeDetail. If
 				' neither Make nor MakeDetail has run, PaymentCurrency is still a fresh object.
 				GGlobal.GRCI.CR.FFormulas(14) = "FFormat='" & PaymentCurrency.CFormat.VBtoCR & "'"

@@ -2567,8 +2567,8 @@ Public Class GMPermission
 #Region "Block/Unblock permissions and dataCarriers"
 
     ''' <summary>
-    ''' The result is the AND of Blocked over all contractors. A contractor whose call throws leaves
-    ''' the result unchanged, and with no contractors the result is True.
+    ''' The result is the AND of Blocked over all contractors. A contractor whose call throws counts
+    ''' as not blocked, and with no contractors the result is True.
     ''' </summary>
     Public Shared Function BlockDataCarrier(ByVal CompanyCode As String, ByVal SerialNumber As DataCarrierIdView) As ValidationView
         logFile.LogSection("BlockDataCarrier: Start")
@@ -2593,6 +2593,7 @@ Public Class GMPermission
                 AlreadyBlocked = AlreadyBlocked And response.Blocked
             Catch e As Exception
                 logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
+                AlreadyBlocked = False
             End Try
         Next contractor
         logFile.LogSection("BlockDataCarrier: End")
@@ -2623,6 +2624,7 @@ Public Class GMPermission
                 AlreadyUnblocked = AlreadyUnblocked And response.Unblocked
             Catch e As Exception
                 logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
+                AlreadyUnblocked = False
             End Try
         Next contractor
         logFile.LogSection("UnblockDataCarrier: End")

@@ -48,7 +48,8 @@ Partial Public Class AccessControlDTATests
     End Sub
 
     ''' <summary>Blocks read back: a blocked carrier fails validation and is refused at the gate (the ride history
-    ''' and the notifications show it); a blocked permission reads as blocked.</summary>
+    ''' and the notifications show it); a blocked permission reads as blocked. With the service down, a carrier's block
+    ''' and unblock fail.</summary>
     <Fact>
     Public Sub BlockedCarrierAndPermission_ReadBackInValidationRidesAndNotifications()
         Using server As SoapHost.SoapServer = StartServer()
@@ -76,6 +77,9 @@ Partial Public Class AccessControlDTATests
                 Assert.True(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
                 Assert.True(dta.UnblockPermission("C1", id, serial).Value)
                 Assert.False(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
+                server.Stop()
+                Assert.False(dta.BlockDataCarrier("C1", id, Date.Now, Date.Now, "").Value)
+                Assert.False(dta.UnblockDataCarrier("C1", id).Value)
             Finally
                 dta.DisconnectDB()
             End Try

@@ -1976,9 +1976,9 @@ Public Class GMPermission
 
         If DeleteExpiredLevels AndAlso dc.Layers.Length > 0 Then
             For Each layer As RFLayer In dc.Layers
-                ' ExpiryDate is stored as UTC midnight (see UpdateG7DataCarrierWithDTALayer), so
-                ' it is converted to local time before being compared with a local date.
-                If layer.ExpiryDate.ToLocalTime < EndKeycardDate Then
+                ' ExpiryDate is stored as UTC midnight of the expiry day (see
+                ' UpdateG7DataCarrierWithDTALayer), so its date is compared with the local date.
+                If layer.ExpiryDate.Date < EndKeycardDate Then
                     layer.MarkLayerForDeletion()
                 End If
             Next layer

@@ -90,10 +90,7 @@ Partial Public Class AccessControlDTATests
     ''' for the notifications since that time.</summary>
     <Fact>
     Public Sub Notifications_AheadOfUtc_AreAskedFromTheStoredLastCall()
-        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
-        Environment.SetEnvironmentVariable("TZ", "Etc/GMT-2")
-        TimeZoneInfo.ClearCachedData()
-        Try
+        InZone("Etc/GMT-2", Sub()
             Using server As SoapHost.SoapServer = StartServer()
                 Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
                 Try
@@ -107,10 +104,7 @@ Partial Public Class AccessControlDTATests
                     dta.DisconnectDB()
                 End Try
             End Using
-        Finally
-            Environment.SetEnvironmentVariable("TZ", zone)
-            TimeZoneInfo.ClearCachedData()
-        End Try
+        End Sub)
     End Sub
 
     ''' <summary>The web shop's reservation of SKI (product P1) for the contact (Nothing: none); its confirmation number.</summary>

@@ -76,6 +76,38 @@ Public Class AccessControlDTATests
         End Using
     End Sub
 
+    ''' <summary>Runs the test on a machine in the time zone given (TZ).</summary>
+    Private Shared Sub InZone(ByVal zone As String, ByVal test As Action)
+        Dim kept As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", zone)
+        TimeZoneInfo.ClearCachedData()
+        Try
+            test()
+        Finally
+            Environment.SetEnvironmentVariable("TZ", kept)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
+    ''' <summary>West of UTC, a second ticket encoded on a card keeps the layer of the first, valid to the end of today.</summary>
+    <Fact>
+    Public Sub EncodeKeycard_WestOfUtc_KeepsTheLayerValidToday()
+        InZone("Etc/GMT+5", Sub()
+            Using server As SoapHost.SoapServer = StartServer()
+                Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+                Try
+                    SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                    Dim c As GKDLibCS.RFDataCarrier = Card(1)
+                    Encode(dta, c)
+                    Encode(dta, c)
+                    Assert.Equal(2, c.Layers.Length)
+                Finally
+                    dta.DisconnectDB()
+                End Try
+            End Using
+        End Sub)
+    End Sub
+
     <Fact>
     Public Sub CreateBarcodePermissions_GivesTheBarcodeThatGetBarCodePermissionsReadsBack()
         Using server As SoapHost.SoapServer = StartServer()

@@ -1890,7 +1890,7 @@ Public Class GMPermission
                 Return EndDate.ToString("HH:mm:ss")
 
             Case GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM_SS_AMPM
-                Return EndDate.ToString("hh:mm:ss AMPM")
+                Return EndDate.ToString("hh:mm:ss tt")
 
             Case GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM
                 Return EndDate.ToString("HH:mm")

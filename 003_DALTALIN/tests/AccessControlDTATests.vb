@@ -61,8 +61,11 @@ Public Class AccessControlDTATests
             Try
                 SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
                 Dim encoder As New GKDLibCS.BLLDevice(), c As GKDLibCS.RFDataCarrier = Card(1234), request As GDevice.GRequest = Sale("SKI")
+                Dim endTime As New GDevice.GRField With {.FieldType = GDevice.GDeclaration.EFieldType.FieldMinusEndDate, .Format = GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM_SS_AMPM}
+                request.RFields.Add(endTime)
                 Assert.True(dta.EncodeKeycard(encoder, c, request, False, True, False).Ok)
                 Assert.Single(encoder.Written("1-1234"))
+                Assert.Equal("11:59:59 " & Globalization.CultureInfo.CurrentCulture.DateTimeFormat.PMDesignator, endTime.Info)
                 Dim serial As String = request.RTicketsCodes(1).PermissionSerialNumber
                 For Each r As GSDControl.PermissionResponseView In {dta.GetKeycardPermissions("C1", c), dta.GetPermissions("C1", "1-1234")}
                     Dim p As DALTALIN.DTAPermissionView = Assert.Single(r.Permissions.Cast(Of DALTALIN.DTAPermissionView))

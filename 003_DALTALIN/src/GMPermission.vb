@@ -1141,8 +1141,8 @@ Public Class GMPermission
             If DataCarrier.Layers Is Nothing OrElse DataCarrier.Layers.Length = 0 Then
                 'no layers found: try to search permission with datacarrier only
                 For Each contractor As GContractorCatalogue In GDataProxy.GetContractors(Request.CompanyCode.Value)
-                    ' Any exception for one contractor is logged and the loop moves on to the next
-                    ' contractor.
+                    ' A contractor without the permission is logged and the loop moves on to the
+                    ' next contractor; a cancellation that throws fails the whole call.
                     Try
                         Dim permDataCarrier As PermissionService.DataCarrier = GetDataCarrier(DataCarrier)
                         permission = GetPermissionViewFromLayer(Request.CompanyCode.Value, contractor.ContractorId.Value, Nothing, permDataCarrier)
@@ -1159,7 +1159,7 @@ Public Class GMPermission
                                 End If
                             End If
                         Next rTicketCode
-                    Catch ex As Exception
+                    Catch ex As Exception When permission Is Nothing
                         logFile.Log(TraceLevel.TRACE_ERROR, ex.ToString)
                     End Try
                 Next contractor
@@ -1183,7 +1183,7 @@ Public Class GMPermission
                                     End If
                                 End If
                             Next rTicketCode
-                        Catch e As Exception
+                        Catch e As Exception When permission Is Nothing
                             logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
                         End Try
                     Next contractor

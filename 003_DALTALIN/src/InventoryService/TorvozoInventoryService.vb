@@ -117,7 +117,7 @@ Namespace InventoryService
             ' setter below. No local endpoint is stored yet, so that setter only stores the value.
             ' A relative or malformed setting makes New Uri throw UriFormatException in
             ' IsLocalFileSystemWebService, so construction fails.
-            Me.Url = My.MySettings.Default.DALTALIN_ContactService_Torvozo_ContactService
+            Me.Url = My.MySettings.Default.DALTALIN_InventoryService_Torvozo_InventoryService
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' An endpoint named localhost on port 1024 or above starts out sending the current
                 ' Windows user's credentials.

@@ -28,12 +28,12 @@ Public Class GAccountTests
     End Function
 
     ''' <summary>
-    ''' A shift closed on Day and loaded: a sale of ticket Ticket to client CL1 (badge, permission and name more-info,
+    ''' A shift closed on Day and loaded: a sale of ticket Ticket (of company TicketCompany) to client CL1 (badge, permission and name more-info,
     ''' contract customer K1), its payment and an order, and with NextSaleDay a second such sale on that day;
     ''' with Cancel, one cancel of ticket Ticket instead.
     ''' Signed: the session carries the signature of its sales. Returns the session reference.
     ''' </summary>
-    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0, Optional ByVal Supplies As Boolean = False, Optional ByVal NextSaleDay As Date = Nothing) As String
+    Private Shared Function LoadShift(ByVal Day As Date, ByRef NbSale As Integer, ByRef NbCertified As Integer, Optional ByVal Ticket As Integer = 1001, Optional ByVal Cancel As Boolean = False, Optional ByVal Signed As Boolean = False, Optional ByRef NbCS As Integer = 0, Optional ByVal Supplies As Boolean = False, Optional ByVal NextSaleDay As Date = Nothing, Optional ByVal TicketCompany As String = "C1") As String
         Dim GSL As GSale.GGSale = (New GSale.GSLGlobal).GSL
         Assert.True(GSL.CreateCurrentSCashState(Company, New GBasic.GBString("U1"), New GBasic.GBString("M1"), New GBasic.GBString("D1")))
         Dim Kinds As New List(Of GSale.GDeclaration.EOperation)(If(Cancel, {GSale.GDeclaration.EOperation.CancelTicket}, {GSale.GDeclaration.EOperation.Sale, GSale.GDeclaration.EOperation.Payment, GSale.GDeclaration.EOperation.AddPresale}))
@@ -42,7 +42,7 @@ Public Class GAccountTests
             Dim Op As New GSale.GSOperation
             Op.InternalRef = i : Op.TransactionCode = 1 : Op.Amount.Value = 30 : Op.Quantity = 1 : Op.NumFirstTicket = Ticket
             Op.OperationType = Kinds(i - 1) : Op.PriceGroupCode.Value = "ADULT" : Op.TicketMinUnit = 1
-            Op.TicketCompanyCode.Value = "C1" : Op.TicketCode.Value = "DAY" : Op.TaxRate.Value = 10 : Op.ContractCustomerCode.Value = "K1"
+            Op.TicketCompanyCode.Value = TicketCompany : Op.TicketCode.Value = "DAY" : Op.TaxRate.Value = 10 : Op.ContractCustomerCode.Value = "K1"
             Op.ClientCompanyCode.Value = "C1" : Op.ClientCode.Value = If(Cancel, "", "CL1")
             Op.MainCurrencyCode.Value = "EUR" : Op.CurrencyCode.Value = "EUR" : Op.PaymentTypeCode.Value = "CASH" : Op.StartValidityDate.Value = If(i = 4, NextSaleDay, Day) : Op.EndValidityDate.Value = Op.StartValidityDate.Value
             Assert.True(GSL.AddNewUpdateSOperation(Op, 1, True))
@@ -190,6 +190,14 @@ Public Class GAccountTests
         Assert.True(GA.InvoicingCommissionSaleOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
         Assert.True(GA.InvoicingCommissionOrderOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
         Assert.Equal(11, Count(Flags))
+    End Sub
+
+    <Fact>
+    Public Sub ASaleOfAnotherCompanysTicketTakesThatCompanyForItsPriceGroup()
+        Dim NbSale, NbCertified As Integer
+        Dim Ref As String = LoadShift(#12/14/2025#, NbSale, NbCertified, TicketCompany:="C2")
+        Assert.Equal(1, Count("SELECT COUNT(*) AS N FROM SaleOperation WHERE PriceGroupCompanyCode='C2' AND CashState_InternalRef='" & Ref & "'"))
+        Assert.True(GA.ExecuteQuery("DELETE FROM SaleOperation WHERE CashState_InternalRef='" & Ref & "'")) ' kept out of K1's invoicing filters
     End Sub
 
     <Fact>

@@ -190,6 +190,9 @@ Public Class GAccountTests
         Assert.True(GA.InvoicingCommissionSaleOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
         Assert.True(GA.InvoicingCommissionOrderOperation(Company, New GBasic.GBString("C67"), D2, G, K, "", True))
         Assert.Equal(11, Count(Flags))
+        Assert.True(GA.ExecuteQuery("UPDATE OrderOperation SET BDiscount=0, ContractCustomerCode='K9' WHERE CashState_InternalRef='" & Ref & "'"))
+        Assert.False(GA.InvoicingCommissionOrderOperation(Company, New GBasic.GBString("C68"), D2, G, New GBasic.GBString("K9"), "", True)) ' K9: no contract customer, so no contract
+        Assert.Equal(10, Count(Flags))
     End Sub
 
     <Fact>

@@ -331,7 +331,7 @@ Imports GDeclaration
 									RPaymentOrderHisto.Col1.Value = DFrom.DateFormatStringRevDB
 									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCode
-									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Code").Value)
+									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ClientCode").Value)
 									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientName
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("Name").Value)
@@ -346,7 +346,7 @@ Imports GDeclaration
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ClientType").Value)
 									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
+									RPaymentOrderHisto.Col1.SQLToVB(TrimObj(RC.rdoColumns("ClientCode").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
 									LabelKey.Value = ""
 								Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 									RPaymentOrderHisto.Col1.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
@@ -397,7 +397,7 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col3.Value = DFrom.DateFormatStringRevDB
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
-										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Code").Value)
+										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ClientCode").Value)
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("Name").Value)
@@ -412,7 +412,7 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ClientType").Value)
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
+										RPaymentOrderHisto.Col3.SQLToVB(TrimObj(RC.rdoColumns("ClientCode").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col3.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
@@ -454,7 +454,7 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col5.Value = DFrom.DateFormatStringRevDB
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCode
-										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Code").Value)
+										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ClientCode").Value)
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientName
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("Name").Value)
@@ -469,7 +469,7 @@ Imports GDeclaration
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ClientType").Value)
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("Code").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
+										RPaymentOrderHisto.Col5.SQLToVB(TrimObj(RC.rdoColumns("ClientCode").Value) & " " & TrimObj(RC.rdoColumns("Name").Value) & " " & TrimObj(RC.rdoColumns("Surname").Value))
 										LabelKey.Value = ""
 									Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
 										RPaymentOrderHisto.Col5.SQLToVB(RC.rdoColumns("ContractCustomer_Code").Value)
@@ -549,7 +549,7 @@ Quit:
 		rdoQuery2 = ""
 		Select Case grp1
 			Case EPaymentHistoGrpCriteria.EPHGCClientCode
-				rdoQuery2 = rdoQuery2 & ", C.Code"
+				rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode"
 			Case EPaymentHistoGrpCriteria.EPHGCClientName
 				rdoQuery2 = rdoQuery2 & ", C.Name"
 			Case EPaymentHistoGrpCriteria.EPHGCClientSurname
@@ -557,7 +557,7 @@ Quit:
 			Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 				rdoQuery2 = rdoQuery2 & ", C.Name, C.Surname"
 			Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-				rdoQuery2 = rdoQuery2 & ", C.Code, C.Name, C.Surname"
+				rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode, C.Name, C.Surname"
 			Case EPaymentHistoGrpCriteria.EPHGCClientType
 				rdoQuery2 = rdoQuery2 & ", C.ClientType"
 			Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
@@ -582,7 +582,7 @@ Quit:
 		If NbGrp >= 2 Then
 			Select Case grp2
 				Case EPaymentHistoGrpCriteria.EPHGCClientCode
-					rdoQuery2 = rdoQuery2 & ", C.Code"
+					rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode"
 				Case EPaymentHistoGrpCriteria.EPHGCClientName
 					rdoQuery2 = rdoQuery2 & ", C.Name"
 				Case EPaymentHistoGrpCriteria.EPHGCClientSurname
@@ -590,7 +590,7 @@ Quit:
 				Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 					rdoQuery2 = rdoQuery2 & ", C.Name, C.Surname"
 				Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-					rdoQuery2 = rdoQuery2 & ", C.Code, C.Name, C.Surname"
+					rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode, C.Name, C.Surname"
 				Case EPaymentHistoGrpCriteria.EPHGCClientType
 					rdoQuery2 = rdoQuery2 & ", C.ClientType"
 				Case EPaymentHistoGrpCriteria.EPHGCContractCustomer
@@ -611,7 +611,7 @@ Quit:
 		If NbGrp >= 3 Then
 			Select Case grp3
 				Case EPaymentHistoGrpCriteria.EPHGCClientCode
-					rdoQuery2 = rdoQuery2 & ", C.Code"
+					rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode"
 				Case EPaymentHistoGrpCriteria.EPHGCClientName
 					rdoQuery2 = rdoQuery2 & ", C.Name"
 				Case EPaymentHistoGrpCriteria.EPHGCClientSurname
@@ -619,7 +619,7 @@ Quit:
 				Case EPaymentHistoGrpCriteria.EPHGCClientNameSurname
 					rdoQuery2 = rdoQuery2 & ", C.Name, C.Surname"
 				Case EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
-					rdoQuery2 = rdoQuery2 & ", C.Code, C.Name, C.Surname"
+					rdoQuery2 = rdoQuery2 & ", C.Code AS ClientCode, C.Name, C.Surname"
 				Case EPaymentHistoGrpCriteria.EPHGCClientType
 					rdoQuery2 = rdoQuery2 & ", C.ClientType"
 				Case EPaymentHistoGrpCriteria.EPHGCContractCustomer

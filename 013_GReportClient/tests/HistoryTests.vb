@@ -60,6 +60,15 @@ Partial Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PaymentOrderHistoryGroupsByTheClientNotTheOrder()
+        Dim r As New GReportClient.GReportPaymentOrderHisto
+        Dim g As EPaymentHistoGrpCriteria = EPaymentHistoGrpCriteria.EPHGCClientCode, g2 As EPaymentHistoGrpCriteria = EPaymentHistoGrpCriteria.EPHGCClientCodeNameSurname
+        Assert.True(r.Make(C1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Jan1, Jan31, Nothing, g, g2, g, 2, False, True, New GUI.GStatusBar))
+        r.Edit(Dest, g, g2, g, 2, False, True, NoTitle, Nothing)
+        Assert.Contains("| USD | K2 |  | K2 Roe Bob |", S.Output("PaymentOrderHisto"))
+    End Sub
+
+    <Fact>
     Public Sub SaleOrderAndMileHistoriesFillTheirWorkTables()
         Dim g As EJounalGrpCriteria = EJounalGrpCriteria.EJGCClientCode
         Dim sale As New GReportClient.GReportSaleHisto

@@ -1141,8 +1141,8 @@ Public Class GMPermission
             If DataCarrier.Layers Is Nothing OrElse DataCarrier.Layers.Length = 0 Then
                 'no layers found: try to search permission with datacarrier only
                 For Each contractor As GContractorCatalogue In GDataProxy.GetContractors(Request.CompanyCode.Value)
-                    ' Any exception for one contractor is logged and the loop moves on to the next
-                    ' contractor.
+                    ' A contractor without the permission is logged and the loop moves on to the
+                    ' next contractor; a cancellation that throws fails the whole call.
                     Try
                         Dim permDataCarrier As PermissionService.DataCarrier = GetDataCarrier(DataCarrier)
                         permission = GetPermissionViewFromLayer(Request.CompanyCode.Value, contractor.ContractorId.Value, Nothing, permDataCarrier)
@@ -1159,7 +1159,7 @@ Public Class GMPermission
                                 End If
                             End If
                         Next rTicketCode
-                    Catch ex As Exception
+                    Catch ex As Exception When permission Is Nothing
                         logFile.Log(TraceLevel.TRACE_ERROR, ex.ToString)
                     End Try
                 Next contractor
@@ -1183,7 +1183,7 @@ Public Class GMPermission
                                     End If
                                 End If
                             Next rTicketCode
-                        Catch e As Exception
+                        Catch e As Exception When permission Is Nothing
                             logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
                         End Try
                     Next contractor
@@ -1890,7 +1890,7 @@ Public Class GMPermission
                 Return EndDate.ToString("HH:mm:ss")
 
             Case GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM_SS_AMPM
-                Return EndDate.ToString("hh:mm:ss AMPM")
+                Return EndDate.ToString("hh:mm:ss tt")
 
             Case GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM
                 Return EndDate.ToString("HH:mm")
@@ -1976,9 +1976,9 @@ Public Class GMPermission
 
         If DeleteExpiredLevels AndAlso dc.Layers.Length > 0 Then
             For Each layer As RFLayer In dc.Layers
-                ' ExpiryDate is stored as UTC midnight (see UpdateG7DataCarrierWithDTALayer), so
-                ' it is converted to local time before being compared with a local date.
-                If layer.ExpiryDate.ToLocalTime < EndKeycardDate Then
+                ' ExpiryDate is stored as UTC midnight of the expiry day (see
+                ' UpdateG7DataCarrierWithDTALayer), so its date is compared with the local date.
+                If layer.ExpiryDate.Date < EndKeycardDate Then
                     layer.MarkLayerForDeletion()
                 End If
             Next layer
@@ -2567,8 +2567,8 @@ Public Class GMPermission
 #Region "Block/Unblock permissions and dataCarriers"
 
     ''' <summary>
-    ''' The result is the AND of Blocked over all contractors. A contractor whose call throws leaves
-    ''' the result unchanged, and with no contractors the result is True.
+    ''' The result is the AND of Blocked over all contractors. A contractor whose call throws counts
+    ''' as not blocked, and with no contractors the result is True.
     ''' </summary>
     Public Shared Function BlockDataCarrier(ByVal CompanyCode As String, ByVal SerialNumber As DataCarrierIdView) As ValidationView
         logFile.LogSection("BlockDataCarrier: Start")
@@ -2593,6 +2593,7 @@ Public Class GMPermission
                 AlreadyBlocked = AlreadyBlocked And response.Blocked
             Catch e As Exception
                 logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
+                AlreadyBlocked = False
             End Try
         Next contractor
         logFile.LogSection("BlockDataCarrier: End")
@@ -2623,6 +2624,7 @@ Public Class GMPermission
                 AlreadyUnblocked = AlreadyUnblocked And response.Unblocked
             Catch e As Exception
                 logFile.Log(TraceLevel.TRACE_ERROR, e.ToString)
+                AlreadyUnblocked = False
             End Try
         Next contractor
         logFile.LogSection("UnblockDataCarrier: End")

@@ -48,7 +48,8 @@ Partial Public Class AccessControlDTATests
     End Sub
 
     ''' <summary>Blocks read back: a blocked carrier fails validation and is refused at the gate (the ride history
-    ''' and the notifications show it); a blocked permission reads as blocked.</summary>
+    ''' and the notifications show it); a blocked permission reads as blocked. With the service down, a carrier's block
+    ''' and unblock fail.</summary>
     <Fact>
     Public Sub BlockedCarrierAndPermission_ReadBackInValidationRidesAndNotifications()
         Using server As SoapHost.SoapServer = StartServer()
@@ -76,6 +77,9 @@ Partial Public Class AccessControlDTATests
                 Assert.True(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
                 Assert.True(dta.UnblockPermission("C1", id, serial).Value)
                 Assert.False(CType(dta.GetPermissions("C1", "1-1").Permissions(0), GSDControl.PermissionView).IsBlocked)
+                server.Stop()
+                Assert.False(dta.BlockDataCarrier("C1", id, Date.Now, Date.Now, "").Value)
+                Assert.False(dta.UnblockDataCarrier("C1", id).Value)
             Finally
                 dta.DisconnectDB()
             End Try
@@ -86,10 +90,7 @@ Partial Public Class AccessControlDTATests
     ''' for the notifications since that time.</summary>
     <Fact>
     Public Sub Notifications_AheadOfUtc_AreAskedFromTheStoredLastCall()
-        Dim zone As String = Environment.GetEnvironmentVariable("TZ")
-        Environment.SetEnvironmentVariable("TZ", "Etc/GMT-2")
-        TimeZoneInfo.ClearCachedData()
-        Try
+        InZone("Etc/GMT-2", Sub()
             Using server As SoapHost.SoapServer = StartServer()
                 Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
                 Try
@@ -103,10 +104,7 @@ Partial Public Class AccessControlDTATests
                     dta.DisconnectDB()
                 End Try
             End Using
-        Finally
-            Environment.SetEnvironmentVariable("TZ", zone)
-            TimeZoneInfo.ClearCachedData()
-        End Try
+        End Sub)
     End Sub
 
     ''' <summary>The web shop's reservation of SKI (product P1) for the contact (Nothing: none); its confirmation number.</summary>

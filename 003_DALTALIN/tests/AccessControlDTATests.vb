@@ -61,8 +61,11 @@ Public Class AccessControlDTATests
             Try
                 SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
                 Dim encoder As New GKDLibCS.BLLDevice(), c As GKDLibCS.RFDataCarrier = Card(1234), request As GDevice.GRequest = Sale("SKI")
+                Dim endTime As New GDevice.GRField With {.FieldType = GDevice.GDeclaration.EFieldType.FieldMinusEndDate, .Format = GData.GDeclaration.EFieldDisplayFormat.TIME_HH_MM_SS_AMPM}
+                request.RFields.Add(endTime)
                 Assert.True(dta.EncodeKeycard(encoder, c, request, False, True, False).Ok)
                 Assert.Single(encoder.Written("1-1234"))
+                Assert.Equal("11:59:59 " & Globalization.CultureInfo.CurrentCulture.DateTimeFormat.PMDesignator, endTime.Info)
                 Dim serial As String = request.RTicketsCodes(1).PermissionSerialNumber
                 For Each r As GSDControl.PermissionResponseView In {dta.GetKeycardPermissions("C1", c), dta.GetPermissions("C1", "1-1234")}
                     Dim p As DALTALIN.DTAPermissionView = Assert.Single(r.Permissions.Cast(Of DALTALIN.DTAPermissionView))
@@ -74,6 +77,38 @@ Public Class AccessControlDTATests
                 dta.DisconnectDB()
             End Try
         End Using
+    End Sub
+
+    ''' <summary>Runs the test on a machine in the time zone given (TZ).</summary>
+    Private Shared Sub InZone(ByVal zone As String, ByVal test As Action)
+        Dim kept As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", zone)
+        TimeZoneInfo.ClearCachedData()
+        Try
+            test()
+        Finally
+            Environment.SetEnvironmentVariable("TZ", kept)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
+
+    ''' <summary>West of UTC, a second ticket encoded on a card keeps the layer of the first, valid to the end of today.</summary>
+    <Fact>
+    Public Sub EncodeKeycard_WestOfUtc_KeepsTheLayerValidToday()
+        InZone("Etc/GMT+5", Sub()
+            Using server As SoapHost.SoapServer = StartServer()
+                Dim dta As DALTALIN.GAccessControlDTA = StartProvider("http://127.0.0.1:" & server.Port)
+                Try
+                    SetMode(GSDControl.GAccessControl.EncodingModeEnum.Layers)
+                    Dim c As GKDLibCS.RFDataCarrier = Card(1)
+                    Encode(dta, c)
+                    Encode(dta, c)
+                    Assert.Equal(2, c.Layers.Length)
+                Finally
+                    dta.DisconnectDB()
+                End Try
+            End Using
+        End Sub)
     End Sub
 
     <Fact>
@@ -137,6 +172,11 @@ Public Class AccessControlDTATests
                 dta.DisconnectDB()
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub InventoryClient_StartsAtTheInventoryServiceEndpoint()
+        Assert.Equal(New DALTALIN.InventoryService.TorvozoInventoryServicev16().Url, New DALTALIN.InventoryService.TorvozoInventoryService().Url)
     End Sub
     ''' <summary>
     ''' The ticket printer (002) asks the current access control for the barcode of each ticket it prints: the

@@ -178,6 +178,7 @@ Public Class AccessControlDTATests
     Public Sub InventoryClient_StartsAtTheInventoryServiceEndpoint()
         Assert.Equal(New DALTALIN.InventoryService.TorvozoInventoryServicev16().Url, New DALTALIN.InventoryService.TorvozoInventoryService().Url)
     End Sub
+
     ''' <summary>
     ''' The ticket printer (002) asks the current access control for the barcode of each ticket it prints: the
     ''' host sets the DTA provider, and the page is printed on the CUPS PDF queue with the barcode sold.
